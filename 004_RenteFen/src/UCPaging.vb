@@ -1,0 +1,129 @@
+Public Class UCPaging
+    ''' <summary>
+    ''' Only read by init, so change it before calling init.
+    ''' </summary>
+    Public v_pageRecCNT As Integer = 20 'ابن تعداد مقدار خالی می باشد که قبل از هر فراخوای تابع تغییر داده می شود
+    Private v_count As Integer = 0
+    Private v_countRec As Integer = 0
+    Private v_paggingHanlder As IAIPPaging = Nothing
+    Private v_pageNoCurr As Integer = 0
+    Private v_pageNoCurrF As Integer = 0
+    Private v_pageNoCurrL As Integer = 0
+    Public v_colorSelected As Color = Color.Yellow
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+    Public Sub init(ByVal a_count As Integer, ByRef a_paggingHanlder As IAIPPaging)
+        v_countRec = a_count
+        ' The division is floating-point, so a partial last page still counts. For example, 45
+        ' records at 20 per page gives 2.25, rounded up to 3.
+        v_count = CInt(Math.Ceiling(a_count / v_pageRecCNT))
+        v_paggingHanlder = a_paggingHanlder
+        v_pageNoCurr = 0
+        If v_count <= 0 Then
+            btnFirst.Visible = False
+            btnLast.Visible = False
+            btnNext.Visible = False
+            btnPrev.Visible = False
+            pnlNumbers.Visible = False
+            lblResualt.Text = "تعداد : " + v_count.ToString.Trim + " صفحه  و " + v_countRec.ToString.Trim + " رکورد "
+            Exit Sub
+        End If
+        lblResualt.Text = "تعداد : " + v_count.ToString.Trim + " صفحه  و " + v_countRec.ToString.Trim + " رکورد "
+        initNums(1)
+    End Sub
+
+
+    Private Sub initNums(ByVal a_startNo As Integer)
+        Dim v_pnlWidth As Integer
+        Try
+            For Each v_lbl As Control In pnlNumbers.Controls
+                Try
+                    ' Handlers are detached before the labels are dropped, so old labels stay
+                    ' unwired.
+                    RemoveHandler v_lbl.Click, AddressOf lblN_Click
+                Catch ex As Exception
+
+                End Try
+
+            Next
+            pnlNumbers.Controls.Clear()
+        Catch ex As Exception
+
+        End Try
+
+
+        v_pnlWidth = pnlNumbers.Width - 4
+        Dim v_lblCnt As Label
+        For i As Integer = a_startNo To v_count
+            v_lblCnt = New Label
+            v_lblCnt.AutoSize = True
+            v_lblCnt.Text = i.ToString.Trim
+            v_lblCnt.BackColor = lblN.BackColor
+            v_lblCnt.Font = lblN.Font
+            ' Stops once the next number no longer fits. v_pageNoCurrL then holds the last number
+            ' shown.
+            If v_pnlWidth - 2 < v_lblCnt.Width Then Exit For
+            v_pageNoCurrL = i
+            ' Labels run left to right from offset 6. With a 261-wide panel, the first sits at 6
+            ' and the rest follow with a 2-pixel gap.
+            v_lblCnt.Left = pnlNumbers.Width + 2 - v_pnlWidth
+            v_pnlWidth = v_pnlWidth - 2 - v_lblCnt.Width
+            v_lblCnt.Top = 3
+            If i = a_startNo Then
+                v_pageNoCurrF = a_startNo
+                v_lblCnt.BackColor = v_colorSelected
+                ' The Tag keeps the highlighted label so lblN_Click can restore its color.
+                pnlNumbers.Tag = v_lblCnt
+            End If
+            AddHandler v_lblCnt.Click, AddressOf lblN_Click
+            pnlNumbers.Controls.Add(v_lblCnt)
+        Next
+        v_pageNoCurr = a_startNo
+    End Sub
+
+
+    Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
+        initNums(1)
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goFirst()
+    End Sub
+
+    Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
+        ' With zero pages, initNums(0) would create a "0" label.
+        If v_count > 0 Then
+            initNums(v_count)
+        End If
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goLast()
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        If v_pageNoCurr = v_count Then Exit Sub
+        v_pageNoCurr = v_pageNoCurr + 1
+        ' The number row is rebuilt only past its last shown page, starting at the new page.
+        If v_pageNoCurr > v_pageNoCurrL Then
+            initNums(v_pageNoCurr)
+        End If
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goNext()
+    End Sub
+
+    Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
+
+        If v_pageNoCurr = 1 Then Exit Sub
+        v_pageNoCurr = v_pageNoCurr - 1
+        If v_pageNoCurr < v_pageNoCurrF Then
+            initNums(v_pageNoCurr)
+        End If
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goPrev()
+    End Sub
+
+    Private Sub lblN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblN.Click
+        CType(sender, Label).BackColor = v_colorSelected
+        If pnlNumbers.Tag IsNot Nothing Then
+            CType(pnlNumbers.Tag, Label).BackColor = lblN.BackColor
+        End If
+        pnlNumbers.Tag = sender
+        ' The page number comes from the label's text.
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goToPage(Val(CType(sender, Label).Text.Trim))
+    End Sub
+
+End Class

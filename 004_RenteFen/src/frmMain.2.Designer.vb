@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_Calculate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFile_Exit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_WordProcessing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_SearchBrisabex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAction_NoteLawList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_SearchShoorayeEnghlabFarhangi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_FavReplication As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_PlanCreatePrimInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_SearchManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_ApprovalPlanHealth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_Plans As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_ApprovesNotPlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_ApprovalsPlanComp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_ApprovalsNotComplete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_PlanSummuray As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_NewConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActionPlanMnager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_TotalLaw As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_LawApprover As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_TanghihListWithPlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_ApproverUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_BrisabexDDL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_UpdateBrisabexDataAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_UpdateSNo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_TanghihUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_CreateIndex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotalLaw As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotalLaw_TanghihTaghnin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotalLaw_TanghihEjra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRPT_ListOfSectionHasPlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotalLaw_TanghihOfOrg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotalLaw_TanghihOrgDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMNG_UserENT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMNG_UserList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMng_changeActiveOrg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_changeOrg As System.Windows.Forms.ToolStripMenuItem
+End Class

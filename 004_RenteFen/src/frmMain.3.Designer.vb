@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuMng_OrgList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents دربارهماToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMng_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMng_UseInternetDB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_UseLocalDB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_updateLawTypeStatusTanghihIDs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_RailWayImportData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_RailWaySendData2WebSite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_importWord As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_RedunduntStatusCap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picHeader As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuApproved As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_dotic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_dasour As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_shooraNegahban As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_DivanEdalat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_DivanAali As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_Majles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_hvm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_quran As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApproved_majlesMozakerat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_ShoraNegahbanFlow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_ShoraNegahbanHoghooghi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_ShooraNegahbanFeghhi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApproved_Refrence As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_Refrence_asasi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_Refrence_siasatha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_Refrence_barnameh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_Refrence_sanad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_terminology As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction_SQLIteNahad2AIPSQL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stb1 As System.Windows.Forms.StatusBar
+    Friend WithEvents sbpLorvibexCaption As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents stbDate As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents stbUser As System.Windows.Forms.StatusBarPanel
+    Public WithEvents sbpLocation As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents stbVersion As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents pnlToolbar As System.Windows.Forms.Panel
+    Friend WithEvents btnexit As System.Windows.Forms.Button
+    Friend WithEvents btnSearchApproval As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents mnuMNG_ChangePassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAction_ApprovedManagement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction_ActStop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction_ActStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_wordmeans As System.Windows.Forms.ToolStripMenuItem
+End Class

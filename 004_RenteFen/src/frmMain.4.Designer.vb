@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuActions_lwLawIndexing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_UserFont As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMNG_GroupList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMNG_GroupENT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDashboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_meList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_otherList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_sep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDashboard_DashboardManager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_ReportManager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFile_LawBrowser4Update_AddPermissionList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows_hor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows_ver As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows_cascade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows_time As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindows_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuWindows_windowsList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_SearchApprovedList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_GridRPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCMS_IdentificationInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCMS_ConformityTextAndDoc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCMS_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCMS_ContentTextMNG As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAction_ApprovedValidation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_Sep4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMng_NORVEVIALetter_Plan_List As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_DelPlanAllSecALaw As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_NORVEVIALetterReferList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMng_Sep5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRptPlan As System.Windows.Forms.Button
+    Friend WithEvents btnUsrInfo As System.Windows.Forms.Button
+    Friend WithEvents TanghihListWithPlan As System.Windows.Forms.Button
+    Friend WithEvents btnActionPlanMnager As System.Windows.Forms.Button
+    Friend WithEvents dgv1 As System.Windows.Forms.DataGridView
+    Friend WithEvents mnuFile_isToolbarShow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents colid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cold1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colsecid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colislaw As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents colsno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents collawno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents mnuWindows_showTabCtl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDashboard_UserSystemTimeUsage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_UserSystemTimeUsage_userbase As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuDashboard_UserSystemTimeUsage_selfinput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_WordBookProcessing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_updateLWSectionHierarchyField As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile_LawBrowser4Update_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDashboard_TotalReportAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_Form As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_List As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEstelam_parlimentmembers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_parlimentduration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_parlimentcommission As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_parlimentregion As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_ActoinType As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEstelam_Positions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAction_NORVEVIADastourThesaurus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction_AdminErrorDetection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stbURL As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents tbc1 As System.Windows.Forms.TabControl
+    Friend WithEvents ucSrch As RenteFen.UCSearchText
+    Friend WithEvents mnuActions_SearchGeneral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDashboard_TotalRepotDrillDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_SearchAdvanced As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdminAction_FetchLawListAllSources As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_search As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_searchAdvanced As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMajles_fetchListOfLawSource As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuActions_KeywordManager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMajles_ApprovedListConfirmation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents گزارشاتتنقیحیطرحهاToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جدولشماره1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جدولشماره2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جدولشماره3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents جدولشماره4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_lwLawTextMangement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMajles_ApprovedPlanExpertList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_ApprovedConfirmationSync As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMajles_sep4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMajles_PlanComparative As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents نرمالسازيواژگانهوشمصنوعيToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmNORVEVIAApprovedManagement
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkIsLaw As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsRegulation As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsShowActivrPlanApproved As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsSystemCondidatedApproved As System.Windows.Forms.CheckBox
+    Friend WithEvents btnGotoPrev As System.Windows.Forms.Button
+    Friend WithEvents btnGotoNext As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmbPlan As System.Windows.Forms.ComboBox
+    Friend WithEvents btnIncrease As System.Windows.Forms.Button
+    Friend WithEvents btnDecrease As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbUser As System.Windows.Forms.ComboBox
+    Friend WithEvents splContMain As System.Windows.Forms.SplitContainer
+    Friend WithEvents grpApprovedInfo As System.Windows.Forms.GroupBox
+    Friend WithEvents txtApprovedBaseInfo As System.Windows.Forms.TextBox
+    Friend WithEvents txtApproved As System.Windows.Forms.TextBox
+    Friend WithEvents txtRecCount As System.Windows.Forms.TextBox
+    Friend WithEvents txtRecNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents mnuApproved_ApprovedRelationList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApproved_ApprovedCodification As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSec_sep4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApproved_LawValidationSarih As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkIsNotUser As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuApproved_ApprovedRelationListEffective As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_LawAllNaskh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents spltContentView As System.Windows.Forms.SplitContainer
+    Friend WithEvents txtMatnHighlight As System.Windows.Forms.TextBox
+    Friend WithEvents cmbLetter As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLetters As System.Windows.Forms.Label
+    Friend WithEvents chkPlanShowOnlyUserNot As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlanShowOnlyUser As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlanLetterShowOnly As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPlanNotLetterShowOnly As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsNotLetter As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuApproved_LawRelationCandidateList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkIsCongress As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuApproved_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApproved_ApprovedHeaderEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_ApprovedInsert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApproved_ApprovedSectionText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ttp1 As System.Windows.Forms.ToolTip
+    Friend WithEvents mnuPlanDetailFilter As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuPlanDetailFilter_mygroup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPlanDetailFilter_Nezarat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPlanDetailFilter_Mojri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPlanDetailFilter_Advar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPlanDetailFilter_OtherCode As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmSearchBrisabex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Friend WithEvents dgv1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents wb1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents chkIsCaption As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsSection As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsLaw As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsOpinion As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsReg As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsWordComplete As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsAND As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvWord As System.Windows.Forms.DataGridView
+    Friend WithEvents colCaption As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colCNT As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnBlackList As System.Windows.Forms.Button
+    Friend WithEvents dgvBL As System.Windows.Forms.DataGridView
+    Friend WithEvents colWordCaption As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colIdBL As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents grpSearchIn As System.Windows.Forms.GroupBox
+    Friend WithEvents chkIsTopicNot As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsTopic As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClearDGV1Filter As System.Windows.Forms.Button
+    Friend WithEvents chkIsTopcCap4Content As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbFav As System.Windows.Forms.ComboBox
+    Friend WithEvents btnKeyword As System.Windows.Forms.Button
+    Friend WithEvents cntMenu1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cntMenu1_AddFav As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_Note As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_LawNoteList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_viewBodyComplete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_showBlackList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_wordProc_Selected As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_WordProc_SelectedBody As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_WordProcAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_Export2XML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents chkIsOnlyKeywordProcessing As System.Windows.Forms.CheckBox
+    Friend WithEvents cntMenu1_KeyWordProcAllLoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkIsHighlightKeys As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsHighlightSearch As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSelectFav As System.Windows.Forms.Button
+    Friend WithEvents cntMenu1_ChangeFav As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkIsNotShowTopicInFav As System.Windows.Forms.CheckBox
+    Friend WithEvents cntMenu1_ChangePlan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cntMenu1_RuleList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbPlan As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cntMNUKey As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cntMNUKey_AddKey2Plan As System.Windows.Forms.ToolStripMenuItem
+End Class
