@@ -21,7 +21,7 @@ Class CalendarColumn
         End Set
     End Property
 
-    Dim m_SelectedBound As Rectangle
+    Dim m_SelectedBound As New Rectangle(0, 0, 18, 18)
 
     Overloads Protected Overrides Sub Paint(ByVal g As System.Drawing.Graphics, _
                                             ByVal bounds As System.Drawing.Rectangle, _

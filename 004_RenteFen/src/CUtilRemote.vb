@@ -19,7 +19,7 @@ Public Class CUtilRemote
     Public gv_RemoteAppName As String = "MMTanghihRplSGartaro"
     Public gv_URLDash As String = ""
     Public gv_appNoRpt As Integer = 0
-    Public gv_URL As String = ""
+    Public gv_URL As String = getAppSetting("ServiceURL", "http://127.0.0.1:8085/")
 
     Public Function RemoteAppName() As String
         Dim v_str As String = "MMTanghihRplSGartaroNez"
@@ -38,6 +38,13 @@ Public Class CUtilRemote
 
     Public Function getURLs() As String()
         If Not (gv_Urls Is Nothing OrElse gv_Urls(0) Is Nothing OrElse sd(gv_Urls(0)).ToString.Trim.Equals("")) Then
+            Return gv_Urls
+        End If
+        Dim v_urlSetting As String = getAppSetting("ServiceURL", "http://127.0.0.1:8085/")
+        If Not v_urlSetting.Trim.Equals("") Then
+            For v_i As Integer = 0 To 7
+                gv_Urls(v_i) = v_urlSetting
+            Next
             Return gv_Urls
         End If
         If getVersion().Contains("PILOT") Then
@@ -553,7 +560,7 @@ Public Class CUtilRemote
 
     Public Function uploadFile(ByVal a_fileName As String, ByVal a_actDesc As String) As Object
         Dim v_remoteURL As String = "http://localhost/MMTanghihRplS/MMTanghihRplS.aspx"
-        v_remoteURL = "http://localhost:8921/MMTanghihRplS.aspx"
+        v_remoteURL = g_URL
         Dim v_stmRead As New IO.StreamReader(a_fileName)
         Dim v_byteArrayFile(v_stmRead.BaseStream.Length) As Byte
         v_stmRead.BaseStream.Read(v_byteArrayFile, 0, v_byteArrayFile.Length)

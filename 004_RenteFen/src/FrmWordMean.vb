@@ -27,7 +27,7 @@ Public Class frmWordMean
     End Sub
 
     Private Sub loadWordDic()
-        Dim dtWordDic As DataTable = getMotardefDT(Me.Name & ".loadWordDic")
+        Dim dtWordDic As DataTable = NORVEVIATanghihCommon.getMotardefDT(Me.Name & ".loadWordDic")
         ' The grid edits through DefaultView, so these stop it from adding or deleting rows.
         dtWordDic.DefaultView.AllowDelete = False
         dtWordDic.DefaultView.AllowNew = False

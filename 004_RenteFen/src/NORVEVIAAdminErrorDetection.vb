@@ -193,7 +193,7 @@ Public Class NORVEVIAAdminErrorDetection
         If v_idxRow < 0 OrElse v_dtCur Is Nothing Then Exit Sub
         Dim v_countRows As String = "0"
         Dim v_idLawCond As String = v_dtCur.DefaultView(v_idxRow)("id").ToString.Trim
-        showNaskh(v_idLawCond, 0, v_dtCur.DefaultView(v_idxRow)("caption").ToString.Trim, "", v_countRows, "AdminActivity." & Me.Name & ".LawAllNaskh.lwLawID." & v_idLawCond)
+        NORVEVIATanghihCommon.showNaskh(v_idLawCond, 0, v_dtCur.DefaultView(v_idxRow)("caption").ToString.Trim, "", v_countRows, "AdminActivity." & Me.Name & ".LawAllNaskh.lwLawID." & v_idLawCond)
     End Sub
 
     Private Sub Cmnu1_ApprovedRelationList_Click(sender As Object, e As EventArgs) Handles cmnu1_ApprovedRelationList.Click, cmnu1_ApprovedRelationListEffective.Click
@@ -214,7 +214,7 @@ Public Class NORVEVIAAdminErrorDetection
         If v_idxRow < 0 OrElse v_dtCur Is Nothing Then Exit Sub
         Dim v_countRows As String = "0"
         Dim v_idLawCond As String = v_dtCur.DefaultView(v_idxRow)("id").ToString.Trim
-        showEffecter_EffectedList(a_isEffecterList, v_idLawCond, v_dtCur.DefaultView(v_idxRow)("caption"),
+        NORVEVIATanghihCommon.showEffecter_EffectedList(a_isEffecterList, v_idLawCond, v_dtCur.DefaultView(v_idxRow)("caption"),
                                   v_countRows, "AdminActivity." & Me.Name & ".showApprovedEffected_EffectiveList.lwlawID." & v_idLawCond)
     End Sub
 
@@ -281,7 +281,7 @@ endOfSub:
         Dim v_showCaptionWhole As Boolean = False
         Dim v_showCombobox As Boolean = True
         Dim v_showDeleteContent As Boolean = False
-        DisplayHtml(getBodyContentHTML(v_idEff, v_IsLawView, v_IsHTmlwithHeader, v_IsHTmlwithStyle, v_showCaptionWhole, v_showCombobox, v_showDeleteContent, wb1, Me.Name & ".DuplicateLaw."), wb1, True)
+        DisplayHtml(NORVEVIATanghihCommon.getBodyContentHTML(v_idEff, v_IsLawView, v_IsHTmlwithHeader, v_IsHTmlwithStyle, v_showCaptionWhole, v_showCombobox, v_showDeleteContent, wb1, Me.Name & ".DuplicateLaw."), wb1, True)
         ' Only the duplicate list has rpids. Its repeated laws go in dgv2, and wb1 is undocked so
         ' wb1 and wb2 can show two texts side by side.
         If v_dtCur.Columns().Contains("rpids") Then
@@ -310,7 +310,7 @@ endOfSub:
         Dim v_showCaptionWhole As Boolean = False
         Dim v_showCombobox As Boolean = True
         Dim v_showDeleteContent As Boolean = False
-        DisplayHtml(getBodyContentHTML(v_idEff, v_IsLawView, v_IsHTmlwithHeader, v_IsHTmlwithStyle, v_showCaptionWhole, v_showCombobox, v_showDeleteContent, wb2, Me.Name & ".DuplicateLaw."), wb2, True)
+        DisplayHtml(NORVEVIATanghihCommon.getBodyContentHTML(v_idEff, v_IsLawView, v_IsHTmlwithHeader, v_IsHTmlwithStyle, v_showCaptionWhole, v_showCombobox, v_showDeleteContent, wb2, Me.Name & ".DuplicateLaw."), wb2, True)
     End Sub
     Private Sub cmnu1_delLaw_Click(sender As Object, e As EventArgs) Handles cmnu1_delLaw.Click
         Dim v_mainCapLaw As String = ""

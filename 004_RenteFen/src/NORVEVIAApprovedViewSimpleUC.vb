@@ -117,7 +117,7 @@ Public Class NORVEVIAApprovedViewSimpleUC
             txtApproved.Tag = a_lawId
             Dim dtKeyword As DataTable
             If a_planID > 0 Then
-                dtKeyword = getKeywordDT(a_planID)
+                dtKeyword = NORVEVIATanghihCommon.getKeywordDT(a_planID)
                 Dim st As String = applyHighlightAll(getBodyContentHTML(a_lawId), dtKeyword)
                 mdlDB.DisplayHtml(st, wb1, False, Nothing)
             Else
@@ -373,7 +373,7 @@ Public Class NORVEVIAApprovedViewSimpleUC
         frm.txtDate.Text = lawDate
         ' v_lawSNO is -1 unless the caller sets it, and the date is always passed empty.
         frm.txtSno.Text = v_lawSNO
-        frm.dgv1.DataSource = getLawDTSameCap(lawCap, lawDate)
+        frm.dgv1.DataSource = NORVEVIATanghihCommon.getLawDTSameCap(lawCap, lawDate)
         frm.Text = lawCap
         frm.v_cap = lawCap
         frm.v_tblName = ""

@@ -469,7 +469,7 @@ Partial Public Class NORVEVIATanghihCommon
             ' The plan is set only after the law is selected. A missing or non-positive a_planId
             ' clears the plan selection with index -1.
             If Not a_planId.Trim.Equals("") AndAlso Val(a_planId) > 0 Then
-                frmXX.cmbPlan.SelectedValue = Val(a_planId)
+                frmXX.cmbPlan.SelectedValue = CStr(Val(a_planId))
             Else
                 frmXX.cmbPlan.SelectedIndex = -1
             End If

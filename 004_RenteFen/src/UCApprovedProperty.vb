@@ -4,8 +4,8 @@ Public Class UCApprovedProperty
     Dim v_lwlawid As String = "-1"
     Private Sub initCombo()
         Try
-            Dim dtl As DataTable = getDTLawStatus(v_callerName + "initCombo.")
-            Dim dta As DataTable = getDTCMApprover(v_callerName + "initCombo.")
+            Dim dtl As DataTable = NORVEVIATanghihCommon.getDTLawStatus(v_callerName + "initCombo.")
+            Dim dta As DataTable = NORVEVIATanghihCommon.getDTCMApprover(v_callerName + "initCombo.")
             setCombo(cmbApprover, dta, "c", "id")
             setCombo(cmbStatus, dtl, "caption", "id")
         Catch ex As Exception

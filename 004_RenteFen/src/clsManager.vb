@@ -623,13 +623,13 @@ Public Class clsManager
                                       "ifnull(APPROVEDATE,APPROVEDATELast) APPROVEDATELast," & _
                                       "ifnull(islaw,0) islaw ," & _
                                       "ifnull(ISREGULATION,0) ISREGULATION," & _
-                                      "ifnull(ISOPINION,0) ISOPINION  from lwlaw " & IIf(l_ch = MsgBoxResult.Yes, " where islaw<>0 ", "") & " order by ifnull(APPROVEDATE,APPROVEDATELast) asc", Nothing)
+                                      "ifnull(ISOPINION,0) ISOPINION,ifnull(ISCONGRESS,0) ISCONGRESS  from lwlaw " & IIf(l_ch = MsgBoxResult.Yes, " where islaw<>0 ", "") & " order by ifnull(APPROVEDATE,APPROVEDATELast) asc", Nothing)
             Else
                 l_dtLaw = getDT("select id," & _
                                       "isnull(APPROVEDATE,APPROVEDATELast) APPROVEDATELast," & _
                                       "isnull(islaw,0) islaw ," & _
                                       "isnull(ISREGULATION,0) ISREGULATION," & _
-                                      "isnull(ISOPINION,0) ISOPINION  from lwlaw " & IIf(l_ch = MsgBoxResult.Yes, " where islaw<>0 ", "") & " order by isnull(APPROVEDATE,APPROVEDATELast) asc,id", "updateNewData.updateSnoLaw.getDTLaw")
+                                      "isnull(ISOPINION,0) ISOPINION,isnull(ISCONGRESS,0) ISCONGRESS  from lwlaw " & IIf(l_ch = MsgBoxResult.Yes, " where islaw<>0 ", "") & " order by isnull(APPROVEDATE,APPROVEDATELast) asc,id", "updateNewData.updateSnoLaw.getDTLaw")
             End If
             v_parentForm.text = l_frmCap & " fetch from lwlaw end "
             Application.DoEvents()
@@ -672,9 +672,9 @@ Public Class clsManager
                 v_parentForm.text = l_frmCap & "start update from lwlaw count " & l_new_sno.ToString.Trim & " of " & l_cnt.ToString.Trim
                 Application.DoEvents()
 
-                ' One update statement is queued per row, separated by CRLF. The rows are only
+                ' One update statement is queued per row, ended by ";" and CRLF. The rows are only
                 ' sent when the queue reaches 5000 or the loop ends.
-                l_multiQ.Append(" update lwlaw set sno=" & l_sno.ToString.Trim & "  where id=" & rw("id").ToString.Trim & "  " & Chr(13) + Chr(10))
+                l_multiQ.Append(" update lwlaw set sno=" & l_sno.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & Chr(13) + Chr(10))
                 l_recordCount = l_recordCount + 1
                 ' Flush every 5000 statements. For 12,345 rows this sends batches at rows 5000 and
                 ' 10000, and the last 2345 are sent after the loop.
@@ -1204,6 +1204,7 @@ Public Class clsManager
     ''' </summary>
     Public Sub showSearchBrisabex(a_frmCap As String, ByRef a_tbc As TabControl)
         fSearchBrisabex.Text = a_frmCap
+        fSearchBrisabex.v_type = 1
         add2Tab(fSearchBrisabex, a_tbc)
 
         fSearchBrisabex.Show()
@@ -1213,6 +1214,7 @@ Public Class clsManager
     End Sub
     Public Sub showSearchShooraEngFarhangi(a_frmCap As String)
         fSearchShoora.Text = a_frmCap
+        fSearchShoora.v_type = 2
         fSearchShoora.Show()
 
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class frmApprovalTanghih
     ''' "lawId12secId345" splits on "secId" into "lawId12" and "345", and the first part splits on
     ''' "lawId" to give "12". If either marker is missing, the parse below throws.
     ''' </summary>
-    Private Sub v_frmApprSel_Action(ByRef a_sender As Object, ByVal a_request As String)
+    Private Sub v_frmApprSel_Action(ByRef a_sender As Object, ByVal a_request As String) Handles v_frmApprSel.Action
         Dim v_senderText As String = a_sender
         Dim v_tmp As String() = Split(v_senderText, "secId")
         Dim v_tmp2 As String() = Split(v_tmp(0), "lawId")

@@ -266,8 +266,8 @@ Partial Public Class frmApprovalsPlaning
                 Dim f As frmNORVEVIAApprovedEditSpec = New frmNORVEVIAApprovedEditSpec
                 Dim dtUsers As DataTable = g_UserCurr.dtApproverList()
                 With f
-                    .cmbApprover.setCombo(dtUsers, "c", "id")
-                    .cmbLawType.setCombo(g_UserCurr.dtLwLawType, "c", "id")
+                    setCombo(.cmbApprover, dtUsers, "c", "id")
+                    setCombo(.cmbLawType, g_UserCurr.dtLwLawType, "c", "id")
                     .vp_lwCap = lawCap
                     .txtcaption.Text = lawCap
                     .vp_lwId = lwid
@@ -342,7 +342,7 @@ Partial Public Class frmApprovalsPlaning
         End Try
     End Sub
 
-    Private Sub cmnu1_showLawTextRaw_Click(sender As Object, e As EventArgs) Handles cmnu1_showLawTextRaw.Click
+    Private Sub cmnu1_showLawTextRaw_Click(sender As Object, e As EventArgs) Handles cmnu1_showLawTextRaw.Click, btnEditSec.Click
         Try
             If dgv1.CurrentCell Is Nothing Then Exit Sub
             Dim ri As Integer = dgv1.CurrentCell.RowIndex
@@ -368,8 +368,8 @@ Partial Public Class frmApprovalsPlaning
             Dim f As frmNORVEVIAApprovedEditSpec = New frmNORVEVIAApprovedEditSpec
             Dim dtUsers As DataTable = g_UserCurr.dtApproverList4AddNewApproved()
             With f
-                .cmbApprover.setCombo(dtUsers, "c", "id")
-                .cmbLawType.setCombo(g_UserCurr.dtLwLawType, "c", "id")
+                setCombo(.cmbApprover, dtUsers, "c", "id")
+                setCombo(.cmbLawType, g_UserCurr.dtLwLawType, "c", "id")
                 .vp_lwCap = lawCap
                 .txtcaption.Text = lawCap
                 .vp_lwId = "0"

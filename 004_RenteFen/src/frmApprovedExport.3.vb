@@ -380,7 +380,7 @@ Partial Public Class frmApprovedExport
             Next
             ' This filter needs the LawNote column, which exists only under the options checked at
             ' the LawNote column setup.
-            If chkShowOnlyEmptyPhase2And3.Checked Then dt.DefaultView.RowFilter = " ltrim(rtrim(LawNote))='' "
+            If chkShowOnlyEmptyPhase2And3.Checked Then dt.DefaultView.RowFilter = " trim(isnull(LawNote,''))='' "
             Call setGridDT(dt)
 
             ' The text panel is shown only when section text is loaded.

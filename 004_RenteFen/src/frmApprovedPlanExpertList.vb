@@ -3,7 +3,7 @@ Public Class frmApprovedPlanExpertList
         Dim vl_thisMethodName As String = a_callerName & Me.Name & ".init."
         WaitCursor(Me)
         Try
-            lstPlan.init(getPlanDT(2, vl_thisMethodName), "caption", "id", "", True)
+            lstPlan.init(NORVEVIATanghihCommon.getPlanDT(2, vl_thisMethodName), "caption", "id", "", True)
             lstGroup.init(g_UserCurr.dtUserGroupALL, "c", "id", "", True)
 
 
@@ -599,7 +599,7 @@ Public Class frmApprovedPlanExpertList
 
     Private Sub setPlanMenu()
         Dim vl_thisMethodName As String = Me.Name & ".setPlanMenu"
-        Dim dt As DataTable = getPlanDT(1, vl_thisMethodName & ".getPlanPrimDT")
+        Dim dt As DataTable = NORVEVIATanghihCommon.getPlanDT(1, vl_thisMethodName & ".getPlanPrimDT")
         For i As Int32 = 2 To 2
             dt.DefaultView.RowFilter = "planlevel=" & (i).ToString.Trim
             For Each drv As DataRowView In dt.DefaultView
@@ -619,7 +619,7 @@ Public Class frmApprovedPlanExpertList
             Next
         Next
 
-        dt = getPlanDT(2, vl_thisMethodName & ".getPlanSecDT")
+        dt = NORVEVIATanghihCommon.getPlanDT(2, vl_thisMethodName & ".getPlanSecDT")
         dt.DefaultView.RowFilter = "planlevel=2"
         For Each drv As DataRowView In dt.DefaultView
             Dim mnu As New ToolStripMenuItem(drv("caption").ToString.Trim)

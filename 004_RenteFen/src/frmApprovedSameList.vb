@@ -15,7 +15,7 @@ Public Class frmApprovedSameList
 
         End If
         Application.DoEvents()
-        dgv1.DataSource = getLawDTSameCap(txtCaption.Text, txtDate.Text)
+        dgv1.DataSource = NORVEVIATanghihCommon.getLawDTSameCap(txtCaption.Text, txtDate.Text)
     End Sub
 
     Private Sub dgv1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv1.CellContentClick
@@ -42,7 +42,7 @@ Public Class frmApprovedSameList
                            "'    where id=" & v_Id.Trim, crtName + ".upDateTbl.approvedrailway.originid" + dt.DefaultView(i).Item("originid").ToString.Trim + "lwID" + v_Id.Trim)
 
             ElseIf (v_tblName.Trim.Equals("approvedmajles")) Then
-                SQLExecCMD(" insert into lwlawplan (f_lwplanid,f_lwlawsecid,sectext,planstate,recstate,username) values (" + v_planId + ",(select top 1 id from lwsection where f_lwlawid=" + getLawID(dt.DefaultView(i).Item("sno")).Trim + " order by textorder,stateno),''," + v_planState + ",0,'" + g_UserCurr.usrname.Replace("'", "''") + "') ", crtName + ".InsertPlan.PlnID" + v_planId)
+                SQLExecCMD(" insert into lwlawplan (f_lwplanid,f_lwlawsecid,sectext,planstate,recstate,username) values (" + v_planId + ",(select top 1 id from lwsection where f_lwlawid=" + NORVEVIATanghihCommon.getLawID(dt.DefaultView(i).Item("sno")).Trim + " order by textorder,stateno),''," + v_planState + ",0,'" + g_UserCurr.usrname.Replace("'", "''") + "') ", crtName + ".InsertPlan.PlnID" + v_planId)
             End If
             MsgBox("ثبت با موفقيت انجام شد", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "موفقيت")
         End If

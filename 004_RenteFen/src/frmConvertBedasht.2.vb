@@ -7,8 +7,16 @@ Partial Public Class frmConvertBedasht
     Inherits System.Windows.Forms.Form
 
     Private Sub setDBsSetting()
-
-
+        mdlDB.v_mysqlPort = txtMySqlPort.Text
+        If mdlDB.v_mysqlCnn IsNot Nothing Then mdlDB.v_mysqlCnn.Close()
+        mdlDB.v_mysqlCnn = Nothing
+        If rdoSQLite.Checked Then
+            mdlDB.v_SQLiteNadadFilePath = txtSQLiteNahadDBFilePath.Text
+            mdlDB.v_SQLiteNadadFilePass = txtSQLiteNadahPass.Text
+            mdlDB.v_sqliteNahadCnn = Nothing
+        End If
+        mdlDB.v_androidDBFilePath = txtAndroidDBFilePath.Text
+        mdlDB.v_androidCnn = Nothing
     End Sub
 
     Private Function checkValidConnections() As Boolean

@@ -313,6 +313,8 @@ Partial Public Class frmConvertBedasht
         ' default.
         txtSQLiteNahadDBFilePath.Text = GetSetting("aipmdoticpnl", "history", "LawBrowser4.db", txtSQLiteNahadDBFilePath.Text)
         txtAndroidDBFilePath.Text = GetSetting("aipmdoticpnl", "history", "mmdotic.mmn", txtAndroidDBFilePath.Text)
+        txtMySqlServer.Text = getAppSetting("MySqlServer", txtMySqlServer.Text)
+        txtMySqlPort.Text = getAppSetting("MySqlPort", txtMySqlPort.Text)
     End Sub
 
     Private Sub btnSetLWPlanHirerarchy_Click(sender As System.Object, e As System.EventArgs) Handles btnSetLWPlanHirerarchy.Click

@@ -418,8 +418,8 @@ Partial Public Class frmConvertBedasht
                 If v_sec = lwRow("f_lawapprovedsectionid") Then
                     v_planCap = v_planCap & " || " & lwRow("caption").ToString.Trim
                 Else
-                    ' A section is written when the next section id appears. v_sec starts at 0, so
-                    ' no write happens before the first group.
+                    ' A section is written when the next section id appears, the last one after the
+                    ' loop. v_sec starts at 0, so no write happens before the first group.
                     If v_sec > 0 Then
                         If v_AddPlanNS = MsgBoxResult.Yes Then
                             ' Every written section is wrapped in the yellow bordered div, and Yes
@@ -441,6 +441,7 @@ Partial Public Class frmConvertBedasht
                 Me.Text = v_oldFormText & " " & v_rowNo.ToString.Trim & " of " & v_rowCount.ToString.Trim & " proccessing .... "
                 System.Windows.Forms.Application.DoEvents()
             Next
+            If v_sec > 0 Then mdlDB.mysqlExec("update lawapprovedsection set sectiontext='" & MySqlHelper.EscapeString(v_divOpenTag & v_secText & IIf(v_AddPlanNS = MsgBoxResult.Yes, "<br/>(" & v_planCap.Trim & ")", "") & "</div>") & "'  where id=" & v_sec.ToString.Trim)
             Call mdlDB.addLog(lstRes, "plantext 2 sectext ok ...")
         Catch ex As Exception
             Call mdlDB.addLog(lstRes, "plantext 2 sectext Err:" & ex.Message)

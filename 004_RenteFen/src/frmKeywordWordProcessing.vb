@@ -687,7 +687,7 @@ Public Class frmKeywordWordProcessing
                 End If
                 If Not sd(l_dt.DefaultView.Item(a_rowIndex).Item("lid")).ToString.Trim.Equals("") AndAlso Not sd(l_dt.DefaultView.Item(a_rowIndex).Item("lid")).ToString.ToLower.Trim.Equals("null") Then
                     Dim l_AssText As String = ""
-                    Dim l_secText As String = getSecText(sd(l_dt.DefaultView.Item(a_rowIndex).Item("lid")).ToString.Trim, l_AssText)
+                    Dim l_secText As String = NORVEVIATanghihCommon.getSecText(sd(l_dt.DefaultView.Item(a_rowIndex).Item("lid")).ToString.Trim, l_AssText)
                     l_lastCap &= "<p dir=""rtl"" style=""color:black""> " & applyHighlightAll(l_secText) & "</p>"
                 End If
 

@@ -568,8 +568,8 @@ Public Class frmLawNoteList
 
                 .txtLawNoEff.Text = sd(dtNote.DefaultView(irow)("leno")).ToString.Trim
                 .txtNote.Text = sd(dtNote.DefaultView(irow)("notetext")).ToString.Trim
-                .cmblwLawTanghih.SelectedValue = Val(sd(dtNote.DefaultView(irow)("f_lwlawtanghihid")))
-                .cmblwLawStatus.SelectedValue = Val(sd(dtNote.DefaultView(irow)("f_lwlawstatusid")))
+                .cmblwLawTanghih.SelectedValue = CStr(Val(sd(dtNote.DefaultView(irow)("f_lwlawtanghihid"))))
+                .cmblwLawStatus.SelectedValue = CStr(Val(sd(dtNote.DefaultView(irow)("f_lwlawstatusid"))))
                 .v_noteId = dtNote.DefaultView(irow)("id")
                 .v_userName = dtNote.DefaultView(irow)("username").ToString.ToLower.Trim
                 .btnDel.Visible = True

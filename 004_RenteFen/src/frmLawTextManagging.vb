@@ -166,7 +166,7 @@ Public Class frmLawTextManagging
             Exit Sub
         End If
         Dim l_isIdea As String = 0
-        showEffecter_EffectedList(a_isEffecterList, dt.DefaultView.Item(r).Item("id"), dt.DefaultView.Item(r).Item("c"), l_isIdea, Me.Name & ".showApprovedEffected_EffectiveList.")
+        NORVEVIATanghihCommon.showEffecter_EffectedList(a_isEffecterList, dt.DefaultView.Item(r).Item("id"), dt.DefaultView.Item(r).Item("c"), l_isIdea, Me.Name & ".showApprovedEffected_EffectiveList.")
     End Sub
     Private Sub Cmnu1_LawAllNaskh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnu1_LawAllNaskh.Click
         If dgv.CurrentCell Is Nothing Then
@@ -178,7 +178,7 @@ Public Class frmLawTextManagging
             Exit Sub
         End If
         Dim l_isIdea As String = 0
-        showNaskh(dt.DefaultView.Item(r).Item("id"), 0, dt.DefaultView.Item(r).Item("c").ToString.Trim, "", l_isIdea, Me.Name & ".LawAllNaskh.")
+        NORVEVIATanghihCommon.showNaskh(dt.DefaultView.Item(r).Item("id"), 0, dt.DefaultView.Item(r).Item("c").ToString.Trim, "", l_isIdea, Me.Name & ".LawAllNaskh.")
     End Sub
 
     Private Sub cmnu1_ApprovedRelatedCondid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmnu1_ApprovedRelatedCondid.Click

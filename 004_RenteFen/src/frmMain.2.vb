@@ -17,7 +17,11 @@ Partial Public Class frmMain
     ''' the slashes from expiredate. All updates are sent as one batch in a single SQLExecCMD call.
     ''' </summary>
     Private Sub mnuFile_Calculate_Click(sender As Object, e As System.EventArgs) Handles mnuFile_Calculate.Click
-        Shell("calc.exe", AppWinStyle.MinimizedFocus, False, -1)
+        Try
+            Shell("calc.exe", AppWinStyle.MinimizedFocus, False, -1)
+        Catch ex As System.IO.FileNotFoundException
+            ' A machine without calc.exe still gets the expiry update below.
+        End Try
         Dim dt As DataTable = getDT("select id,[expiredate] from aipuser", "")
         Dim tmpstr As New System.Text.StringBuilder("")
         For Each tmpRow As DataRow In dt.Rows
@@ -60,7 +64,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The caption is saved before initMain replaces Me.Text.
     ''' </summary>
-    Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         g_mdiForm = Me
         g_tabCTL = tbc1
         v_frmCap = Me.Text

@@ -168,7 +168,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim dfltPath As String = GetSetting("MMLawTanghih", "settings", "localdbpath", Application.StartupPath + "\mmhealthlylaw.dmm")
+        Dim dfltPath As String = GetSetting("MMLawTanghih", "settings", "localdbpath", getAppSettingPath("SQLitePathLocalDB", Application.StartupPath + "\mmhealthlylaw.dmm"))
         v_SQLiteNadadFilePath = InputBox("لطفا نام و مسیر کامل بانک اطلاعاتي را وارد نمائيد", "انتخاب بانک اطلاعاتي روي کامپيوتر شخصي خودتان", dfltPath)
 
         If v_SQLiteNadadFilePath.Trim.Equals("") Then
@@ -232,7 +232,7 @@ Partial Public Class frmMain
         DefCursor(Me)
     End Sub
 
-    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         If v_ignoreSplash Then Exit Sub
 

@@ -254,7 +254,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles mnuDashboard_UserSystemTimeUsage_selfinput.Click
         Try
-            showUserActivites_Selfdeclaration(g_UserCurr.UserId.ToString.Trim, getDate, getDate, "")
+            NORVEVIATanghihCommon.showUserActivites_Selfdeclaration(g_UserCurr.UserId.ToString.Trim, getDate, getDate, "")
         Catch ex As Exception
             showErrorMSG(ex, "خطا در نمايش فرم کارکرد کاربر")
         End Try
@@ -262,7 +262,7 @@ Partial Public Class frmMain
 
     Private Sub mnuDashboard_UserSystemTimeUsage_userbase_Click(sender As Object, e As EventArgs) Handles mnuDashboard_UserSystemTimeUsage_userbase.Click
         Try
-            showUserActivites_system(g_UserCurr.UserId.ToString.Trim, getDate, getDate, "")
+            NORVEVIATanghihCommon.showUserActivites_system(g_UserCurr.UserId.ToString.Trim, getDate, getDate, "")
         Catch ex As Exception
             showErrorMSG(ex, "خطا در نمايش فرم کارکرد کاربر")
         End Try
@@ -326,7 +326,7 @@ Partial Public Class frmMain
 
     Private Sub MnuDashboard_TotalReportAll_Click(sender As Object, e As EventArgs) Handles mnuDashboard_TotalReportAll.Click
         Try
-            showTotalReport("")
+            NORVEVIATanghihCommon.showTotalReport("")
         Catch ex As Exception
             showErrorMSG(ex, "خطا در نمايش فرم آمار جامع")
         End Try
@@ -385,7 +385,7 @@ Partial Public Class frmMain
 
     Private Sub mnuDashboard_TotalRepotDrillDown_Click(sender As Object, e As EventArgs) Handles mnuDashboard_TotalRepotDrillDown.Click
         Try
-            showTotalReportDrillDown(Me.Name & ".")
+            NORVEVIATanghihCommon.showTotalReportDrillDown(Me.Name & ".")
         Catch ex As Exception
             showErrorMSG(ex, "خطا در نمايش فرم آمار جامع")
         End Try

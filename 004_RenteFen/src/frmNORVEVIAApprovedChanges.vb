@@ -48,7 +48,7 @@ Public Class frmNORVEVIAApprovedChanges
             If v_lwPlanId.Trim.Equals("") Then
                 frm.cmbPlan.SelectedIndex = -1
             Else
-                frm.cmbPlan.SelectedValue = Val(v_lwPlanId)
+                frm.cmbPlan.SelectedValue = CStr(Val(v_lwPlanId))
             End If
         Catch ex As Exception
             MsgBox("بروز خطا:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "خطا در نمایش مصوبه")

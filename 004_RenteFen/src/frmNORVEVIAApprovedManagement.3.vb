@@ -91,8 +91,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
         chkIsSystemCondidatedApproved.Checked = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, chkIsSystemCondidatedApproved.Name, IIf(chkIsSystemCondidatedApproved.Checked, "1", "0"))) = 0
 
         Dim vl_navType As String = GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "navType", "next")
-        cmbPlan.SelectedValue = Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "planId", sd(cmbPlan.SelectedValue).ToString.Trim))
-        cmbUser.SelectedValue = Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "userId", sd(cmbUser.SelectedValue).ToString.Trim))
+        cmbPlan.SelectedValue = CStr(Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "planId", sd(cmbPlan.SelectedValue).ToString.Trim)))
+        cmbUser.SelectedValue = CStr(Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "userId", sd(cmbUser.SelectedValue).ToString.Trim)))
         chkIsSecSystemCondid.Checked = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, chkIsSecSystemCondid.Name, IIf(chkIsSecSystemCondid.Checked, "1", "0"))) = 0
         chkIsNotUser.Checked = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "IsNotUser", IIf(chkIsNotUser.Checked, "1", "0"))) = 0
 

@@ -81,7 +81,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
         Dim DTNote As DataTable = Nothing
         If chkIsNote.Checked Then
-            DTNote = getLawNoteDT(a_lawId)
+            DTNote = NORVEVIATanghihCommon.getLawNoteDT(a_lawId)
         End If
 
         Dim txtNote As New System.Text.StringBuilder("")
@@ -98,7 +98,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
             For Each RowNote As DataRowView In DTNote.DefaultView
                 txtNote.Append("<br/>")
-                If Not (g_UserCurr.isUserMojriOnly AndAlso Not sd(RowNote("username")).ToString.ToLower.Trim.Equals((g_UserCurr.usrname.ToLower.Trim))) OrElse hasUserAccess(sd(RowNote("username")).ToString) Then
+                If Not (g_UserCurr.isUserMojriOnly AndAlso Not sd(RowNote("username")).ToString.ToLower.Trim.Equals((g_UserCurr.usrname.ToLower.Trim))) OrElse NORVEVIATanghihCommon.hasUserAccess(sd(RowNote("username")).ToString) Then
                     txtNote.Append(System.Net.WebUtility.HtmlEncode(sd(RowNote("username")).ToString.Trim))
                     txtNote.Append(" : ")
                 End If
@@ -134,7 +134,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         Dim DTPlanMerge As DataTable = Nothing, DTPlan As DataTable = Nothing
         If (chkIsPlanPrimary.Checked OrElse chkIsPlanSec.Checked) Then
 
-            DTPlan = getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
+            DTPlan = NORVEVIATanghihCommon.getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
             DTPlanMerge = DTPlan.Copy
             DTPlanMerge.DefaultView.RowFilter = " not " & "istaghti" & " like '0' "
             DTPlanMerge.DefaultView.Sort = "sectext"
@@ -155,25 +155,25 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
             End If
 
-            Dim DTPlanSum As DataTable = getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, True, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
+            Dim DTPlanSum As DataTable = NORVEVIATanghihCommon.getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, True, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
             Dim txtCode1 As String = "", txtCode2 As String = "", txtCode3 As String = ""
             For Each RowPlan As DataRow In DTPlanSum.Rows
                 If sd(RowPlan("sectext")).ToString.Trim.Equals("") Then
                     If RowPlan("planstate") = 1 Then
 
-                        Dim planText As String = getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                        Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
                         If Not txtCode1.Contains(planText) Then
                             txtCode1 &= planText
                         End If
 
                     Else
-                        Dim planText As String = getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                        Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
                         If Not txtCode2.Contains(planText) Then
                             txtCode2 &= planText
                         End If
                     End If
                 Else
-                    Dim planText As String = getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                    Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
                     If Not txtCode3.Contains(planText) Then
                         txtCode3 &= planText
                     End If
@@ -203,11 +203,11 @@ Partial Public Class frmNORVEVIAApprovedManagement
             End If
 
             'add has plan color
-            If (planExist) Then changeNode2HasPlanNode(lawRoot, chkIsDeletedShow.Checked)
+            If (planExist) Then NORVEVIATanghihCommon.changeNode2HasPlanNode(lawRoot, chkIsDeletedShow.Checked)
         Else
             tvPlan.Nodes.Clear()
             If (chkIsPlanPrimary.Checked OrElse chkIsPlanSec.Checked) OrElse chkIsPlanTv.Checked Then
-                DTPlan = getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
+                DTPlan = NORVEVIATanghihCommon.getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
                 DTPlan.DefaultView.Sort = "caption"
                 If chkIsPlanTv.Checked Then
                     splStructure.Panel2Collapsed = False
@@ -251,7 +251,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                 Dim ColorSec As Color = Color.Black
 
 
-                Dim isSysCand As Boolean = systemCondidate4Code(Row("id"), DTSysCand)
+                Dim isSysCand As Boolean = NORVEVIATanghihCommon.systemCondidate4Code(Row("id"), DTSysCand)
                 Dim sSysCand As String = ""
                 If isSysCand Then
                     sSysCand = """;border:solid"""
@@ -317,20 +317,20 @@ Partial Public Class frmNORVEVIAApprovedManagement
                         If sd(RowPlan("sectext")).ToString.Trim.Equals("") Then
                             If RowPlan("planstate") = 1 Then
 
-                                Dim planText As String = getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                                Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
                                 If Not txtCode1.Contains(planText) Then
                                     txtCode1 &= planText
                                 End If
 
                             Else
-                                Dim planText As String = getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                                Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
                                 If Not txtCode2.Contains(planText) Then
                                     txtCode2 &= planText
                                 End If
                             End If
                         Else
                             If prevSec.Trim.Equals(sd(RowPlan("sectext")).ToString.Trim) Then
-                                Dim planText As String = getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                                Dim planText As String = NORVEVIATanghihCommon.getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
 
                                 If RowPlan("planstate") = 1 Then
 
@@ -348,14 +348,14 @@ Partial Public Class frmNORVEVIAApprovedManagement
                             Else
                                 If RowPlan("planstate") = 1 Then
 
-                                    Dim planText As String = IIf(txtCode3A.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(RowPlan("sectext")).ToString.Trim & "</a>" & ":" & getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                                    Dim planText As String = IIf(txtCode3A.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(RowPlan("sectext")).ToString.Trim & "</a>" & ":" & NORVEVIATanghihCommon.getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
 
                                     If Not txtCode3A.Contains(planText) Then
                                         txtCode3A &= planText
                                     End If
 
                                 Else
-                                    Dim planText As String = IIf(txtCode3B.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(RowPlan("sectext")).ToString.Trim & "</a>" & ":" & getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
+                                    Dim planText As String = IIf(txtCode3B.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(RowPlan("sectext")).ToString.Trim & "</a>" & ":" & NORVEVIATanghihCommon.getPlanDesc(RowPlan.Row, mnuPlanDetailFilter_username.Checked, mnuPlanDetailFilter_time.Checked)
 
                                     If Not txtCode3B.Contains(planText) Then
                                         txtCode3B &= planText
@@ -400,7 +400,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     End If
                     For Each RowNote As DataRowView In DTNote.DefaultView
                         txtNoteTmp.Append("<br/>")
-                        If Not (g_UserCurr.isUserMojriOnly AndAlso Not sd(RowNote("username")).ToString.ToLower.Trim.Equals((g_UserCurr.usrname.ToLower.Trim))) OrElse hasUserAccess(sd(RowNote("username")).ToString) Then
+                        If Not (g_UserCurr.isUserMojriOnly AndAlso Not sd(RowNote("username")).ToString.ToLower.Trim.Equals((g_UserCurr.usrname.ToLower.Trim))) OrElse NORVEVIATanghihCommon.hasUserAccess(sd(RowNote("username")).ToString) Then
                             txtNoteTmp.Append(System.Net.WebUtility.HtmlEncode(sd(RowNote("username")).ToString.Trim))
                             txtNoteTmp.Append(" : ")
                         End If
@@ -425,7 +425,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
                     If (hasSec) Then
                         If (chkSearchInPlans.Checked OrElse planText1.Contains(v_planCurrCap) OrElse planText2.Contains(v_planCurrCap) OrElse planText3.Contains(v_planCurrCap)) Then
-                            changeNode2HasPlanNode(lawNodeFP, chkIsDeletedShow.Checked)
+                            NORVEVIATanghihCommon.changeNode2HasPlanNode(lawNodeFP, chkIsDeletedShow.Checked)
                         End If
                     End If
                     If chkIsPlanPrimary.Checked Then

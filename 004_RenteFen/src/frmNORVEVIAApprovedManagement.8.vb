@@ -56,7 +56,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
 #Region "ComboPlan"
     Private Sub setPlanMenu()
         Dim v_caller As String = v_callerName & Me.Name & ".setPlanMenu"
-        Dim v_dtp As DataTable = getPlanDT(1, v_caller & ".getPlanPrimDT")
+        Dim v_dtp As DataTable = NORVEVIATanghihCommon.getPlanDT(1, v_caller & ".getPlanPrimDT")
         Dim w As Integer
         If True Then
             ' Runs once, for planlevel 2 only.
@@ -85,7 +85,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         End If
 
         ' Secondary codes are also limited to planlevel 2.
-        v_dtp = getPlanDT(2, v_caller & ".getPlanSecDT")
+        v_dtp = NORVEVIATanghihCommon.getPlanDT(2, v_caller & ".getPlanSecDT")
         v_dtp.DefaultView.RowFilter = "planlevel=2"
         For Each v_drv As DataRowView In v_dtp.DefaultView
             Dim v_mnuAddPlanOtherItem As New ToolStripMenuItem(v_drv("caption").ToString.Trim)
@@ -127,7 +127,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
             End If
 
             insertPlan(IIf(mmLeft(sender.name.ToString.Trim, 1).Equals("p"), True, False), sender.tag, sender.text, v_iscopyAll)
-            refreshLawNodePlan(v_nodeRClickedLates, chkIsDeletedShow.Checked)
+            NORVEVIATanghihCommon.refreshLawNodePlan(v_nodeRClickedLates, chkIsDeletedShow.Checked)
             ' Cleared before afterSelectLawNode so its same-section guard lets the refreshed plan
             ' codes render again.
             tv1.Tag = ""
@@ -169,7 +169,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
             mmLeft(sender.name.ToString.Trim, 2).Equals("ss") Then
 
             insertPlan(IIf(mmLeft(sender.name.ToString.Trim, 1).Equals("p"), True, False), sender.tag, sender.text, False)
-            refreshLawNodePlan(v_nodeRClickedLates, chkIsDeletedShow.Checked)
+            NORVEVIATanghihCommon.refreshLawNodePlan(v_nodeRClickedLates, chkIsDeletedShow.Checked)
             tv1.Tag = ""
             afterSelectLawNode(v_nodeRClickedLates)
 
@@ -208,7 +208,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         WaitCursor(Me)
         Try
 
-            Dim v_dt As DataTable = getDTPlanTreeList(v_caller).Copy
+            Dim v_dt As DataTable = NORVEVIATanghihCommon.getDTPlanTreeList(v_caller).Copy
             setCombo(cmbPlan, v_dt, "caption", "id")
 
             setPlanMenu()
@@ -218,9 +218,9 @@ Partial Public Class frmNORVEVIAApprovedManagement
             setCombo(cmbUser, g_UserCurr.dtUserListAccessed.Copy, "usrcap", "id")
             v_ignoreUserChanged = False
 
-            ' An empty filter from g_UserCurr adds no WHERE clause, so every letter is listed. Any
-            ' filter text must use the alias "l.".
-            Dim v_whereCauseLetter As String = g_UserCurr("l.")
+            ' A user with no plans gets no WHERE clause, so every letter is listed. Letters are limited
+            ' to the user's plans through the alias "l.".
+            Dim v_whereCauseLetter As String = IIf(NORVEVIAUserCurr.getPlanWC().Equals(""), "", "l.f_lwplanid in " & NORVEVIAUserCurr.getPlanWC())
             If Not v_whereCauseLetter.Trim.Equals("") Then
                 v_whereCauseLetter = " WHERE " & v_whereCauseLetter
             End If
@@ -517,7 +517,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         ' showPlan is modal, so the node is marked only after the plan dialog closes, using the
         ' plan selected in the combo at that moment.
         showPlan(v_node.lwSectionID, preText, v_secCap, v_stat, v_node.lawId)
-        changeNode2HasPlanNode(v_node, getPlanCurrID())
+        NORVEVIATanghihCommon.changeNode2HasPlanNode(v_node, getPlanCurrID(), chkIsDeletedShow.Checked)
     End Sub
 #End Region
 

@@ -45,7 +45,7 @@ Public Class frmNORVEVIAApprovedRelatedCandidate
             If v_lwPlanId.Trim.Equals("") Then
                 frm1.cmbPlan.SelectedIndex = -1
             Else
-                frm1.cmbPlan.SelectedValue = Val(v_lwPlanId)
+                frm1.cmbPlan.SelectedValue = CStr(Val(v_lwPlanId))
             End If
         Catch ex As Exception
             MsgBox("بروز خطا:" & vbCrLf & ex.Message, vbCritical, "خطا در نمایش مصوبه")

@@ -16,7 +16,7 @@ Public Class frmNORVEVIAGroupPlan
         Dim l_formName As String = Me.Name & ".getPlanTree"
         Dim l_dt As DataTable = a_dt
         Dim l_dt2 As DataTable
-        If a_dt Is Nothing Then l_dt = getPlanDT(1, l_formName)
+        If a_dt Is Nothing Then l_dt = NORVEVIATanghihCommon.getPlanDT(1, l_formName)
         ' Child rows are filtered on this copy, so the enumeration of l_dt.DefaultView is not
         ' disturbed.
         l_dt2 = l_dt.Copy

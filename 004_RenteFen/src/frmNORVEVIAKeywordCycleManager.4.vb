@@ -142,9 +142,9 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             v_ignorePlan = False
             ' This runs after the combo is filled, so the keywords belong to the first bound plan.
             ' For plan 12 the table is named "p12".
-            v_dtKey = getKeywordDT(getPlanCurrID)
+            v_dtKey = NORVEVIATanghihCommon.getKeywordDT(getPlanCurrID)
             v_dtKey.TableName = "p" & getPlanCurrID()
-            setAutoComplete(txtSearch, Me, Me.Name & ".init.")
+            NORVEVIASearchKnowledge.setAutoComplete(txtSearch, Me, Me.Name & ".init.")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "خطا در مقدار دهي اوليه")
         End Try
@@ -153,7 +153,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
     Private Sub setComboPlan()
         Try
             Dim l_dt As DataTable
-            l_dt = getDTPlanTreeList(Me.Name & ".setComboPlan")
+            l_dt = NORVEVIATanghihCommon.getDTPlanTreeList(Me.Name & ".setComboPlan")
             setCombo(cmbPlan, l_dt, "caption", "id")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "خطا در پر کردن کومبو کدهاي موضوعي(پلان)")
@@ -239,7 +239,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         v_frmKey.v_isShowSelectButton = True
         v_frmKey.ShowDialog()
     End Sub
-    Private Sub v_frmKey_Action(ByRef a_sender As Object, ByVal a_request As String)
+    Private Sub v_frmKey_Action(ByRef a_sender As Object, ByVal a_request As String) Handles v_frmKey.Action
         txtSearch.Text = ""
         Dim l_selectedWord As String
         ' a_sender is a comma-separated list. Each non-empty part is added with a leading space,

@@ -49,7 +49,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         DefCursor(Me)
         v_ignoreDGVWord = False
     End Sub
-    Private Sub v_frmTopic_Action(ByRef a_sender As Object, a_request As String)
+    Private Sub v_frmTopic_Action(ByRef a_sender As Object, a_request As String) Handles v_frmTopic.Action
         ' The topic form returns the chosen topic ids, which are kept in txtSearch.Tag and passed
         ' back when the form is opened again.
         Dim p_stTopicNahadIds As String = a_sender.ToString.Trim
@@ -66,7 +66,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         End If
     End Sub
 
-    Private Sub v_frmFavSelect_Action(ByRef a_sender As Object, a_request As String)
+    Private Sub v_frmFavSelect_Action(ByRef a_sender As Object, a_request As String) Handles v_frmFavSelect.Action
         Dim p_favIdsSelected As String = a_sender.ToString.Trim
         If a_request.Trim.Equals("selected") Then
             showFavLaws(p_favIdsSelected)
@@ -368,7 +368,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
     End Sub
 
-    Private Sub v_frmPlanSelect_Action(ByRef a_sender As Object, a_request As String)
+    Private Sub v_frmPlanSelect_Action(ByRef a_sender As Object, a_request As String) Handles v_frmPlanSelect.Action
         Dim p_favIdsSelected As String = a_sender.ToString.Trim
         If a_request.Trim.Equals("selected") Then
             showFavLaws(p_favIdsSelected)

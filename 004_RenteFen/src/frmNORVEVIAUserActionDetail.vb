@@ -186,13 +186,13 @@ Public Class frmNORVEVIAUserActionDetail
             'frmApprovalsPlaning.getBodyContentHTML.lwID67174.first.w.W.getLwPlan.actID.798627.frmApprovalTanghih.fetchNoteList.true.ver1
             v_newAct = Split(v_newAct, ".")(0)
             If v_newAct.Trim.Equals("") = False Then
-                showCodification(v_newAct, "-1", Me.v_callerName & Me.Name & ".showCodification.")
+                NORVEVIATanghihCommon.showCodification(v_newAct, "-1", Me.v_callerName & Me.Name & ".showCodification.")
             End If
         ElseIf v_actDesc.Contains("frmPlanApprovalsRpt.getPlanSectionText.plnId.") Then 'frmPlanApprovalsRpt.getPlanSectionText.plnId.793027
             ' Everything after ".plnId." is passed on. Example: "...plnId.793027" gives "793027".
             Dim v_newAct As String = MReplace(v_actDesc, "frmPlanApprovalsRpt.getPlanSectionText.plnId.", "")
             If v_newAct.Trim.Equals("") = False Then
-                showTNGRpt(v_newAct, Me.v_callerName & Me.Name & ".showPlnRpt.")
+                NORVEVIATanghihCommon.showTNGRpt(v_newAct, Me.v_callerName & Me.Name & ".showPlnRpt.")
             End If
         ElseIf v_actDesc.Contains("frmPlanApprovalsRpt.btnNaskh.lawId.") AndAlso v_actDesc.Contains(".secId.") Then  'frmPlanApprovalsRpt.btnNaskh.lawId.88323.secId.834281.frmApprovalTanghih.fetchNoteList.lawId.0.secId.834281
             Dim v_newAct As String = MReplace(v_actDesc, "frmPlanApprovalsRpt.btnNaskh.lawId.", "")
@@ -201,7 +201,7 @@ Public Class frmNORVEVIAUserActionDetail
             Dim v_newAct2 As String = v_arr(2)
 
             If v_newAct.Trim.Equals("") = False Then
-                showTanghihForm(v_newAct, v_newAct2, True, Me.v_callerName & Me.Name & ".showTanghih.")
+                NORVEVIATanghihCommon.showTanghihForm(v_newAct, v_newAct2, True, Me.v_callerName & Me.Name & ".showTanghih.")
             End If
         Else
             ' The remaining kinds of entry open no form.

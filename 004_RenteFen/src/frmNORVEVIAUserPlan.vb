@@ -21,7 +21,7 @@ Public Class frmNORVEVIAUserPlan
    
     Private Sub getPlanTree(ByVal a_dt As DataTable, ByRef a_nod As PlanNode)
         Dim currFn As String = Me.Name & ".getPlanTree"
-        Dim w_dt As DataTable = If(a_dt Is Nothing, getPlanDT(1, currFn), a_dt)
+        Dim w_dt As DataTable = If(a_dt Is Nothing, NORVEVIATanghihCommon.getPlanDT(1, currFn), a_dt)
         ' Each call refilters only its own copy, so the view the caller is still enumerating is
         ' never refiltered mid-loop.
         Dim w_dt_backup As DataTable = w_dt.Copy

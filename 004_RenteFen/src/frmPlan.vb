@@ -149,7 +149,7 @@ Public Class frmPlan
 
         Dim dt_Plans As DataTable = a_dt
         If a_dt Is Nothing Then
-            dt_Plans = getPlanDT(CInt(IIf(v_planState = 3, 2, v_planState)), v_methName)
+            dt_Plans = NORVEVIATanghihCommon.getPlanDT(CInt(IIf(v_planState = 3, 2, v_planState)), v_methName)
         End If
         Dim dt_Plans4Childs As DataTable = dt_Plans.Copy
 
@@ -216,7 +216,7 @@ Public Class frmPlan
         For Each nl As PlanNode In nods
             If nl.Checked Then
                 If v_dtLawPlan.DefaultView.Find(nl.id) = -1 Then
-                    insertPlan(nl.id, CDec(v_lawSecId), v_planState = 1, v_lawSecText, v_methName, False)
+                    NORVEVIATanghihCommon.insertPlan(nl.id, CDec(v_lawSecId), v_planState = 1, v_lawSecText, v_methName, False)
                 End If
             End If
             If nl.Nodes.Count > 0 Then

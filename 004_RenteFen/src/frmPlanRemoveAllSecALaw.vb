@@ -34,7 +34,7 @@ Partial Public Class frmPlanRemoveAllSecALaw
         Dim l_cFuncName As String = v_callerName & Me.Name & ".setComboPlan"
         WaitCursor(Me)
         Try
-            Dim dtPlanAll As DataTable = getDTPlanTreeList(l_cFuncName)
+            Dim dtPlanAll As DataTable = NORVEVIATanghihCommon.getDTPlanTreeList(l_cFuncName)
             ' Copy gives the combo its own table, separate from the shared source table.
             setCombo(cmbPlan, dtPlanAll.Copy, "caption", "id")
 

@@ -87,7 +87,7 @@ Partial Public Class frmRailWayImport
 
                     Next
 
-                    oldRailLaw = getLawDTSameCap(lawCap, "1300/01/01")
+                    oldRailLaw = NORVEVIATanghihCommon.getLawDTSameCap(lawCap, "1300/01/01")
                     dr = dt.NewRow
                     ' New ids continue after the current maximum. For example, with max(id) 40,
                     ' appCategory is 41, and with 3 rows already in dt the new id is 45.
@@ -290,17 +290,17 @@ Partial Public Class frmRailWayImport
                         Dim secrowindex As String = ""
                         ' A section id of "0" means the line matched no section of this law, so it
                         ' is not linked.
-                        secid = getSecID(sd(dt.Rows(dt.Rows.Count - 1)("sno")), removeInvalidChar(mainDocArr(jj)).Trim, secrowindex).ToString.Trim
+                        secid = NORVEVIATanghihCommon.getSecID(sd(dt.Rows(dt.Rows.Count - 1)("sno")), removeInvalidChar(mainDocArr(jj)).Trim, secrowindex).ToString.Trim
                         If secid.Trim.Equals("0") Then
                             Beep()
                         End If
                         ' Comparing with lastSecId keeps consecutive lines of the same section
                         ' from being linked twice.
-                        If Not secid.Trim.Equals("0") AndAlso Not isEqual(secid, lastSecId) Then
+                        If Not secid.Trim.Equals("0") AndAlso Not NORVEVIATanghihCommon.isEqual(secid, lastSecId) Then
 
                             lastSecId = secid
                             Dim secIdText As String = ""
-                            lastSecText = getSecText(secid, secIdText)
+                            lastSecText = NORVEVIATanghihCommon.getSecText(secid, secIdText)
 
                             dt.Rows(dt.Rows.Count - 1)("body") = sd(dt.Rows(dt.Rows.Count - 1)("body")).ToString & lastSecText & vbCrLf
                             Try

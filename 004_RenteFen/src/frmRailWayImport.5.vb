@@ -332,7 +332,7 @@ Partial Public Class frmRailWayImport
         Return sno
     End Function
 
-    Private Sub btnGhavanin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGhavanin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGhavanin.Click
         Dim pageTit As String = Me.Text
         ' Only rows without a law number are read, so a second run retries just the unmatched
         ' titles.
@@ -345,7 +345,7 @@ Partial Public Class frmRailWayImport
         Dim cnt As Integer = 0
         Dim all As Integer = dt.Rows.Count
         For Each dr As DataRow In dt.Rows
-            lawSno = getLawSnoViaCaption(dr.Item("caption"), dr.Item("approveddate"))
+            lawSno = NORVEVIATanghihCommon.getLawSnoViaCaption(dr.Item("caption"), dr.Item("approveddate"))
             ' A result of 0 means no match, and that row gets no update.
             If lawSno > 0 Then
                 SQQ.Append(" update RailWay_GhanoonRel set sno=" & lawSno.ToString.Trim & "   where id=" & dr.Item("id").ToString.Trim & vbNewLine)

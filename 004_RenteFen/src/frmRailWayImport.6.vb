@@ -6,7 +6,7 @@ Partial Public Class frmRailWayImport
 #End Region
 
 
-    Private Sub btnInternal_ErrorList_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInternal_ErrorList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInternal_ErrorList.Click
         v_gridDataType = 1
         Dim v_sqlWhStrSno As String = ""
         Dim v_sqlWhStrCap As String = ""
@@ -50,7 +50,7 @@ Partial Public Class frmRailWayImport
         Application.DoEvents()
 
         For Each row As DataRow In v_dt.Rows
-            row("diffDesc") = getDiffWords(sd(row("railcap")).ToString, sd(row("lawcap")).ToString.Trim)
+            row("diffDesc") = NORVEVIATanghihCommon.getDiffWords(sd(row("railcap")).ToString, sd(row("lawcap")).ToString.Trim)
             row.EndEdit()
         Next
 
@@ -76,7 +76,7 @@ Partial Public Class frmRailWayImport
             v_frm.txtCaption.Text = v_cap
             v_frm.txtDate.Text = v_date
             v_frm.txtSno.Text = sd(v_dt.DefaultView(v_rowIndex)("sno")).ToString.Trim
-            v_frm.dgv1.DataSource = getLawDTSameCap(v_cap, v_date)
+            v_frm.dgv1.DataSource = NORVEVIATanghihCommon.getLawDTSameCap(v_cap, v_date)
             v_frm.Text = v_cap
             v_frm.v_cap = v_cap
             v_frm.ShowDialog()
@@ -98,7 +98,7 @@ Partial Public Class frmRailWayImport
             v_frm.txtCaption.Text = v_cap
             v_frm.txtDate.Text = v_date
             v_frm.txtSno.Text = sd(v_dt.DefaultView(v_rowIndex)("sno")).ToString.Trim
-            v_frm.dgv1.DataSource = getLawDTSameCap(v_cap, v_date)
+            v_frm.dgv1.DataSource = NORVEVIATanghihCommon.getLawDTSameCap(v_cap, v_date)
             v_frm.Text = v_cap
             v_frm.v_cap = v_cap
             ' Only the approvedrailway-based grids pass a table name. Type 1 leaves v_tblName at
@@ -110,7 +110,7 @@ Partial Public Class frmRailWayImport
         End If
     End Sub
 
-    Private Sub chkIsShowSame_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkIsShowSame_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsNotShowSame.CheckedChanged
         Dim v_dt As DataTable = dgv1.DataSource
         If v_dt Is Nothing Then
             Exit Sub
@@ -126,13 +126,14 @@ Partial Public Class frmRailWayImport
         txtResualtCount.Text = v_dt.DefaultView.Count
     End Sub
 
-    Private Sub btnSQL2MySQL_2WebSite_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSQL2MySQL_2WebSite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSQL2MySQL_2WebSite.Click
 
         ' The MySQL connection globals are assigned before the first MySQL call below and stay
         ' assigned after this handler returns.
         v_mysqlDB = "railway"
         v_mysqlPass = "<mysql-password>"
-        v_mysqlServer = "localhost"
+        v_mysqlServer = getAppSetting("MySqlServer", "127.0.0.1")
+        v_mysqlPort = getAppSetting("MySqlPort", v_mysqlPort)
         v_mysqlUser = "root"
 
 
@@ -205,7 +206,7 @@ Partial Public Class frmRailWayImport
                     & " پردازش شده  و تعداد " & v_sendOk.ToString.Trim & " ارسال گرديد "
     End Sub
 
-    Private Sub btnReg_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnReg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReg.Click
         v_gridDataType = 5
         ' The button is enabled from a permission check keyed as "FormName.ButtonName".
         btnInternalApproved.Enabled = g_UserCurr.getTrusty(Me.Name & "." & btnInternalApproved.Name)
@@ -213,7 +214,7 @@ Partial Public Class frmRailWayImport
 
     End Sub
 
-    Private Sub btnProcessRepSec_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProcessRepSec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProcessRepSec.Click
         v_gridDataType = 2
         Dim v_txt As String = Me.Text
         Dim v_sqlWhStrSno As String = ""
@@ -247,10 +248,10 @@ Partial Public Class frmRailWayImport
             v_txtNote = v_txtNote & "وضعيت:" & sd(row("laststatus")).ToString.Trim & vbNewLine
             v_txtNote = v_txtNote & "توضيحات تنقيحي:" & sd(row("desc1")).ToString.Trim & vbNewLine
             ' Tanghih and status ids are both resolved from the same laststatus text.
-            insertLawNote(v_txtNote, getLawIDFromSNO(row("sno")), getLawTanghihIdRailWa(row("laststatus")), getLawStatusIdRailWa(row("laststatus")))
+            NORVEVIATanghihCommon.insertLawNote(v_txtNote, NORVEVIATanghihCommon.getLawIDFromSNO(row("sno")), NORVEVIATanghihCommon.getLawTanghihIdRailWa(row("laststatus")), NORVEVIATanghihCommon.getLawStatusIdRailWa(row("laststatus")))
             ' Val returns 0 for a non-numeric plan box and reads only the leading digits
             ' otherwise. For example, "12x" gives 12.
-            processRelSec(row, row("sno"), sd(row("sectionrel")).ToString.Trim, Val(txtPlanId.Text))
+            NORVEVIATanghihCommon.processRelSec(row, row("sno"), sd(row("sectionrel")).ToString.Trim, Val(txtPlanId.Text))
 
             Me.Text = v_txt & "   از تعداد رکورد " & txtResualtCount.Text.Trim & "، تعداد " & v_proced.ToString.Trim & " پردازش شده "
 
@@ -263,7 +264,7 @@ Partial Public Class frmRailWayImport
 
     End Sub
 
-    Private Sub mnu_Codofication_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnu_Codofication_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_Codofication.Click
         If Me.dgv1.CurrentCell Is Nothing Then
             Exit Sub
         End If
@@ -287,7 +288,7 @@ Partial Public Class frmRailWayImport
 
     End Sub
 
-    Private Sub mnu_ApprovalsPlanning_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnu_ApprovalsPlanning_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_ApprovalsPlanning.Click
 
         Dim v_dt As DataTable = dgv1.DataSource
         If Me.dgv1.CurrentCell Is Nothing Then
@@ -309,7 +310,7 @@ Partial Public Class frmRailWayImport
 
     End Sub
 
-    Private Sub btnProtocols_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProtocols_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProtocols.Click
         v_gridDataType = 3
         btnInternalApproved.Enabled = g_UserCurr.getTrusty(Me.Name & "." & btnInternalApproved.Name)
         Dim v_dia As New OpenFileDialog
@@ -323,7 +324,7 @@ Partial Public Class frmRailWayImport
         convertWord2SQL(v_dia.FileName)
     End Sub
 
-    Private Sub btnProtocols_SecPlan_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProtocols_SecPlan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProtocols_SecPlan.Click
         v_gridDataType = 4
         btnInternalApproved.Enabled = g_UserCurr.getTrusty(Me.Name & "." & btnInternalApproved.Name)
 
@@ -352,13 +353,13 @@ Partial Public Class frmRailWayImport
                 v_txtNote = v_txtNote & "وضعيت:" & sd(row("statuscaprail")).ToString.Trim & vbNewLine
                 ' insertLawNote runs outside the inner Try, so a failure here ends the whole loop
                 ' through the outer Catch.
-                insertLawNote(v_txtNote, getLawIDFromSNO(row("sno")), getLawTanghihIdRailWa(row("statuscaprail")), getLawStatusIdRailWa(row("statuscaprail")))
+                NORVEVIATanghihCommon.insertLawNote(v_txtNote, NORVEVIATanghihCommon.getLawIDFromSNO(row("sno")), NORVEVIATanghihCommon.getLawTanghihIdRailWa(row("statuscaprail")), NORVEVIATanghihCommon.getLawStatusIdRailWa(row("statuscaprail")))
 
                 Try
 
                     ' A failure in section processing is reported for this row and the loop
                     ' continues. The note inserted above stays in place.
-                    processSecPlanViaSecText(sd(row("sno")), sd(row("bodyrail")), txtPlanId.Text)
+                    NORVEVIATanghihCommon.processSecPlanViaSecText(sd(row("sno")), sd(row("bodyrail")), txtPlanId.Text)
 
                 Catch ex As Exception
                     MsgBox(row("titlerail") & vbNewLine & mmLeft(row("bodyrail"), g_taghtiCNT) & vbNewLine & ex.Message, MsgBoxStyle.Critical, "خطا در پردازش قانون " & sd(row("sno")).ToString.Trim)
@@ -396,11 +397,11 @@ Partial Public Class frmRailWayImport
                 v_txtNote = v_txtNote & "تاريخ تصويب:" & sd(row("appdaterail")).ToString.Trim & vbNewLine
                 v_txtNote = v_txtNote & "احکام مرتبط:" & Replace(sd(row("bodyrail")).ToString.Trim, vbNewLine, "<br/>") & vbNewLine
                 v_txtNote = v_txtNote & "وضعيت:" & sd(row("statuscaprail")).ToString.Trim & vbNewLine
-                insertLawNote(v_txtNote, getLawIDFromSNO(row("sno")), getLawTanghihIdRailWa(row("statuscaprail")), getLawStatusIdRailWa(row("statuscaprail")))
+                NORVEVIATanghihCommon.insertLawNote(v_txtNote, NORVEVIATanghihCommon.getLawIDFromSNO(row("sno")), NORVEVIATanghihCommon.getLawTanghihIdRailWa(row("statuscaprail")), NORVEVIATanghihCommon.getLawStatusIdRailWa(row("statuscaprail")))
 
                 Try
 
-                    processSecPlanViaSecText(sd(row("sno")), sd(row("bodyrail")), txtPlanId.Text)
+                    NORVEVIATanghihCommon.processSecPlanViaSecText(sd(row("sno")), sd(row("bodyrail")), txtPlanId.Text)
 
                 Catch ex As Exception
                     MsgBox(row("titlerail") & vbNewLine & mmLeft(row("bodyrail"), g_taghtiCNT) & vbNewLine & ex.Message, MsgBoxStyle.Critical, "خطا در پردازش قانون " & sd(row("sno")).ToString.Trim)
@@ -417,7 +418,7 @@ Partial Public Class frmRailWayImport
 
     End Sub
 
-    Private Sub btnUpdateProtocolLawType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdateProtocolLawType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateProtocolLawType.Click
         WaitCursor(Me)
         Try
             updateProtocolLawType()

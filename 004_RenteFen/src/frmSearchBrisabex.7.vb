@@ -63,7 +63,7 @@ Partial Public Class frmSearchBrisabex
     End Sub
 #Region "frmTopic"
 
-    Private Sub v_frmTopic_Action(ByRef a_sender As Object, ByVal a_request As String)
+    Private Sub v_frmTopic_Action(ByRef a_sender As Object, ByVal a_request As String) Handles v_frmTopic.Action
         Dim p_selected As String
         p_selected = a_sender.ToString.Trim
         ' The chosen topics replace the current ones in txtSearch.Tag.
@@ -98,7 +98,7 @@ Partial Public Class frmSearchBrisabex
     ''' "selected" shows the chosen baskets' items, while "changed" moves the current grid row into
     ''' the chosen baskets.
     ''' </summary>
-    Private Sub v_frmFavSelect_Action(ByRef a_sender As Object, ByVal a_request As String)
+    Private Sub v_frmFavSelect_Action(ByRef a_sender As Object, ByVal a_request As String) Handles v_frmFavSelect.Action
         Dim p_selected As String = a_sender.ToString.Trim
         If a_request.Trim.Equals("selected") Then
             cmbFav.Tag = p_selected
@@ -428,7 +428,7 @@ Partial Public Class frmSearchBrisabex
         v_frmPlanSelect.Show()
     End Sub
 
-    Private Sub v_frmPlanSelect_Action(ByRef a_sender As Object, ByVal a_request As String)
+    Private Sub v_frmPlanSelect_Action(ByRef a_sender As Object, ByVal a_request As String) Handles v_frmPlanSelect.Action
         Dim p_selected As String = a_sender.ToString.Trim
         If a_request.Trim.Equals("selected") Then
             cmbFav.Tag = p_selected
@@ -470,7 +470,7 @@ Partial Public Class frmSearchBrisabex
         ' txtSearch.Tag carries the plan's topic ids. The topic dialog starts from them and writes
         ' its selection back into the same tag.
         txtSearch.Tag = sd(cmbPlan.SelectedItem("topicnahadIds")).ToString.Trim
-        v_dtKey = getKeywordDT(getPlanCurrID)
+        v_dtKey = NORVEVIATanghihCommon.getKeywordDT(getPlanCurrID)
     End Sub
     Private Sub cntMNUKey_AddKey2Plan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntMNUKey_AddKey2Plan.Click
         ' Any failure is shown as a message and the cursor is restored in both cases.
@@ -505,11 +505,11 @@ Partial Public Class frmSearchBrisabex
         ' afterwards.
         Dim p_decKeyId As Decimal = -1
 
-        saveKeyword(p_stWordsTopic, p_decKeyId, getPlanCurrID.Trim, p_stLogSrc)
+        NORVEVIATanghihCommon.saveKeyword(p_stWordsTopic, p_decKeyId, getPlanCurrID.Trim, p_stLogSrc)
         ' v_dtKey is a cache whose TableName is "p" plus the plan id. It is reloaded when missing
         ' or built for another plan; otherwise the new keyword is appended locally.
         If v_dtKey Is Nothing OrElse Not v_dtKey.TableName.Trim.Equals("p" & getPlanCurrID.Trim) Then
-            v_dtKey = getKeywordDT(getPlanCurrID)
+            v_dtKey = NORVEVIATanghihCommon.getKeywordDT(getPlanCurrID)
         Else
             Dim p_drNew As DataRow = v_dtKey.NewRow
             p_drNew.Item("caption") = p_stWordsTopic
@@ -520,10 +520,10 @@ Partial Public Class frmSearchBrisabex
 
     End Sub
 
-    Private Sub cntMenu1_viewFirstBodyComplete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cntMenu1_viewFirstBodyComplete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntMenu1_viewFirstBodyComplete.Click
         showBodyMatn(False)
     End Sub
-    Private Sub btnSearchLawOfPlan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSearchLawOfPlan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchLawOfPlan.Click
         SearchLawOfPlan()
     End Sub
 End Class

@@ -298,7 +298,7 @@ Public Class frmSearchGeneral
     Public Sub init()
         WaitCursor(Me)
         Try
-            setAutoComplete(txtSearch, Me, v_callerName & Me.Name & ".loadData.")
+            NORVEVIASearchKnowledge.setAutoComplete(txtSearch, Me, v_callerName & Me.Name & ".loadData.")
         Catch ex As Exception
         End Try
         txtSearch.Focus()
@@ -412,7 +412,7 @@ Public Class frmSearchGeneral
         v_frm.Show()
     End Sub
 
-    Private Sub CmnuSearchOptions_AllAbleWords_Click(sender As System.Object, e As System.EventArgs) Handles cmnuSearchOptions_AllAbleWords.CheckedChanged, cmnuSearchOptions_AllAbleWords.CheckedChanged
+    Private Sub CmnuSearchOptions_AllAbleWords_Click(sender As System.Object, e As System.EventArgs) Handles cmnuSearchOptions_AllAbleWords.CheckedChanged, cmnuSearchOptions_WordMeans.CheckedChanged
         SaveSetting("Tanghih", v_callerName & g_UserCurr.usrname, Me.cmnuSearchOptions_AllAbleWords.Name, IIf(Me.cmnuSearchOptions_AllAbleWords.Checked, "1", "0"))
         SaveSetting("Tanghih", v_callerName & g_UserCurr.usrname, Me.cmnuSearchOptions_WordMeans.Name, IIf(Me.cmnuSearchOptions_WordMeans.Checked, "1", "0"))
     End Sub
@@ -423,8 +423,17 @@ Public Class frmSearchGeneral
         Dim v_dt As DataTable = Me.dgv1.DataSource
         If rindx < 0 OrElse v_dt Is Nothing Then Exit Sub
         Dim v_relatedStatus As String = "0"
-        showNaskh(v_dt.DefaultView(rindx).Item("id"), 0, v_dt.DefaultView.Item(rindx)("caption").ToString.Trim, "", _
+        NORVEVIATanghihCommon.showNaskh(v_dt.DefaultView(rindx).Item("id"), 0, v_dt.DefaultView.Item(rindx)("caption").ToString.Trim, "", _
                   v_relatedStatus, v_callerName & Me.Name & ".LawAllNaskh.")
+    End Sub
+
+    Private Sub cmnu1_ApprovedRelationList_Click(sender As System.Object, e As System.EventArgs) Handles cmnu1_ApprovedRelationList.Click, cmnu1_ApprovedRelationListEffective.Click
+        If dgv1.CurrentCell Is Nothing Then Exit Sub
+        Dim rindx As Integer = dgv1.CurrentCell.RowIndex
+        Dim v_dt As DataTable = Me.dgv1.DataSource
+        If rindx < 0 OrElse v_dt Is Nothing Then Exit Sub
+        NORVEVIATanghihCommon.showEffecter_EffectedList(sender Is cmnu1_ApprovedRelationList, v_dt.DefaultView(rindx).Item("id"), v_dt.DefaultView.Item(rindx)("caption").ToString.Trim, 0,
+                                                        v_callerName & Me.Name & ".showApprovedEffected_EffectiveList.")
     End Sub
 
     Private Sub txtSearch_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyUp

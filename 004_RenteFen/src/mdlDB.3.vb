@@ -134,6 +134,7 @@ Partial Module mdlDB
         End If
     End Sub
 
+    <System.Runtime.CompilerServices.Extension()>
     Sub addLog(ByRef a_lst As ListBox, ByVal a_txt As String)
         a_lst.Items.Add(a_txt & Now.ToLongTimeString)
         ' DoEvents lets the list repaint while a long operation keeps calling this.

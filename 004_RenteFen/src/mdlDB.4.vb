@@ -171,7 +171,7 @@ Partial Module mdlDB
                & " کدهاي تقطيع: " & v_strplainTq & "</p>"
         Return s
     End Function
-    Public Sub DisplayHtml(ByVal html As String, ByRef a_wb As WebBrowser, ByVal a_isWriteDoc As Boolean)
+    Public Sub DisplayHtml(ByVal html As String, ByRef a_wb As WebBrowser, Optional ByVal a_isWriteDoc As Boolean = True)
         If a_wb.Document Is Nothing OrElse a_wb.Document.Body Is Nothing Then a_wb.Navigate("about:blank")
         If Not (a_wb.Document Is Nothing) Then
             If a_isWriteDoc Then

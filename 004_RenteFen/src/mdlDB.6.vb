@@ -30,7 +30,7 @@ Partial Module mdlDB
 
             ' Works on a copy, so setting the row filter and clearing it at the end leave the
             ' table returned by getMotardefDT untouched.
-            dt = getMotardefDT("mdlDB.getPersianMotaradefLike." & a_word).Copy
+            dt = NORVEVIATanghihCommon.getMotardefDT("mdlDB.getPersianMotaradefLike." & a_word).Copy
 
             ' Matches rows whose cap contains either the word as typed or its getPersianAlphabetic
             ' form. Single quotes are doubled so the word cannot end the filter's string literal.

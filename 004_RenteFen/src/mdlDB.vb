@@ -118,7 +118,7 @@ Partial Module mdlDB
 #End Region
 
 #Region "Sqlite Android"
-    Public v_androidDBFilePath As String = "C:\Users\user\Desktop\Mobile\Android\aipedastiar.norvevia"
+    Public v_androidDBFilePath As String = getAppSettingPath("SQLitePathAndroid", "C:\Users\user\Desktop\Mobile\Android\aipedastiar.norvevia")
 
     Function androidCnnSt() As String
         Return "Data Source=" & v_androidDBFilePath & ";Version=3;UseUTF16Encoding=True;"
@@ -181,9 +181,9 @@ Partial Module mdlDB
 
 
 #Region "SQLite Nahad"
-    Public v_SQLiteNadadFilePass As String = "<SQLITE_DB_PASSWORD>"
-    Private v_SQLiteCnnStCust As String = "Data Source=D:\NORVEVIA\LawBrowser4.db;Version=3;UseUTF16Encoding=True;Password=" & v_SQLiteNadadFilePass & ";"
-    Public v_SQLiteNadadFilePath As String = "D:\NORVEVIA\LawBrowser4.db"
+    Public v_SQLiteNadadFilePass As String = getAppSetting("SQLitePassword", "<SQLITE_DB_PASSWORD>")
+    Private v_SQLiteCnnStCust As String = "Data Source=" & getAppSettingPath("SQLitePathLawBrowser", "D:\NORVEVIA\LawBrowser4.db") & ";Version=3;UseUTF16Encoding=True;" & sqlitePassPart()
+    Public v_SQLiteNadadFilePath As String = getAppSettingPath("SQLitePathLawBrowser", "D:\NORVEVIA\LawBrowser4.db")
 
     Public Function getSQLiteCnnCustNew() As SQLiteConnection
         Dim v_oCnn As SQLiteConnection = New SQLiteConnection(v_SQLiteCnnStCust)
@@ -256,11 +256,11 @@ Partial Module mdlDB
     End Function
 
     Function getSQLiteNahadCnnSt() As String
-        Return "Data Source=" & v_SQLiteNadadFilePath & ";Version=3;UseUTF16Encoding=True;Password=" & v_SQLiteNadadFilePass & ";"
+        Return "Data Source=" & v_SQLiteNadadFilePath & ";Version=3;UseUTF16Encoding=True;" & sqlitePassPart()
     End Function
 
     Function getSQLiteCnn(ByVal a_dbFileNamePath As String) As SQLiteConnection
-        Dim v_sc As New SQLiteConnection("Data Source=" & a_dbFileNamePath & ";Version=3;UseUTF16Encoding=True;Password=" & v_SQLiteNadadFilePass & ";")
+        Dim v_sc As New SQLiteConnection("Data Source=" & a_dbFileNamePath & ";Version=3;UseUTF16Encoding=True;" & sqlitePassPart())
 
         v_sc.Open()
         Return v_sc
@@ -346,11 +346,11 @@ Partial Module mdlDB
             "; Database=" & v_mysqlDB & ";CharSet=utf8;"
 
     End Function
-    Public v_mysqlServer As String = "127.0.0.1"
+    Public v_mysqlServer As String = getAppSetting("MySqlServer", "127.0.0.1")
     Public v_mysqlUser As String = "root"
     Public v_mysqlPass As String = "<MYSQL_PASSWORD>"
     Public v_mysqlDB As String = "railwaynew"
-    Public v_mysqlPort As String = "1294"
+    Public v_mysqlPort As String = getAppSetting("MySqlPort", "1294")
 
     Public v_mysqlCnn As MySqlConnection
     Public Function getmysqlCnn() As MySqlConnection

@@ -1,0 +1,76 @@
+''' <summary>
+''' Sign-in: the user name and password are checked against NORVEVIAUser through the service, then
+''' the account must be active and its expiredateno not before the server's date. Only then is
+''' g_UserCurr set.
+''' </summary>
+Public Class frmLogIn
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtusrname As New TextBox
+    Friend WithEvents txtusrpass As New TextBox
+    Friend WithEvents btnLogIn As New Button
+    Friend WithEvents btnClose As New Button
+    Friend lblMsg As New Label
+
+    Public Sub New()
+        Me.Name = "frmLogIn"
+        Me.Text = "ورود به سامانه"
+        Me.RightToLeft = RightToLeft.Yes
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+        Me.StartPosition = FormStartPosition.CenterScreen
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.ClientSize = New Size(320, 150)
+        Dim l_lblUsr As New Label With {.Text = "نام کاربري", .Location = New Point(220, 15), .AutoSize = True}
+        Dim l_lblPass As New Label With {.Text = "کلمه عبور", .Location = New Point(220, 45), .AutoSize = True}
+        txtusrname.Name = "txtusrname" : txtusrname.Location = New Point(20, 12) : txtusrname.Width = 190
+        txtusrpass.Name = "txtusrpass" : txtusrpass.Location = New Point(20, 42) : txtusrpass.Width = 190 : txtusrpass.PasswordChar = "*"c
+        lblMsg.Location = New Point(20, 72) : lblMsg.Size = New Size(280, 20) : lblMsg.ForeColor = Color.Red
+        btnLogIn.Name = "btnLogIn" : btnLogIn.Text = "ورود" : btnLogIn.Location = New Point(120, 105)
+        btnClose.Name = "btnClose" : btnClose.Text = "انصراف" : btnClose.Location = New Point(20, 105)
+        Me.Controls.AddRange(New Control() {l_lblUsr, l_lblPass, txtusrname, txtusrpass, lblMsg, btnLogIn, btnClose})
+        Me.AcceptButton = btnLogIn
+        Me.CancelButton = btnClose
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnLogIn_Click(sender As Object, e As EventArgs) Handles btnLogIn.Click
+        Dim l_fn As String = Me.Name & ".btnLogIn.getUsrDT." & txtusrname.Text.Trim
+        lblMsg.Text = ""
+        Try
+            WaitCursor(Me)
+            Dim l_msg As String = logIn(txtusrname.Text.Trim, txtusrpass.Text, l_fn)
+            DefCursor(Me)
+            If l_msg.Equals("") Then
+                Me.DialogResult = DialogResult.OK
+                Me.Close()
+            Else
+                lblMsg.Text = l_msg
+            End If
+        Catch ex As Exception
+            DefCursor(Me)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "اشکال در ورود به سامانه")
+        End Try
+    End Sub
+
+    ''' <summary>Checks the account and sets g_UserCurr; returns "" on success, else why not.</summary>
+    Public Shared Function logIn(ByVal a_usrname As String, ByVal a_usrpass As String, ByVal a_callerName As String) As String
+        Dim l_dt As DataTable = getDT("select * from NORVEVIAUser where usrname='" & Replace(a_usrname, "'", "''") & "' and usrpass='" & Replace(a_usrpass, "'", "''") & "'", a_callerName)
+        If l_dt.Rows.Count <> 1 OrElse Not sd(l_dt.Rows(0)("usrname")).ToString.Trim.ToLower.Equals(a_usrname.Trim.ToLower) Then
+            Return "نام کاربري يا کلمه عبور اشتباه است"
+        End If
+        Dim l_isActive As String = sd(l_dt.Rows(0)("isActive")).ToString.Trim.ToLower
+        If Not (l_isActive.Equals("1") OrElse l_isActive.Equals("true")) Then
+            Return "حساب کاربري غيرفعال است"
+        End If
+        Dim l_today As String = IIf(v_useInternetDb, g_dbRmt.getServerDate("NORVEVIAUserCurr.getDateCurrSrv.logIn." & a_usrname), getDateClient())
+        If Val(sd(l_dt.Rows(0)("expiredateno")).ToString) < Val(MReplace(l_today, "/", "")) Then
+            Return "اعتبار حساب کاربري به پايان رسيده است"
+        End If
+        setCurrUser(New NORVEVIAUserCurr(l_dt.Rows(0)))
+        Return ""
+    End Function
+End Class

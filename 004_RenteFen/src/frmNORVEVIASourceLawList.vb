@@ -1,0 +1,36 @@
+''' <summary>
+''' Comparative list of the laws from the different sources: the laws of the system (lwlaw) and
+''' those taken from the railway source (approvedrailway), side by side, each with its sno.
+''' </summary>
+Public Class frmNORVEVIASourceLawList
+    Inherits Form
+    Friend WithEvents dgvLaw As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+    Friend WithEvents dgvRail As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+    Friend WithEvents splMain As New SplitContainer With {.Dock = DockStyle.Fill}
+
+    Public Sub New()
+        splMain.Panel1.Controls.Add(dgvLaw)
+        splMain.Panel2.Controls.Add(dgvRail)
+        Controls.Add(splMain)
+        RightToLeft = RightToLeft.Yes
+        Text = "فهرست مقايسه اي مصوبات منابع مختلف"
+    End Sub
+
+    Public Sub showLists()
+        WaitCursor(Me)
+        Try
+            dgvLaw.DataSource = getDT("select l.sno,l.caption,l.APPROVEDATELast APPROVEDATE,l.approverdesc apcaption from lwlaw l order by l.sno", Name & ".showLists.lwlaw")
+            dgvRail.DataSource = getSQLiteNahadDT("select sno,title,approvaldate,approvercaprail from approvedrailway order by sno", Nothing, Name & ".showLists.approvedrailway")
+        Catch ex As Exception
+            showErrorMSG(ex, "خطا در دريافت فهرست مصوبات")
+        End Try
+        DefCursor(Me)
+    End Sub
+
+    Private Sub dgvLaw_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLaw.CellDoubleClick
+        Dim l_dt As DataTable = dgvLaw.DataSource
+        If e.RowIndex < 0 OrElse l_dt Is Nothing Then Exit Sub
+        l_dt = dgvRail.DataSource
+        If l_dt IsNot Nothing Then l_dt.DefaultView.RowFilter = "sno=" & Val(sd(CType(dgvLaw.DataSource, DataTable).DefaultView(e.RowIndex)("sno")).ToString)
+    End Sub
+End Class

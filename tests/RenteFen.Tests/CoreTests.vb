@@ -1,0 +1,177 @@
+''' <summary>Starts the remote-service stand-in when nothing answers on the ServiceURL port and signs in a test user.</summary>
+Public Class CoreFixture
+    Implements IDisposable
+    Private v_proc As System.Diagnostics.Process
+    Private Shared ReadOnly v_port As Integer = New Uri(RenteFen.mdlDB.getAppSetting("ServiceURL", "http://127.0.0.1:8085/")).Port
+
+    Public Sub New()
+        If Not isUp() Then
+            Dim l_exe As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/RemoteService/bin/Debug/net48/RemoteService.exe"))
+            v_proc = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & v_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "coretests.db")) With {.UseShellExecute = False})
+            For i As Integer = 1 To 100
+                If isUp() Then Exit For
+                System.Threading.Thread.Sleep(200)
+            Next
+        End If
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAUser where usrname like 'coretest%'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest','pw1','f','l',1,'1499/12/29',14991229,',')", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest_old','pw1','f','l',1,'1300/01/01',13000101,',')", "CoreTests")
+        Assert.Equal("", RenteFen.frmLogIn.logIn("coretest", "pw1", "CoreTests"))
+    End Sub
+
+    Private Shared Function isUp() As Boolean
+        Try
+            Using l_c As New System.Net.Sockets.TcpClient("127.0.0.1", v_port)
+                Return True
+            End Using
+        Catch
+            Return False
+        End Try
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If v_proc IsNot Nothing AndAlso Not v_proc.HasExited Then
+            v_proc.Kill()
+            v_proc.WaitForExit(5000)
+        End If
+    End Sub
+End Class
+
+<Xunit.Collection("Core")>
+Public Class CoreTests
+    Implements IClassFixture(Of CoreFixture)
+
+    Private ReadOnly Property usr As RenteFen.NORVEVIAUserCurr
+        Get
+            Return RenteFen.mdlDB.g_UserCurr
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub StartLoadMakesMainWindowTheMdiForm()
+        Using f As New RenteFen.frmMain
+            f.GetType().GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+            Assert.Same(f, RenteFen.mdlDB.g_mdiForm)
+            Assert.Contains(RenteFen.mdlDB.getVersion(), f.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SignInRefusesWrongPasswordAndExpiredAccount()
+        Assert.NotEqual("", RenteFen.frmLogIn.logIn("coretest", "bad", "CoreTests"))
+        Assert.NotEqual("", RenteFen.frmLogIn.logIn("coretest_old", "pw1", "CoreTests"))
+        Assert.Equal("coretest", usr.usrname)
+    End Sub
+
+    <Fact>
+    Public Sub MessagesListLettersSentToUserToday()
+        RenteFen.mdlDB.SQLExecCMD("insert into lwplanletter (caption,f_aipuserid_rec,regdate) values ('coremsg'," & usr.UserId & ",'" & RenteFen.mdlDB.getDate() & "')", "CoreTests")
+        Using f As New RenteFen.frmMessagingShow
+            Assert.Contains(f.fetchMessages().Rows.Cast(Of DataRow), Function(r) r("caption").ToString = "coremsg")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LocalDbModeUsesTheLocalFile()
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        Try
+            RenteFen.mdlDB.v_SQLiteNadadFilePath = l_file
+            RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
+            RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+            RenteFen.mdlDB.v_useInternetDb = False
+            RenteFen.mdlDB.SQLExecCMD("create table lwplan (id integer)")
+            RenteFen.mdlDB.SQLExecCMD("insert into lwplan values (7)")
+            Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwplan").Rows(0)(0).ToString)
+        Finally
+            RenteFen.mdlDB.v_useInternetDb = True
+            If RenteFen.mdlDB.v_sqliteNahadCnn IsNot Nothing Then RenteFen.mdlDB.v_sqliteNahadCnn.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UserFontComesFromTheUsersSettings()
+        SaveSetting("ObraLin", usr.usrname & "UsrPrf", "FNTN", "Arial")
+        SaveSetting("ObraLin", usr.usrname & "UsrPrf", "FNTS", "18")
+        RenteFen.mdlDB.fetchUserFont()
+        Assert.Contains("Arial", RenteFen.mdlDB.g_matnStyle)
+        Assert.Contains("18px", RenteFen.mdlDB.g_matnStyle)
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarChoiceIsSavedPerUser()
+        Using f As New RenteFen.frmMain
+            f.mnuFile_isToolbarShow.Checked = True
+            f.mnuFile_isToolbarShow.Checked = False
+            Assert.Equal("0", GetSetting("MMLawTanghih", usr.usrname & "mainSearchTool", "isShow", "1"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WindowsListShowsOpenChildren()
+        Using f As New RenteFen.frmMain
+            Dim c As New Form With {.MdiParent = f, .Text = "child"}
+            f.GetType().GetMethod("refreshMDIList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            Assert.Equal(1, f.mnuWindows_windowsList.DropDownItems.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserAndGroupListsShowWhatTheUserMay()
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,hierarchyUserCreator) values ('coregrp',',," & usr.UserId & ",')", "CoreTests")
+        Using fu As New RenteFen.frmNORVEVIAUserList, fg As New RenteFen.frmNORVEVIAGroupList
+            fu.fetchList()
+            fg.fetchList()
+            Assert.Contains(CType(fu.dgv1.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("usrname").ToString = "coretest")
+            Assert.Contains(CType(fg.dgv1.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("caption").ToString = "coregrp")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddPermissionsOfFormGivesThemToTheUser()
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAPermission where permission='frmCoreProbe.btnProbe'", "CoreTests")
+        Using f As New Form With {.Name = "frmCoreProbe"}
+            f.Controls.Add(New Button With {.Name = "btnProbe", .Text = "probe"})
+            usr.addPermissionFormCTLs(f, "probe", f.Name)
+            Assert.True(usr.getTrusty("frmCoreProbe.btnProbe"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuItemHiddenWhenPermissionNotHeld()
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAPermission where permission='frmCoreMenu.mnuA'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAPermission (permission,permissionFA,F_NORVEVIAPermissionTypeID) values ('frmCoreMenu.mnuA','a',1)", "CoreTests")
+        Dim u As New RenteFen.NORVEVIAUserCurr(RenteFen.mdlDB.getDT("select * from NORVEVIAUser where usrname='coretest'").Rows(0))
+        Using f As New Form With {.Name = "frmCoreMenu"}
+            Dim m As New MenuStrip
+            m.Items.Add(New ToolStripMenuItem("a") With {.Name = "mnuA"})
+            m.Items.Add(New ToolStripMenuItem("b") With {.Name = "mnuB"})
+            f.Controls.Add(m)
+            u.setMenuTrusty(m)
+            Assert.False(m.Items("mnuA").Enabled)
+            Assert.True(m.Items("mnuB").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchTextJoinsWordsOfCaption()
+        Dim s As New RenteFen.UCSearchText With {.capField = "l.caption", .secField = "ls.sectiontext", .TextContainsCap = "قانون کار"}
+        Dim wc As String = s.whereClause
+        Assert.Contains(" AND ", wc)
+        Assert.Contains("l.caption LIKE '%کار%'", wc)
+        Assert.Contains("isnull(l.islaw,0)<>0", wc)
+    End Sub
+
+    <Fact>
+    Public Sub AdminStopHaltsServiceUntilStart()
+        Using f As New RenteFen.frmMain
+            Dim m As New RenteFen.clsManager(f)
+            m.AdminStop()
+            Try
+                Assert.ThrowsAny(Of Exception)(Sub() RenteFen.mdlDB.getDT("select 1 a", "CoreTests"))
+            Finally
+                m.AdminStart()
+            End Try
+            Assert.Equal("1", RenteFen.mdlDB.getDT("select 1 a", "CoreTests").Rows(0)(0).ToString)
+        End Using
+    End Sub
+End Class

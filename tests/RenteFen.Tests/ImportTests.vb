@@ -1,0 +1,201 @@
+''' <summary>Import, export and conversion jobs, run through the program's own code (remote-service stand-in, SQLite files, MariaDB).</summary>
+<Xunit.Collection("Core")>
+Public Class ImportTests
+    Implements IClassFixture(Of CoreFixture)
+
+    ''' <summary>Answers every message box a job shows: a WinForms timer of the test's thread ticks inside the dialog's loop.</summary>
+    Private Class AutoAnswer
+        Implements IDisposable
+        Private ReadOnly v_t As New System.Windows.Forms.Timer With {.Interval = 20}
+        Public Sub New(Optional ByVal a_answer As DialogResult = DialogResult.Yes)
+            AddHandler v_t.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         If f.Modal Then f.DialogResult = a_answer : f.Close()
+                                     Next
+                                 End Sub
+            v_t.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            v_t.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>A new SQLite file holding the given statements; becomes the "Cust" database of the LawBrowser4 jobs.</summary>
+    Private Shared Function custDb(ParamArray a_sql() As String) As String
+        Dim l_path As String = System.IO.Path.GetTempFileName()
+        Dim l_cnn As New System.Data.SQLite.SQLiteConnection("Data Source=" & l_path & ";Version=3;UseUTF16Encoding=True;")
+        l_cnn.Open()
+        For Each l_s As String In a_sql
+            Using l_cmd As New System.Data.SQLite.SQLiteCommand(l_s, l_cnn)
+                l_cmd.ExecuteNonQuery()
+            End Using
+        Next
+        RenteFen.mdlDB.v_sqliteCnnCust = l_cnn
+        Return l_path
+    End Function
+
+    Private Shared Function cust(ByVal a_sql As String) As String
+        Return RenteFen.mdlDB.getSQLiteDTCust(a_sql).Rows(0)(0).ToString
+    End Function
+
+    Private Shared Function manager() As RenteFen.clsManager
+        RenteFen.mdlDB.g_tabCTL = New TabControl With {.Visible = False}
+        Return New RenteFen.clsManager(New Form)
+    End Function
+
+    Private Shared Sub run(ByVal a_obj As Object, ByVal a_method As String, ParamArray a_args() As Object)
+        a_obj.GetType().GetMethod(a_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a_obj, a_args)
+    End Sub
+
+    <Fact>
+    Public Sub WordImportReadsTableRowsOfDocx()
+        Dim l_doc As String = System.IO.Path.GetTempFileName() & ".docx"
+        Dim cell = Function(t As String) New DocumentFormat.OpenXml.Wordprocessing.TableCell(New DocumentFormat.OpenXml.Wordprocessing.Paragraph(New DocumentFormat.OpenXml.Wordprocessing.Run(New DocumentFormat.OpenXml.Wordprocessing.Text(t))))
+        Dim row = Function(a() As String) New DocumentFormat.OpenXml.Wordprocessing.TableRow(a.Select(cell))
+        Using d = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Create(l_doc, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            d.AddMainDocumentPart().Document = New DocumentFormat.OpenXml.Wordprocessing.Document(New DocumentFormat.OpenXml.Wordprocessing.Body(New DocumentFormat.OpenXml.Wordprocessing.Table(
+                row({"رديف", "عنوان", "تاريخ", "مرجع", "ارتباط"}), row({"1", "قانون آزمون واردات", "1350/01/01", "مجلس", "ماده 2"}))))
+        End Using
+        Using New AutoAnswer
+            Call New RenteFen.NORVEVIAWordDocMNG().processDocTable(l_doc, "1", "کد", True, "ImportTests", False)
+        End Using
+        Dim l_dt As DataTable = RenteFen.mdlDB.getDT("select approvercap,relcap from approvedmajles where caption='قانون آزمون واردات' and usrname='" & RenteFen.mdlDB.g_UserCurr.usrname & ".1'")
+        Assert.Equal("مجلس|ماده 2", l_dt.Rows(0)(0) & "|" & l_dt.Rows(0)(1))
+    End Sub
+
+    <Fact>
+    Public Sub RailwayDiscrepancyListShowsDifferingCaption()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990001 delete from RailWay_GhanoonRel where id=990001")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlaw (id,caption,sno,APPROVEDATELast) values (990001,'قانون راه آهن سراسري',990001,'1310/01/01')")
+        RenteFen.mdlDB.SQLExecCMD("insert into RailWay_GhanoonRel (id,caption,sno,approveddate) values (990001,'قانون راه آهن',990001,'1310/01/01')")
+        Using f As New RenteFen.frmRailWayImport
+            run(f, "btnInternal_ErrorList_Click", Nothing, EventArgs.Empty)
+            Dim l_row As DataRow = CType(f.dgv1.DataSource, DataTable).Select("id=990001")(0)
+            Assert.NotEqual("", l_row("diffDesc").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RailwayImportReadsLabelsOfExportedFile()
+        For Each l_c As String In "rowno,rulegrouptitle,executercap,topiccap,statuscap,effectivecap,body,bodyrail,appdaterail,effectivecaprail,executercaprail,eblaghnorail,eblaghdaterail,publishnorail,publishdaterail,shooradaterail,rundaterail,deadlinerail,effectionrail,[desc]".Split(","c)
+            Try : RenteFen.mdlDB.SQLExecCMD("alter table approvedrailway add column " & l_c & " text") : Catch : End Try
+        Next
+        RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=761")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption) values (761,'بين الملل')")
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن آزمون", "شـناسـنامه قـانـون", "مرجع (مراجع) تصویب: مجلس شورای ملی", "وضعیت: معتبر"}))
+        Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+            f.txtPlanId.Text = "761"
+            run(f, "frmRailWayImport_Load", Nothing, EventArgs.Empty)
+            run(f, "convertWord2SQL", l_file)
+            Dim l_row As DataRow = CType(f.dgv1.DataSource, DataTable).Select("titlerail like '%آزمون%'")(0)
+            Assert.Equal("مجلس شورای ملی|معتبر", l_row("approvercaprail") & "|" & l_row("statuscaprail"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SnoNumberingCountsEachKindInDateOrder()
+        custDb("create table lwlaw (id integer, APPROVEDATE text, APPROVEDATELast text, islaw int, ISREGULATION int, ISOPINION int, ISCONGRESS int, sno decimal)",
+               "insert into lwlaw values (1,'1350/01/01',null,1,0,0,0,null),(2,'1351/01/01',null,0,1,0,0,null),(3,null,'1352/01/01',1,0,0,0,null),(4,'1353/01/01',null,0,0,0,1,null)")
+        Using New AutoAnswer(DialogResult.No)
+            manager().updateSnoLaw(True)
+        End Using
+        Assert.Equal("101,301,102,801", String.Join(",", RenteFen.mdlDB.getSQLiteDTCust("select sno from lwlaw order by id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub StatusCaptionsFollowStatusIds()
+        custDb("create table lwlaw (id integer, f_cmbasetableid_laststatus int, f_lwlawstatusid int, statuscap text)", "create table lwlawstatus (id int, caption text)",
+               "insert into lwlaw values (1,1,null,null),(2,1,7,null)", "insert into lwlawstatus values (7,'منسوخ')")
+        Using New AutoAnswer
+            manager().redunduntStstusCap(True)
+        End Using
+        Assert.Equal("معتبر", cust("select statuscap from lwlaw where id=1"))
+        Assert.Equal("منسوخ", cust("select statuscap from lwlaw where id=2"))
+    End Sub
+
+    <Fact>
+    Public Sub ApproverDateTakesLatestApproval()
+        custDb("create table lwlaw (id integer, APPROVEDATELast text, F_CMORGANIZATIONIDApprover int)", "create table lwphase (id int, f_lwlawid int)",
+               "create table lwapprover (id int, F_LWPHASEID int, APPROVEDATE text, F_CMORGANIZATIONID int)",
+               "insert into lwlaw values (1,null,null)", "insert into lwphase values (1,1),(2,1)", "insert into lwapprover values (1,1,'1350/01/01',5),(2,2,'1352/03/03',6)")
+        Using New AutoAnswer
+            manager().lawApproverAndDateUpdateSQLiteCust(True)
+        End Using
+        Assert.Equal("1352/03/03|6", cust("select APPROVEDATELast||'|'||F_CMORGANIZATIONIDApprover from lwlaw"))
+    End Sub
+
+    <Fact>
+    Public Sub StructureJobAddsColumnsAndTables()
+        custDb("create table lwlaw (id integer)", "create table lwsection (id integer)")
+        Using New AutoAnswer
+            manager().updateLawBrowser4FromBrisabexServerDDL()
+        End Using
+        Assert.Equal("0", cust("select count(sno) from lwlaw"))
+        Assert.Equal("1", cust("select count(*) from sqlite_master where name='lwlawnote'"))
+    End Sub
+
+    <Fact>
+    Public Sub IndexJobCreatesIndexes()
+        custDb("create table lwlaw (id integer, sno decimal)")
+        Using New AutoAnswer
+            manager().crateIndexOnNewDB()
+        End Using
+        Assert.Equal("1", cust("select count(*) from sqlite_master where type='index' and name='IX_lwlawsno'"))
+    End Sub
+
+    <Fact>
+    Public Sub TypeStatusAndTanghihIdsComeFromServer()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990002 delete from lwsection where id=990002")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlaw (id,caption,f_lwlawtypeid,f_lwlawstatusid,f_lwlawtanghihid) values (990002,'x',3,4,5)")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwsection (id,f_lwlawid,f_lwlawstatusid,f_lwlawtanghihid) values (990002,990002,6,7)")
+        custDb("create table lwlaw (id integer, f_lwlawtypeid int, f_lwlawstatusid int, f_lwlawtanghihid int)", "create table lwsection (id integer, f_lwlawstatusid int, f_lwlawtanghihid int)",
+               "insert into lwlaw (id) values (990002)", "insert into lwsection (id) values (990002)")
+        Using New AutoAnswer
+            Dim m As RenteFen.clsManager = manager()
+            m.updateLawTypeStatusTanghihIDs()
+            m.updateTanghihDataLawAndSec()
+        End Using
+        Assert.Equal("3|4|5", cust("select f_lwlawtypeid||'|'||f_lwlawstatusid||'|'||f_lwlawtanghihid from lwlaw"))
+        Assert.Equal("6|7", cust("select f_lwlawstatusid||'|'||f_lwlawtanghihid from lwsection"))
+    End Sub
+
+    <Fact>
+    Public Sub AndroidExportWritesTopics()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=990003")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption,hierarchy,planlevel,ordno) values (990003,'موضوع آزمون',',758,990003,',2,1)")
+        Dim l_android As String = custDb("create table mmtopic (id integer, caption text, hierarchy text, fehrestlevel int, ordno int)")
+        Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
+            f.rdoSQL.Checked = True
+            f.chkAndroid.Checked = True
+            f.txtAndroidDBFilePath.Text = l_android
+            run(f, "StartConvert")
+        End Using
+        Assert.Equal(".758.990003.", cust("select hierarchy from mmtopic where id=990003"))
+    End Sub
+
+    <Fact>
+    Public Sub WebsiteExportAddsPlanCaptionsToEverySection()
+        Dim l_port As String = RenteFen.mdlDB.getAppSetting("MySqlPort", "3306")
+        Try
+            Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.getAppSetting("MySqlServer", "127.0.0.1"), CInt(l_port))
+            End Using
+        Catch
+            Return ' no MySQL server reachable
+        End Try
+        Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
+            f.txtMySqlServer.Text = RenteFen.mdlDB.getAppSetting("MySqlServer", "127.0.0.1") : f.txtMySqlPort.Text = l_port
+            f.txtMySqlDB.Text = "railway" : f.txtMySqlUser.Text = "rentefen" : f.txtMySqlPass.Text = "rentefen"
+            RenteFen.mdlDB.v_mysqlServer = f.txtMySqlServer.Text : RenteFen.mdlDB.v_mysqlPort = l_port : RenteFen.mdlDB.v_mysqlDB = "railway" : RenteFen.mdlDB.v_mysqlUser = "rentefen" : RenteFen.mdlDB.v_mysqlPass = "rentefen"
+            For Each l_s As String In {"drop table if exists btplan,lawapprovedplan,lawapprovedsection", "create table btplan (id int, caption text, ordno int)",
+                                      "create table lawapprovedplan (f_btplanid int, f_lawapprovedsectionid int)", "create table lawapprovedsection (id int, sectiontext text)",
+                                      "insert into btplan values (1,'حمل',1),(2,'نقل',2)", "insert into lawapprovedplan values (1,10),(2,10),(2,11)", "insert into lawapprovedsection values (10,'ماده 1'),(11,'ماده 2')"}
+                RenteFen.mdlDB.mysqlExec(l_s)
+            Next
+            run(f, "btnAddPlanText2Section_Click", Nothing, EventArgs.Empty)
+        End Using
+        Dim l_dt As DataTable = RenteFen.mdlDB.getmysqlDT("select sectiontext from lawapprovedsection order by id")
+        Assert.Contains("ماده 1<br/>(حمل || نقل)</div>", l_dt.Rows(0)(0).ToString)
+        Assert.Contains("ماده 2<br/>(نقل)</div>", l_dt.Rows(1)(0).ToString)
+    End Sub
+End Class

@@ -1,0 +1,107 @@
+''' <summary>Keyword, word-processing, thesaurus and terminology screens against the stand-in service.</summary>
+<Xunit.Collection("Core")>
+Public Class KeywordsTests
+    Implements IClassFixture(Of CoreFixture)
+    Private Const BF = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+    Private Shared v_ready As Boolean
+
+    Public Sub New()
+        If v_ready Then Exit Sub
+        For Each q As String In {"delete from lwlaw where id between 770001 and 770002", "delete from lwsection where id=7700011", "delete from lwphase where id=770001",
+                "delete from lwsectiontopic where f_lwlawid=770001", "delete from lwtopic where id between 770001 and 770003", "delete from lwplan where id=77001",
+                "delete from lwlawplan where f_lwplanid=77001", "delete from Terminologi where id=77001", "delete from FarhangMotaradefMotazad where id=77001",
+                "insert into lwlaw (id,caption,islaw,approverdesc) values (770001,'قانون پژوهانه نخست',1,'مجلس')",
+                "insert into lwlaw (id,caption,islaw,approverdesc) values (770002,'قانون پژوهانه دوم',1,'مجلس')",
+                "insert into lwphase (id,f_lwlawid) values (770001,770001)",
+                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno) values (7700011,770001,'متن ماده پژوهانه',1,'1')",
+                "insert into lwtopic (id,caption,hierarchy) values (770001,'مبحث شورا','.5.770001.')",
+                "insert into lwtopic (id,caption,hierarchy) values (770002,'مبحث بريسابکس','.2.30.770002.')",
+                "insert into lwtopic (id,caption,hierarchy) values (770003,'مبحث پلان','.770003.')",
+                "insert into lwsectiontopic (f_lwlawid,f_sectionid,f_topicid) values (770001,7700011,770001)",
+                "insert into lwsectiontopic (f_lwlawid,f_sectionid,f_topicid) values (770001,7700011,770002)",
+                "insert into lwsectiontopic (f_lwlawid,f_sectionid,f_topicid) values (770001,7700011,770003)",
+                "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno,topicnahadids) values (77001,'پلان پژوهانه',1,0,',77001,',1,',770003,')",
+                "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate) values (77001,7700011,1,0)",
+                "insert into Terminologi (id,word,detail) values (77001,'اصطلاح پژوهانه','شرح')",
+                "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77001,'واژه پژوهانه','معني')"}
+            RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
+        Next
+        v_ready = True
+    End Sub
+
+    ''' <summary>Runs a screen's private method by name.</summary>
+    Private Shared Function run(ByVal o As Object, ByVal n As String, ParamArray a() As Object) As Object
+        Return o.GetType().GetMethod(n, BF).Invoke(o, a)
+    End Function
+    Private Shared Function rows(ByVal a_dgv As DataGridView) As IEnumerable(Of DataRowView)
+        Return CType(a_dgv.DataSource, DataTable).DefaultView.Cast(Of DataRowView)
+    End Function
+    Private Shared ReadOnly Enter As New KeyPressEventArgs(ChrW(13))
+
+    <Fact>
+    Public Sub WordFrequency_CountsTheWordsOfLawTitles()
+        Using f As New RenteFen.frmTopicProcessing
+            f.TopicProcessing()
+            Assert.Equal("2", rows(f.dgv1).First(Function(r) r("caption") = "پژوهانه")("cnt").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchBrisabex_FindsTitleWordUnderItsTopics()
+        Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
+            f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
+            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchShoora_FindsTitleWordUnderItsTopics()
+        Using f As New RenteFen.frmSearchBrisabex With {.v_type = 2}
+            f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
+            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            Assert.Contains("مبحث شورا", rows(f.dgv1).Single()("topiccap").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KeywordCycleManager_ListsThePlansLawsUnderChosenTopics()
+        Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
+            f.cmbPlan.ValueMember = "id"
+            f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
+            f.chkIsTopic.Checked = True
+            run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)
+            Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Terminology_FiltersByTypedWord()
+        Using f As New RenteFen.frmNORVEVIATerminology
+            f.init()
+            f.txtsearch.Text = "پژوهانه"
+            run(f, "txtsearch_KeyPress", f.txtsearch, Enter)
+            Assert.Equal("شرح", rows(f.dgv1).Single()("detail"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WordMean_FiltersSynonymsByTypedWord()
+        Using f As New RenteFen.frmWordMean
+            f.init()
+            f.txtsearch.Text = "پژوهانه"
+            run(f, "txtsearch_KeyPress", f.txtsearch, Enter)
+            Assert.Equal("معني", rows(f.dgv1).Single()("capmean"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Normalsazi_ShowsTheNormalFormOfEachWord()
+        Using f As New RenteFen.frmNormalsazi
+            f.txtWords.Text = "کتاب" & vbCrLf & "یک"
+            run(f.btnNormal, "OnClick", EventArgs.Empty)
+            Assert.Equal({"كتاب", "يك"}, rows(f.dgv1).Select(Function(r) r(1).ToString))
+        End Using
+    End Sub
+
+End Class

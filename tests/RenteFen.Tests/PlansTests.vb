@@ -1,0 +1,288 @@
+''' <summary>Plans, reports, dashboards, letters and inquiries, against the remote-service stand-in (see CoreFixture).</summary>
+<Xunit.Collection("Core")>
+Public Class PlansTests
+    Implements IClassFixture(Of CoreFixture)
+
+    Private Shared Function dt(ByVal a_sql As String) As DataTable
+        Return RenteFen.mdlDB.getDT(a_sql, "PlansTests")
+    End Function
+
+    Private Shared Sub exec(ByVal a_sql As String)
+        RenteFen.mdlDB.SQLExecCMD(a_sql, "PlansTests")
+    End Sub
+
+    Private Shared Function uid() As String
+        Return RenteFen.mdlDB.g_UserCurr.UserId.ToString
+    End Function
+
+    Private Shared Sub run(ByVal a_obj As Object, ByVal a_method As String)
+        a_obj.GetType().GetMethod(a_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a_obj, Nothing)
+    End Sub
+
+    ''' <summary>Runs a_action answering Yes to every message box it shows.</summary>
+    Private Shared Sub answeringYes(ByVal a_action As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                   f.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            a_action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function rows(ByVal a_dgv As DataGridView) As IEnumerable(Of DataRow)
+        Return CType(a_dgv.DataSource, DataTable).Rows.Cast(Of DataRow)
+    End Function
+
+    <Fact>
+    Public Sub PlanManagerAddsChildUnderSelectedPlanWithItsHierarchy()
+        Using f As New RenteFen.frmPlanManager
+            f.init()
+            f.startNew(f.tv1.Nodes.Cast(Of RenteFen.PlanNode).First(Function(n) n.id = 1))
+            f.txtcaption.Text = "plnTestChild"
+            f.save()
+        End Using
+        Dim r As DataRow = dt("select id,planlevel,hierarchy from lwplan where caption='plnTestChild'").Rows(0)
+        Assert.Equal(",1," & r("id").ToString & ",", r("hierarchy").ToString)
+        Assert.Equal("2", r("planlevel").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub PlanReportShowsPlansTree()
+        Using f As New RenteFen.frmPlanApprovalsRpt
+            f.init()
+            Assert.NotNull(f.selectPlan(Nothing, "11"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TotalLawReportListsCodedSectionsOfLawType()
+        Using f As New RenteFen.frmPlanReport
+            f.init()
+            f.cmblawtype.SelectedValue = 1
+            run(f, "search")
+            Assert.Contains("ماده 1- در اين قانون", CStr(f.wb1.Tag))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SectionsWithPlansListsSectionsCodedUnderPlan()
+        Using f As New RenteFen.frmNORVEVIARptAllPhase
+            f.Show()
+            f.cmbPlan.SelectedValue = 11
+            f.btnSearch.PerformClick()
+            Assert.Contains(rows(f.dgv1), Function(r) r("secId").ToString = "1")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DashboardManagerSavesDashboardAndItsReport()
+        exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestRpt','select 1 a',1,',')")
+        Dim l_req As New List(Of String)
+        Using f As New RenteFen.frmNORVEVIADashboardMNG
+            AddHandler f.Action, Sub(ByRef s As Object, r As String) l_req.Add(r)
+            f.initForm()
+            f.loadData()
+            f.txtDashCaption.Text = "plnTestDash"
+            f.saveDash()
+            f.cmbReport.SelectedValue = CInt(dt("select id from NORVEVIAReport where rptname='plnTestRpt'").Rows(0)(0))
+            f.saveDashRpt()
+            Assert.Equal(1, rows(f.dgvRpt).Count)
+        End Using
+        Assert.Contains("changedDashboardSetting", l_req)
+        Assert.Equal(1, dt("select count(*) from NORVEVIAUserDashboard where caption='plnTestDash' and F_NORVEVIAUserID=" & uid()).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub MyDashboardAndGridDashboardShowAViewPerReport()
+        exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestChart','select 1 a, 2 b',1,',')")
+        exec("insert into NORVEVIAUserDashboard (caption,isActive,F_NORVEVIAUserID,ordno) values ('plnTestMine',1," & uid() & ",1)")
+        Dim l_dash As String = dt("select max(id) from NORVEVIAUserDashboard").Rows(0)(0).ToString
+        exec("insert into NORVEVIAUserDashReport (F_NORVEVIAUserDashboardID,F_NORVEVIAReportID,OrdNo,isActive) select " & l_dash & ",id,1,1 from NORVEVIAReport where rptname='plnTestChart'")
+        Using f As New RenteFen.frmNORVEVIADashboard, g As New RenteFen.frmNORVEVIADashboardGridRpt
+            f.loadDashboard(l_dash)
+            g.loadDashboard(l_dash)
+            Assert.Equal(1, f.Controls.OfType(Of RenteFen.UCAIPChart).Count)
+            Assert.Equal(1, g.Controls.OfType(Of RenteFen.UCAIPListRPT).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportManagerListsUsersReports()
+        exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestOwn','select 1',0,'," & uid() & ",')")
+        Using f As New RenteFen.frmIPReport
+            f.loadData()
+            Assert.Contains(rows(f.dgv1), Function(r) r("rptname").ToString = "plnTestOwn")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LettersListShowsLettersOfUser()
+        exec("insert into lwplanletter (caption,no1,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg) values ('plnTestLetter','1',1," & uid() & ",1)")
+        Using f As New RenteFen.frmNORVEVIATaskList_Letter
+            f.loadData()
+            Assert.Contains(rows(f.dgv1), Function(r) r("caption").ToString = "plnTestLetter")
+            f.txtsearch.Text = "nothing-like-this"
+            Assert.Equal(0, CType(f.dgv1.DataSource, DataTable).DefaultView.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReferralIsSavedAndListedInMyFolder()
+        exec("insert into lwplanletter (caption,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg) values ('plnTestReferLetter',1,1,1)")
+        Using f As New RenteFen.frmNORVEVIATaskReferTo
+            f.newForm()
+            f.v_letterId = dt("select max(id) from lwplanletter").Rows(0)(0).ToString
+            f.cmbUserSender.SelectedValue = CInt(uid())
+            f.cmbUser_rec.SelectedValue = CInt(uid())
+            f.txtReferDesc.Text = "plnTestRefer"
+            f.save()
+        End Using
+        Using l As New RenteFen.frmTaskReferToList
+            l.loadData()
+            Assert.Contains(rows(l.dgv1), Function(r) r("lc").ToString = "plnTestReferLetter")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TimeUsageGivesMinutesBetweenFirstAndLastAction()
+        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('a','1405/02/03 08:00:00'," & uid() & "),('b','1405/02/03 09:30:00'," & uid() & ")")
+        Using f As New RenteFen.frmNORVEVIAEvalution
+            f.init()
+            f.ucDate1.DateFrom = "1405/02/03" : f.ucDate1.DateTo = "1405/02/03"
+            f.cmbUser.SelectedValue = CInt(uid())
+            f.loadData()
+            Dim r As DataRow = rows(f.dgv1).Single()
+            Assert.Equal("90", r("mn").ToString)
+            Assert.Equal("2", r("n").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelfDeclaredActivityIsSavedAndListed()
+        Using f As New RenteFen.frmNORVEVIAUserActivity
+            f.ucAct.init()
+            f.ucAct.txtFactdate.Text = "1405/02/04"
+            f.ucAct.txtactdesc.Text = "plnTestActivity"
+            f.ucAct.save()
+            f.showUserActivities(uid(), "1405/02/04", "1405/02/04", "")
+            Assert.Contains(rows(f.dgv1), Function(r) r("a").ToString = "plnTestActivity")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserActionsShowSecondsToNextAction()
+        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('x','1405/02/05 10:00:00'," & uid() & "),('y','1405/02/05 10:02:30'," & uid() & ")")
+        Using f As New RenteFen.frmNORVEVIAUserActionDetail
+            f.showUserActivities(uid(), "1405/02/05", "1405/02/05", "")
+            Assert.Equal("150", rows(f.dgv1).First()("dl").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TotalStatisticsCountsCodesOfUser()
+        exec("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,regdate) values (11,2,'coretest',1,0,'1405/03/01'),(11,3,'coretest',1,-1,'1405/03/01')")
+        Using f As New RenteFen.frmNORVEVIATotalReport
+            f.ucDate1.DateFrom = "1405/03/01" : f.ucDate1.DateTo = "1405/03/01"
+            f.loadData()
+            Dim r As DataRow = rows(f.dgv1).First(Function(x) x("usrname").ToString = "coretest")
+            Assert.Equal("1", r("pc").ToString)
+            Assert.Equal("1", r("lc").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DrillDownGoesFromPlanToChildrenToLaws()
+        Using f As New RenteFen.frmNORVEVIARptChain
+            f.init("")
+            Dim l_rows As List(Of DataRow) = rows(f.dgv1).ToList
+            f.openRow(l_rows.FindIndex(Function(r) r("id").ToString = "2"))
+            Assert.Equal("21", rows(f.dgv1).Single()("id").ToString)
+            f.openRow(0)
+            Assert.Equal("1", rows(f.dgv1).Single()("id").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InquiryIsSavedAndListed()
+        Using f As New RenteFen.frmNORVEVIAMainEstelam
+            f.newForm()
+            f.txtsubjectdesc.Text = "plnTestEstelam"
+            f.save()
+        End Using
+        Using l As New RenteFen.frmNORVEVIAEstelamList
+            l.init()
+            Assert.Contains(rows(l.dgv1), Function(r) r("subjectdesc").ToString = "plnTestEstelam")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegionAndMemberAreSavedWithTheirLinks()
+        Using f As New RenteFen.frmNORVEVIAParlimentRegion
+            f.newForm()
+            f.txtcaption.Text = "plnTestRegion"
+            f.save()
+        End Using
+        Using f As New RenteFen.frmNORVEVIAParlimentMember
+            f.loadData()
+            f.newForm()
+            f.txtcaption.Text = "plnTestMember"
+            f.cmbRegion.SelectedValue = CInt(dt("select id from NORVEVIAMajlesRegion where caption='plnTestRegion'").Rows(0)(0))
+            f.save()
+            Assert.Contains(rows(f.dgv1), Function(r) r("caption").ToString = "plnTestMember" AndAlso r("regionCap").ToString = "plnTestRegion")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TermsCommissionsAndPositionsAreListed()
+        exec("insert into NORVEVIAMajleDuration (caption) values ('plnTestTerm')")
+        exec("insert into NORVEVIAMajlesCommission (caption) values ('plnTestComm')")
+        exec("insert into NORVEVIAMajlesPosition (caption) values ('plnTestPos')")
+        Using d As New RenteFen.frmNORVEVIAParlimentDuration, c As New RenteFen.frmNORVEVIAParlimentCommission, p As New RenteFen.frmNORVEVIAPositionsOrg
+            d.loadData() : c.loadData() : p.loadData()
+            Assert.Contains(rows(d.dgv1), Function(r) r("caption").ToString = "plnTestTerm")
+            Assert.Contains(rows(c.dgv1), Function(r) r("caption").ToString = "plnTestComm")
+            Assert.Contains(rows(p.dgv1), Function(r) r("caption").ToString = "plnTestPos")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RemovingPlanFromWholeLawMarksItsCodesDeleted()
+        exec("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate) values (12,1,'coretest',1,0),(12,2,'coretest',1,0)")
+        Using f As New RenteFen.frmPlanRemoveAllSecALaw
+            f.Show()
+            f.txtSNO.Text = "1001"
+            run(f, "getApproved")
+            f.cmbPlan.SelectedValue = 12
+            f.cmbUser.SelectedValue = CInt(uid())
+            f.chkIsPrinary.Checked = True
+            answeringYes(Sub() f.btnDelLogical.PerformClick())
+        End Using
+        Assert.Equal(0, dt("select count(*) from lwlawplan where f_lwplanid=12 and recstate<>-1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub CollectingSetsLawTypeFromBrisabexFlags()
+        exec("insert into lwlaw (id,caption,lawno,f_lwlawtypeid) values (901,'plnTestLaw','901',1)")
+        exec("insert into brisabex (ruleno,IsBarname) values ('901',1)")
+        Using f As New RenteFen.frmPlanReplication
+            run(f, "sendNaskhData")
+        End Using
+        Assert.Equal("4", dt("select f_lwlawtypeid from lwlaw where id=901").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub RepealedReportRowsFollowTheHeaderColumns()
+        Dim t As New DataTable
+        For Each c As String In {"c", "p", "st", "c1"}
+            t.Columns.Add(c)
+        Next
+        t.Rows.Add("law", "ماده 1", "text", "eff")
+        Assert.Equal("<tr><td>1</td><td>law</td><td>ماده 1</td><td>text</td><td>eff</td><td></td><td></td></tr>", RenteFen.mdlDB.getHTMLTable_TNGNasekhMansookh(t).ToString)
+    End Sub
+End Class
