@@ -12,6 +12,7 @@ Partial Public Class frmSearchBrisabex
         Dim fn As String = Me.Name & ".getProccessedDT"
         ' Added before Clone so the result table also gets favCap.
         If Not a_dt.Columns.Contains("favCap") Then a_dt.Columns.Add("favCap", GetType(String))
+        If Not a_dt.Columns.Contains("HIERARCHY") Then a_dt.Columns.Add("HIERARCHY", GetType(String))
         Dim a_resDT As DataTable = a_dt.Clone
         Dim v_topicCap As String = ""
         Dim v_topicHIERARCHY As String = ""
