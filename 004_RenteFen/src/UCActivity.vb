@@ -58,7 +58,7 @@ Public Class UCActivity
         txtFactdate.Text = getDate()
         txtstime.time = "" : txtetime.time = ""
         cmbUser_f_aipuserid.Enabled = True
-        If cmbUser_f_aipuserid.DataSource IsNot Nothing Then cmbUser_f_aipuserid.SelectedValue = g_UserCurr.UserId
+        If cmbUser_f_aipuserid.DataSource IsNot Nothing Then cmbUser_f_aipuserid.SelectedValue = g_UserCurr.UserId.ToString.Trim
     End Sub
 
     Private Function q(ByVal a_text As String) As String

@@ -42,7 +42,7 @@ Public Class UCFilterPlanUser
         End Get
         Set(value As String)
             v_planId = value
-            If cmbPlan.DataSource IsNot Nothing Then cmbPlan.SelectedValue = Val(value)
+            If cmbPlan.DataSource IsNot Nothing Then cmbPlan.SelectedValue = value
         End Set
     End Property
 
@@ -54,7 +54,7 @@ Public Class UCFilterPlanUser
         End Get
         Set(value As String)
             v_userId = value
-            If cmbUser.DataSource IsNot Nothing Then cmbUser.SelectedValue = Val(value)
+            If cmbUser.DataSource IsNot Nothing Then cmbUser.SelectedValue = value
         End Set
     End Property
 

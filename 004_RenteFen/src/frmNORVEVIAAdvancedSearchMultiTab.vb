@@ -3,4 +3,8 @@
 ''' </summary>
 Public Class frmNORVEVIAAdvancedSearchMultiTab
     Inherits frmNORVEVIAApprovedList
+
+    Public Sub New()
+        Text = "جستجوی پيشرفته"
+    End Sub
 End Class

@@ -27,8 +27,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
     End Sub
 
     ''' <summary>
-    ''' Runs the search in the given direction and keeps the filters for the next opening (read back
-    ''' by loadDefs under the same keys).
+    ''' Runs the search in the given direction and keeps the filters and the law reached for the
+    ''' next opening (read back by loadDefs under the same keys).
     ''' </summary>
     Private Sub goNavigate(ByVal a_navType As String)
         search(a_navType)
@@ -50,11 +50,12 @@ Partial Public Class frmNORVEVIAApprovedManagement
         SaveSetting("Tanghih", l_sec, "LetterID", sd(cmbLetter.SelectedValue).ToString.Trim)
         SaveSetting("Tanghih", l_sec, "planId", getPlanCurrID())
         SaveSetting("Tanghih", l_sec, "userId", getUserId())
-        SaveSetting("Tanghih", l_sec, "navType", a_navType)
+        ' Kept as "next" from the sno before this law, so the next opening shows this law again.
+        SaveSetting("Tanghih", l_sec, "navType", "next")
         SaveSetting("Tanghih", l_sec, "lastOPT", v_lastOPT.ToString.Trim)
         SaveSetting("Tanghih", l_sec, "lastWCTotal", v_lastWCTotal)
         SaveSetting("Tanghih", l_sec, "lastSysCondid", IIf(v_lastSysCondid, "1", "0"))
-        SaveSetting("Tanghih", l_sec, "lawSNO", v_lawSNO.ToString.Trim)
+        SaveSetting("Tanghih", l_sec, "lawSNO", (v_lawSNO - 1).ToString.Trim)
     End Sub
 
     ''' <summary>
@@ -68,7 +69,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
     ''' <summary>
     ''' Filter on lwlawplan (lp) for the codes whose makers the plan detail menu shows: the user's
-    ''' group, executors (group type 1), other groups, and users in no group. "" when all are shown.
+    ''' group, supervisors (group type 2), executors (group type 1), the other groups, and users in
+    ''' no group. "" when all are shown.
     ''' </summary>
     Private Function getPlanUserFilter() As String
         If mnuPlanDetailFilter_mygroup.Checked AndAlso mnuPlanDetailFilter_Nezarat.Checked AndAlso mnuPlanDetailFilter_Mojri.Checked AndAlso
@@ -76,9 +78,10 @@ Partial Public Class frmNORVEVIAApprovedManagement
         Dim l_grpUsers As String = "select usrname from NORVEVIAUser where id in (select f_aipuserid from NORVEVIAUser_Group where F_NORVEVIAGroupID in (select id from NORVEVIAGroup where "
         Dim l_res As String = ""
         If mnuPlanDetailFilter_mygroup.Checked Then l_res &= " OR lp.username in (" & g_UserCurr.UserNameListSameGroupWC("usrname", True, True) & ") "
-        If mnuPlanDetailFilter_Mojri.Checked Then l_res &= " OR lp.username in (" & l_grpUsers & "F_NORVEVIAGroupTypeID=1)) "
-        If mnuPlanDetailFilter_Nezarat.Checked OrElse mnuPlanDetailFilter_Advar.Checked Then l_res &= " OR lp.username in (" & l_grpUsers & "F_NORVEVIAGroupTypeID<>1)) "
-        If mnuPlanDetailFilter_OtherCode.Checked Then l_res &= " OR not lp.username in (" & l_grpUsers & "1=1)) "
+        If mnuPlanDetailFilter_Nezarat.Checked Then l_res &= " OR lp.username in (" & l_grpUsers & "F_NORVEVIAGroupTypeID=2))) "
+        If mnuPlanDetailFilter_Mojri.Checked Then l_res &= " OR lp.username in (" & l_grpUsers & "F_NORVEVIAGroupTypeID=1))) "
+        If mnuPlanDetailFilter_Advar.Checked Then l_res &= " OR lp.username in (" & l_grpUsers & "not F_NORVEVIAGroupTypeID in (1,2)))) "
+        If mnuPlanDetailFilter_OtherCode.Checked Then l_res &= " OR not lp.username in (" & l_grpUsers & "1=1))) "
         If l_res.Equals("") Then Return " 1=0 "
         Return l_res.Substring(4)
     End Function
@@ -156,9 +159,9 @@ Partial Public Class frmNORVEVIAApprovedManagement
         End If
     End Sub
 
-    Private Sub mnuPlanDetailFilter_Click(sender As Object, e As EventArgs) Handles mnuPlanDetailFilter_mygroup.Click, mnuPlanDetailFilter_Nezarat.Click,
-        mnuPlanDetailFilter_Mojri.Click, mnuPlanDetailFilter_Advar.Click, mnuPlanDetailFilter_OtherCode.Click, mnuPlanDetailFilter_time.Click, mnuPlanDetailFilter_username.Click
-        sender.Checked = Not sender.Checked
+    Private Sub mnuPlanDetailFilter_CheckedChanged(sender As Object, e As EventArgs) Handles mnuPlanDetailFilter_mygroup.CheckedChanged, mnuPlanDetailFilter_Nezarat.CheckedChanged,
+        mnuPlanDetailFilter_Mojri.CheckedChanged, mnuPlanDetailFilter_Advar.CheckedChanged, mnuPlanDetailFilter_OtherCode.CheckedChanged, mnuPlanDetailFilter_time.CheckedChanged,
+        mnuPlanDetailFilter_username.CheckedChanged
         viewOption_Changed(sender, e)
     End Sub
 
@@ -214,5 +217,44 @@ Partial Public Class frmNORVEVIAApprovedManagement
         l_frm.v_cap = txtApproved.Text.Trim
         l_frm.v_tblName = ""
         l_frm.ShowDialog()
+    End Sub
+
+    Private Sub mnuPlan_Show_Click(sender As Object, e As EventArgs) Handles mnuPlan_ShowPlanHasSec.Click, mnuPlan_ShowAllPlan.Click
+        mnuPlan_ShowAllPlan.Checked = sender Is mnuPlan_ShowAllPlan
+        mnuPlan_ShowPlanHasSec.Checked = Not mnuPlan_ShowAllPlan.Checked
+        viewOption_Changed(sender, e)
+    End Sub
+
+    Private Sub chkIsPlanTv_CheckedChanged(sender As Object, e As EventArgs) Handles chkIsPlanTv.CheckedChanged
+        If Not v_ignoreChkIsLawPlanTvChecked Then viewOption_Changed(sender, e)
+    End Sub
+
+    ''' <summary>The first (raw, unified) text of the law shown.</summary>
+    Private Sub btnEditSec_Click(sender As Object, e As EventArgs) Handles btnEditSec.Click, mnuApproved_ApprovedSectionText.Click
+        If v_lawID <= 0 Then Exit Sub
+        Dim l_frm As New frmApprovedTextMNG With {.MdiParent = MdiParent}
+        l_frm.Show()
+        l_frm.showLawText(v_lawID, txtApproved.Text.Trim, v_callerName & Me.Name & ".showLawTextRaw.")
+    End Sub
+
+    Private Sub mnuApproved_ApprovedHeaderEdit_Click(sender As Object, e As EventArgs) Handles mnuApproved_ApprovedHeaderEdit.Click
+        If v_lawID <= 0 Then Exit Sub
+        Dim l_frm As New frmNORVEVIAApprovedDML With {.v_callerName = v_callerName & Me.Name & ".", .MdiParent = MdiParent}
+        l_frm.Show()
+        l_frm.init(v_lawID.ToString, txtApproved.Text.Trim)
+    End Sub
+
+    Private Sub mnuApproved_ApprovedInsert_Click(sender As Object, e As EventArgs) Handles mnuApproved_ApprovedInsert.Click
+        Dim l_frm As New frmNORVEVIAApprovedInsert With {.MdiParent = MdiParent}
+        l_frm.Show()
+    End Sub
+
+    ''' <summary>Naskh of the section chosen in the tree (of the whole law when none is).</summary>
+    Private Sub mnuApproved_LawValidationSarih_Click(sender As Object, e As EventArgs) Handles mnuApproved_LawValidationSarih.Click
+        If TypeOf tv1.SelectedNode Is LawNode AndAlso tv1.SelectedNode.Parent IsNot Nothing Then
+            NORVEVIATanghihCommon.showNaskh(CType(tv1.SelectedNode, LawNode), Val(getPlanCurrID()), v_callerName & Me.Name & ".SecNaskh.")
+        Else
+            mnuApproved_LawAllNaskh_Click(sender, e)
+        End If
     End Sub
 End Class

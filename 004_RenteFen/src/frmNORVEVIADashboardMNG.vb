@@ -86,7 +86,6 @@ Public Class frmNORVEVIADashboardMNG
         Dim l_dt As DataTable = a_dgv.DataSource
         For i As Integer = 0 To l_dt.DefaultView.Count - 1
             If l_dt.DefaultView(i)("id").ToString.Trim.Equals(a_id.Trim) AndAlso i < a_dgv.Rows.Count Then
-                a_dgv.CurrentCell = a_dgv.Rows(i).Cells(a_dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index)
                 a_dgv.Rows(i).Selected = True
                 Exit Sub
             End If

@@ -10,6 +10,8 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
     Private Function getProccessedDT(ByVal a_dt As DataTable, ByVal a_wcTopic As String, ByRef a_lawOnlyCount As Integer) As DataTable
         Dim m_rutineName As String = Me.Name + ".getProccessedDT"
         Dim l_step As String = "0"
+        If Not a_dt.Columns.Contains("favCap") Then a_dt.Columns.Add("favCap", GetType(String))
+        If Not a_dt.Columns.Contains("HIERARCHY") Then a_dt.Columns.Add("HIERARCHY", GetType(String))
         ' Clone copies only the schema, so dtNew starts empty.
         Dim dtNew As DataTable = a_dt.Clone
 

@@ -62,6 +62,6 @@ Partial Public Class frmNORVEVIARptAllPhase
     ''' This one is Public, unlike its neighbours, so code outside the form can set or read it.
     ''' </summary>
     Public v_callerName As String
-    Dim vp_SeletedNodes As String
+    Dim vp_SeletedNodes As String = ""
 
 End Class

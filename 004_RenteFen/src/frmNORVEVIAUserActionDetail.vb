@@ -50,7 +50,7 @@ Public Class frmNORVEVIAUserActionDetail
         ' The combo must be filled before SelectedValue is set, or there is no item to select.
         init()
 
-        cmbUser.SelectedValue = Val(a_userId)
+        cmbUser.SelectedValue = Val(a_userId).ToString
 
         getUserActivities()
 

@@ -49,7 +49,7 @@ Public Class frmNORVEVIAUserActivity
         ' The combo must be filled before a user can be selected in it.
         init()
 
-        cmbUser.SelectedValue = Val(a_userId)
+        cmbUser.SelectedValue = Val(a_userId).ToString
 
         getUserActivities()
 

@@ -80,8 +80,8 @@ Public Class frmPlanManager
 
     Public Sub save()
         Dim l_src As String = Me.Name & ".save"
-        Dim l_cap As String = Replace(txtcaption.Text.Trim, "'", "''")
-        Dim l_desc As String = Replace(txtdesc1.Text, "'", "''")
+        Dim l_cap As String = txtcaption.Text.Trim.Replace("'", "''")
+        Dim l_desc As String = txtdesc1.Text.Replace("'", "''")
         If l_cap.Equals("") Then
             showMSG("عنوان را وارد فرماييد", "اطلاعات ناقص است") : Exit Sub
         End If

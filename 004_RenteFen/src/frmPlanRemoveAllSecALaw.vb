@@ -39,7 +39,7 @@ Partial Public Class frmPlanRemoveAllSecALaw
             setCombo(cmbPlan, dtPlanAll.Copy, "caption", "id")
 
             setCombo(cmbUser, g_UserCurr.dtUserListAccessed.Copy, "usrcap", "id")
-            cmbUser.SelectedValue = g_UserCurr.UserId
+            cmbUser.SelectedValue = g_UserCurr.UserId.ToString
             ' Without this permission the combo stays fixed on the current user set just above.
             If g_UserCurr.getTrusty("hasAcceseToDelPlanAllSecOtherUser") Then
                 cmbUser.Enabled = True

@@ -944,7 +944,7 @@ Public Class frmSectionWithPlnList
         ltr.MdiParent = g_mdiForm
         ltr.Show()
         ' The code step is fixed at 1 and locked. This happens after Show.
-        ltr.cmbCodeStep.SelectedValue = 1
+        ltr.cmbCodeStep.SelectedValue = "1"
         ltr.cmbCodeStep.Enabled = False
 
     End Sub

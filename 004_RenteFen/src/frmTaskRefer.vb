@@ -175,7 +175,7 @@ Public Class frmTaskRefer
         v_capForm = Me.Text
         setCombo(cmbUserSender, g_UserCurr.dtUserListAccessed4Letter.Copy, "usrCap", "id")
         setCombo(cmbUser_rec, g_UserCurr.dtUserListAccessed4Letter.Copy, "usrCap", "id")
-        cmbUserSender.SelectedValue = g_UserCurr.UserId
+        cmbUserSender.SelectedValue = g_UserCurr.UserId.ToString
         cmbUser_rec.SelectedIndex = -1
 
         Dim dtCdfStep = g_UserCurr.dtCodificationStep.Copy
@@ -323,7 +323,7 @@ Public Class frmTaskRefer
                 f.newForm()
                 f.Show()
                 f.v_letterId = v_Id
-                f.cmbUserSender.SelectedValue = g_UserCurr.UserId
+                f.cmbUserSender.SelectedValue = g_UserCurr.UserId.ToString
                 Application.DoEvents()
             Catch ex As Exception
             End Try

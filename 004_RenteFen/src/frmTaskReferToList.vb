@@ -149,7 +149,7 @@ Public Class frmTaskReferToList
             fENT.v_parentid = parentID.ToString.Trim
             fENT.v_letterId = dt.DefaultView.Item(index)!li.ToString.Trim
             ' The new referral is always sent as the current user.
-            fENT.cmbUserSender.SelectedValue = g_UserCurr.UserId
+            fENT.cmbUserSender.SelectedValue = g_UserCurr.UserId.ToString
             fENT.grpRefer.Enabled = True
             ' Only the refer group is editable; the response group stays disabled.
             fENT.grpResponse.Enabled = False

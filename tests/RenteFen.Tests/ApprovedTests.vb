@@ -28,7 +28,7 @@ Public Class ApprovedTests
         l_frm.gotoLawWithID(2, True)
         Assert.Equal(1002, l_frm.v_lawSNO)
         l_frm.chkIsMatnShow.Checked = True
-        Assert.Contains("اين آيين نامه", mdlDB.sd(l_frm.wb1.Tag))
+        Assert.Contains("در اجراي قانون نمونه", mdlDB.sd(l_frm.wb1.Tag))
     End Sub
 
     <Fact>
@@ -80,7 +80,7 @@ Public Class ApprovedTests
         l_frm.addViewApproved(2, "آيين نامه", "t.")
         Dim l_uc As UCApprovedView = l_frm.tblView.TabPages(0).Controls(0)
         Assert.True(l_uc.isHideFilter)
-        Assert.Contains("اين آيين نامه", mdlDB.sd(l_uc.wb1.Tag))
+        Assert.Contains("در اجراي قانون نمونه", mdlDB.sd(l_uc.wb1.Tag))
     End Sub
 
     <Fact>
@@ -88,15 +88,16 @@ Public Class ApprovedTests
         signIn()
         Dim l_frm As New frmSearchManual
         l_frm.Show()
-        l_frm.txtSearch.Text = "آيين"
+        l_frm.txtSearch.Text = "حمايت"
         l_frm.chkIsCaption.Checked = True
         l_frm.search()
-        Assert.Equal(2, CType(l_frm.dgv1.DataSource, DataTable).Rows(0)("id"))
+        Assert.Equal("1", CType(l_frm.dgv1.DataSource, DataTable).Rows(0)("id").ToString)
     End Sub
 
     <Fact>
     Public Sub AdminErrorDetection_ListsALawWithoutText()
         signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9101")
         mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno) values (9101,'قانون بدون متن',1,9101)")
         Dim l_frm As New NORVEVIAAdminErrorDetection
         l_frm.Show()
@@ -164,6 +165,99 @@ Public Class ApprovedTests
         l_frm.txtCaption.Text = "سبد آزمون"
         l_frm.btnSaveNew.PerformClick()
         Assert.Equal(",1,2,", mdlDB.getDT("select lwlawids from lwfav where caption='سبد آزمون'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub DynamicSearch_FindsLawsByCaption()
+        signIn()
+        Dim l_frm As New frmNORVEVIAApprovedList With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.UcSearchApproved1.ucTxt.TextContainsCap = "نمونه"
+        l_frm.UcSearchApproved1.search()
+        Assert.Equal("1", CType(l_frm.UcSearchApproved1.gv1.DataSource, DataTable).Rows(0)("id").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub IdentificationInfo_ShowsTheLawChosen()
+        Dim l_mgr As clsManager = signIn()
+        l_mgr.showNORVEVIALawConformity("conf")
+        Dim l_frm As NORVEVIALawConformity = l_mgr.fNORVEVIALawConformity
+        l_frm.UcSearchApproved1.ucTxt.TextContainsCap = "حمايت"
+        l_frm.UcSearchApproved1.search()
+        l_frm.selectedRow(CType(l_frm.UcSearchApproved1.gv1.DataSource, DataTable).DefaultView(0))
+        Assert.Equal("قانون نمونه حمايت از حقوق شهروندي", l_frm.UcApprovedProperty1.txtcaption.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Validation_ListsTodaysCoding()
+        Dim l_mgr As clsManager = signIn()
+        mdlDB.SQLExecCMD("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext,regdate) values (11,2,'norvevia',1,0,'','" & mdlDB.g_UserCurr.getDateCurr & "')")
+        l_mgr.showApprovedStatus("st")
+        l_mgr.fAppStatus.cmbPlan.SelectedIndex = 0
+        l_mgr.fAppStatus.btnSearch.PerformClick()
+        Assert.True(rows(l_mgr.fAppStatus.dgv1) > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmationListAndSync_ListTheConfirmedLaw()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlawConfirm where id=9201")
+        mdlDB.SQLExecCMD("insert into lwlawConfirm (id,caption,islaw,f_aipuserid_update,isAddedNew) values (9201,'مصوبه مقابله شده',1,20224,1)")
+        Dim l_list As New frmNORVEVIAApprovedConformation With {.MdiParent = mdlDB.g_mdiForm}
+        l_list.Show()
+        l_list.init()
+        l_list.NorveviaAppConfirmationList1.search()
+        Assert.Contains(CType(l_list.NorveviaAppConfirmationList1.gv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "9201")
+        Dim l_sync As New frmNORVEVIALawConfirmationSync With {.MdiParent = mdlDB.g_mdiForm}
+        l_sync.init()
+        l_sync.Show()
+        l_sync.btnSearch.PerformClick()
+        Assert.Contains(CType(l_sync.gv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "9201")
+    End Sub
+
+    <Fact>
+    Public Sub ExportSetting_SavesTheColumnsChosen()
+        signIn()
+        Dim l_dt As New DataTable
+        l_dt.Columns.Add("cn") : l_dt.Columns.Add("cnf")
+        l_dt.Rows.Add("c", "عنوان") : l_dt.Rows.Add("d", "تاريخ")
+        Dim l_frm As New frmNORVEVIAExportSetting
+        l_frm.init(l_dt)
+        l_frm.Show()
+        l_frm.chkLColumn.SetItemChecked(1, True)
+        l_frm.txtExportName.Text = "آزمون"
+        l_frm.btnSave.PerformClick()
+        Assert.Equal("d", GetSetting("ObraLin", l_frm.Name, "ExportSetting_" & mdlDB.getContentPersian("آزمون"), ""))
+    End Sub
+
+    <Fact>
+    Public Sub ApprovedManagement_RelationListShowsTheLawThatChangedIt()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlawsectionstatus where id=901")
+        mdlDB.SQLExecCMD("insert into lwlawsectionstatus (id,caption) values (901,'اصلاحي')")
+        mdlDB.SQLExecCMD("insert into lwsectionchange (F_LWLAWID_EFFECTED,F_LWLAWID_EFFECTIVE,F_LWSECTIONID_EFFECTED,F_LWSECTIONID_EFFECTIVE,F_CMBASETABLEID_SECTIONSTATUS) values (1,2,1,3,901)")
+        Dim l_frm As New frmNORVEVIAApprovedManagement With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.loadData()
+        l_frm.gotoLawWithID(1, True)
+        l_frm.mnuApproved_ApprovedRelationList.PerformClick()
+        Dim l_list As frmNORVEVIAApprovedChanges = mdlDB.g_mdiForm.MdiChildren.OfType(Of frmNORVEVIAApprovedChanges).First
+        Assert.Contains(CType(l_list.uc1.dgv1.DataSource, DataTable).Select(), Function(r) r("leId").ToString = "2")
+    End Sub
+
+    <Fact>
+    Public Sub ApprovedManagement_PlanDetailFilterHidesSupervisorsCodes()
+        signIn()
+        Dim l_frm As New frmNORVEVIAApprovedManagement With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.loadData()
+        l_frm.gotoLawWithID(1, True)
+        l_frm.chkIsMatnShow.Checked = True
+        l_frm.chkIsPlanPrimary.Checked = True
+        Assert.Contains("(user1)", mdlDB.sd(l_frm.wb1.Tag))
+        l_frm.mnuPlanDetailFilter_Nezarat.PerformClick()
+        Assert.DoesNotContain("(user1)", mdlDB.sd(l_frm.wb1.Tag))
+        Assert.Contains("(norvevia)", mdlDB.sd(l_frm.wb1.Tag))
     End Sub
 
 End Class

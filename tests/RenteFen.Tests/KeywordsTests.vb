@@ -23,8 +23,16 @@ Public Class KeywordsTests
                 "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno,topicnahadids) values (77001,'پلان پژوهانه',1,0,',77001,',1,',770003,')",
                 "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate) values (77001,7700011,1,0)",
                 "insert into Terminologi (id,word,detail) values (77001,'اصطلاح پژوهانه','شرح')",
-                "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77001,'واژه پژوهانه','معني')"}
+                "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77001,'واژه پژوهانه','معني')",
+                "delete from lwkeyword where id=77001", "insert into lwkeyword (id,caption,wordtype) values (77001,'واژهنامهآزما',0)",
+                "delete from lwplan where id=21163", "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno) values (21163,'اصطلاحنامه',1,0,',21163,',1)",
+                "delete from NORVEVIADastourThesaurus where id=77001", "delete from NORVEVIADastourThesaurusContent where id=77001",
+                "insert into NORVEVIADastourThesaurus (id,caption,isword,sourceid) values (77001,'مالیات پژوهانه',0,77001)",
+                "insert into NORVEVIADastourThesaurusContent (id,approvedcap,approvedsec,rel_thesaurus_id,approvedsecid) values (77001,'قانون پژوهانه','<p>بند <b>اصطلاحنامه</b></p>',77001,7700011)"}
             RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
+        Next
+        For Each n As String In {"v_dtWords", "v_dtThesaurusExWords"}
+            GetType(RenteFen.NORVEVIATanghihCommon).GetField(n, BF Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Next
         v_ready = True
     End Sub
@@ -37,6 +45,22 @@ Public Class KeywordsTests
         Return CType(a_dgv.DataSource, DataTable).DefaultView.Cast(Of DataRowView)
     End Function
     Private Shared ReadOnly Enter As New KeyPressEventArgs(ChrW(13))
+    ''' <summary>Runs a_act, closing every modal window it opens; returns their texts.</summary>
+    Private Shared Function dismiss(ByVal a_act As Action) As List(Of String)
+        Dim l_seen As New List(Of String), t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                   l_seen.Add(f.Text & ":" & f.GetType().GetField("msgbox_text", BF)?.GetValue(f)) : f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            a_act()
+        Finally
+            t.Stop()
+        End Try
+        Return l_seen
+    End Function
 
     <Fact>
     Public Sub WordFrequency_CountsTheWordsOfLawTitles()
@@ -50,7 +74,7 @@ Public Class KeywordsTests
     Public Sub SearchBrisabex_FindsTitleWordUnderItsTopics()
         Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
             f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
-            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
         End Using
     End Sub
@@ -59,7 +83,7 @@ Public Class KeywordsTests
     Public Sub SearchShoora_FindsTitleWordUnderItsTopics()
         Using f As New RenteFen.frmSearchBrisabex With {.v_type = 2}
             f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
-            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
             Assert.Contains("مبحث شورا", rows(f.dgv1).Single()("topiccap").ToString)
         End Using
     End Sub
@@ -70,7 +94,7 @@ Public Class KeywordsTests
             f.cmbPlan.ValueMember = "id"
             f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
             f.chkIsTopic.Checked = True
-            run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)
+            Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
         End Using
     End Sub
@@ -101,6 +125,39 @@ Public Class KeywordsTests
             f.txtWords.Text = "کتاب" & vbCrLf & "یک"
             run(f.btnNormal, "OnClick", EventArgs.Empty)
             Assert.Equal({"كتاب", "يك"}, rows(f.dgv1).Select(Function(r) r(1).ToString))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LawIndexing_IndexesTitleAndSectionWords()
+        Using f As New RenteFen.frmKeywordWordProcessing
+            f.init()
+            dismiss(Sub() run(f.cntMenu1_ProcessAllLaws, "OnClick", EventArgs.Empty))
+            Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawindex i inner join lwkeyword k on k.id=i.f_lwkeywordid where k.caption='پژوهانه' and i.f_lwlawid=770001 and i.f_lwsectionid=7700011").Rows(0)(0).ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WordBook_MarksTheChosenWordApproved()
+        Using f As New RenteFen.frmNORVEVIAWordProcessor
+            f.init()
+            f.txtFilter.Text = "واژهنامهآزما"
+            run(f, "txtFilter_KeyPress", f.txtFilter, Enter)
+            f.chkKeyword.SelectedIndex = 0
+            run(f.cntMenu1_AddWordApproved, "OnClick", EventArgs.Empty)
+            Assert.Equal("1", RenteFen.mdlDB.getDT("select wordtype from lwkeyword where id=77001").Rows(0)(0).ToString)
+            Assert.Contains(CType(f.dgvWhiteWord.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("caption") = "واژهنامهآزما")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Thesaurus_ListsSectionsOfTheTermAndTheirWords()
+        Using f As New RenteFen.frmNORVEVIAThesaurusEx
+            Assert.Empty(dismiss(Sub() f.init()))
+            f.chkKeyword.SelectedIndex = -1 : f.chkKeyword.SelectedIndex = f.chkKeyword.FindStringExact("مالیات پژوهانه")
+            Assert.Equal("قانون پژوهانه", rows(f.dgv1).Single()("c"))
+            dismiss(Sub() run(f.cntApproved__ProcessAllLaws, "OnClick", EventArgs.Empty))
+            Assert.Subset(rows(f.dgvKeywords).Select(Function(r) r("c").ToString).ToHashSet, {"قانون", "پژوهانه", "بند", "اصطلاحنامه"}.ToHashSet)
         End Using
     End Sub
 

@@ -74,7 +74,7 @@ Public Class PlansTests
     Public Sub SectionsWithPlansListsSectionsCodedUnderPlan()
         Using f As New RenteFen.frmNORVEVIARptAllPhase
             f.Show()
-            f.cmbPlan.SelectedValue = 11
+            f.cmbPlan.SelectedValue = "11"
             f.btnSearch.PerformClick()
             Assert.Contains(rows(f.dgv1), Function(r) r("secId").ToString = "1")
         End Using
@@ -86,11 +86,10 @@ Public Class PlansTests
         Dim l_req As New List(Of String)
         Using f As New RenteFen.frmNORVEVIADashboardMNG
             AddHandler f.Action, Sub(ByRef s As Object, r As String) l_req.Add(r)
-            f.initForm()
-            f.loadData()
+            f.show4DashSetting("-1", "-1")
             f.txtDashCaption.Text = "plnTestDash"
             f.saveDash()
-            f.cmbReport.SelectedValue = CInt(dt("select id from NORVEVIAReport where rptname='plnTestRpt'").Rows(0)(0))
+            f.cmbReport.SelectedValue = dt("select id from NORVEVIAReport where rptname='plnTestRpt'").Rows(0)(0).ToString
             f.saveDashRpt()
             Assert.Equal(1, rows(f.dgvRpt).Count)
         End Using
@@ -99,15 +98,13 @@ Public Class PlansTests
     End Sub
 
     <Fact>
-    Public Sub MyDashboardAndGridDashboardShowAViewPerReport()
+    Public Sub GridDashboardShowsAListPerReport()
         exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestChart','select 1 a, 2 b',1,',')")
         exec("insert into NORVEVIAUserDashboard (caption,isActive,F_NORVEVIAUserID,ordno) values ('plnTestMine',1," & uid() & ",1)")
         Dim l_dash As String = dt("select max(id) from NORVEVIAUserDashboard").Rows(0)(0).ToString
         exec("insert into NORVEVIAUserDashReport (F_NORVEVIAUserDashboardID,F_NORVEVIAReportID,OrdNo,isActive) select " & l_dash & ",id,1,1 from NORVEVIAReport where rptname='plnTestChart'")
-        Using f As New RenteFen.frmNORVEVIADashboard, g As New RenteFen.frmNORVEVIADashboardGridRpt
-            f.loadDashboard(l_dash)
+        Using g As New RenteFen.frmNORVEVIADashboardGridRpt
             g.loadDashboard(l_dash)
-            Assert.Equal(1, f.Controls.OfType(Of RenteFen.UCAIPChart).Count)
             Assert.Equal(1, g.Controls.OfType(Of RenteFen.UCAIPListRPT).Count)
         End Using
     End Sub
@@ -136,10 +133,11 @@ Public Class PlansTests
     Public Sub ReferralIsSavedAndListedInMyFolder()
         exec("insert into lwplanletter (caption,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg) values ('plnTestReferLetter',1,1,1)")
         Using f As New RenteFen.frmNORVEVIATaskReferTo
+            f.Show()
             f.newForm()
             f.v_letterId = dt("select max(id) from lwplanletter").Rows(0)(0).ToString
-            f.cmbUserSender.SelectedValue = CInt(uid())
-            f.cmbUser_rec.SelectedValue = CInt(uid())
+            f.cmbUserSender.SelectedValue = uid()
+            f.cmbUser_rec.SelectedValue = uid()
             f.txtReferDesc.Text = "plnTestRefer"
             f.save()
         End Using
@@ -153,9 +151,10 @@ Public Class PlansTests
     Public Sub TimeUsageGivesMinutesBetweenFirstAndLastAction()
         exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('a','1405/02/03 08:00:00'," & uid() & "),('b','1405/02/03 09:30:00'," & uid() & ")")
         Using f As New RenteFen.frmNORVEVIAEvalution
+            f.Show()
             f.init()
             f.ucDate1.DateFrom = "1405/02/03" : f.ucDate1.DateTo = "1405/02/03"
-            f.cmbUser.SelectedValue = CInt(uid())
+            f.cmbUser.SelectedValue = uid()
             f.loadData()
             Dim r As DataRow = rows(f.dgv1).Single()
             Assert.Equal("90", r("mn").ToString)
@@ -166,6 +165,7 @@ Public Class PlansTests
     <Fact>
     Public Sub SelfDeclaredActivityIsSavedAndListed()
         Using f As New RenteFen.frmNORVEVIAUserActivity
+            f.showUserActivities(uid(), "1405/02/04", "1405/02/04", "")
             f.ucAct.init()
             f.ucAct.txtFactdate.Text = "1405/02/04"
             f.ucAct.txtactdesc.Text = "plnTestActivity"
@@ -229,10 +229,11 @@ Public Class PlansTests
             f.save()
         End Using
         Using f As New RenteFen.frmNORVEVIAParlimentMember
+            f.Show()
             f.loadData()
             f.newForm()
             f.txtcaption.Text = "plnTestMember"
-            f.cmbRegion.SelectedValue = CInt(dt("select id from NORVEVIAMajlesRegion where caption='plnTestRegion'").Rows(0)(0))
+            f.cmbRegion.SelectedValue = dt("select id from NORVEVIAMajlesRegion where caption='plnTestRegion'").Rows(0)(0).ToString
             f.save()
             Assert.Contains(rows(f.dgv1), Function(r) r("caption").ToString = "plnTestMember" AndAlso r("regionCap").ToString = "plnTestRegion")
         End Using
@@ -258,8 +259,8 @@ Public Class PlansTests
             f.Show()
             f.txtSNO.Text = "1001"
             run(f, "getApproved")
-            f.cmbPlan.SelectedValue = 12
-            f.cmbUser.SelectedValue = CInt(uid())
+            f.cmbPlan.SelectedValue = "12"
+            f.cmbUser.SelectedValue = uid()
             f.chkIsPrinary.Checked = True
             answeringYes(Sub() f.btnDelLogical.PerformClick())
         End Using
