@@ -121,8 +121,11 @@ Partial Public Class frmNORVEVIAApprovedManagement
         fetchLawText(v_lawID)
     End Sub
 
+    ''' <summary>Right-clicking a section opens the section menu (coding) for it.</summary>
     Private Sub tv1_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles tv1.NodeMouseClick
-        If e.Button = MouseButtons.Right AndAlso TypeOf e.Node Is LawNode Then v_nodeRClickedLates = e.Node
+        If e.Button <> MouseButtons.Right OrElse Not TypeOf e.Node Is LawNode Then Exit Sub
+        v_nodeRClickedLates = e.Node
+        mnuSec.Show(tv1, e.Location)
     End Sub
 
     Private Sub btnAddNote_Click(sender As Object, e As EventArgs) Handles btnAddNote.Click

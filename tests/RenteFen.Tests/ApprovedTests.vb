@@ -260,4 +260,19 @@ Public Class ApprovedTests
         Assert.Contains("(norvevia)", mdlDB.sd(l_frm.wb1.Tag))
     End Sub
 
+    <Fact>
+    Public Sub ApprovedManagement_SectionMenuCodesTheSection()
+        signIn()
+        Dim l_frm As New frmNORVEVIAApprovedManagement With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.loadData()
+        l_frm.gotoLawWithID(2, True)
+        l_frm.chkIsMatnShow.Checked = True
+        l_frm.cmbPlan.SelectedValue = "12"
+        l_frm.GetType().GetMethod("tv1_NodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_frm, New Object() {l_frm.tv1, New TreeNodeMouseClickEventArgs(l_frm.tv1.Nodes(0).Nodes(0), MouseButtons.Right, 1, 1, 1)})
+        l_frm.mnuSec.Close()
+        l_frm.mnuSec_SecPlan.PerformClick()
+        Assert.True(CInt(mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=12 and f_lwlawsecid=3 and planstate=2").Rows(0)(0)) > 0)
+    End Sub
+
 End Class

@@ -7,9 +7,10 @@ Public Class EventsTests
     Private Shared v_dialogs As New List(Of Form)
 
     Public Sub New()
+        RenteFen.mdlDB.g_mdiForm = Nothing
         If v_ready Then Exit Sub
         Dim l_sql As New List(Of String)({"delete from lwlaw where id between 990001 and 990003", "delete from lwsectionf where id between 9900011 and 9900013",
-            "delete from lwsection where id between 9900011 and 9900013", "delete from lwlawnote where id=99001", "delete from lwplan where id=99001 or planlevel is null",
+            "delete from lwsection where id between 9900011 and 9900013", "delete from lwlawnote where id=99001", "delete from lwplan where id=99001 or planlevel is null or f_parentid is null",
             "delete from lwlawplan where f_lwplanid=99001", "delete from lwlawtanghih where id=99001",
             "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno) values (99001,'evplan',1,0,',99001,',1)",
             "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate,username,sectext) values (99001,9900011,1,0,'coretest','')",
@@ -55,6 +56,14 @@ Public Class EventsTests
             t.Stop()
         End Try
     End Sub
+    ''' <summary>Chooses evplan in the screen's plan combo (offered there if the user's plans leave it out).</summary>
+    Private Shared Sub pickPlan(ByVal o As Object)
+        Dim cmb As ComboBox = c(o, "cmbPlan"), dt As DataTable = cmb.DataSource
+        If dt.Select("id='99001'").Length = 0 Then
+            Dim r = dt.NewRow : r("id") = "99001" : r("caption") = "evplan" : dt.Rows.Add(r)
+        End If
+        cmb.SelectedValue = "99001"
+    End Sub
     Private Shared Function hostUC() As RenteFen.UCAIPApprovedManagement
         Dim f As New Form, uc As New RenteFen.UCAIPApprovedManagement
         f.Controls.Add(uc) : f.Show() : Application.DoEvents()
@@ -95,7 +104,7 @@ Public Class EventsTests
     Public Sub SectionCodesAndNotesGoToTheChosenSection()
         dismiss(Sub()
                     Dim uc = hostUC()
-                    c(uc, "cmbPlan").SelectedValue = "99001"
+                    pickPlan(uc)
                     c(uc, "chkIsMatnShow").Checked = True
                     Dim tv As TreeView = c(uc, "tv1")
                     Dim pick = Sub() tv.SelectedNode = tv.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text.Contains("madde1"))
@@ -129,7 +138,7 @@ Public Class EventsTests
         dismiss(Sub()
                     Dim f As New RenteFen.frmApprovalsPlaning
                     f.Show() : f.init()
-                    c(f, "cmbPlan").SelectedValue = "99001"
+                    pickPlan(f)
                     raise(f, "btnSearchLawOfPlan")
                     Assert.Equal("990001", CType(c(f, "dgv1").DataSource, DataTable).Rows.Cast(Of DataRow).Single()("id").ToString)
                     f.Close()
@@ -144,6 +153,7 @@ Public Class EventsTests
         dt.Rows.Add("990001", "9900011", "", "evlaw1", "madde1", "evsec1", "", "evtng")
         dt.Rows.Add("990002", "9900012", "", "evlaw2", "madde2", "evsec2", "old", "")
         f.Controls.Add(g) : g.DataSource = dt : Application.DoEvents()
+        g.CurrentCell = g(0, 0)
         Return f
     End Function
 

@@ -86,7 +86,9 @@ Public Class PlansTests
         Dim l_req As New List(Of String)
         Using f As New RenteFen.frmNORVEVIADashboardMNG
             AddHandler f.Action, Sub(ByRef s As Object, r As String) l_req.Add(r)
-            f.show4DashSetting("-1", "-1")
+            f.initForm()
+            f.Show()
+            f.loadData()
             f.txtDashCaption.Text = "plnTestDash"
             f.saveDash()
             f.cmbReport.SelectedValue = dt("select id from NORVEVIAReport where rptname='plnTestRpt'").Rows(0)(0).ToString
