@@ -144,7 +144,27 @@ CREATE TABLE approvedrailway (
   sno TEXT,
   statuscaprail TEXT,
   title TEXT,
-  titlerail TEXT
+  titlerail TEXT,
+  rowno TEXT,
+  rulegrouptitle TEXT,
+  executercap TEXT,
+  topiccap TEXT,
+  statuscap TEXT,
+  effectivecap TEXT,
+  body TEXT,
+  bodyrail TEXT,
+  appdaterail TEXT,
+  effectivecaprail TEXT,
+  executercaprail TEXT,
+  eblaghnorail TEXT,
+  eblaghdaterail TEXT,
+  publishnorail TEXT,
+  publishdaterail TEXT,
+  shooradaterail TEXT,
+  rundaterail TEXT,
+  deadlinerail TEXT,
+  effectionrail TEXT,
+  [desc] TEXT
 );
 CREATE TABLE approvedsec (
   id INTEGER PRIMARY KEY,
@@ -1270,7 +1290,10 @@ CREATE TABLE RailWay_GhanoonRel (
   approveddate TEXT,
   caption TEXT,
   iscompleted INTEGER,
-  sno TEXT
+  sno TEXT,
+  laststatus TEXT,
+  sectionrel TEXT,
+  desc1 TEXT
 );
 CREATE TABLE railwayapprovedinternal (
   id INTEGER PRIMARY KEY,
@@ -1308,4 +1331,16 @@ CREATE TABLE Terminologi (
 CREATE TABLE WordBlackList (
   id INTEGER PRIMARY KEY,
   WordCaption TEXT
+);
+CREATE TABLE lwlawplanapproving (
+  id INTEGER PRIMARY KEY,
+  approvingtype TEXT,
+  desc1 TEXT,
+  f_aipuserid INTEGER,
+  f_lwlawsecid INTEGER,
+  f_lwplanid INTEGER,
+  regdate TEXT,
+  regtime TEXT,
+  sectext TEXT,
+  username TEXT
 );

@@ -448,6 +448,7 @@ Partial Public Class frmMain
         f.Show()
         f.WindowState = FormWindowState.Maximized
         Application.DoEvents()
+        f.init()
     End Sub
 
     Private Sub mnuMajles_ApprovedListConfirmation_Click(sender As Object, e As EventArgs) Handles mnuMajles_ApprovedListConfirmation.Click

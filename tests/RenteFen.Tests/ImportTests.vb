@@ -77,9 +77,6 @@ Public Class ImportTests
 
     <Fact>
     Public Sub RailwayImportReadsLabelsOfExportedFile()
-        For Each l_c As String In "rowno,rulegrouptitle,executercap,topiccap,statuscap,effectivecap,body,bodyrail,appdaterail,effectivecaprail,executercaprail,eblaghnorail,eblaghdaterail,publishnorail,publishdaterail,shooradaterail,rundaterail,deadlinerail,effectionrail,[desc]".Split(","c)
-            Try : RenteFen.mdlDB.SQLExecCMD("alter table approvedrailway add column " & l_c & " text") : Catch : End Try
-        Next
         RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=761")
         RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption) values (761,'بين الملل')")
         Dim l_file As String = System.IO.Path.GetTempFileName()
