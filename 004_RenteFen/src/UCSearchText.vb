@@ -32,10 +32,11 @@ Public Class UCSearchText
         For Each l_txt As TextBox In New TextBox() {txtContainsCap, txtContainsMatn}
             l_txt.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         Next
-        chkIsLaw.Name = "chkIsLaw" : chkIsLaw.Text = "قانون" : chkIsLaw.SetBounds(220, 58, 90, 20) : chkIsLaw.Checked = True
-        chkIsNotLaw.Name = "chkIsNotLaw" : chkIsNotLaw.Text = "مقررات" : chkIsNotLaw.SetBounds(120, 58, 90, 20)
-        Me.Controls.AddRange(New Control() {l_lblCap, l_lblMatn, v_lblNot, txtContainsCap, txtContainsMatn, txtContainsNotCap, txtContainsNotMatn, chkIsLaw, chkIsNotLaw})
+        chkIsLaw.Name = "chkIsLaw" : chkIsLaw.Text = "قانون" : chkIsLaw.SetBounds(220, 71, 90, 16) : chkIsLaw.Checked = True
+        chkIsNotLaw.Name = "chkIsNotLaw" : chkIsNotLaw.Text = "مقررات" : chkIsNotLaw.SetBounds(120, 71, 90, 16)
+        Me.AutoScaleMode = AutoScaleMode.None
         Me.Size = New Size(380, 100)
+        Me.Controls.AddRange(New Control() {l_lblCap, l_lblMatn, v_lblNot, txtContainsCap, txtContainsMatn, txtContainsNotCap, txtContainsNotMatn, chkIsLaw, chkIsNotLaw})
         CTLNotVisible = False
     End Sub
 

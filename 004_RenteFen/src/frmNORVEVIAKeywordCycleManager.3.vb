@@ -268,8 +268,8 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             ' instead, and a beep marks that row.
             DisplayHtml(v_strWordsTmp, wb1)
 
-            If (wb1.Document.Body IsNot Nothing) AndAlso (wb1.Document.Body.InnerText IsNot Nothing) Then
-                v_strWordsTmp = wb1.Document.Body.InnerText
+            If (wbBody(wb1) IsNot Nothing) AndAlso (wbBody(wb1).InnerText IsNot Nothing) Then
+                v_strWordsTmp = wbBody(wb1).InnerText
             Else
                 Beep()
             End If
@@ -539,7 +539,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
         DisplayHtml(v_strWords, wb1)
 
-        v_strWords = wb1.Document.Body.InnerText
+        v_strWords = wbBody(wb1).InnerText
 
         If Not v_strWords.ToString.Trim.Equals("") Then
             Dim v_arrWord() As String

@@ -186,7 +186,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         ' The text is loaded into the browser and read back as InnerText, so markup tags are
         ' removed before the words are counted.
         DisplayHtml(l_WordBody, wb1, False, Nothing)
-        l_WordBody = wb1.Document.Body.InnerText
+        l_WordBody = wbBody(wb1).InnerText
         If Not l_WordBody.ToString.Trim.Equals("") Then
             Dim l_words() As String
 

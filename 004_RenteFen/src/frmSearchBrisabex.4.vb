@@ -311,8 +311,8 @@ Partial Public Class frmSearchBrisabex
             ' and only a beep marks it.
             mdlDB.DisplayHtml(s, wb1, False, Nothing)
 
-            If Not wb1.Document.Body Is Nothing AndAlso Not wb1.Document.Body.InnerText Is Nothing Then
-                s = wb1.Document.Body.InnerText
+            If Not wbBody(wb1) Is Nothing AndAlso Not wbBody(wb1).InnerText Is Nothing Then
+                s = wbBody(wb1).InnerText
             Else
                 Beep()
             End If
@@ -562,7 +562,7 @@ Partial Public Class frmSearchBrisabex
 
         mdlDB.DisplayHtml(s, wb1, False, Nothing)
 
-        s = wb1.Document.Body.InnerText
+        s = wbBody(wb1).InnerText
 
         If Not s.ToString.Trim.Equals("") Then
             Dim sarr() As String = Split(s, " ")

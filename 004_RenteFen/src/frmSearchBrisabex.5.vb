@@ -350,7 +350,7 @@ Partial Public Class frmSearchBrisabex
         End If
         l_body &= " " & getBodyContent(l_dr.Item("ID"), True)
         mdlDB.DisplayHtml(l_body, wb1, False, Nothing)
-        l_body = wb1.Document.Body.InnerText
+        l_body = wbBody(wb1).InnerText
         If Not l_body.ToString.Trim.Equals("") Then
             ' Splitting on single spaces leaves punctuation attached, so "word," and "word" are
             ' counted as different words.

@@ -110,7 +110,7 @@ End Enum
 Public Enum LabelOutsidePlotAreaStyle
     Yes
     No
-    Partial
+    [Partial]
 End Enum
 
 Public Enum LineAnchorCapStyle
