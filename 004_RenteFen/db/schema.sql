@@ -4,12 +4,6 @@ CREATE TABLE aipebookset (
   id INTEGER PRIMARY KEY,
   convalue TEXT
 );
-CREATE TABLE aipuser (
-  id INTEGER PRIMARY KEY,
-  expireDate TEXT,
-  expiredateno INTEGER,
-  usrname TEXT
-);
 CREATE TABLE approved (
   id INTEGER PRIMARY KEY,
   approvaldate TEXT,
@@ -577,7 +571,7 @@ CREATE TABLE lwlawnote (
   f_lwsecid INTEGER,
   f_lwsecid_eff INTEGER,
   hasParentPath INTEGER,
-  isGroupNote INTEGER,
+  isGroupNote BIT,
   isTaghti INTEGER,
   notetext TEXT,
   notetype INTEGER,
@@ -599,7 +593,7 @@ CREATE TABLE lwlawnotelog (
   f_lwplanid INTEGER,
   f_lwsecid INTEGER,
   f_lwsecid_eff INTEGER,
-  isGroupNote INTEGER,
+  isGroupNote BIT,
   isTaghti INTEGER,
   notetext TEXT,
   notetype INTEGER,
@@ -1007,7 +1001,7 @@ CREATE TABLE NORVEVIAGroup (
   F_NORVEVIAUserID_admin INTEGER,
   F_NORVEVIAUserID_adminAlter INTEGER,
   hierarchyUserCreator TEXT,
-  isActive INTEGER,
+  isActive BIT,
   lastupdatetim TEXT,
   regdatetime TEXT,
   f_aipgrouptypeid INTEGER GENERATED ALWAYS AS (f_norveviagrouptypeid) VIRTUAL
@@ -1132,7 +1126,7 @@ CREATE TABLE NORVEVIAUser (
   faxno TEXT,
   fname TEXT,
   hierarchyUserCreator TEXT,
-  isActive INTEGER,
+  isActive BIT,
   lastupdatetim TEXT,
   lname TEXT,
   mobileno TEXT,
@@ -1141,6 +1135,12 @@ CREATE TABLE NORVEVIAUser (
   usrname TEXT,
   usrpass TEXT
 );
+-- aipuser is the same rows as NORVEVIAUser (the program adds users to NORVEVIAUser and reads/updates them as aipuser)
+CREATE VIEW aipuser AS SELECT id, expireDate, expiredateno, usrname FROM NORVEVIAUser;
+CREATE TRIGGER aipuser_update INSTEAD OF UPDATE ON aipuser
+BEGIN
+  UPDATE NORVEVIAUser SET expireDate = new.expireDate, expiredateno = new.expiredateno, usrname = new.usrname WHERE id = old.id;
+END;
 CREATE TABLE NORVEVIAUser1norvevia1 (
   id INTEGER PRIMARY KEY,
   expireDate TEXT,

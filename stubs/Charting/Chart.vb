@@ -1,6 +1,6 @@
 ' Stand-in for the chart control (System.Windows.Forms.DataVisualization.Charting): Mono's is unimplemented.
 ' Whatever the series' chart type, it paints the points as plain columns, grouped by point index,
-' with the X labels below, the values above when asked, and the series' legend texts on top.
+' with the X labels below, the values above when asked, and the series' legend texts at the right.
 
 Public Class Chart
     Inherits System.Windows.Forms.Control
@@ -37,23 +37,23 @@ Public Class Chart
         If n = 0 Then Exit Sub
         Dim yMax As Double = Math.Max(1, ser.SelectMany(Function(s) s.Points).Max(Function(p) p.YValues(0)))
         Dim top As Integer = Font.Height + 8
+        Dim right As Integer = Width - 4
         If Legends.Any(Function(l) l.Enabled) Then
-            Dim x As Integer = 4
-            For i As Integer = 0 To ser.Count - 1
-                Dim txt As String = If(ser(i).LegendText = "", ser(i).Name, ser(i).LegendText)
-                If Not ser(i).IsVisibleInLegend OrElse txt = "" Then Continue For
-                Using b As New SolidBrush(v_colors(i Mod v_colors.Length))
-                    g.FillRectangle(b, x, 4, Font.Height, Font.Height)
+            Dim items = Enumerable.Range(0, ser.Count).Where(Function(i) ser(i).IsVisibleInLegend).ToList
+            Dim texts = items.Select(Function(i) If(ser(i).LegendText = "", ser(i).Name, ser(i).LegendText)).ToList
+            right -= CInt(texts.Select(Function(t) g.MeasureString(t, Font).Width).DefaultIfEmpty(0).Max) + Font.Height + 10
+            Dim y As Integer = (Height - items.Count * (Font.Height + 2)) \ 2
+            For k As Integer = 0 To items.Count - 1
+                Using b As New SolidBrush(v_colors(items(k) Mod v_colors.Length))
+                    g.FillRectangle(b, right + 6, y, Font.Height, Font.Height)
                 End Using
-                x += Font.Height + 2
-                Using b As New SolidBrush(ForeColor)
-                    g.DrawString(txt, Font, b, x, 4)
+                Using b As New SolidBrush(Color.Black)
+                    g.DrawString(texts(k), Font, b, right + 8 + Font.Height, y)
                 End Using
-                x += CInt(g.MeasureString(txt, Font).Width) + 8
+                y += Font.Height + 2
             Next
-            top += Font.Height + 4
         End If
-        Dim plot As New Rectangle(4, top, Math.Max(1, Width - 8), Math.Max(1, Height - top - Font.Height - 8))
+        Dim plot As New Rectangle(4, top, Math.Max(1, right - 4), Math.Max(1, Height - top - Font.Height - 8))
         g.DrawLine(Pens.Black, plot.Left, plot.Bottom, plot.Right, plot.Bottom)
         Dim groupW As Single = CSng(plot.Width / n)
         Dim barW As Single = Math.Max(1.0F, (groupW - 4) / ser.Count)

@@ -122,7 +122,17 @@ End Class
 
 Public Class Legend
     Inherits ChartNamedElement
-    Public Property Enabled As Boolean = True
+    Private v_enabled As Boolean = True
+
+    Public Property Enabled As Boolean
+        Get
+            Return v_enabled
+        End Get
+        Set(ByVal value As Boolean)
+            v_enabled = value
+            If Chart IsNot Nothing Then Chart.Invalidate()
+        End Set
+    End Property
 End Class
 
 Public Class BorderSkin

@@ -4,7 +4,6 @@
 Public Enum SeriesChartType
     Point
     FastPoint
-    Bubble
     Line
     Spline
     StepLine
@@ -42,15 +41,6 @@ End Enum
 Public Enum DateTimeIntervalType
     Auto
     Number
-    Years
-    Months
-    Weeks
-    Days
-    Hours
-    Minutes
-    Seconds
-    Milliseconds
-    NotSet
 End Enum
 
 Public Enum IntervalAutoMode
@@ -60,38 +50,22 @@ End Enum
 
 Public Enum ChartDashStyle
     NotSet
-    Dash
-    DashDot
-    DashDotDot
     Dot
     Solid
 End Enum
 
 Public Enum GradientStyle
     None
-    LeftRight
-    TopBottom
-    Center
-    DiagonalLeft
-    DiagonalRight
-    HorizontalCenter
     VerticalCenter
 End Enum
 
 Public Enum ChartHatchStyle
     None
-    DarkVertical = 20
+    DarkVertical
 End Enum
 
 Public Enum ChartImageAlignmentStyle
     TopLeft
-    Top
-    TopRight
-    Right
-    BottomRight
-    Bottom
-    BottomLeft
-    Left
     Center
 End Enum
 
@@ -103,7 +77,6 @@ End Enum
 Public Enum ChartColorPalette
     None
     Bright
-    Grayscale
     Excel
 End Enum
 
@@ -116,7 +89,4 @@ End Enum
 Public Enum LineAnchorCapStyle
     None
     Arrow
-    Diamond
-    Square
-    Round
 End Enum

@@ -19,18 +19,20 @@ Public Module Program
         If String.IsNullOrEmpty(v_port) Then v_port = "8085"
         Dim v_dir As String = AppDomain.CurrentDomain.BaseDirectory
         v_dbPath = If(a_args.Length > 1, a_args(1), System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RemoteService.db"))
+        ' the port first: a stand-in that can't have its port must not recreate a db file another one uses
+        Dim v_listener As New System.Net.HttpListener
+        For Each v_p As String In v_port.Split(","c)
+            v_listener.Prefixes.Add("http://127.0.0.1:" & v_p.Trim & "/")
+        Next
+        v_listener.Start()
         If System.IO.File.Exists(v_dbPath) Then System.IO.File.Delete(v_dbPath)
         v_cnn = openDB(v_dbPath)
         For Each v_file As String In {"schema.sql", "sample.sql"}
             Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(v_dir, v_file)), v_cnn)
                 v_cmd.ExecuteNonQuery()
             End Using
+            If v_file = "schema.sql" Then bitTriggers()
         Next
-        Dim v_listener As New System.Net.HttpListener
-        For Each v_p As String In v_port.Split(","c)
-            v_listener.Prefixes.Add("http://127.0.0.1:" & v_p.Trim & "/")
-        Next
-        v_listener.Start()
         Console.WriteLine("RemoteService listening on http://127.0.0.1:" & v_port & "/  db: " & v_dbPath)
         Do
             Dim v_ctx As System.Net.HttpListenerContext = v_listener.GetContext()
@@ -46,6 +48,25 @@ Public Module Program
             v_ctx.Response.Close()
         Loop
     End Function
+
+    ''' <summary>BIT columns keep 1/0 as SQL Server stores them, whatever 'True'/'False'/-1 an insert or update gives.</summary>
+    Private Sub bitTriggers()
+        Dim v_sb As New System.Text.StringBuilder
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='BIT'", v_cnn)
+            Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
+                While v_rd.Read()
+                    Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
+                    For Each v_ev As String In {"INSERT", "UPDATE OF " & c}
+                        v_sb.AppendLine("CREATE TRIGGER bit_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & " WHEN new." & c & " NOT IN (0,1)" &
+                                        " BEGIN UPDATE " & t & " SET " & c & "=(lower(new." & c & ")<>'false' AND new." & c & "<>0) WHERE rowid=new.rowid; END;")
+                    Next
+                End While
+            End Using
+        End Using
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, v_cnn)
+            v_cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 
     Function openDB(ByVal a_path As String) As System.Data.SQLite.SQLiteConnection
         Dim v_c As New System.Data.SQLite.SQLiteConnection("Data Source=" & a_path & ";Version=3;UseUTF16Encoding=True;")
@@ -146,7 +167,7 @@ Public Module Program
                         Next
                         While v_rd.Read()
                             For i As Integer = 0 To v_names.Count - 1
-                                v_sb.Append(v_names(i) & v_sepTextRet & valueText(v_rd.GetValue(i)) & v_sepTextRowRet)
+                                v_sb.Append(v_names(i) & v_sepTextRet & valueText(v_rd.GetValue(i), v_rd.GetDataTypeName(i)) & v_sepTextRowRet)
                             Next
                             v_sb.Append("<br/>")
                         End While
@@ -165,8 +186,10 @@ Public Module Program
         Return v_sb.ToString
     End Function
 
-    Private Function valueText(ByVal a_v As Object) As String
+    Private Function valueText(ByVal a_v As Object, ByVal a_type As String) As String
         If a_v Is Nothing OrElse IsDBNull(a_v) Then Return ""
+        ' SQL Server's bit comes to the client as a .NET Boolean's text
+        If String.Equals(a_type, "BIT", StringComparison.OrdinalIgnoreCase) Then Return If(TypeOf a_v Is Boolean, CBool(a_v), Val(a_v.ToString) <> 0).ToString
         If TypeOf a_v Is Double Then Return CDbl(a_v).ToString(System.Globalization.CultureInfo.InvariantCulture)
         If TypeOf a_v Is Byte() Then Return Convert.ToBase64String(CType(a_v, Byte()))
         Return a_v.ToString

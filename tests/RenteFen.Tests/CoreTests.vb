@@ -7,7 +7,7 @@ Public Class CoreFixture
     Public Sub New()
         If Not isUp() Then
             Dim l_exe As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/RemoteService/bin/Debug/net48/RemoteService.exe"))
-            v_proc = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & v_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "coretests.db")) With {.UseShellExecute = False})
+            v_proc = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & v_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "coretests" & v_port & ".db")) With {.UseShellExecute = False})
             For i As Integer = 1 To 100
                 If isUp() Then Exit For
                 System.Threading.Thread.Sleep(200)

@@ -10,10 +10,10 @@ Public Class KeywordsTests
         For Each q As String In {"delete from lwlaw where id between 770001 and 770002", "delete from lwsection where id=7700011", "delete from lwphase where id=770001",
                 "delete from lwsectiontopic where f_lwlawid=770001", "delete from lwtopic where id between 770001 and 770003", "delete from lwplan where id=77001",
                 "delete from lwlawplan where f_lwplanid=77001", "delete from Terminologi where id=77001", "delete from FarhangMotaradefMotazad where id=77001",
-                "insert into lwlaw (id,caption,islaw,approverdesc) values (770001,'قانون پژوهانه نخست',1,'مجلس')",
+                "insert into lwlaw (id,caption,islaw,approverdesc,f_cmbasetableid_laststatus) values (770001,'قانون پژوهانه نخست',1,'مجلس',1)",
                 "insert into lwlaw (id,caption,islaw,approverdesc) values (770002,'قانون پژوهانه دوم',1,'مجلس')",
                 "insert into lwphase (id,f_lwlawid) values (770001,770001)",
-                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno) values (7700011,770001,'متن ماده پژوهانه',1,'1')",
+                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno,f_cmbasetableid_sectionstatus) values (7700011,770001,'متن ماده پژوهانه',1,'1',1)",
                 "insert into lwtopic (id,caption,hierarchy) values (770001,'مبحث شورا','.5.770001.')",
                 "insert into lwtopic (id,caption,hierarchy) values (770002,'مبحث بريسابکس','.2.30.770002.')",
                 "insert into lwtopic (id,caption,hierarchy) values (770003,'مبحث پلان','.770003.')",
@@ -96,6 +96,17 @@ Public Class KeywordsTests
             f.chkIsTopic.Checked = True
             Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KeywordCycleManager_LeavesOutSectionsUnderExcludedTopics()
+        Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
+            f.cmbPlan.ValueMember = "id"
+            f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
+            f.chkIsTopicNot.Checked = True
+            Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
+            Assert.Empty(rows(f.dgv1))
         End Using
     End Sub
 

@@ -288,4 +288,23 @@ Public Class PlansTests
         t.Rows.Add("law", "ماده 1", "text", "eff")
         Assert.Equal("<tr><td>1</td><td>law</td><td>ماده 1</td><td>text</td><td>eff</td><td></td><td></td></tr>", RenteFen.mdlDB.getHTMLTable_TNGNasekhMansookh(t).ToString)
     End Sub
+
+    <Fact>
+    Public Sub MyDashboardChartsTheRowsOfItsReport()
+        exec("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username) values (931,1,'plnChartA'),(931,2,'plnChartA'),(931,3,'plnChartB')")
+        exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestBars','select username,count(distinct f_lwlawsecid) from lwlawplan where f_lwplanid=931 group by username order by username',1,',')")
+        exec("insert into NORVEVIAUserDashboard (caption,isActive,F_NORVEVIAUserID,ordno) values ('plnTestBarsDash',1," & uid() & ",1)")
+        Dim l_dash As String = dt("select max(id) from NORVEVIAUserDashboard").Rows(0)(0).ToString
+        exec("insert into NORVEVIAUserDashReport (F_NORVEVIAUserDashboardID,F_NORVEVIAReportID,OrdNo,isActive) select " & l_dash & ",max(id),1,1 from NORVEVIAReport")
+        Using f As New RenteFen.frmNORVEVIADashboard
+            f.Show()
+            f.loadDashboard(l_dash)
+            Dim l_pts = f.Controls.OfType(Of RenteFen.UCAIPChart).Single().NORVEVIAChart.Series(0).Points
+            For i As Integer = 1 To 50
+                If l_pts.Count = 2 Then Exit For
+                Application.DoEvents() : Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal({"plnChartA=2", "plnChartB=1"}, l_pts.Select(Function(p) p.AxisLabel & "=" & p.YValues(0)))
+        End Using
+    End Sub
 End Class

@@ -3,20 +3,25 @@ Public Class RemoteServiceTests
     Private Shared ReadOnly v_url As String = startService()
 
     Private Shared Function startService() As String
-        Dim l_db As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RemoteServiceTests.db")
-        Dim l_th As New System.Threading.Thread(Sub() RemoteService.Program.Main({"18085", l_db}))
+        ' a free port and a db file of this run's own: runs side by side must not share (and recreate) one file
+        Dim l_free As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
+        l_free.Start()
+        Dim l_port As Integer = CType(l_free.LocalEndpoint, System.Net.IPEndPoint).Port
+        l_free.Stop()
+        Dim l_db As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RemoteServiceTests" & l_port & ".db")
+        Dim l_th As New System.Threading.Thread(Sub() RemoteService.Program.Main({l_port.ToString, l_db}))
         l_th.IsBackground = True
         l_th.Start()
         For l_i As Integer = 1 To 50
             Try
-                Using l_c As New System.Net.Sockets.TcpClient("127.0.0.1", 18085)
+                Using l_c As New System.Net.Sockets.TcpClient("127.0.0.1", l_port)
                 End Using
                 Exit For
             Catch ex As Exception
                 System.Threading.Thread.Sleep(200)
             End Try
         Next
-        Return "http://127.0.0.1:18085/MMTanghihRplS.aspx"
+        Return "http://127.0.0.1:" & l_port & "/MMTanghihRplS.aspx"
     End Function
 
     Private Function remote() As RenteFen.CUtilRemote
