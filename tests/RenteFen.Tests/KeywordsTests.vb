@@ -104,7 +104,7 @@ Public Class KeywordsTests
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
             f.cmbPlan.ValueMember = "id"
             f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
-            f.chkIsTopicNot.Checked = True
+            f.chkIsTopic.Checked = False : f.chkIsTopicNot.Checked = True
             Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
             Assert.Empty(rows(f.dgv1))
         End Using
