@@ -153,6 +153,23 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub CalculatorRebuildsExpiryNumberSignInReads()
+        RenteFen.mdlDB.SQLExecCMD("update NORVEVIAUser set expiredateno=1 where usrname='coretest'", "CoreTests")
+        Using f As New RenteFen.frmMain
+            f.mnuFile_Calculate.PerformClick()
+        End Using
+        Assert.Equal("14991229", RenteFen.mdlDB.getDT("select expiredateno from NORVEVIAUser where usrname='coretest'", "CoreTests").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub UserEditShowsActiveUserActive()
+        Using f As New RenteFen.frmNORVEVIAUserENT
+            f.editForm(usr.UserId)
+            Assert.True(f.chkIsActive.Checked)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SearchTextJoinsWordsOfCaption()
         Dim s As New RenteFen.UCSearchText With {.capField = "l.caption", .secField = "ls.sectiontext", .TextContainsCap = "قانون کار"}
         Dim wc As String = s.whereClause

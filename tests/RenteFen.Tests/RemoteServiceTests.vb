@@ -3,13 +3,12 @@ Public Class RemoteServiceTests
     Private Shared ReadOnly v_url As String = startService()
 
     Private Shared Function startService() As String
-        ' a free port and a db file of this run's own: runs side by side must not share (and recreate) one file
+        ' a free port and an in-memory db: runs side by side must not share (and recreate) one db file
         Dim l_free As New System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0)
         l_free.Start()
         Dim l_port As Integer = CType(l_free.LocalEndpoint, System.Net.IPEndPoint).Port
         l_free.Stop()
-        Dim l_db As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RemoteServiceTests" & l_port & ".db")
-        Dim l_th As New System.Threading.Thread(Sub() RemoteService.Program.Main({l_port.ToString, l_db}))
+        Dim l_th As New System.Threading.Thread(Sub() RemoteService.Program.Main({l_port.ToString, ":memory:"}))
         l_th.IsBackground = True
         l_th.Start()
         For l_i As Integer = 1 To 50
