@@ -7,7 +7,7 @@ export MONO_IOMAP=all
 if [ -z "$DISPLAY" ]; then Xvfb :99 >/dev/null 2>&1 & export DISPLAY=:99; sleep 1; fi
 out=$(mktemp)
 set +e
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe tests/RenteFen.Tests/bin/Debug/net48/RenteFen.Tests.dll -noshadow -parallel none | tee "$out"
+timeout 2400 mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe tests/RenteFen.Tests/bin/Debug/net48/RenteFen.Tests.dll -noshadow -parallel none | tee "$out"
 rc=${PIPESTATUS[0]}
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$out" | tail -1 | { read t e f s; echo "$((t-f-e-s)) passed, $((f+e)) failed, $s skipped"; }
 exit $rc

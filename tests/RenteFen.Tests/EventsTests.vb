@@ -46,7 +46,9 @@ Public Class EventsTests
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If f.Modal Then v_dialogs.Add(f) : f.Close()
+                                   If Not f.Modal Then Continue For
+                                   If Not v_dialogs.Contains(f) Then v_dialogs.Add(f)
+                                   f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
                                Next
                            End Sub
         v_dialogs.Clear() : t.Start()

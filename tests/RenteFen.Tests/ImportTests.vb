@@ -10,7 +10,7 @@ Public Class ImportTests
         Public Sub New(Optional ByVal a_answer As DialogResult = DialogResult.Yes)
             AddHandler v_t.Tick, Sub()
                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If f.Modal Then f.DialogResult = a_answer : f.Close()
+                                         If f.Modal Then f.DialogResult = a_answer
                                      Next
                                  End Sub
             v_t.Start()

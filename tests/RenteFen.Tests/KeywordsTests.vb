@@ -50,7 +50,7 @@ Public Class KeywordsTests
         Dim l_seen As New List(Of String), t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-                                   l_seen.Add(f.Text & ":" & f.GetType().GetField("msgbox_text", BF)?.GetValue(f)) : f.Close()
+                                   l_seen.Add(f.Text & ":" & f.GetType().GetField("msgbox_text", BF)?.GetValue(f)) : f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
                                Next
                            End Sub
         t.Start()
