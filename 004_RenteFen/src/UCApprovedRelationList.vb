@@ -6,7 +6,6 @@ Public Class UCApprovedRelationList
     Inherits UserControl
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
     Public v_isEffecterList As Boolean
-    Public v_lwPlanId As String = ""
     Friend WithEvents dgv1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
                                                       .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
 
@@ -16,7 +15,6 @@ Public Class UCApprovedRelationList
 
     Public Sub loadApprovedRelation(ByVal a_lwLawId As String, ByVal a_isEffecterList As Boolean, ByVal a_lwPlanId As String, ByVal a_callerName As String)
         v_isEffecterList = a_isEffecterList
-        v_lwPlanId = a_lwPlanId
         dgv1.DataSource = NORVEVIATanghihCommon.getDTApprovedChanges(a_lwLawId, a_isEffecterList, a_callerName & Name & ".loadApprovedRelation.")
     End Sub
 

@@ -11,8 +11,6 @@ Public Class UCFilterPlanUser
     Private lblUser As New Label
     Private lblPlan As New Label
     Private v_callerName As String = ""
-    Private v_planId As String = "0"
-    Private v_userId As String = "0"
 
     Sub New()
         lblUser.Text = "کاربر :" : lblUser.SetBounds(300, 8, 70, 20)
@@ -41,7 +39,6 @@ Public Class UCFilterPlanUser
             Return cmbPlan.SelectedValue.ToString.Trim
         End Get
         Set(value As String)
-            v_planId = value
             If cmbPlan.DataSource IsNot Nothing Then cmbPlan.SelectedValue = value
         End Set
     End Property
@@ -53,7 +50,6 @@ Public Class UCFilterPlanUser
             Return cmbUser.SelectedValue.ToString.Trim
         End Get
         Set(value As String)
-            v_userId = value
             If cmbUser.DataSource IsNot Nothing Then cmbUser.SelectedValue = value
         End Set
     End Property

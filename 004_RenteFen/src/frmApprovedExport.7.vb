@@ -56,7 +56,7 @@ Partial Public Class frmApprovedExport
         ltr.v_codeQ = sd(btnApprovedLetter.Tag)
         ltr.MdiParent = g_mdiForm
         ltr.Show()
-        ltr.cmbCodeStep.SelectedValue = 1
+        ltr.cmbCodeStep.SelectedValue = "1"
         ltr.cmbCodeStep.Enabled = False
     End Sub
 

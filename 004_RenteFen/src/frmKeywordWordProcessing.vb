@@ -419,7 +419,7 @@ Public Class frmKeywordWordProcessing
     Private Function getInnerText(ByVal a_htmlText As String) As String
 
         ' Mono's WebBrowser never gets a Document, so there the text is the html without its tags.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then Return System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(sd(a_htmlText).ToString, "<[^>]*>", " "))
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Return htmlPlainText(a_htmlText)
         Dim l_RetVal As String = ""
 
         DisplayHtml4Process(a_htmlText)

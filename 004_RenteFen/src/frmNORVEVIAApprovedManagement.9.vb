@@ -153,19 +153,15 @@ Partial Public Class frmNORVEVIAApprovedManagement
     Private Sub viewOption_Changed(sender As Object, e As EventArgs) Handles cmbPlan.SelectedIndexChanged, cmbUser.SelectedIndexChanged,
         chkIsMatnShow.CheckedChanged, chkIsNote.CheckedChanged, chkIsNasekh.CheckedChanged, chkIsPlanPrimary.CheckedChanged, chkIsPlanSec.CheckedChanged,
         chkIsTopicNahad.CheckedChanged, chkIsDeletedShow.CheckedChanged, rdoFirstContent.CheckedChanged, chkPlanShowOnly.CheckedChanged,
-        chkNotPlanShowOnly.CheckedChanged, chkPlanShowOnlyUser.CheckedChanged, chkPlanShowOnlyUserNot.CheckedChanged, chkIsSecSystemCondid.CheckedChanged
+        chkNotPlanShowOnly.CheckedChanged, chkPlanShowOnlyUser.CheckedChanged, chkPlanShowOnlyUserNot.CheckedChanged, chkIsSecSystemCondid.CheckedChanged,
+        mnuPlanDetailFilter_mygroup.CheckedChanged, mnuPlanDetailFilter_Nezarat.CheckedChanged, mnuPlanDetailFilter_Mojri.CheckedChanged, mnuPlanDetailFilter_Advar.CheckedChanged,
+        mnuPlanDetailFilter_OtherCode.CheckedChanged, mnuPlanDetailFilter_time.CheckedChanged, mnuPlanDetailFilter_username.CheckedChanged
         If v_ignorePlanChanged OrElse v_ignoreUserChanged OrElse v_ignoreMatnChecked Then Exit Sub
         setTooltipCoding()
         If v_lawID > 0 Then
             tv1.Tag = ""
             fetchLawText(v_lawID)
         End If
-    End Sub
-
-    Private Sub mnuPlanDetailFilter_CheckedChanged(sender As Object, e As EventArgs) Handles mnuPlanDetailFilter_mygroup.CheckedChanged, mnuPlanDetailFilter_Nezarat.CheckedChanged,
-        mnuPlanDetailFilter_Mojri.CheckedChanged, mnuPlanDetailFilter_Advar.CheckedChanged, mnuPlanDetailFilter_OtherCode.CheckedChanged, mnuPlanDetailFilter_time.CheckedChanged,
-        mnuPlanDetailFilter_username.CheckedChanged
-        viewOption_Changed(sender, e)
     End Sub
 
     ''' <summary>

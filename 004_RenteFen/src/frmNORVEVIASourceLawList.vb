@@ -29,8 +29,8 @@ Public Class frmNORVEVIASourceLawList
 
     Private Sub dgvLaw_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLaw.CellDoubleClick
         Dim l_dt As DataTable = dgvLaw.DataSource
-        If e.RowIndex < 0 OrElse l_dt Is Nothing Then Exit Sub
-        l_dt = dgvRail.DataSource
-        If l_dt IsNot Nothing Then l_dt.DefaultView.RowFilter = "sno=" & Val(sd(CType(dgvLaw.DataSource, DataTable).DefaultView(e.RowIndex)("sno")).ToString)
+        Dim l_dtRail As DataTable = dgvRail.DataSource
+        If e.RowIndex < 0 OrElse l_dt Is Nothing OrElse l_dtRail Is Nothing Then Exit Sub
+        l_dtRail.DefaultView.RowFilter = "sno=" & Val(sd(l_dt.DefaultView(e.RowIndex)("sno")).ToString)
     End Sub
 End Class
