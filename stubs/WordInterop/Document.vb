@@ -13,16 +13,14 @@ End Enum
 
 Public Class Document
     Public ReadOnly Property Application As Application
-    Public ReadOnly Property FullName As String
     Public ReadOnly Property Content As Range
     Public ReadOnly Property Sections As Sections
     Public ReadOnly Property Tables As Tables
     Public Property SpellingChecked As Boolean
     Public Property GrammarChecked As Boolean
 
-    Friend Sub New(ByVal a_app As Application, ByVal a_path As String, ByVal a_content As Range, ByVal a_sections As IEnumerable(Of Section), ByVal a_tables As IEnumerable(Of Table))
+    Friend Sub New(ByVal a_app As Application, ByVal a_content As Range, ByVal a_sections As IEnumerable(Of Section), ByVal a_tables As IEnumerable(Of Table))
         Application = a_app
-        FullName = a_path
         Content = a_content
         Sections = New Sections(a_sections)
         Tables = New Tables(a_tables)

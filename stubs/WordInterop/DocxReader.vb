@@ -10,12 +10,12 @@ Friend Class DocxReader
     Friend Shared Function Read(ByVal a_path As String, ByVal a_app As Application) As Document
         Using fs As New System.IO.FileStream(a_path, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
             Using wd As P.WordprocessingDocument = P.WordprocessingDocument.Open(fs, False)
-                Return New DocxReader().load(wd, a_path, a_app)
+                Return New DocxReader().load(wd, a_app)
             End Using
         End Using
     End Function
 
-    Private Function load(ByVal a_wd As P.WordprocessingDocument, ByVal a_path As String, ByVal a_app As Application) As Document
+    Private Function load(ByVal a_wd As P.WordprocessingDocument, ByVal a_app As Application) As Document
         m_main = a_wd.MainDocumentPart
         Dim body As W.Body = m_main.Document.Body
         ' Numbering runs over all paragraphs in document order, table cells included.
@@ -58,7 +58,7 @@ Friend Class DocxReader
         For Each wt As W.Table In body.Elements(Of W.Table)()
             tables.Add(New Table(wt.Elements(Of W.TableRow)().Select(Function(tr) New Row(tr.Elements(Of W.TableCell)().Select(Function(tc) New Cell(cellRange(tc))).ToList())).ToList()))
         Next
-        Return New Document(a_app, a_path, New Range(content.ToString, m_paras.Values), sections, tables)
+        Return New Document(a_app, New Range(content.ToString, m_paras.Values), sections, tables)
     End Function
 
     ''' <summary>A cell's paragraphs joined by vbCr, closed by the end-of-cell mark vbCr and Chr(7).</summary>
