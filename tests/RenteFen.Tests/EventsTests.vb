@@ -12,7 +12,7 @@ Public Class EventsTests
         Dim l_sql As New List(Of String)({"delete from lwlaw where id between 990001 and 990003", "delete from lwsectionf where id between 9900011 and 9900013",
             "delete from lwsection where id between 9900011 and 9900013", "delete from lwlawnote where id=99001", "delete from lwplan where id=99001 or planlevel is null or f_parentid is null",
             "delete from lwlawplan where f_lwplanid=99001", "delete from lwlawtanghih where id=99001",
-            "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno) values (99001,'evplan',1,0,',99001,',1)",
+            "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno,plantype) values (99001,'evplan',1,0,',99001,',1,1)",
             "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate,username,sectext) values (99001,9900011,1,0,'coretest','')",
             "insert into lwlawtanghih (id,caption) values (99001,'evtng')",
             "insert into lwlawnote (id,f_lwlawid,f_lwsecid,f_lwlawid_eff,f_lwsecid_eff,notetext,username) values (99001,990001,9900011,990002,9900012,'evnote','coretest')"})
