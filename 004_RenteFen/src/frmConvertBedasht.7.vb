@@ -315,6 +315,9 @@ Partial Public Class frmConvertBedasht
         txtAndroidDBFilePath.Text = GetSetting("aipmdoticpnl", "history", "mmdotic.mmn", txtAndroidDBFilePath.Text)
         txtMySqlServer.Text = getAppSetting("MySqlServer", txtMySqlServer.Text)
         txtMySqlPort.Text = getAppSetting("MySqlPort", txtMySqlPort.Text)
+        txtMySqlUser.Text = getAppSetting("MySqlUser", txtMySqlUser.Text)
+        txtMySqlPass.Text = getAppSetting("MySqlPassword", txtMySqlPass.Text)
+        txtMySqlDB.Text = getAppSetting("MySqlDatabase", txtMySqlDB.Text)
     End Sub
 
     Private Sub btnSetLWPlanHirerarchy_Click(sender As System.Object, e As System.EventArgs) Handles btnSetLWPlanHirerarchy.Click

@@ -130,11 +130,11 @@ Partial Public Class frmRailWayImport
 
         ' The MySQL connection globals are assigned before the first MySQL call below and stay
         ' assigned after this handler returns.
-        v_mysqlDB = "railway"
-        v_mysqlPass = "<mysql-password>"
+        v_mysqlDB = getAppSetting("MySqlDatabase", "railway")
+        v_mysqlPass = getAppSetting("MySqlPassword", "<mysql-password>")
         v_mysqlServer = getAppSetting("MySqlServer", "127.0.0.1")
         v_mysqlPort = getAppSetting("MySqlPort", v_mysqlPort)
-        v_mysqlUser = "root"
+        v_mysqlUser = getAppSetting("MySqlUser", "root")
 
 
         Dim v_total As Integer = 0

@@ -347,9 +347,9 @@ Partial Module mdlDB
 
     End Function
     Public v_mysqlServer As String = getAppSetting("MySqlServer", "127.0.0.1")
-    Public v_mysqlUser As String = "root"
-    Public v_mysqlPass As String = "<MYSQL_PASSWORD>"
-    Public v_mysqlDB As String = "railwaynew"
+    Public v_mysqlUser As String = getAppSetting("MySqlUser", "root")
+    Public v_mysqlPass As String = getAppSetting("MySqlPassword", "<MYSQL_PASSWORD>")
+    Public v_mysqlDB As String = getAppSetting("MySqlDatabase", "railwaynew")
     Public v_mysqlPort As String = getAppSetting("MySqlPort", "1294")
 
     Public v_mysqlCnn As MySqlConnection
