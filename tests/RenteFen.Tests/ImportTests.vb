@@ -173,22 +173,17 @@ Public Class ImportTests
 
     <Fact>
     Public Sub WebsiteExportAddsPlanCaptionsToEverySection()
-        Dim l_port As String = RenteFen.mdlDB.getAppSetting("MySqlPort", "3306")
         Try
-            Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.getAppSetting("MySqlServer", "127.0.0.1"), CInt(l_port))
+            Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.v_mysqlServer, CInt(RenteFen.mdlDB.v_mysqlPort))
             End Using
         Catch
             Return ' no MySQL server reachable
         End Try
         Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
-            f.txtMySqlServer.Text = RenteFen.mdlDB.getAppSetting("MySqlServer", "127.0.0.1") : f.txtMySqlPort.Text = l_port
-            f.txtMySqlDB.Text = "railway" : f.txtMySqlUser.Text = "rentefen" : f.txtMySqlPass.Text = "rentefen"
-            RenteFen.mdlDB.v_mysqlServer = f.txtMySqlServer.Text : RenteFen.mdlDB.v_mysqlPort = l_port : RenteFen.mdlDB.v_mysqlDB = "railway" : RenteFen.mdlDB.v_mysqlUser = "rentefen" : RenteFen.mdlDB.v_mysqlPass = "rentefen"
-            For Each l_s As String In {"drop table if exists btplan,lawapprovedplan,lawapprovedsection", "create table btplan (id int, caption text, ordno int)",
-                                      "create table lawapprovedplan (f_btplanid int, f_lawapprovedsectionid int)", "create table lawapprovedsection (id int, sectiontext text)",
-                                      "insert into btplan values (1,'حمل',1),(2,'نقل',2)", "insert into lawapprovedplan values (1,10),(2,10),(2,11)", "insert into lawapprovedsection values (10,'ماده 1'),(11,'ماده 2')"}
-                RenteFen.mdlDB.mysqlExec(l_s)
-            Next
+            run(f, "frmConvert_Load", Nothing, EventArgs.Empty) ' the login boxes take the settings' login, as mdlDB does
+            RenteFen.mdlDB.mysqlExec(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../004_RenteFen/db/railway-mysql.sql")))
+            RenteFen.mdlDB.mysqlExec("delete from btplan; delete from lawapprovedplan; delete from lawapprovedsection; insert into btplan (id,caption,ordno) values (1,'حمل',1),(2,'نقل',2); " &
+                                     "insert into lawapprovedplan (id,f_btplanid,f_lawapprovedsectionid) values (1,1,10),(2,2,10),(3,2,11); insert into lawapprovedsection (id,sectiontext) values (10,'ماده 1'),(11,'ماده 2')")
             run(f, "btnAddPlanText2Section_Click", Nothing, EventArgs.Empty)
         End Using
         Dim l_dt As DataTable = RenteFen.mdlDB.getmysqlDT("select sectiontext from lawapprovedsection order by id")
