@@ -4,6 +4,7 @@ set -e
 cd "$(dirname "$0")"
 dotnet build RenteFen.slnx -nologo -v q
 export MONO_IOMAP=all
+mysql -u rentefen -prentefen railway < 004_RenteFen/db/railway-mysql.sql || echo "railway website tables not loaded (MariaDB, see .ci/run)"
 if [ -z "$DISPLAY" ]; then Xvfb :99 >/dev/null 2>&1 & export DISPLAY=:99; sleep 1; fi
 mono stubs/RemoteService/bin/Debug/net48/RemoteService.exe 8085 /tmp/RemoteService.db >/tmp/RemoteService.log 2>&1 &
 trap "kill $! 2>/dev/null" EXIT
