@@ -1,22 +1,15 @@
 ''' <summary>
 ''' Solar month calendar: a title with the month name, the year and buttons for the previous and
-''' next month, over a CalendarGrid whose seven columns are drawn by CalendarColumn. Dates are
-''' "yyyy/MM/dd" solar strings.
+''' next month (the previous month on the right, as the title reads right to left), over a
+''' CalendarGrid whose seven columns are drawn by CalendarColumn. Dates are "yyyy/MM/dd" solar strings.
 ''' </summary>
 Public Class SolarCalendarCtl
-    Inherits System.Windows.Forms.UserControl
     Implements ICalendar
 
     ''' <summary>
     ''' Raised when a day is clicked, or Enter is pressed, so the hosting dialog can close.
     ''' </summary>
     Public Event DateSelected(ByVal aSDate As String)
-
-    Friend WithEvents pnlTitle As System.Windows.Forms.Panel
-    Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents btnPrev As System.Windows.Forms.Button
-    Friend WithEvents btnNext As System.Windows.Forms.Button
-    Friend WithEvents grdMonth As CalendarGrid
 
     Dim m_DCnv As New PelnoNex.DateCnv
     Dim m_TrailingForeColor As System.Drawing.Color = System.Drawing.Color.Gray
@@ -48,64 +41,6 @@ Public Class SolarCalendarCtl
         grdMonth.TableStyles.Add(m_TableStyle)
 
         SetDate(grdMonth.Today)
-    End Sub
-
-    Private Sub InitializeComponent()
-        Me.pnlTitle = New System.Windows.Forms.Panel
-        Me.lblTitle = New System.Windows.Forms.Label
-        Me.btnPrev = New System.Windows.Forms.Button
-        Me.btnNext = New System.Windows.Forms.Button
-        Me.grdMonth = New CalendarGrid
-        Me.pnlTitle.SuspendLayout()
-        Me.SuspendLayout()
-        '
-        'btnPrev, btnNext: the previous month is on the right, as the title reads right to left
-        '
-        Me.btnPrev.Dock = System.Windows.Forms.DockStyle.Right
-        Me.btnPrev.Size = New System.Drawing.Size(22, 24)
-        Me.btnPrev.Text = ">"
-        Me.btnPrev.BackColor = System.Drawing.SystemColors.Control
-        Me.btnPrev.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.btnPrev.TabStop = False
-        Me.btnNext.Dock = System.Windows.Forms.DockStyle.Left
-        Me.btnNext.Size = New System.Drawing.Size(22, 24)
-        Me.btnNext.Text = "<"
-        Me.btnNext.BackColor = System.Drawing.SystemColors.Control
-        Me.btnNext.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.btnNext.TabStop = False
-        '
-        'lblTitle
-        '
-        Me.lblTitle.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        '
-        'pnlTitle
-        '
-        Me.pnlTitle.BackColor = System.Drawing.SystemColors.ActiveCaption
-        Me.pnlTitle.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.pnlTitle.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnlTitle.Height = 24
-        Me.pnlTitle.Controls.Add(Me.lblTitle)
-        Me.pnlTitle.Controls.Add(Me.btnPrev)
-        Me.pnlTitle.Controls.Add(Me.btnNext)
-        '
-        'grdMonth
-        '
-        Me.grdMonth.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.grdMonth.CaptionVisible = False
-        Me.grdMonth.ParentRowsVisible = False
-        Me.grdMonth.RowHeadersVisible = False
-        Me.grdMonth.AllowSorting = False
-        Me.grdMonth.ReadOnly = True
-        Me.grdMonth.BorderStyle = System.Windows.Forms.BorderStyle.None
-        '
-        'SolarCalendarCtl
-        '
-        Me.Controls.Add(Me.grdMonth)
-        Me.Controls.Add(Me.pnlTitle)
-        Me.Size = New System.Drawing.Size(200, 159)
-        Me.pnlTitle.ResumeLayout(False)
-        Me.ResumeLayout(False)
     End Sub
 
     ''' <summary>
