@@ -4,15 +4,6 @@
 ''' and isNotLaw keep laws or other acts when only one of them is set.
 ''' </summary>
 Public Class UCSearchText
-    Inherits System.Windows.Forms.UserControl
-
-    Friend WithEvents txtContainsCap As New TextBox
-    Friend WithEvents txtContainsMatn As New TextBox
-    Friend WithEvents txtContainsNotCap As New TextBox
-    Friend WithEvents txtContainsNotMatn As New TextBox
-    Friend WithEvents chkIsLaw As New CheckBox
-    Friend WithEvents chkIsNotLaw As New CheckBox
-    Private v_lblNot As New Label
 
     Public Property capField As String
     Public Property secField As String
@@ -22,21 +13,7 @@ Public Class UCSearchText
     Public Property TextNotContainsOPMatn As Byte = 1
 
     Public Sub New()
-        Dim l_lblCap As New Label With {.Text = "عنوان", .Location = New Point(315, 6), .AutoSize = True, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
-        Dim l_lblMatn As New Label With {.Text = "متن", .Location = New Point(315, 30), .AutoSize = True, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
-        v_lblNot.Text = "به جز" : v_lblNot.Location = New Point(315, 54) : v_lblNot.AutoSize = True : v_lblNot.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-        txtContainsCap.Name = "txtContainsCap" : txtContainsCap.SetBounds(5, 3, 305, 20)
-        txtContainsMatn.Name = "txtContainsMatn" : txtContainsMatn.SetBounds(5, 27, 305, 20)
-        txtContainsNotCap.Name = "txtContainsNotCap" : txtContainsNotCap.SetBounds(158, 51, 152, 20)
-        txtContainsNotMatn.Name = "txtContainsNotMatn" : txtContainsNotMatn.SetBounds(5, 51, 150, 20)
-        For Each l_txt As TextBox In New TextBox() {txtContainsCap, txtContainsMatn}
-            l_txt.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
-        Next
-        chkIsLaw.Name = "chkIsLaw" : chkIsLaw.Text = "قانون" : chkIsLaw.SetBounds(220, 71, 90, 16) : chkIsLaw.Checked = True
-        chkIsNotLaw.Name = "chkIsNotLaw" : chkIsNotLaw.Text = "مقررات" : chkIsNotLaw.SetBounds(120, 71, 90, 16)
-        Me.AutoScaleMode = AutoScaleMode.None
-        Me.Size = New Size(380, 100)
-        Me.Controls.AddRange(New Control() {l_lblCap, l_lblMatn, v_lblNot, txtContainsCap, txtContainsMatn, txtContainsNotCap, txtContainsNotMatn, chkIsLaw, chkIsNotLaw})
+        InitializeComponent()
         CTLNotVisible = False
     End Sub
 
@@ -97,7 +74,7 @@ Public Class UCSearchText
             v_CTLNotVisible = value
             txtContainsNotCap.Visible = value
             txtContainsNotMatn.Visible = value
-            v_lblNot.Visible = value
+            lblNot.Visible = value
         End Set
     End Property
 

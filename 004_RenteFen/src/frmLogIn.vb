@@ -4,34 +4,6 @@
 ''' g_UserCurr set.
 ''' </summary>
 Public Class frmLogIn
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents txtusrname As New TextBox
-    Friend WithEvents txtusrpass As New TextBox
-    Friend WithEvents btnLogIn As New Button
-    Friend WithEvents btnClose As New Button
-    Friend lblMsg As New Label
-
-    Public Sub New()
-        Me.Name = "frmLogIn"
-        Me.Text = "ورود به سامانه"
-        Me.RightToLeft = RightToLeft.Yes
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterScreen
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ClientSize = New Size(320, 150)
-        Dim l_lblUsr As New Label With {.Text = "نام کاربري", .Location = New Point(220, 15), .AutoSize = True}
-        Dim l_lblPass As New Label With {.Text = "کلمه عبور", .Location = New Point(220, 45), .AutoSize = True}
-        txtusrname.Name = "txtusrname" : txtusrname.Location = New Point(20, 12) : txtusrname.Width = 190
-        txtusrpass.Name = "txtusrpass" : txtusrpass.Location = New Point(20, 42) : txtusrpass.Width = 190 : txtusrpass.PasswordChar = "*"c
-        lblMsg.Location = New Point(20, 72) : lblMsg.Size = New Size(280, 20) : lblMsg.ForeColor = Color.Red
-        btnLogIn.Name = "btnLogIn" : btnLogIn.Text = "ورود" : btnLogIn.Location = New Point(120, 105)
-        btnClose.Name = "btnClose" : btnClose.Text = "انصراف" : btnClose.Location = New Point(20, 105)
-        Me.Controls.AddRange(New Control() {l_lblUsr, l_lblPass, txtusrname, txtusrpass, lblMsg, btnLogIn, btnClose})
-        Me.AcceptButton = btnLogIn
-        Me.CancelButton = btnClose
-    End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()

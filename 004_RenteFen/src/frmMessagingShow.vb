@@ -3,29 +3,17 @@
 ''' by itself.
 ''' </summary>
 Public Class frmMessagingShow
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents dgv1 As New DataGridView
-    Friend WithEvents btnClose As New Button
-
-    Public Sub New()
-        Me.Name = "frmMessagingShow"
-        Me.Text = "پيام ها"
-        Me.RightToLeft = RightToLeft.Yes
-        Me.StartPosition = FormStartPosition.CenterScreen
-        Me.ClientSize = New Size(600, 300)
-        dgv1.Name = "dgv1" : dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        btnClose.Name = "btnClose" : btnClose.Text = "بستن" : btnClose.Dock = DockStyle.Bottom
-        Me.Controls.Add(dgv1)
-        Me.Controls.Add(btnClose)
-        Me.CancelButton = btnClose
-    End Sub
 
     Public Function fetchMessages() As DataTable
         Return getDT("select l.id,l.caption,l.date1,isnull(u.lname,'')+' '+isnull(u.fname,'') sender from lwplanletter l left join NORVEVIAUser u on u.id=l.f_aipuserid_sender" & _
                      " where l.f_aipuserid_rec=" & g_UserCurr.UserId.ToString.Trim & " and l.regdate='" & getDate() & "' order by l.id", _
                      Me.Name & ".fetchMessages.usr." & g_UserCurr.usrname)
     End Function
+
+    Private Sub frmMessagingShow_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
+    End Sub
 
     Private Sub frmMessagingShow_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try

@@ -1,27 +1,6 @@
 ''' <summary>Users (NORVEVIAUser) in a grid; new and edit open frmNORVEVIAUserENT, whose save refreshes the list.</summary>
 Public Class frmNORVEVIAUserList
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents dgv1 As New DataGridView
-    Friend WithEvents btnNew As New Button
-    Friend WithEvents btnEdit As New Button
-    Friend WithEvents btnRefresh As New Button
     Private WithEvents v_frmENT As frmNORVEVIAUserENT
-
-    Public Sub New()
-        Me.Name = "frmNORVEVIAUserList"
-        Me.Text = "ليست کاربران"
-        Me.RightToLeft = RightToLeft.Yes
-        Dim l_pnl As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 32}
-        btnNew.Name = "btnNew" : btnNew.Text = "جديد"
-        btnEdit.Name = "btnEdit" : btnEdit.Text = "ويرايش"
-        btnRefresh.Name = "btnRefresh" : btnRefresh.Text = "بازخواني"
-        l_pnl.Controls.AddRange(New Control() {btnNew, btnEdit, btnRefresh})
-        dgv1.Name = "dgv1" : dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        dgv1.SelectionMode = DataGridViewSelectionMode.FullRowSelect : dgv1.MultiSelect = False
-        Me.Controls.Add(dgv1)
-        Me.Controls.Add(l_pnl)
-    End Sub
 
     Public Sub fetchList()
         dgv1.DataSource = getDT("select id,usrname,fname,lname,expireDate,isActive from NORVEVIAUser" & _
