@@ -4,7 +4,6 @@
 ''' caption and "showLawLst" ("showLawLstAcive" with Ctrl held, to stay at the list).
 ''' </summary>
 Public Class NORVEVIASimpleSearchUC
-    Inherits UserControl
     Public Event Action(ByRef a_sender As Object, ByVal a_val As String, ByVal a_request As String)
     Public Property capField As String
     Public Property dateField As String
@@ -12,18 +11,6 @@ Public Class NORVEVIASimpleSearchUC
     Public Property isLaw As Boolean
     Public Property isOpinion As Boolean
     Public Property isRegulation As Boolean
-    Friend WithEvents txtSearch As New TextBox With {.Dock = DockStyle.Fill}
-    Friend WithEvents btnSearch As New Button With {.Text = "جستجو", .Dock = DockStyle.Left}
-    Friend WithEvents dgv1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                      .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-
-    Public Sub New()
-        Dim l_pnl As New Panel With {.Dock = DockStyle.Top, .Height = 28}
-        l_pnl.Controls.Add(txtSearch)
-        l_pnl.Controls.Add(btnSearch)
-        Controls.Add(dgv1)
-        Controls.Add(l_pnl)
-    End Sub
 
     Public Property TextSearch As String
         Get

@@ -3,46 +3,8 @@
 ''' done and the comments of team leader, manager and HR. vp_Id 0 means a new record.
 ''' </summary>
 Public Class UCActivity
-    Inherits System.Windows.Forms.UserControl
 
     Public vp_Id As String = "0"
-    Friend WithEvents cmbUser_f_aipuserid As New ComboBox
-    Friend txtFactdate As New TextBox
-    Friend txtstime As New UCTime
-    Friend txtetime As New UCTime
-    Friend txtactdesc As New TextBox
-    Friend txtteamleaderdesc As New TextBox
-    Friend txtleaderdesc As New TextBox
-    Friend txthrdesc As New TextBox
-    Friend WithEvents btnNew As New Button
-    Friend WithEvents btnSave As New Button
-
-    Sub New()
-        Dim l_y As Integer = 5
-        For Each l_pair As Object() In New Object()() {
-                New Object() {"کارشناس :", cmbUser_f_aipuserid}, New Object() {"تاريخ :", txtFactdate},
-                New Object() {"از ساعت :", txtstime}, New Object() {"تا ساعت :", txtetime},
-                New Object() {"شرح فعاليت :", txtactdesc}, New Object() {"نظر سرپرست :", txtteamleaderdesc},
-                New Object() {"نظر مدير :", txtleaderdesc}, New Object() {"نظر منابع انساني :", txthrdesc}}
-            Dim l_lbl As New Label
-            l_lbl.Text = l_pair(0) : l_lbl.SetBounds(5, l_y + 3, 110, 20)
-            Dim l_ctl As Control = l_pair(1)
-            l_ctl.Location = New Point(120, l_y)
-            If TypeOf l_ctl Is TextBox AndAlso Not l_ctl Is txtFactdate Then
-                CType(l_ctl, TextBox).Multiline = True
-                l_ctl.Size = New Size(450, 40)
-            ElseIf Not TypeOf l_ctl Is UCTime Then
-                l_ctl.Size = New Size(200, 22)
-            End If
-            Me.Controls.Add(l_lbl) : Me.Controls.Add(l_ctl)
-            l_y += l_ctl.Height + 6
-        Next
-        cmbUser_f_aipuserid.DropDownStyle = ComboBoxStyle.DropDownList
-        btnNew.Text = "جديد" : btnNew.SetBounds(120, l_y, 90, 28)
-        btnSave.Text = "ثبت" : btnSave.SetBounds(215, l_y, 90, 28)
-        Me.Controls.Add(btnNew) : Me.Controls.Add(btnSave)
-        Me.AutoScroll = True
-    End Sub
 
     ''' <summary>Fills the user combo with the users the current user manages and starts a new record.</summary>
     Public Sub init()

@@ -3,15 +3,8 @@
 ''' row raises Action with the other law's id and "approveddoubleclicked".
 ''' </summary>
 Public Class UCApprovedRelationList
-    Inherits UserControl
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
     Public v_isEffecterList As Boolean
-    Friend WithEvents dgv1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                      .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-
-    Public Sub New()
-        Controls.Add(dgv1)
-    End Sub
 
     Public Sub loadApprovedRelation(ByVal a_lwLawId As String, ByVal a_isEffecterList As Boolean, ByVal a_lwPlanId As String, ByVal a_callerName As String)
         v_isEffecterList = a_isEffecterList

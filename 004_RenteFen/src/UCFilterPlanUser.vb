@@ -3,25 +3,9 @@
 ''' whole-group entry) and a plan combo (level 2 plans of getPlanDTSec).
 ''' </summary>
 Public Class UCFilterPlanUser
-    Inherits System.Windows.Forms.UserControl
 
     Public Const cAllGroupUsers As String = "----همه اعضاء گروه----"
-    Friend WithEvents cmbUser As New ComboBox
-    Friend WithEvents cmbPlan As New ComboBox
-    Private lblUser As New Label
-    Private lblPlan As New Label
     Private v_callerName As String = ""
-
-    Sub New()
-        lblUser.Text = "کاربر :" : lblUser.SetBounds(300, 8, 70, 20)
-        cmbUser.SetBounds(10, 5, 285, 22) : cmbUser.DropDownStyle = ComboBoxStyle.DropDown
-        lblPlan.Text = "پلان موضوعي :" : lblPlan.SetBounds(300, 35, 90, 20)
-        cmbPlan.SetBounds(10, 32, 285, 22) : cmbPlan.DropDownStyle = ComboBoxStyle.DropDownList
-        cmbUser.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
-        cmbPlan.Anchor = cmbUser.Anchor
-        lblUser.Anchor = AnchorStyles.Top Or AnchorStyles.Right : lblPlan.Anchor = lblUser.Anchor
-        Me.Controls.AddRange(New Control() {lblUser, cmbUser, lblPlan, cmbPlan})
-    End Sub
 
     Public Property callerName As String
         Get

@@ -2,13 +2,10 @@
 ''' Shows the first (raw, unified) text of a law.
 ''' </summary>
 Public Class frmApprovedTextMNG
-    Inherits Form
-    Friend WithEvents wb1 As New WebBrowser With {.Dock = DockStyle.Fill}
 
-    Public Sub New()
-        Controls.Add(wb1)
-        RightToLeft = RightToLeft.Yes
-        Size = New Size(800, 600)
+    Private Sub frmApprovedTextMNG_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 
     Public Sub showLawText(ByVal a_lwLawId As Decimal, ByVal a_lawCap As String, ByVal a_callerName As String)

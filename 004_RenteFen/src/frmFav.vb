@@ -5,33 +5,12 @@
 ''' "id,,caption" and vp_reqName, a double-click the same with vp_reqName & "load".
 ''' </summary>
 Public Class frmFav
-    Inherits Form
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
     Public v_lwlawids As String = ""
     Public v_lwlawsectionids As String = ""
     Public v_lwPlanId As Long = 0
     Public vp_reqName As String = "selected"
-    Friend WithEvents dgv1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .MultiSelect = False,
-                                                      .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-    Friend WithEvents txtCaption As New TextBox With {.Dock = DockStyle.Top}
-    Friend WithEvents txtDesc1 As New TextBox With {.Dock = DockStyle.Top}
-    Friend WithEvents btnNew As New Button With {.Text = "جديد", .Dock = DockStyle.Left}
-    Friend WithEvents btnSave As New Button With {.Text = "ثبت", .Dock = DockStyle.Left}
-    Friend WithEvents btnSaveNew As New Button With {.Text = "ثبت جديد", .Dock = DockStyle.Left}
-    Friend WithEvents btnDel As New Button With {.Text = "حذف", .Dock = DockStyle.Left}
-    Friend WithEvents btnSelect As New Button With {.Text = "انتخاب", .Dock = DockStyle.Left}
     Private v_favId As String = ""
-
-    Public Sub New()
-        Dim l_pnl As New Panel With {.Dock = DockStyle.Bottom, .Height = 30}
-        l_pnl.Controls.AddRange(New Control() {btnSelect, btnDel, btnSaveNew, btnSave, btnNew})
-        Controls.Add(dgv1)
-        Controls.Add(txtDesc1)
-        Controls.Add(txtCaption)
-        Controls.Add(l_pnl)
-        RightToLeft = RightToLeft.Yes
-        Size = New Size(600, 450)
-    End Sub
 
     ''' <summary>Baskets of the plan (all baskets when a_planId is not positive).</summary>
     Public Shared Function getFavDT(ByVal a_planId As Long) As DataTable
@@ -74,6 +53,8 @@ Public Class frmFav
     End Sub
 
     Private Sub frmFav_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
         loadFav()
     End Sub
 

@@ -3,23 +3,15 @@
 ''' Action with the checked ids in the same form and v_action as request.
 ''' </summary>
 Public Class frmFavSelect
-    Inherits Form
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
     Public v_selected As String = ","
     Public v_lwplanid As Long = 0
     Public v_action As String = "selected"
-    Friend WithEvents lstFav As New CheckedListBox With {.Dock = DockStyle.Fill, .CheckOnClick = True}
-    Friend WithEvents btnOK As New Button With {.Dock = DockStyle.Bottom, .Text = "تاييد"}
     Private v_dt As DataTable
 
-    Public Sub New()
-        Controls.Add(lstFav)
-        Controls.Add(btnOK)
-        RightToLeft = RightToLeft.Yes
-        Size = New Size(400, 450)
-    End Sub
-
     Private Sub frmFavSelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
         v_dt = frmFav.getFavDT(v_lwplanid)
         For Each l_row As DataRow In v_dt.Rows
             lstFav.Items.Add(l_row("caption").ToString, sd(v_selected).Contains("," & l_row("id").ToString.Trim & ","))

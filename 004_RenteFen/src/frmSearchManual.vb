@@ -2,5 +2,4 @@
 ''' Custom search (menu "جستجوي دلخواه"): the free text search over law captions and texts.
 ''' </summary>
 Public Class frmSearchManual
-    Inherits frmSearchGeneral
 End Class
