@@ -180,6 +180,11 @@ Module SqlServerDialect
                 End Select
             End If
             If isW(v_t, "tran") Then v_t.T = "transaction"
+            ' truncate table T (SQL Server) → delete from T
+            If isW(v_t, "truncate") AndAlso isW(v_next, "table") Then
+                v_t.T = "delete"
+                v_next.T = "from"
+            End If
             i += 1
         End While
         ' 2: + between strings
