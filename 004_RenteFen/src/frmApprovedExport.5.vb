@@ -397,9 +397,9 @@ Partial Public Class frmApprovedExport
                 End If
 
                 If dt.Columns.Contains("c1") Then
-                    strEffCap = row("c1")
-                    strEffSec = row("p1")
-                    strShowEffectSec = row("st1")
+                    strEffCap = row("c1").ToString
+                    strEffSec = row("p1").ToString
+                    strShowEffectSec = row("st1").ToString
                 End If
 
                 If dt.Columns.Contains("Status") Then

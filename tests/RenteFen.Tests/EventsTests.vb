@@ -205,4 +205,22 @@ Public Class EventsTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ExportAllReportsLawsWithoutNote()
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate,username,sectext) values (99001,9900013,1,0,'coretest','')", "EventsTests")
+        Try
+            dismiss(Sub()
+                        Dim f As New RenteFen.frmApprovedExport
+                        f.Show()
+                        c(f, "cmbPlan").DataSource = RenteFen.mdlDB.getDT("select id,caption,f_parentid from lwplan where id=99001")
+                        raise(f, "btnSearch")
+                        raise(f, "cntMnuExport_ExportRptAll")
+                        Assert.Contains("evlaw3", c(f, "wb1").Tag.ToString)
+                        f.Close()
+                    End Sub)
+        Finally
+            RenteFen.mdlDB.SQLExecCMD("delete from lwlawplan where f_lwplanid=99001 and f_lwlawsecid=9900013", "EventsTests")
+        End Try
+    End Sub
+
 End Class
