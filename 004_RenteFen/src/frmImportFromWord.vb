@@ -1056,7 +1056,7 @@ Public Class frmImportFromWord
                     Dim rowAll As DataRow = dtSum.NewRow
                     rowAll.Item("fileNamePath") = dir__1
                     Try
-                        rowAll.Item("fileName") = dir__1.Substring(dir__1.LastIndexOf("\") + 1)
+                        rowAll.Item("fileName") = IO.Path.GetFileName(dir__1)
                     Catch ex As Exception
                         Beep()
                     End Try
@@ -1064,7 +1064,7 @@ Public Class frmImportFromWord
                         ' Together with the next Try, this leaves the name of the file's parent
                         ' folder as the plan caption. For example, "C:\root\Plan A\x.docx" gives
                         ' "Plan A".
-                        rowAll.Item("PlanCap") = Split(dir__1, "\" & rowAll.Item("fileName"))(0)
+                        rowAll.Item("PlanCap") = IO.Path.GetDirectoryName(dir__1)
                     Catch ex As Exception
                         Beep()
                     End Try
@@ -1074,7 +1074,7 @@ Public Class frmImportFromWord
 
                     Try
 
-                        rowAll.Item("PlanCap") = rowAll.Item("PlanCap").Substring(rowAll.Item("PlanCap").LastIndexOf("\") + 1)
+                        rowAll.Item("PlanCap") = IO.Path.GetFileName(rowAll.Item("PlanCap"))
                         NORVEVIATanghihCommon.fetchPlan(rowAll.Item("PlanCap").ToString.Trim, f_lwplanId, planCap, THIS_FORM_NAME, dir__1)
 
                         ' When the folder name differs from the database caption under all three
