@@ -95,6 +95,7 @@ CREATE TABLE approvedmajles (
   codedesc TEXT,
   desc1 TEXT,
   desc2 TEXT,
+  f_approvedmajlesfileid INTEGER,
   f_lwlawid INTEGER,
   f_lwplanid INTEGER,
   radif INTEGER,
@@ -123,7 +124,7 @@ CREATE TABLE approvedmajlessabt (
   desc2 TEXT,
   radif INTEGER,
   relcap TEXT,
-  reltype INTEGER,
+  reltype TEXT,
   sno TEXT,
   stepdesc TEXT
 );

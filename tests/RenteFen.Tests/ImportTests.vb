@@ -195,4 +195,22 @@ Public Class ImportTests
         Assert.Contains("ماده 1<br/>(حمل || نقل)</div>", l_dt.Rows(0)(0).ToString)
         Assert.Contains("ماده 2<br/>(نقل)</div>", l_dt.Rows(1)(0).ToString)
     End Sub
+
+    <Fact>
+    Public Sub WordFolderImportFindsPlanFromFolder()
+        Dim l_dir As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetRandomFileName(), "1-1-تعاريف")
+        System.IO.Directory.CreateDirectory(l_dir)
+        Dim cell = Function(t As String) New DocumentFormat.OpenXml.Wordprocessing.TableCell(New DocumentFormat.OpenXml.Wordprocessing.Paragraph(New DocumentFormat.OpenXml.Wordprocessing.Run(New DocumentFormat.OpenXml.Wordprocessing.Text(t))))
+        Dim row = Function(a() As String) New DocumentFormat.OpenXml.Wordprocessing.TableRow(a.Select(cell))
+        Using d = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Create(System.IO.Path.Combine(l_dir, "فهرست کد اصلي.docx"), DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            d.AddMainDocumentPart().Document = New DocumentFormat.OpenXml.Wordprocessing.Document(New DocumentFormat.OpenXml.Wordprocessing.Body(New DocumentFormat.OpenXml.Wordprocessing.Table(
+                row({"رديف", "عنوان", "نوع ارتباط"}), row({"1", "قانون آزمون پوشه", "اصلي"}))))
+        End Using
+        SaveSetting("MMLawTanghih", "MajlesAllWordFilesImport", "MajlesCodificationRootFilesPath", System.IO.Path.GetDirectoryName(l_dir))
+        Using f As New RenteFen.frmImportFromWord, a As New AutoAnswer
+            run(f, "cntImportCode_AllWordFiles_Click", Nothing, EventArgs.Empty)
+        End Using
+        Dim l_dt As DataTable = RenteFen.mdlDB.getDT("select m.f_lwplanid,f.plancap from approvedmajles m inner join approvedmajlesfile f on f.id=m.f_approvedmajlesfileid where m.caption='قانون آزمون پوشه'")
+        Assert.Equal("11|1-1-تعاريف", l_dt.Rows(0)(0) & "|" & l_dt.Rows(0)(1))
+    End Sub
 End Class
