@@ -3,19 +3,6 @@
 ''' those taken from the railway source (approvedrailway), side by side, each with its sno.
 ''' </summary>
 Public Class frmNORVEVIASourceLawList
-    Inherits Form
-    Friend WithEvents dgvLaw As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
-    Friend WithEvents dgvRail As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
-    Friend WithEvents splMain As New SplitContainer With {.Dock = DockStyle.Fill}
-
-    Public Sub New()
-        splMain.Panel1.Controls.Add(dgvLaw)
-        splMain.Panel2.Controls.Add(dgvRail)
-        Controls.Add(splMain)
-        RightToLeft = RightToLeft.Yes
-        Text = "فهرست مقايسه اي مصوبات منابع مختلف"
-    End Sub
-
     Public Sub showLists()
         WaitCursor(Me)
         Try
@@ -32,5 +19,10 @@ Public Class frmNORVEVIASourceLawList
         Dim l_dtRail As DataTable = dgvRail.DataSource
         If e.RowIndex < 0 OrElse l_dt Is Nothing OrElse l_dtRail Is Nothing Then Exit Sub
         l_dtRail.DefaultView.RowFilter = "sno=" & Val(sd(l_dt.DefaultView(e.RowIndex)("sno")).ToString)
+    End Sub
+
+    Private Sub frmNORVEVIASourceLawList_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

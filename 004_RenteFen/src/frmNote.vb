@@ -3,21 +3,9 @@
 ''' wb1, the note is typed in txtNote and kept in lwlawnote by btnSave.
 ''' </summary>
 Public Class frmNote
-    Inherits Form
     Public v_lawId As String = "0"
     Public v_secId As String = "0"
     Public v_noteTypeId As Integer = 0
-    Friend WithEvents wb1 As New WebBrowser With {.Dock = DockStyle.Top, .Height = 200}
-    Friend WithEvents txtNote As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ScrollBars = ScrollBars.Vertical}
-    Friend WithEvents btnSave As New Button With {.Dock = DockStyle.Bottom, .Text = "ثبت يادداشت"}
-
-    Public Sub New()
-        Controls.Add(txtNote)
-        Controls.Add(wb1)
-        Controls.Add(btnSave)
-        RightToLeft = RightToLeft.Yes
-        Size = New Size(700, 450)
-    End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If txtNote.Text.Trim.Equals("") Then
@@ -35,5 +23,10 @@ Public Class frmNote
         Catch ex As Exception
             showErrorMSG(ex, "خطا در ثبت يادداشت")
         End Try
+    End Sub
+
+    Private Sub frmNote_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class
