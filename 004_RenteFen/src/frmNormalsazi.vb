@@ -3,22 +3,6 @@
 ''' form (getPersianAlphabetic) and every other spelling of it (getPersianWordsAllSyntax).
 ''' </summary>
 Public Class frmNormalsazi
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents txtWords As New TextBox With {.Multiline = True, .Dock = DockStyle.Top, .Height = 120, .ScrollBars = ScrollBars.Vertical}
-    Friend WithEvents btnNormal As New Button With {.Text = "نرمال سازي", .Dock = DockStyle.Top}
-    Friend WithEvents dgv1 As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
-
-    Public Sub New()
-        Me.Text = "نرمال سازي واژگان"
-        Me.RightToLeft = RightToLeft.Yes
-        Me.Size = New Size(700, 500)
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.Controls.Add(dgv1)
-        Me.Controls.Add(btnNormal)
-        Me.Controls.Add(txtWords)
-    End Sub
-
     Private Sub btnNormal_Click(sender As Object, e As EventArgs) Handles btnNormal.Click
         Dim l_dt As New DataTable
         l_dt.Columns.Add("واژه")
@@ -29,5 +13,10 @@ Public Class frmNormalsazi
             l_dt.Rows.Add(l_word.Trim, getPersianAlphabetic(l_word.Trim), String.Join(" ، ", getPersianWordsAllSyntax(l_word.Trim)))
         Next
         dgv1.DataSource = l_dt
+    End Sub
+
+    Private Sub frmNormalsazi_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class
