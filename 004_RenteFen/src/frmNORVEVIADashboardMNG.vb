@@ -4,59 +4,10 @@
 ''' "saveDashRpt", "delDashRpt" and "changedDashboardSetting" after changes, "closed" on closing.
 ''' </summary>
 Public Class frmNORVEVIADashboardMNG
-    Inherits System.Windows.Forms.Form
-
     Public Event Action(ByRef a_sender As Object, ByVal a_req As String)
     Public v_callerName As String = ""
-    Friend WithEvents dgvDash As New DataGridView
-    Friend WithEvents dgvRpt As New DataGridView
-    Friend txtDashCaption As New TextBox
-    Friend txtDashOrdNo As New TextBox
-    Friend chkDashIsActive As New CheckBox
-    Friend cmbReport As New ComboBox
-    Friend txtRptCaption As New TextBox
-    Friend txtRptOrdNo As New TextBox
-    Friend WithEvents btnDashNew As New Button
-    Friend WithEvents btnDashSave As New Button
-    Friend WithEvents btnDashDel As New Button
-    Friend WithEvents btnRptNew As New Button
-    Friend WithEvents btnRptSave As New Button
-    Friend WithEvents btnRptDel As New Button
-    Friend WithEvents btnClose As New Button
     Private v_dashId As String = "-1"
     Private v_rptId As String = "-1"
-
-    Sub New()
-        Me.Text = "مديريت داشبوردها" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(980, 560)
-        Dim l_split As New SplitContainer : l_split.Dock = DockStyle.Fill : l_split.SplitterDistance = 470
-        l_split.Panel1.Controls.Add(dgvDash) : l_split.Panel1.Controls.Add(editPanel("داشبورد :", txtDashCaption, txtDashOrdNo, chkDashIsActive, New Button() {btnDashNew, btnDashSave, btnDashDel}))
-        l_split.Panel2.Controls.Add(dgvRpt) : l_split.Panel2.Controls.Add(editPanel("عنوان گزارش :", txtRptCaption, txtRptOrdNo, cmbReport, New Button() {btnRptNew, btnRptSave, btnRptDel, btnClose}))
-        For Each l_dgv As DataGridView In New DataGridView() {dgvDash, dgvRpt}
-            l_dgv.Dock = DockStyle.Fill : l_dgv.ReadOnly = True : l_dgv.AllowUserToAddRows = False
-            l_dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect : l_dgv.MultiSelect = False
-            l_dgv.BringToFront()
-        Next
-        chkDashIsActive.Text = "فعال"
-        cmbReport.DropDownStyle = ComboBoxStyle.DropDownList
-        btnDashNew.Text = "داشبورد جديد" : btnDashSave.Text = "ثبت داشبورد" : btnDashDel.Text = "حذف داشبورد"
-        btnRptNew.Text = "گزارش جديد" : btnRptSave.Text = "ثبت گزارش" : btnRptDel.Text = "حذف گزارش" : btnClose.Text = "بستن"
-        Me.Controls.Add(l_split)
-    End Sub
-
-    Private Function editPanel(ByVal a_cap As String, ByVal a_txtCap As TextBox, ByVal a_txtOrd As TextBox, ByVal a_ctl As Control, ByVal a_btns As Button()) As Panel
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 100
-        Dim l_lbl As New Label : l_lbl.Text = a_cap : l_lbl.SetBounds(370, 8, 95, 20)
-        a_txtCap.SetBounds(110, 5, 255, 22)
-        Dim l_lbl2 As New Label : l_lbl2.Text = "ترتيب :" : l_lbl2.SetBounds(370, 36, 95, 20)
-        a_txtOrd.SetBounds(300, 33, 65, 22)
-        a_ctl.SetBounds(110, 33, 185, 22)
-        l_pnl.Controls.AddRange(New Control() {l_lbl, a_txtCap, l_lbl2, a_txtOrd, a_ctl})
-        Dim l_x As Integer = 5
-        For Each l_btn As Button In a_btns
-            l_btn.SetBounds(l_x, 65, 88, 28) : l_x += 92 : l_pnl.Controls.Add(l_btn)
-        Next
-        Return l_pnl
-    End Function
 
     Private Function q(ByVal a_text As String) As String
         Return "'" & Replace(a_text, "'", "''") & "'"
@@ -258,5 +209,10 @@ Public Class frmNORVEVIADashboardMNG
 
     Private Sub frmNORVEVIADashboardMNG_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         RaiseEvent Action(Me, "closed")
+    End Sub
+
+    Private Sub frmNORVEVIADashboardMNG_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

@@ -4,26 +4,7 @@
 ''' user's actions of that day.
 ''' </summary>
 Public Class frmNORVEVIAEvalution
-    Inherits System.Windows.Forms.Form
-
     Public v_callerName As String = ""
-    Friend ucDate1 As New UCDateLimit
-    Friend cmbUser As New ComboBox
-    Friend WithEvents btnShow As New Button
-    Friend WithEvents dgv1 As New DataGridView
-
-    Sub New()
-        Me.Text = "ساعت کارکرد در سامانه" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(900, 520)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 70
-        ucDate1.Location = New Point(380, 3)
-        Dim l_lbl As New Label : l_lbl.Text = "کاربر :" : l_lbl.SetBounds(300, 10, 60, 20)
-        cmbUser.SetBounds(100, 7, 195, 22) : cmbUser.DropDownStyle = ComboBoxStyle.DropDownList
-        btnShow.Text = "نمايش" : btnShow.SetBounds(5, 5, 90, 28)
-        l_pnl.Controls.AddRange(New Control() {ucDate1, l_lbl, cmbUser, btnShow})
-        dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        dgv1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        Me.Controls.Add(dgv1) : Me.Controls.Add(l_pnl)
-    End Sub
 
     ''' <summary>Fills the user list and shows today's usage of all listed users (user -1 also means all).</summary>
     Public Sub init()
@@ -73,5 +54,10 @@ Public Class frmNORVEVIAEvalution
         Dim l_frm As New frmNORVEVIAUserActionDetail
         l_frm.MdiParent = Me.MdiParent
         l_frm.showUserActivities(l_row("u").ToString, l_row("d").ToString, l_row("d").ToString, v_callerName & Me.Name & ".")
+    End Sub
+
+    Private Sub frmNORVEVIAEvalution_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

@@ -5,26 +5,10 @@
 ''' it in the codification form. Back returns one level.
 ''' </summary>
 Public Class frmNORVEVIARptChain
-    Inherits System.Windows.Forms.Form
-
     Public v_callerName As String = ""
-    Friend WithEvents dgv1 As New DataGridView
-    Friend WithEvents btnBack As New Button
-    Friend lblPath As New Label
     ''' <summary>The plans opened so far, the last one being the plan shown; empty at the root.</summary>
     Private v_path As New List(Of String())
     Private v_isLawLevel As Boolean = False
-
-    Sub New()
-        Me.Text = "آمار جامع کل به جزء" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(900, 520)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 36
-        btnBack.Text = "بازگشت" : btnBack.SetBounds(5, 4, 90, 28)
-        lblPath.SetBounds(100, 10, 780, 20) : lblPath.Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
-        l_pnl.Controls.AddRange(New Control() {btnBack, lblPath})
-        dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        dgv1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        Me.Controls.Add(dgv1) : Me.Controls.Add(l_pnl)
-    End Sub
 
     Public Sub init(ByVal a_callerName As String)
         v_callerName = a_callerName
@@ -91,5 +75,10 @@ Public Class frmNORVEVIARptChain
         If v_path.Count = 0 Then Exit Sub
         v_path.RemoveAt(v_path.Count - 1)
         showLevel()
+    End Sub
+
+    Private Sub frmNORVEVIARptChain_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

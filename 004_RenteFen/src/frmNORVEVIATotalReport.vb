@@ -4,22 +4,7 @@
 ''' an optional date range.
 ''' </summary>
 Public Class frmNORVEVIATotalReport
-    Inherits System.Windows.Forms.Form
-
     Public v_callerName As String = ""
-    Friend ucDate1 As New UCDateLimit
-    Friend WithEvents btnShow As New Button
-    Friend dgv1 As New DataGridView
-
-    Sub New()
-        Me.Text = "آمار جامع" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(900, 520)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 70
-        ucDate1.Location = New Point(380, 3)
-        btnShow.Text = "نمايش" : btnShow.SetBounds(5, 5, 90, 28)
-        l_pnl.Controls.AddRange(New Control() {ucDate1, btnShow})
-        dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        Me.Controls.Add(dgv1) : Me.Controls.Add(l_pnl)
-    End Sub
 
     Public Sub showTotalReport(ByVal a_callerName As String)
         v_callerName = a_callerName
@@ -59,5 +44,10 @@ Public Class frmNORVEVIATotalReport
 
     Private Sub btnShow_Click(sender As Object, e As EventArgs) Handles btnShow.Click
         loadData()
+    End Sub
+
+    Private Sub frmNORVEVIATotalReport_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

@@ -4,37 +4,9 @@
 ''' none is selected), and a plan without children is deleted.
 ''' </summary>
 Public Class frmPlanManager
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents tv1 As New TreeView
-    Friend txtcaption As New TextBox
-    Friend txtdesc1 As New TextBox
-    Friend WithEvents btnNewChild As New Button
-    Friend WithEvents btnNewRoot As New Button
-    Friend WithEvents btnSave As New Button
-    Friend WithEvents btnDel As New Button
-    Friend WithEvents btnClose As New Button
     ''' <summary>The plan a save inserts under when v_isNew is True; 0 means a root plan.</summary>
     Private v_parent As PlanNode = Nothing
     Private v_isNew As Boolean = False
-
-    Sub New()
-        Me.Text = "تعريف ساختار موضوعي" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(900, 560)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Right : l_pnl.Width = 360
-        Dim l_lbl As New Label : l_lbl.Text = "عنوان :" : l_lbl.SetBounds(270, 10, 80, 20)
-        txtcaption.SetBounds(10, 8, 255, 22)
-        Dim l_lbl2 As New Label : l_lbl2.Text = "توضيحات :" : l_lbl2.SetBounds(270, 38, 80, 20)
-        txtdesc1.SetBounds(10, 36, 255, 80) : txtdesc1.Multiline = True
-        Dim l_y As Integer = 125
-        For Each l_btn As Button In New Button() {btnNewChild, btnNewRoot, btnSave, btnDel, btnClose}
-            l_btn.SetBounds(10, l_y, 255, 28) : l_y += 32
-        Next
-        btnNewChild.Text = "زير شاخه جديد" : btnNewRoot.Text = "شاخه اصلي جديد" : btnSave.Text = "ثبت"
-        btnDel.Text = "حذف" : btnClose.Text = "بستن"
-        l_pnl.Controls.AddRange(New Control() {l_lbl, txtcaption, l_lbl2, txtdesc1, btnNewChild, btnNewRoot, btnSave, btnDel, btnClose})
-        tv1.Dock = DockStyle.Fill : tv1.HideSelection = False
-        Me.Controls.Add(tv1) : Me.Controls.Add(l_pnl)
-    End Sub
 
     ''' <summary>Reloads the tree from lwplan.</summary>
     Public Sub init()
@@ -134,5 +106,10 @@ Public Class frmPlanManager
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmPlanManager_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class
