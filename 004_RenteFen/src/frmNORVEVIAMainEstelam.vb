@@ -4,50 +4,17 @@
 ''' vp_ignoreChanged is False marks the form changed and enables save.
 ''' </summary>
 Public Class frmNORVEVIAMainEstelam
-    Inherits System.Windows.Forms.Form
-
     Public vp_ignoreChanged As Boolean = True
     Public vp_Id As String = "0"
-    Friend txtsubjectdesc As New TextBox
-    Friend cmbnemayandeh As New ComboBox
-    Friend txtorgname As New TextBox
-    Friend txtletterno As New TextBox
-    Friend txtletterdate As New TextBox
-    Friend txtbaridno As New TextBox
-    Friend cmbKarshenas As New ComboBox
-    Friend txtdesc1 As New TextBox
-    Friend WithEvents btnNew As New Button
-    Friend WithEvents btnSave As New Button
-    Friend WithEvents btnClose As New Button
 
     Sub New()
-        Me.Text = "فرم گردش استعلامات" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(640, 400)
-        Dim l_y As Integer = 8
-        For Each l_pair As Object() In New Object()() {
-                New Object() {"موضوع استعلام :", txtsubjectdesc}, New Object() {"نماينده مجلس :", cmbnemayandeh},
-                New Object() {"نام دستگاه :", txtorgname}, New Object() {"شماره نامه وارده :", txtletterno},
-                New Object() {"تاريخ نامه وارده :", txtletterdate}, New Object() {"شماره ثبت بريد :", txtbaridno},
-                New Object() {"کارشناس :", cmbKarshenas}, New Object() {"توضيحات :", txtdesc1}}
-            Dim l_lbl As New Label : l_lbl.Text = l_pair(0) : l_lbl.SetBounds(510, l_y + 3, 120, 20)
-            Dim l_ctl As Control = l_pair(1)
-            l_ctl.SetBounds(20, l_y, 480, IIf(l_ctl Is txtdesc1 OrElse l_ctl Is txtsubjectdesc, 60, 22))
-            If TypeOf l_ctl Is TextBox Then CType(l_ctl, TextBox).Multiline = (l_ctl.Height > 22)
-            AddHandler l_ctl.TextChanged, AddressOf ctl_TextChanged
-            Me.Controls.Add(l_lbl) : Me.Controls.Add(l_ctl)
-            l_y += l_ctl.Height + 6
-        Next
-        cmbKarshenas.DropDownStyle = ComboBoxStyle.DropDownList
-        Dim l_x As Integer = 20
-        For Each l_btn As Button In New Button() {btnNew, btnSave, btnClose}
-            l_btn.SetBounds(l_x, l_y + 5, 90, 28) : l_x += 95 : Me.Controls.Add(l_btn)
-        Next
-        btnNew.Text = "جديد" : btnSave.Text = "ثبت" : btnClose.Text = "بستن"
+        InitializeComponent()
         setCombo(cmbnemayandeh, "NORVEVIAMajlesMember")
         setCombo(cmbKarshenas, g_UserCurr.dtUserListAccessed.Copy, "usrcap", "id")
-        btnSave.Enabled = False
     End Sub
 
-    Private Sub ctl_TextChanged(sender As Object, e As EventArgs)
+    Private Sub ctl_TextChanged(sender As Object, e As EventArgs) Handles txtsubjectdesc.TextChanged, cmbnemayandeh.TextChanged, txtorgname.TextChanged,
+        txtletterno.TextChanged, txtletterdate.TextChanged, txtbaridno.TextChanged, cmbKarshenas.TextChanged, txtdesc1.TextChanged
         If Not vp_ignoreChanged Then btnSave.Enabled = True
     End Sub
 
@@ -114,5 +81,10 @@ Public Class frmNORVEVIAMainEstelam
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmNORVEVIAMainEstelam_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

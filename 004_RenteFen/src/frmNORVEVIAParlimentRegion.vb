@@ -3,38 +3,8 @@
 ''' parliament terms form.
 ''' </summary>
 Public Class frmNORVEVIAParlimentRegion
-    Inherits System.Windows.Forms.Form
-
-    Friend WithEvents dgv1 As New DataGridView
-    Friend txtcaption As New TextBox
-    Friend txtprovince As New TextBox
-    Friend txtdesc1 As New TextBox
-    Friend WithEvents btnNew As New Button
-    Friend WithEvents btnSave As New Button
-    Friend WithEvents btnDel As New Button
-    Friend WithEvents btnClose As New Button
     ''' <summary>-1 means no stored record is loaded: save inserts.</summary>
     Dim v_id As Integer = -1
-
-    Sub New()
-        Me.Text = "حوزه هاي انتخابيه" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(700, 480)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 130
-        Dim l_y As Integer = 5
-        For Each l_pair As Object() In New Object()() {New Object() {"عنوان حوزه :", txtcaption}, New Object() {"استان :", txtprovince}, New Object() {"توضيحات :", txtdesc1}}
-            Dim l_lbl As New Label : l_lbl.Text = l_pair(0) : l_lbl.SetBounds(580, l_y + 3, 100, 20)
-            CType(l_pair(1), Control).SetBounds(150, l_y, 420, 22)
-            l_pnl.Controls.Add(l_lbl) : l_pnl.Controls.Add(l_pair(1))
-            l_y += 28
-        Next
-        Dim l_x As Integer = 150
-        For Each l_btn As Button In New Button() {btnNew, btnSave, btnDel, btnClose}
-            l_btn.SetBounds(l_x, 95, 90, 28) : l_x += 95 : l_pnl.Controls.Add(l_btn)
-        Next
-        btnNew.Text = "جديد" : btnSave.Text = "ثبت" : btnDel.Text = "حذف" : btnClose.Text = "بستن"
-        dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        dgv1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        Me.Controls.Add(dgv1) : Me.Controls.Add(l_pnl)
-    End Sub
 
     Private Function sqlText(ByVal s As String) As String
         Return s.Replace("'", "''")
@@ -106,5 +76,10 @@ Public Class frmNORVEVIAParlimentRegion
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmNORVEVIAParlimentRegion_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

@@ -3,30 +3,6 @@
 ''' of 0 or less. New and edit open frmTaskRefer, whose "save" reloads the list.
 ''' </summary>
 Public Class frmNORVEVIATaskList_Letter
-    Inherits System.Windows.Forms.Form
-
-    Friend dgv1 As New DataGridView
-    Friend WithEvents txtsearch As New TextBox
-    Friend WithEvents btnNew As New Button
-    Friend WithEvents btnEdit As New Button
-    Friend WithEvents btnRefresh As New Button
-    Friend WithEvents btnExit As New Button
-
-    Sub New()
-        Me.Text = "مکاتبات" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(900, 500)
-        Dim l_pnl As New Panel : l_pnl.Dock = DockStyle.Top : l_pnl.Height = 36
-        Dim l_x As Integer = 5
-        For Each l_btn As Button In New Button() {btnNew, btnEdit, btnRefresh, btnExit}
-            l_btn.SetBounds(l_x, 4, 90, 28) : l_x += 95
-            l_pnl.Controls.Add(l_btn)
-        Next
-        btnNew.Text = "نامه جديد" : btnEdit.Text = "مشاهده/ويرايش" : btnRefresh.Text = "بازخواني" : btnExit.Text = "خروج"
-        txtsearch.SetBounds(l_x + 10, 7, 250, 22) : l_pnl.Controls.Add(txtsearch)
-        dgv1.Dock = DockStyle.Fill : dgv1.ReadOnly = True : dgv1.AllowUserToAddRows = False
-        dgv1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        Me.Controls.Add(dgv1) : Me.Controls.Add(l_pnl)
-    End Sub
-
     Public Sub loadData()
         Dim l_src As String = Me.Name & ".loadData"
         Try
@@ -101,5 +77,10 @@ Public Class frmNORVEVIATaskList_Letter
 
     Private Sub frmNORVEVIATaskList_Letter_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         loadData()
+    End Sub
+
+    Private Sub frmNORVEVIATaskList_Letter_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class

@@ -4,51 +4,16 @@
 ''' Raises Action "save" after each save.
 ''' </summary>
 Public Class frmNORVEVIATaskReferTo
-    Inherits System.Windows.Forms.Form
-
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
     Public v_callerName As String = ""
     Public v_Id As String = "0"
     Public v_letterId As String = "0"
     Public v_parentid As String = "0"
 
-    Friend grpRefer As New GroupBox
-    Friend grpResponse As New GroupBox
-    Friend cmbUserSender As New ComboBox
-    Friend cmbUser_rec As New ComboBox
-    Friend txtEstimateDate As New TextBox
-    Friend txtEstimateTime As New TextBox
-    Friend txtReferDesc As New TextBox
-    Friend txtActionCaption As New TextBox
-    Friend txtResponseDesc As New TextBox
-    Friend WithEvents btnPlanReferSave As New Button
-    Friend WithEvents btnClose As New Button
-
     Sub New()
-        Me.Text = "ارجاع نامه" : Me.RightToLeft = RightToLeft.Yes : Me.ClientSize = New Size(600, 430)
-        grpRefer.Text = "ارجاع" : grpRefer.SetBounds(5, 5, 590, 220)
-        grpResponse.Text = "پاسخ / اقدام" : grpResponse.SetBounds(5, 230, 590, 150)
-        addRow(grpRefer, 20, "ارجاع دهنده :", cmbUserSender, 250, 22)
-        addRow(grpRefer, 48, "گيرنده :", cmbUser_rec, 250, 22)
-        addRow(grpRefer, 76, "مهلت (تاريخ) :", txtEstimateDate, 120, 22)
-        addRow(grpRefer, 104, "مهلت (ساعت) :", txtEstimateTime, 120, 22)
-        addRow(grpRefer, 132, "شرح ارجاع :", txtReferDesc, 440, 80)
-        addRow(grpResponse, 20, "اقدام :", txtActionCaption, 440, 22)
-        addRow(grpResponse, 48, "شرح پاسخ :", txtResponseDesc, 440, 90)
-        txtReferDesc.Multiline = True : txtResponseDesc.Multiline = True
-        cmbUserSender.DropDownStyle = ComboBoxStyle.DropDownList : cmbUser_rec.DropDownStyle = ComboBoxStyle.DropDownList
-        btnPlanReferSave.Text = "ثبت" : btnPlanReferSave.SetBounds(5, 390, 100, 30)
-        btnClose.Text = "بستن" : btnClose.SetBounds(110, 390, 100, 30)
-        Me.Controls.AddRange(New Control() {grpRefer, grpResponse, btnPlanReferSave, btnClose})
+        InitializeComponent()
         setCombo(cmbUserSender, g_UserCurr.dtUserListAccessed4Letter.Copy, "usrCap", "id")
         setCombo(cmbUser_rec, g_UserCurr.dtUserListAccessed4Letter.Copy, "usrCap", "id")
-    End Sub
-
-    Private Sub addRow(ByVal a_grp As GroupBox, ByVal a_y As Integer, ByVal a_cap As String, ByVal a_ctl As Control, ByVal a_w As Integer, ByVal a_h As Integer)
-        Dim l_lbl As New Label
-        l_lbl.Text = a_cap : l_lbl.SetBounds(470, a_y + 3, 110, 20)
-        a_ctl.SetBounds(20, a_y, a_w, a_h)
-        a_grp.Controls.Add(l_lbl) : a_grp.Controls.Add(a_ctl)
     End Sub
 
     Private Function q(ByVal a_text As String) As String
@@ -124,5 +89,10 @@ Public Class frmNORVEVIATaskReferTo
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmNORVEVIATaskReferTo_Load(sender As Object, e As EventArgs) Handles Me.Load
+        g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
+        g_UserCurr.setTrustyFormMenues(Me, Me.Name)
     End Sub
 End Class
