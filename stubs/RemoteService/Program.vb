@@ -17,7 +17,6 @@ Public Module Program
         Dim v_port As String = Environment.GetEnvironmentVariable("REMOTESERVICE_PORT")
         If a_args.Length > 0 Then v_port = a_args(0)
         If String.IsNullOrEmpty(v_port) Then v_port = "8085"
-        Dim v_dir As String = AppDomain.CurrentDomain.BaseDirectory
         v_dbPath = If(a_args.Length > 1, a_args(1), System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RemoteService.db"))
         ' the port first: a stand-in that can't have its port must not recreate a db file another one uses
         Dim v_listener As New System.Net.HttpListener
@@ -25,14 +24,7 @@ Public Module Program
             v_listener.Prefixes.Add("http://127.0.0.1:" & v_p.Trim & "/")
         Next
         v_listener.Start()
-        If System.IO.File.Exists(v_dbPath) Then System.IO.File.Delete(v_dbPath)
-        v_cnn = openDB(v_dbPath)
-        For Each v_file As String In {"schema.sql", "sample.sql"}
-            Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(v_dir, v_file)), v_cnn)
-                v_cmd.ExecuteNonQuery()
-            End Using
-            If v_file = "schema.sql" Then bitTriggers()
-        Next
+        v_cnn = createDB(v_dbPath, {"schema.sql", "sample.sql"})
         Console.WriteLine("RemoteService listening on http://127.0.0.1:" & v_port & "/  db: " & v_dbPath)
         Do
             Dim v_ctx As System.Net.HttpListenerContext = v_listener.GetContext()
@@ -49,10 +41,23 @@ Public Module Program
         Loop
     End Function
 
+    ''' <summary>A new database at a_path from the .sql files beside the program (schema.sql first).</summary>
+    Public Function createDB(ByVal a_path As String, ByVal a_files As String()) As System.Data.SQLite.SQLiteConnection
+        If System.IO.File.Exists(a_path) Then System.IO.File.Delete(a_path)
+        Dim v_c As System.Data.SQLite.SQLiteConnection = openDB(a_path)
+        For Each v_file As String In a_files
+            Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, v_file)), v_c)
+                v_cmd.ExecuteNonQuery()
+            End Using
+            If v_file = "schema.sql" Then bitTriggers(v_c)
+        Next
+        Return v_c
+    End Function
+
     ''' <summary>BIT columns keep 1/0 as SQL Server stores them, whatever 'True'/'False'/-1 an insert or update gives.</summary>
-    Private Sub bitTriggers()
+    Private Sub bitTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
         Dim v_sb As New System.Text.StringBuilder
-        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='BIT'", v_cnn)
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='BIT'", a_cnn)
             Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
                 While v_rd.Read()
                     Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
@@ -63,7 +68,7 @@ Public Module Program
                 End While
             End Using
         End Using
-        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, v_cnn)
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, a_cnn)
             v_cmd.ExecuteNonQuery()
         End Using
     End Sub

@@ -1,7 +1,7 @@
 ' Stand-in part: lets the SQL Server SQL the program sends run on SQLite. Registers the SQL Server functions the program's
 ' SQL calls and rewrites the few forms SQLite lacks (top N, + between strings, batches without ";", delete without from,
 ' dbo. prefixes, N'..' literals, convert(type, ..), isnull/left/right as function names, begin/commit tran).
-Module SqlServerDialect
+Public Module SqlServerDialect
 
     Private Class Tok
         Public K As Char   ' s string, w word, b [bracket], o operator, _ space
@@ -180,6 +180,18 @@ Module SqlServerDialect
                 End Select
             End If
             If isW(v_t, "tran") Then v_t.T = "transaction"
+            If isW(v_t, "truncate") AndAlso isW(v_next, "table") Then
+                v_t.T = "delete"
+                v_next.T = "from"
+            End If
+            ' nvarchar(max) → nvarchar: SQLite takes only a number as a type's size
+            Dim v_open As Integer = sig(v_l, i, -1)
+            If isW(v_t, "max") AndAlso v_next IsNot Nothing AndAlso v_next.T = ")" AndAlso v_open >= 0 AndAlso v_l(v_open).T = "(" Then
+                v_l.RemoveRange(v_open, sig(v_l, i, 1) - v_open + 1)
+                v_depth0 -= 1
+                i = v_open
+                Continue While
+            End If
             i += 1
         End While
         ' 2: + between strings
