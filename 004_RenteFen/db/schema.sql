@@ -10,9 +10,9 @@ CREATE TABLE approved (
   appyear TEXT,
   body TEXT,
   effectivecap TEXT,
-  effectiveid INTEGER,
+  effectiveid TEXT,
   executercap TEXT,
-  executerid INTEGER,
+  executerid TEXT,
   ISCONGRESS INTEGER,
   ISCORRECTIONLETTER INTEGER,
   islaw INTEGER,
@@ -30,7 +30,7 @@ CREATE TABLE approved (
   stm INTEGER,
   title TEXT,
   topiccap TEXT,
-  topicid INTEGER
+  topicid TEXT
 );
 CREATE TABLE approved1 (
   id INTEGER PRIMARY KEY,
@@ -38,9 +38,9 @@ CREATE TABLE approved1 (
   appyear TEXT,
   body TEXT,
   effectivecap TEXT,
-  effectiveid INTEGER,
+  effectiveid TEXT,
   executercap TEXT,
-  executerid INTEGER,
+  executerid TEXT,
   ISCONGRESS INTEGER,
   ISCORRECTIONLETTER INTEGER,
   islaw INTEGER,
@@ -55,18 +55,18 @@ CREATE TABLE approved1 (
   statusdate TEXT,
   title TEXT,
   topiccap TEXT,
-  topicid INTEGER
+  topicid TEXT
 );
 CREATE TABLE approvedeffective (
   id INTEGER PRIMARY KEY,
   effectivecap TEXT,
-  effectiveid INTEGER,
+  effectiveid TEXT,
   f_lwlawid INTEGER
 );
 CREATE TABLE approvedexecuter (
   id INTEGER PRIMARY KEY,
   executercap TEXT,
-  executerid INTEGER,
+  executerid TEXT,
   f_lwlawid INTEGER
 );
 CREATE TABLE approvedimported (
@@ -158,7 +158,22 @@ CREATE TABLE approvedrailway (
   rundaterail TEXT,
   deadlinerail TEXT,
   effectionrail TEXT,
-  [desc] TEXT
+  [desc] TEXT,
+  appyear TEXT,
+  effectiveid TEXT,
+  executerid TEXT,
+  ISCONGRESS INTEGER,
+  ISCORRECTIONLETTER INTEGER,
+  islaw INTEGER,
+  ISOPINION INTEGER,
+  ISREGULATION INTEGER,
+  liketitle TEXT,
+  ordno INTEGER,
+  originType TEXT,
+  rulegroup TEXT,
+  statusdate TEXT,
+  stm INTEGER,
+  topicid TEXT
 );
 CREATE TABLE approvedsec (
   id INTEGER PRIMARY KEY,

@@ -122,6 +122,7 @@ Public Module SqlServerDialect
         Dim i As Integer = 0
         Dim v_depth0 As Integer = 0
         Dim v_selAt As Integer = -1
+        Dim v_updTable As String = ""
         While i < v_l.Count
             Dim v_t As Tok = v_l(i)
             Dim v_next As Tok = tokAt(v_l, sig(v_l, i, 1))
@@ -183,6 +184,14 @@ Public Module SqlServerDialect
             If isW(v_t, "truncate") AndAlso isW(v_next, "table") Then
                 v_t.T = "delete"
                 v_next.T = "from"
+            End If
+            ' update T set T.c = .. → set c = ..: SQLite names no table before a column it sets
+            If isW(v_t, "update") AndAlso v_next IsNot Nothing Then v_updTable = v_next.T
+            Dim v_col As Integer = sig(v_l, sig(v_l, i, 1), 1)
+            If v_updTable <> "" AndAlso isW(v_t, v_updTable) AndAlso v_next IsNot Nothing AndAlso v_next.T = "." AndAlso tokAt(v_l, sig(v_l, v_col, 1)) IsNot Nothing AndAlso v_l(sig(v_l, v_col, 1)).T = "=" AndAlso
+                (isW(tokAt(v_l, sig(v_l, i, -1)), "set") OrElse tokAt(v_l, sig(v_l, i, -1))?.T = ",") Then
+                v_l.RemoveRange(i, v_col - i)
+                Continue While
             End If
             ' nvarchar(max) → nvarchar: SQLite takes only a number as a type's size
             Dim v_open As Integer = sig(v_l, i, -1)
