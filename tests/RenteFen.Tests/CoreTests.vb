@@ -5,23 +5,28 @@ Public Class CoreFixture
     Private Shared ReadOnly v_port As Integer = New Uri(RenteFen.mdlDB.getAppSetting("ServiceURL", "http://127.0.0.1:8085/")).Port
 
     Public Sub New()
-        If Not isUp() Then
-            Dim l_exe As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/RemoteService/bin/Debug/net48/RemoteService.exe"))
-            v_proc = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & v_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "coretests" & v_port & ".db")) With {.UseShellExecute = False})
-            For i As Integer = 1 To 100
-                If isUp() Then Exit For
-                System.Threading.Thread.Sleep(200)
-            Next
-        End If
+        v_proc = startStub("RemoteService", v_port, "coretests")
         RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAUser where usrname like 'coretest%'", "CoreTests")
         RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest','pw1','f','l',1,'1499/12/29',14991229,',')", "CoreTests")
         RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest_old','pw1','f','l',1,'1300/01/01',13000101,',')", "CoreTests")
         Assert.Equal("", RenteFen.frmLogIn.logIn("coretest", "pw1", "CoreTests"))
     End Sub
 
-    Private Shared Function isUp() As Boolean
+    ''' <summary>Starts stubs/a_name on the port (db a_db + port in the temp folder) when nothing answers there; Nothing when one does.</summary>
+    Friend Shared Function startStub(ByVal a_name As String, ByVal a_port As Integer, ByVal a_db As String) As System.Diagnostics.Process
+        If isUp(a_port) Then Return Nothing
+        Dim l_exe As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/" & a_name & "/bin/Debug/net48/" & a_name & ".exe"))
+        Dim l_proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & a_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), a_db & a_port & ".db")) With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            If isUp(a_port) Then Exit For
+            System.Threading.Thread.Sleep(200)
+        Next
+        Return l_proc
+    End Function
+
+    Private Shared Function isUp(ByVal a_port As Integer) As Boolean
         Try
-            Using l_c As New System.Net.Sockets.TcpClient("127.0.0.1", v_port)
+            Using l_c As New System.Net.Sockets.TcpClient("127.0.0.1", a_port)
                 Return True
             End Using
         Catch

@@ -1,10 +1,10 @@
 ''' <summary>Import, export and conversion jobs, run through the program's own code (remote-service stand-in, SQLite files, MariaDB).</summary>
 <Xunit.Collection("Core")>
 Public Class ImportTests
-    Implements IClassFixture(Of CoreFixture)
+    Implements IClassFixture(Of CoreFixture), IClassFixture(Of SqlServerFixture)
 
     ''' <summary>Answers every message box a job shows: a WinForms timer of the test's thread ticks inside the dialog's loop.</summary>
-    Private Class AutoAnswer
+    Friend Class AutoAnswer
         Implements IDisposable
         Private ReadOnly v_t As New System.Windows.Forms.Timer With {.Interval = 20}
         Public Sub New(Optional ByVal a_answer As DialogResult = DialogResult.Yes)
@@ -21,7 +21,7 @@ Public Class ImportTests
     End Class
 
     ''' <summary>A new SQLite file holding the given statements; becomes the "Cust" database of the LawBrowser4 jobs.</summary>
-    Private Shared Function custDb(ParamArray a_sql() As String) As String
+    Friend Shared Function custDb(ParamArray a_sql() As String) As String
         Dim l_path As String = System.IO.Path.GetTempFileName()
         Dim l_cnn As New System.Data.SQLite.SQLiteConnection("Data Source=" & l_path & ";Version=3;UseUTF16Encoding=True;")
         l_cnn.Open()
@@ -34,7 +34,7 @@ Public Class ImportTests
         Return l_path
     End Function
 
-    Private Shared Function cust(ByVal a_sql As String) As String
+    Friend Shared Function cust(ByVal a_sql As String) As String
         Return RenteFen.mdlDB.getSQLiteDTCust(a_sql).Rows(0)(0).ToString
     End Function
 
@@ -43,7 +43,7 @@ Public Class ImportTests
         Return New RenteFen.clsManager(New Form)
     End Function
 
-    Private Shared Sub run(ByVal a_obj As Object, ByVal a_method As String, ParamArray a_args() As Object)
+    Friend Shared Sub run(ByVal a_obj As Object, ByVal a_method As String, ParamArray a_args() As Object)
         a_obj.GetType().GetMethod(a_method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a_obj, a_args)
     End Sub
 
@@ -88,6 +88,7 @@ Public Class ImportTests
             Dim l_row As DataRow = CType(f.dgv1.DataSource, DataTable).Select("titlerail like '%آزمون%'")(0)
             Assert.Equal("مجلس شورای ملی|معتبر", l_row("approvercaprail") & "|" & l_row("statuscaprail"))
         End Using
+        Assert.Equal("معتبر", SqlServerTests.sqlRows("select statuscaprail from approvedrailway where titlerail like '%آزمون%'"))
     End Sub
 
     <Fact>
@@ -158,10 +159,14 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Public Sub AndroidExportWritesTopics()
+    Public Sub AndroidExportWritesTopicsAndLaws()
         RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=990003")
         RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption,hierarchy,planlevel,ordno) values (990003,'موضوع آزمون',',758,990003,',2,1)")
-        Dim l_android As String = custDb("create table mmtopic (id integer, caption text, hierarchy text, fehrestlevel int, ordno int)")
+        RenteFen.mdlDB.SQLExec("delete from approved delete from approvedsec insert into approved (id,title,rowno,rulegroup,appyear,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,originid,stm)" &
+                               " values (7,N'قانون همراه',1,1,1350,1,0,0,0,0,70,5) insert into approvedsec (id,f_approvedid,sectext,textordno,plancaps,originid,stm) values (8,70,N'ماده 1',1,N'سلامت',80,6)")
+        Dim l_android As String = custDb("create table mmtopic (id integer, caption text, hierarchy text, fehrestlevel int, ordno int)", "create table aipebookset (id integer, convalue text)", "insert into aipebookset values (201,''),(202,'')",
+            "create table approved (id integer, title text, rowno int, rulegroup int, rulegrouptitle text, approvaldate text, appyear int, executerid text, executercap text, topicid text, topiccap text, islaw int, ISREGULATION int, ISCORRECTIONLETTER int, ISOPINION int, ISCONGRESS int, effectivecap text, effectiveid text, statuscap text, originid int)",
+            "create table approvedsec (id integer, f_approvedid int, sectext text, textordno int, planids text, plancaps text, effectiveids text, effectivecaps text, notetext text, originid int)")
         Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
             f.rdoSQL.Checked = True
             f.chkAndroid.Checked = True
@@ -169,6 +174,7 @@ Public Class ImportTests
             run(f, "StartConvert")
         End Using
         Assert.Equal(".758.990003.", cust("select hierarchy from mmtopic where id=990003"))
+        Assert.Equal("7|70|5|ماده 1", cust("select a.id||'|'||a.originid||'|'||(select convalue from aipebookset where id=201)||'|'||s.sectext from approved a, approvedsec s"))
     End Sub
 
     <Fact>

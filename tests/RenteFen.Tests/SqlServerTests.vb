@@ -1,0 +1,69 @@
+''' <summary>Starts the SQL Server stand-in (stubs/SqlServer) when nothing answers on the port of the program's connection string.</summary>
+Public Class SqlServerFixture
+    Implements IDisposable
+    Private ReadOnly v_proc As System.Diagnostics.Process = CoreFixture.startStub("SqlServer", CInt(RenteFen.mdlDB.getConnectionString().Split(";"c).First(Function(p) p.StartsWith("Data Source")).Split(","c).Last), "sqlservertests")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If v_proc IsNot Nothing AndAlso Not v_proc.HasExited Then v_proc.Kill()
+    End Sub
+End Class
+
+''' <summary>The jobs that write to SQL Server through SqlClient, run through the program's own code against the stand-in.</summary>
+<Xunit.Collection("Core")>
+Public Class SqlServerTests
+    Implements IClassFixture(Of CoreFixture), IClassFixture(Of SqlServerFixture)
+
+    Friend Shared Function sqlRows(ByVal a_sql As String) As String
+        Return String.Join(",", RenteFen.mdlDB.getSQLDT(a_sql).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Function
+
+    <Fact>
+    Public Sub LawBrowserCopyFillsSqlServerTables()
+        Dim l_prev As Form = RenteFen.mdlDB.g_mdiForm
+        RenteFen.mdlDB.v_SQLiteNadadFilePath = ImportTests.custDb(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")),
+                                                                 "insert into lwlaw (id,caption) values (991,'قانون کپی'),(992,'قانون دوم')")
+        RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
+        RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+        Using f As New RenteFen.frmMain, a As New ImportTests.AutoAnswer
+            RenteFen.mdlDB.g_mdiForm = f
+            ImportTests.run(f, "mnuAdminAction_SQLIteNahad2AIPSQL_Click", Nothing, EventArgs.Empty)
+        End Using
+        RenteFen.mdlDB.g_mdiForm = l_prev
+        RenteFen.mdlDB.v_sqliteNahadCnn.Close()
+        RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+        Assert.Equal("991,992", sqlRows("select id from lwlaw where id in (991,992) order by id"))
+        Assert.Equal("0", sqlRows("select count(*) from lwlawplan"))
+    End Sub
+
+    <Fact>
+    Public Sub RailwayInternalApprovedSavesItsRowsIntoApprovedRailway()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990008 insert into lwlaw (id,caption) values (990008,'قانون راه آهن داخلي')")
+        RenteFen.mdlDB.SQLExec("delete from approved where originid=990008 insert into approved (id,title,originid) values (9,N'قانون راه آهن داخلي',990008)")
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن داخلي", "شـناسـنامه قـانـون"}))
+        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
+            f.txtPlanId.Text = "762"
+            ImportTests.run(f, "convertInternalApproved", l_file)
+        End Using
+        Assert.Equal("990008", sqlRows("select originid from approvedrailway where title='قانون راه آهن داخلي'"))
+    End Sub
+
+    <Fact>
+    Public Sub ExecuterConversionRunsItsBatch()
+        RenteFen.mdlDB.SQLExecCMD("delete from LWEXECUTOR where f_lwlawid=990005 delete from cmorganization where id in (990006,990007)")
+        RenteFen.mdlDB.SQLExecCMD("insert into cmorganization (id,caption) values (990006,'وزارت'),(990007,'سازمان') insert into LWEXECUTOR (f_lwlawid,F_CMORGANIZATIONID) values (990005,990006),(990005,990007)")
+        Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
+            For Each l_chk As CheckBox In {f.chkNullDate, f.chkTopic, f.chkEffective, f.chkBody, f.chkLaws, f.chkUpdate, f.chkOpinion, f.chkLawOpinionMerg, f.chkAndroid, f.chkIsIndexCreate}
+                l_chk.Checked = False
+            Next
+            ImportTests.run(f, "btnStart_Click", Nothing, EventArgs.Empty)
+            ' the batch runs on its own connection (frmAsyncDML); its outcome comes to the log list
+            For i As Integer = 1 To 200
+                If f.lstRes.Items.Cast(Of Object).Any(Function(x) x.ToString.Contains(" rows ") OrElse x.ToString.Contains(" error ")) Then Exit For
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(50)
+            Next
+        End Using
+        Assert.Equal(",990006,990007,", sqlRows("select executerid from approvedexecuter where F_LWLawID=990005"))
+    End Sub
+End Class
