@@ -47,18 +47,22 @@ Friend Class Session
                 Dim v_msg As Byte() = readMessage(v_type)
                 If v_msg Is Nothing Then Exit Do
                 Dim w As New TdsWriter
-                Select Case v_type
-                    Case &H12 : preLogin(w)
-                    Case &H10 : login(v_msg, w)
-                    Case &H1
-                        Dim v_at As Integer = BitConverter.ToInt32(v_msg, 0)   ' after ALL_HEADERS
-                        execute(w, Text.Encoding.Unicode.GetString(v_msg, v_at, v_msg.Length - v_at), Nothing, False)
-                    Case &H3 : rpc(v_msg, w)
-                    Case &H6 : w.done(&HFD, &H20, 0)   ' attention: nothing runs on after an answer
-                    Case Else
-                        w.errorToken("TDS message type " & v_type & " is not served here")
-                        w.done(&HFD, 2, 0)
-                End Select
+                Try
+                    Select Case v_type
+                        Case &H12 : preLogin(w)
+                        Case &H10 : login(v_msg, w)
+                        Case &H1
+                            Dim v_at As Integer = BitConverter.ToInt32(v_msg, 0)   ' after ALL_HEADERS
+                            execute(w, Text.Encoding.Unicode.GetString(v_msg, v_at, v_msg.Length - v_at), Nothing, False)
+                        Case &H3 : rpc(v_msg, w)
+                        Case &H6 : w.done(&HFD, &H20, 0)   ' attention: nothing runs on after an answer
+                        Case Else : Throw New NotSupportedException("TDS message type " & v_type & " is not served here")
+                    End Select
+                Catch ex As NotSupportedException
+                    w = New TdsWriter
+                    w.errorToken(ex.Message)
+                    w.done(&HFD, 2, 0)
+                End Try
                 send(w.ToArray)
             Loop
         Catch ex As IO.IOException
@@ -151,11 +155,7 @@ Friend Class Session
             r.ReadByte()
             v_vals.Add(New SQLiteParameter(v_name, readValue(r)))
         End While
-        If Not (v_proc = "#10" OrElse v_proc.ToLower = "sp_executesql") Then
-            w.errorToken("procedure " & v_proc & " is not served here")
-            w.done(&HFE, 2, 0)
-            Return
-        End If
+        If Not (v_proc = "#10" OrElse v_proc.ToLower = "sp_executesql") Then Throw New NotSupportedException("procedure " & v_proc & " is not served here")
         execute(w, CStr(v_vals(0).Value), v_vals.Skip(2).ToList, True)
     End Sub
 

@@ -3,6 +3,12 @@ Public Class SqlServerFixture
     Implements IDisposable
     Private ReadOnly v_proc As System.Diagnostics.Process = CoreFixture.startStub("SqlServer", CInt(RenteFen.mdlDB.getConnectionString().Split(";"c).First(Function(p) p.StartsWith("Data Source")).Split(","c).Last), "sqlservertests")
 
+    Public Sub New()
+        ' connections the program holds to a stand-in of an earlier fixture are dead
+        RenteFen.mdlDB.v_sqlCnn = Nothing
+        System.Data.SqlClient.SqlConnection.ClearAllPools()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If v_proc IsNot Nothing AndAlso Not v_proc.HasExited Then v_proc.Kill()
     End Sub
