@@ -1,7 +1,7 @@
 ' Stand-in part: lets the SQL Server SQL the program sends run on SQLite. Registers the SQL Server functions the program's
 ' SQL calls and rewrites the few forms SQLite lacks (top N, + between strings, batches without ";", delete without from,
 ' dbo. prefixes, N'..' literals, convert(type, ..), isnull/left/right as function names, begin/commit tran).
-Module SqlServerDialect
+Public Module SqlServerDialect
 
     Private Class Tok
         Public K As Char   ' s string, w word, b [bracket], o operator, _ space
@@ -122,6 +122,7 @@ Module SqlServerDialect
         Dim i As Integer = 0
         Dim v_depth0 As Integer = 0
         Dim v_selAt As Integer = -1
+        Dim v_updTable As String = ""
         While i < v_l.Count
             Dim v_t As Tok = v_l(i)
             Dim v_next As Tok = tokAt(v_l, sig(v_l, i, 1))
@@ -184,6 +185,22 @@ Module SqlServerDialect
             If isW(v_t, "truncate") AndAlso isW(v_next, "table") Then
                 v_t.T = "delete"
                 v_next.T = "from"
+            End If
+            ' update T set T.c = .. → set c = ..: SQLite names no table before a column it sets
+            If isW(v_t, "update") AndAlso v_next IsNot Nothing Then v_updTable = v_next.T
+            Dim v_col As Integer = sig(v_l, sig(v_l, i, 1), 1)
+            If v_updTable <> "" AndAlso isW(v_t, v_updTable) AndAlso v_next IsNot Nothing AndAlso v_next.T = "." AndAlso tokAt(v_l, sig(v_l, v_col, 1)) IsNot Nothing AndAlso v_l(sig(v_l, v_col, 1)).T = "=" AndAlso
+                (isW(tokAt(v_l, sig(v_l, i, -1)), "set") OrElse tokAt(v_l, sig(v_l, i, -1))?.T = ",") Then
+                v_l.RemoveRange(i, v_col - i)
+                Continue While
+            End If
+            ' nvarchar(max) → nvarchar: SQLite takes only a number as a type's size
+            Dim v_open As Integer = sig(v_l, i, -1)
+            If isW(v_t, "max") AndAlso v_next IsNot Nothing AndAlso v_next.T = ")" AndAlso v_open >= 0 AndAlso v_l(v_open).T = "(" Then
+                v_l.RemoveRange(v_open, sig(v_l, i, 1) - v_open + 1)
+                v_depth0 -= 1
+                i = v_open
+                Continue While
             End If
             i += 1
         End While
