@@ -37,6 +37,7 @@ Partial Public Class NORVEVIATanghihCommon
         For Each l_rowView As DataRowView In l_dt.DefaultView
             l_row = a_dtRet.NewRow
             l_row("id") = l_rowView("id")
+            l_row("topicnahadIds") = l_rowView("topicnahadIds")
             If a_parentCap.Trim.Equals("") Then
                 l_row("caption") = l_rowView("caption")
             Else

@@ -7,7 +7,7 @@ Public Class KeywordsTests
 
     Public Sub New()
         If v_ready Then Exit Sub
-        For Each q As String In {"delete from lwlaw where id between 770001 and 770002", "delete from lwsection where id=7700011", "delete from lwphase where id=770001",
+        For Each q As String In {"delete from lwlaw where id between 770001 and 770002", "delete from lwsection where id between 7700011 and 7700012", "delete from lwphase where id=770001",
                 "delete from lwsectiontopic where f_lwlawid=770001", "delete from lwtopic where id between 770001 and 770003", "delete from lwplan where id=77001",
                 "delete from lwlawplan where f_lwplanid=77001", "delete from Terminologi where id=77001", "delete from FarhangMotaradefMotazad where id=77001",
                 "insert into lwlaw (id,caption,islaw,approverdesc,f_cmbasetableid_laststatus) values (770001,'قانون پژوهانه نخست',1,'مجلس',1)",
@@ -22,6 +22,8 @@ Public Class KeywordsTests
                 "insert into lwsectiontopic (f_lwlawid,f_sectionid,f_topicid) values (770001,7700011,770003)",
                 "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno,topicnahadids) values (77001,'پلان پژوهانه',1,0,',77001,',1,',770003,')",
                 "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate) values (77001,7700011,1,0)",
+                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno) values (7700012,770002,'متن بي مبحث',1,'1')",
+                "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate) values (77001,7700012,1,0)",
                 "insert into Terminologi (id,word,detail) values (77001,'اصطلاح پژوهانه','شرح')",
                 "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77001,'واژه پژوهانه','معني')",
                 "delete from lwkeyword where id=77001", "insert into lwkeyword (id,caption,wordtype) values (77001,'واژهنامهآزما',0)",
@@ -31,7 +33,7 @@ Public Class KeywordsTests
                 "insert into NORVEVIADastourThesaurusContent (id,approvedcap,approvedsec,rel_thesaurus_id,approvedsecid) values (77001,'قانون پژوهانه','<p>بند <b>اصطلاحنامه</b></p>',77001,7700011)"}
             RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
         Next
-        For Each n As String In {"v_dtWords", "v_dtThesaurusExWords"}
+        For Each n As String In {"v_dtWords", "v_dtThesaurusExWords", "vp_dtPlanList", "vp_dtPlanSec"}
             GetType(RenteFen.NORVEVIATanghihCommon).GetField(n, BF Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Next
         v_ready = True
@@ -91,8 +93,8 @@ Public Class KeywordsTests
     <Fact>
     Public Sub KeywordCycleManager_ListsThePlansLawsUnderChosenTopics()
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
-            f.cmbPlan.ValueMember = "id"
-            f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
+            Assert.Empty(dismiss(Sub() f.init()))
+            f.cmbPlan.SelectedValue = "77001"
             f.chkIsTopic.Checked = True
             Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
@@ -102,8 +104,8 @@ Public Class KeywordsTests
     <Fact>
     Public Sub KeywordCycleManager_LeavesOutSectionsUnderExcludedTopics()
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
-            f.cmbPlan.ValueMember = "id"
-            f.cmbPlan.DataSource = RenteFen.mdlDB.getDT("select id,caption,topicnahadIds from lwplan where id=77001")
+            Assert.Empty(dismiss(Sub() f.init()))
+            f.cmbPlan.SelectedValue = "77001"
             f.chkIsTopic.Checked = False : f.chkIsTopicNot.Checked = True
             Assert.Empty(dismiss(Sub() run(f.btnSearchLawOfPlan, "OnClick", EventArgs.Empty)))
             Assert.Empty(rows(f.dgv1))
