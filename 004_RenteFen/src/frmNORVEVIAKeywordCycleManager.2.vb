@@ -33,10 +33,12 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         ' dt1 and dt2 are loaded under the same checkbox condition that reads them at 134. That
         ' branch also requires a non-empty a_wcTopic, so both tables exist whenever they are used.
         If Not a_wcTopic.Trim.Equals("") AndAlso chkIsTopicNot.Checked AndAlso Not chkIsTopic.Checked Then
-            dt1 = getDT("select lst.F_SECTIONID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where " & getLWTopicHIERARCHY(False), m_rutineName & ".getDTSecID")
+            ' With no topic picked the condition finds no row, so nothing is excluded.
+            Dim l_wcNot As String = IIf(getLWTopicHIERARCHY(False).Equals(""), "1=2", getLWTopicHIERARCHY(False))
+            dt1 = getDT("select lst.F_SECTIONID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where " & l_wcNot, m_rutineName & ".getDTSecID")
             dt1.DefaultView.Sort = "F_SECTIONID"
 
-            dt2 = getDT("select lst.F_LWLAWID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where (" & getLWTopicHIERARCHY(False) & ") AND lst.F_SECTIONID IS NULL", m_rutineName & ".getDTLawID")
+            dt2 = getDT("select lst.F_LWLAWID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where (" & l_wcNot & ") AND lst.F_SECTIONID IS NULL", m_rutineName & ".getDTLawID")
 
 
             dt2.DefaultView.Sort = "F_LWLAWID"

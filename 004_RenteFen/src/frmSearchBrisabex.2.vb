@@ -264,7 +264,7 @@ Partial Public Class frmSearchBrisabex
             If (a_isCompleteColumn) Then
                 If (whereTopic.Trim.Equals("")) Then
                     SQL = " select l.F_CMBASETABLEID_LASTSTATUS lwstatusid, l.id,org.caption apcaption, l.RULENO,l.LAWNO,ap.APPROVEDATE,l.caption " & _
-                           ",ls.SectionText,ls.TextOrder,ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,'جهت مشاهده کليک کنيد' topiccap  , ls.id lwsecid,t.HIERARCHY from lwlaw l  " & _
+                           ",ls.SectionText,ls.TextOrder,ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,'جهت مشاهده کليک کنيد' topiccap  , ls.id lwsecid from lwlaw l  " & _
                                  "inner join LWPHASE p on l.id=p.F_LWLAWID LEFT  JOIN lwapprover ap on p.id=ap.F_LWPHASEID  left  JOIN cmorganization org on org.id=ap.F_CMORGANIZATIONID  left join lwsection ls on l.id=ls.F_lwlawid  where  " & SQL
 
                     dt = getSQLiteNahadDT(SQL, Nothing, "")

@@ -33,10 +33,12 @@ Partial Public Class frmSearchBrisabex
         ' that carry the excluded topics. Grouped rows whose section or law appears here are
         ' dropped later. The same condition guards that use, so neither table is Nothing there.
         If Not a_wcTopic.Trim.Equals("") AndAlso chkIsTopicNot.Checked AndAlso Not chkIsTopic.Checked Then
+            ' With no topic picked the condition finds no row, so nothing is excluded.
+            Dim l_wcNot As String = IIf(getLWTopicHIERARCHY(False).Equals(""), "1=2", getLWTopicHIERARCHY(False))
 
-            dtCombinedSecIDs = mdlDB.getDT("select lst.F_SECTIONID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where " & getLWTopicHIERARCHY(False), fn & ".getDTSecID")
+            dtCombinedSecIDs = mdlDB.getDT("select lst.F_SECTIONID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where " & l_wcNot, fn & ".getDTSecID")
             dtCombinedSecIDs.DefaultView.Sort = "F_SECTIONID"
-            dtCombinedLawIDs = mdlDB.getDT("select lst.F_LWLAWID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where (" & getLWTopicHIERARCHY(False) & ") AND lst.F_SECTIONID IS NULL", fn & ".getDTLawID")
+            dtCombinedLawIDs = mdlDB.getDT("select lst.F_LWLAWID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where (" & l_wcNot & ") AND lst.F_SECTIONID IS NULL", fn & ".getDTLawID")
             dtCombinedLawIDs.DefaultView.Sort = "F_LWLAWID"
 
         End If

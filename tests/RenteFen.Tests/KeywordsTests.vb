@@ -174,4 +174,15 @@ Public Class KeywordsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SearchBrisabex_TopicFilterOffOrExcludingNoPickedTopicFindsTitleWord()
+        For Each l_isNot As Boolean In {False, True}
+            Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
+                f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = False : f.chkIsTopicNot.Checked = l_isNot
+                Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
+                Assert.Contains(rows(f.dgv1), Function(r) CInt(r("id")) = 770001)
+            End Using
+        Next
+    End Sub
+
 End Class
