@@ -137,6 +137,12 @@ Public Class frmNORVEVIAGroupENT
 
 
             mdlDB.g_UserCurr.setTrusty(btnNORVEVIAGroupPlan, Me)
+            ' Shown fills the lists when the form opens; an open form is refilled for this group here.
+            If Me.Visible Then
+                fetchPermissionList()
+                fetchReportList()
+                fetchUserList(False)
+            End If
         Else
             Throw (New Exception("اطلاعات با شناسه درخواستي وجود ندارد"))
         End If

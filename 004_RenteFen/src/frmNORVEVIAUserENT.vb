@@ -84,6 +84,11 @@ Public Class frmNORVEVIAUserENT
             Me.txtdesc1.Text = v_DT.Rows(0)("desc1")
 
             g_UserCurr.setTrusty(Me.btnNORVEVIAUserPlan, Me)
+            ' Shown fills the lists when the form opens; an open form is refilled for this user here.
+            If Me.Visible Then
+                fetchPermissionList()
+                fetchReportList()
+            End If
 
         Else
             Throw New Exception("اطلاعات با شناسه درخواستي وجود ندارد")

@@ -191,4 +191,23 @@ Public Class CoreTests
             Assert.Equal("1", RenteFen.mdlDB.getDT("select 1 a", "CoreTests").Rows(0)(0).ToString)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GroupListEditTicksTheMembersOfEachGroupEdited()
+        For Each g As String In {"coreedit1", "coreedit2"}
+            RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAGroup where caption='" & g & "'", "CoreTests")
+            RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,hierarchyUserCreator,isActive,expireDate,expiredateno) values ('" & g & "',',," & usr.UserId & ",',1,'1499/12/29',14991229)", "CoreTests")
+        Next
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser_Group (F_NORVEVIAGroupID,F_NORVEVIAUserID) select id," & usr.UserId & " from NORVEVIAGroup where caption='coreedit1'", "CoreTests")
+        Using f As New RenteFen.frmNORVEVIAGroupList
+            f.Show()
+            For Each g As String In {"coreedit1", "coreedit2"}
+                f.dgv1.CurrentCell = f.dgv1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("caption").Value = g).Cells(0)
+                f.btnEdit.PerformClick()
+                Dim l_ent As RenteFen.frmNORVEVIAGroupENT = Application.OpenForms.OfType(Of RenteFen.frmNORVEVIAGroupENT).Single()
+                Assert.Equal(g = "coreedit1", l_ent.chkLstUser.CheckedItems.Cast(Of String).Any(Function(x) x.Contains("( coretest )")))
+            Next
+            Application.OpenForms.OfType(Of RenteFen.frmNORVEVIAGroupENT).Single().Dispose()
+        End Using
+    End Sub
 End Class
