@@ -76,13 +76,20 @@ Public Class NORVEVIAUserCurr
             If vp_dtPermission Is Nothing Then
                 vp_dtPermission = getDT("select distinct p.id,p.permission,p.permissionFA from NORVEVIAPermission p where " & _
                                         " p.id in (select F_NORVEVIAPermissionID from NORVEVIAUser_Permission where isnull(isActive,1)<>0 and F_NORVEVIAUserID=" & UserId.ToString.Trim & ")" & _
-                                        " OR p.id in (select F_NORVEVIAPermissionID from NORVEVIAGroup_Permission where F_NORVEVIAGroupID in (select F_NORVEVIAGroupID from NORVEVIAUser_Group where F_NORVEVIAUserID=" & UserId.ToString.Trim & "))", _
+                                        " OR p.id in (" & groupPermissionIdsSQL() & ")", _
                                         cv_nameSpace & ".dtPermission.usrID." & UserId.ToString.Trim)
                 vp_dtPermission.DefaultView.Sort = "permission"
             End If
             Return vp_dtPermission
         End Get
     End Property
+
+    ''' <summary>The permissions the user's groups give: active grants of active groups not expired by the server date (none when it is unknown).</summary>
+    Private Function groupPermissionIdsSQL() As String
+        Dim l_today As String = MReplace(getDateCurr, "/", "").Trim
+        Return "select F_NORVEVIAPermissionID from NORVEVIAGroup_Permission where isnull(isActive,1)<>0 and F_NORVEVIAGroupID in (select g.id from NORVEVIAGroup g inner join NORVEVIAUser_Group ug on ug.F_NORVEVIAGroupID=g.id" & _
+               " where ug.F_NORVEVIAUserID=" & UserId.ToString.Trim & " and g.isActive<>0 and g.expiredateno>=" & IIf(IsNumeric(l_today), l_today, "99999999") & ")"
+    End Function
 
     Public ReadOnly Property dtPermissionALL As DataTable
         Get
@@ -210,7 +217,7 @@ Public Class NORVEVIAUserCurr
     Public Function dtApprovedPlanPermission() As DataTable
         Return getDT("select p.permissionFA fa,p.permission en from NORVEVIAPermission p where p.permission like 'frmNORVEVIALawPlanApproving.%' and (" & _
                      " p.id in (select F_NORVEVIAPermissionID from NORVEVIAUser_Permission where F_NORVEVIAUserID=" & UserId.ToString.Trim & ")" & _
-                     " OR p.id in (select F_NORVEVIAPermissionID from NORVEVIAGroup_Permission where F_NORVEVIAGroupID in (select F_NORVEVIAGroupID from NORVEVIAUser_Group where F_NORVEVIAUserID=" & UserId.ToString.Trim & ")))" & _
+                     " OR p.id in (" & groupPermissionIdsSQL() & "))" & _
                      " order by p.id", cv_nameSpace & ".dtApprovedPlanPermission.usrID." & UserId.ToString.Trim)
     End Function
 #End Region

@@ -67,6 +67,7 @@ Public Class frmLogIn
             Return "حساب کاربري غيرفعال است"
         End If
         Dim l_today As String = IIf(v_useInternetDb, g_dbRmt.getServerDate("NORVEVIAUserCurr.getDateCurrSrv.logIn." & a_usrname), getDateClient())
+        If sd(l_today).ToString.Trim.Equals("") Then Return "تاريخ سرور خوانده نشد؛ ورود ممکن نيست"
         If Val(sd(l_dt.Rows(0)("expiredateno")).ToString) < Val(MReplace(l_today, "/", "")) Then
             Return "اعتبار حساب کاربري به پايان رسيده است"
         End If

@@ -210,4 +210,21 @@ Public Class CoreTests
             Application.OpenForms.OfType(Of RenteFen.frmNORVEVIAGroupENT).Single().Dispose()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GroupGivesPermissionsOnlyWhileActiveUnexpiredAndGranted()
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAPermission where permission='frmCoreGrp.btnA'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAGroup where caption='coregrpperm'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAPermission (permission,permissionFA,F_NORVEVIAPermissionTypeID) values ('frmCoreGrp.btnA','a',2)", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,hierarchyUserCreator) values ('coregrpperm',',')", "CoreTests")
+        Dim l_grp As String = "(select id from NORVEVIAGroup where caption='coregrpperm')"
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser_Group (F_NORVEVIAGroupID,F_NORVEVIAUserID) select " & l_grp & "," & usr.UserId, "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup_Permission (F_NORVEVIAGroupID,F_NORVEVIAPermissionID,isActive) select " & l_grp & ",id,1 from NORVEVIAPermission where permission='frmCoreGrp.btnA'", "CoreTests")
+        For Each c As String() In {({"1", "14991229", "1", "True"}), ({"0", "14991229", "1", "False"}), ({"1", "14000101", "1", "False"}), ({"1", "14991229", "0", "False"})}
+            RenteFen.mdlDB.SQLExecCMD("update NORVEVIAGroup set isActive=" & c(0) & ",expiredateno=" & c(1) & " where caption='coregrpperm'", "CoreTests")
+            RenteFen.mdlDB.SQLExecCMD("update NORVEVIAGroup_Permission set isActive=" & c(2) & " where F_NORVEVIAGroupID=" & l_grp, "CoreTests")
+            Dim u As New RenteFen.NORVEVIAUserCurr(RenteFen.mdlDB.getDT("select * from NORVEVIAUser where usrname='coretest'").Rows(0))
+            Assert.Equal(CBool(c(3)), u.getTrusty("frmCoreGrp.btnA"))
+        Next
+    End Sub
 End Class
