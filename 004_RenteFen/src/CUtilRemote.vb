@@ -19,7 +19,7 @@ Public Class CUtilRemote
     Public gv_RemoteAppName As String = "MMTanghihRplSGartaro"
     Public gv_URLDash As String = ""
     Public gv_appNoRpt As Integer = 0
-    Public gv_URL As String = getAppSetting("ServiceURL", "http://127.0.0.1:8085/")
+    Public gv_URL As String = getAppSetting("ServiceURL", "")
 
     Public Function RemoteAppName() As String
         Dim v_str As String = "MMTanghihRplSGartaroNez"
@@ -40,7 +40,7 @@ Public Class CUtilRemote
         If Not (gv_Urls Is Nothing OrElse gv_Urls(0) Is Nothing OrElse sd(gv_Urls(0)).ToString.Trim.Equals("")) Then
             Return gv_Urls
         End If
-        Dim v_urlSetting As String = getAppSetting("ServiceURL", "http://127.0.0.1:8085/")
+        Dim v_urlSetting As String = getAppSetting("ServiceURL", "")
         If Not v_urlSetting.Trim.Equals("") Then
             For v_i As Integer = 0 To 7
                 gv_Urls(v_i) = v_urlSetting

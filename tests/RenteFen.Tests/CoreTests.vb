@@ -227,4 +227,23 @@ Public Class CoreTests
             Assert.Equal(CBool(c(3)), u.getTrusty("frmCoreGrp.btnA"))
         Next
     End Sub
+
+    <Fact>
+    Public Sub WithoutServiceUrlSettingTheProgramsOwnAddressesServe()
+        Dim l_cfg As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_cfg, "<?xml version=""1.0""?><configuration><appSettings></appSettings></configuration>")
+        Dim l_dom As AppDomain = AppDomain.CreateDomain("noServiceURL", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = l_cfg})
+        Try
+            l_dom.DoCallBack(AddressOf readURLs)
+            Assert.Equal("", l_dom.GetData("gv_URL"))
+            Assert.DoesNotContain(CType(l_dom.GetData("urls"), String()), Function(x) ("" & x).Contains("127.0.0.1"))
+        Finally
+            AppDomain.Unload(l_dom)
+        End Try
+    End Sub
+    Private Shared Sub readURLs()
+        Dim l_rmt As New RenteFen.CUtilRemote
+        AppDomain.CurrentDomain.SetData("gv_URL", l_rmt.gv_URL)
+        AppDomain.CurrentDomain.SetData("urls", l_rmt.getURLs())
+    End Sub
 End Class
