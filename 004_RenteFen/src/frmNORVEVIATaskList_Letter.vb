@@ -71,8 +71,8 @@ Public Class frmNORVEVIATaskList_Letter
 
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         Dim l_f As frmTaskRefer = getFrmENT()
-        l_f.Show()
         l_f.newForm()
+        l_f.Show()
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click

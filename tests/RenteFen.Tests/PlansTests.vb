@@ -307,4 +307,19 @@ Public Class PlansTests
             Assert.Equal({"plnChartA=2", "plnChartB=1"}, l_pts.Select(Function(p) p.AxisLabel & "=" & p.YValues(0)))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub NewLetterFromListIsSavedWithSenderAndStep()
+        Using f As New RenteFen.frmNORVEVIATaskList_Letter
+            f.btnNew.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btnNew, {EventArgs.Empty})
+        End Using
+        Using e As RenteFen.frmTaskRefer = Application.OpenForms.OfType(Of RenteFen.frmTaskRefer).Single()
+            e.txtCaption.Text = "plnTestNewLetter"
+            e.cmbUser_rec.SelectedValue = uid()
+            e.cmbCodeStep.SelectedValue = "2"
+            answeringYes(Sub() e.btnPlanReferSave.PerformClick())
+        End Using
+        Dim r As DataRow = dt("select f_aipuserid_sender,f_lwCodificationStepid from lwplanletter where caption='plnTestNewLetter'").Rows(0)
+        Assert.Equal(uid() & "|2", r(0).ToString & "|" & r(1).ToString)
+    End Sub
 End Class
