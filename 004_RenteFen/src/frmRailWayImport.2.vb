@@ -8,7 +8,7 @@ Partial Public Class frmRailWayImport
     Private Sub convertInternalApproved(ByVal a_pathName As String)
 
 
-        Dim lstError As New System.Windows.Forms.ListBox
+        lstError.Items.Clear()
         Dim objReader As System.IO.StreamReader
         objReader = New System.IO.StreamReader(a_pathName)
 

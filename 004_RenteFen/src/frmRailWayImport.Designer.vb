@@ -63,6 +63,7 @@ Partial Class frmRailWayImport
         Me.btnInsertStatusNote = New System.Windows.Forms.Button()
         Me.btnInternalRegu = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
+        Me.lstError = New System.Windows.Forms.ListBox()
         CType(Me.dgv1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.mnu1.SuspendLayout()
         Me.SuspendLayout()
@@ -129,7 +130,7 @@ Partial Class frmRailWayImport
         Me.dgv1.RowTemplate.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.dgv1.RowTemplate.DefaultCellStyle.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgv1.RowTemplate.Height = 100
-        Me.dgv1.Size = New System.Drawing.Size(910, 536)
+        Me.dgv1.Size = New System.Drawing.Size(910, 436)
         Me.dgv1.TabIndex = 4
         '
         'coltitle
@@ -525,12 +526,24 @@ Partial Class frmRailWayImport
         Me.Button1.Text = "2. مقررات داخلي"
         Me.Button1.UseVisualStyleBackColor = False
         '
+        'lstError
+        '
+        Me.lstError.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lstError.FormattingEnabled = True
+        Me.lstError.ItemHeight = 16
+        Me.lstError.Location = New System.Drawing.Point(1, 584)
+        Me.lstError.Name = "lstError"
+        Me.lstError.Size = New System.Drawing.Size(910, 100)
+        Me.lstError.TabIndex = 8
+        '
         'frmRailWayImport
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(200, Byte), Integer), CType(CType(200, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(914, 692)
+        Me.Controls.Add(Me.lstError)
         Me.Controls.Add(Me.chkIsNotShowSame)
         Me.Controls.Add(Me.chkIsDateNotSame)
         Me.Controls.Add(Me.chkIsCapNotSame)
@@ -568,4 +581,5 @@ Partial Class frmRailWayImport
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtPlanId As System.Windows.Forms.TextBox
     Friend WithEvents dgv1 As System.Windows.Forms.DataGridView
+    Friend WithEvents lstError As System.Windows.Forms.ListBox
 End Class
