@@ -196,4 +196,59 @@ Public Class CoreTests
             Assert.Equal("1", RenteFen.mdlDB.getDT("select 1 a", "CoreTests").Rows(0)(0).ToString)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GroupListEditTicksTheMembersOfEachGroupEdited()
+        For Each g As String In {"coreedit1", "coreedit2"}
+            RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAGroup where caption='" & g & "'", "CoreTests")
+            RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,hierarchyUserCreator,isActive,expireDate,expiredateno) values ('" & g & "',',," & usr.UserId & ",',1,'1499/12/29',14991229)", "CoreTests")
+        Next
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser_Group (F_NORVEVIAGroupID,F_NORVEVIAUserID) select id," & usr.UserId & " from NORVEVIAGroup where caption='coreedit1'", "CoreTests")
+        Using f As New RenteFen.frmNORVEVIAGroupList
+            f.Show()
+            For Each g As String In {"coreedit1", "coreedit2"}
+                f.dgv1.CurrentCell = f.dgv1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("caption").Value = g).Cells(0)
+                f.btnEdit.PerformClick()
+                Dim l_ent As RenteFen.frmNORVEVIAGroupENT = Application.OpenForms.OfType(Of RenteFen.frmNORVEVIAGroupENT).Single()
+                Assert.Equal(g = "coreedit1", l_ent.chkLstUser.CheckedItems.Cast(Of String).Any(Function(x) x.Contains("( coretest )")))
+            Next
+            Application.OpenForms.OfType(Of RenteFen.frmNORVEVIAGroupENT).Single().Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupGivesPermissionsOnlyWhileActiveUnexpiredAndGranted()
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAPermission where permission='frmCoreGrp.btnA'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAGroup where caption='coregrpperm'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAPermission (permission,permissionFA,F_NORVEVIAPermissionTypeID) values ('frmCoreGrp.btnA','a',2)", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,hierarchyUserCreator) values ('coregrpperm',',')", "CoreTests")
+        Dim l_grp As String = "(select id from NORVEVIAGroup where caption='coregrpperm')"
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser_Group (F_NORVEVIAGroupID,F_NORVEVIAUserID) select " & l_grp & "," & usr.UserId, "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAGroup_Permission (F_NORVEVIAGroupID,F_NORVEVIAPermissionID,isActive) select " & l_grp & ",id,1 from NORVEVIAPermission where permission='frmCoreGrp.btnA'", "CoreTests")
+        For Each c As String() In {({"1", "14991229", "1", "True"}), ({"0", "14991229", "1", "False"}), ({"1", "14000101", "1", "False"}), ({"1", "14991229", "0", "False"})}
+            RenteFen.mdlDB.SQLExecCMD("update NORVEVIAGroup set isActive=" & c(0) & ",expiredateno=" & c(1) & " where caption='coregrpperm'", "CoreTests")
+            RenteFen.mdlDB.SQLExecCMD("update NORVEVIAGroup_Permission set isActive=" & c(2) & " where F_NORVEVIAGroupID=" & l_grp, "CoreTests")
+            Dim u As New RenteFen.NORVEVIAUserCurr(RenteFen.mdlDB.getDT("select * from NORVEVIAUser where usrname='coretest'").Rows(0))
+            Assert.Equal(CBool(c(3)), u.getTrusty("frmCoreGrp.btnA"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub WithoutServiceUrlSettingTheProgramsOwnAddressesServe()
+        Dim l_cfg As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_cfg, "<?xml version=""1.0""?><configuration><appSettings></appSettings></configuration>")
+        Dim l_dom As AppDomain = AppDomain.CreateDomain("noServiceURL", Nothing, New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = l_cfg})
+        Try
+            l_dom.DoCallBack(AddressOf readURLs)
+            Assert.Equal("", l_dom.GetData("gv_URL"))
+            Assert.DoesNotContain(CType(l_dom.GetData("urls"), String()), Function(x) ("" & x).Contains("127.0.0.1"))
+        Finally
+            AppDomain.Unload(l_dom)
+        End Try
+    End Sub
+    Private Shared Sub readURLs()
+        Dim l_rmt As New RenteFen.CUtilRemote
+        AppDomain.CurrentDomain.SetData("gv_URL", l_rmt.gv_URL)
+        AppDomain.CurrentDomain.SetData("urls", l_rmt.getURLs())
+    End Sub
 End Class
