@@ -99,7 +99,7 @@ CREATE TABLE approvedmajles (
   f_lwplanid INTEGER,
   radif INTEGER,
   relcap TEXT,
-  reltype INTEGER,
+  reltype TEXT,
   sno TEXT,
   stepdesc TEXT,
   usrname TEXT
@@ -326,6 +326,7 @@ CREATE TABLE lwlaw (
   CONGRESSNO TEXT,
   CONTENTTEXT TEXT,
   d TEXT,
+  desc1 TEXT,
   expireDate TEXT,
   f_aipuserid_syncer INTEGER,
   F_CMBASETABLEID_LASTSTATUS INTEGER,
@@ -340,6 +341,8 @@ CREATE TABLE lwlaw (
   ISCONGRESS INTEGER,
   ISCORRECTIONLETTER INTEGER,
   islaw INTEGER,
+  isLawOther INTEGER,
+  isLawTasmim INTEGER,
   isLayehe INTEGER,
   ISOPINION INTEGER,
   ISREGULATION INTEGER,
@@ -503,6 +506,7 @@ CREATE TABLE lwlawEdited (
   CONGRESSNO TEXT,
   CONTENTTEXT TEXT,
   d TEXT,
+  desc1 TEXT,
   expireDate TEXT,
   f_aipuserid_syncer INTEGER,
   F_CMBASETABLEID_LASTSTATUS INTEGER,
@@ -517,6 +521,8 @@ CREATE TABLE lwlawEdited (
   ISCONGRESS INTEGER,
   ISCORRECTIONLETTER INTEGER,
   islaw INTEGER,
+  isLawOther INTEGER,
+  isLawTasmim INTEGER,
   isLayehe INTEGER,
   ISOPINION INTEGER,
   ISREGULATION INTEGER,
@@ -570,9 +576,11 @@ CREATE TABLE lwlawnote (
   f_lwplanid INTEGER,
   f_lwsecid INTEGER,
   f_lwsecid_eff INTEGER,
+  f_parentid INTEGER,
   hasParentPath INTEGER,
   isGroupNote BIT,
   isTaghti INTEGER,
+  isTasariKol2Joz INTEGER,
   notetext TEXT,
   notetype INTEGER,
   regtime TEXT,
@@ -611,6 +619,7 @@ CREATE TABLE lwlawPlan (
   f_lwplanid INTEGER,
   f_lwplanletterid INTEGER,
   isTaghti INTEGER,
+  planlevel INTEGER,
   planstate INTEGER,
   recstate INTEGER,
   regdate TEXT,
@@ -694,6 +703,7 @@ CREATE TABLE lwlawSyncLog (
   CONGRESSNO TEXT,
   CONTENTTEXT TEXT,
   d TEXT,
+  desc1 TEXT,
   expireDate TEXT,
   f_aipuserid_syncer INTEGER,
   F_CMBASETABLEID_LASTSTATUS INTEGER,
@@ -708,6 +718,8 @@ CREATE TABLE lwlawSyncLog (
   ISCONGRESS INTEGER,
   ISCORRECTIONLETTER INTEGER,
   islaw INTEGER,
+  isLawOther INTEGER,
+  isLawTasmim INTEGER,
   isLayehe INTEGER,
   ISOPINION INTEGER,
   ISREGULATION INTEGER,
@@ -735,6 +747,18 @@ CREATE TABLE lwlawSyncLog (
 CREATE TABLE lwlawtanghih (
   id INTEGER PRIMARY KEY,
   caption TEXT
+);
+CREATE TABLE lwlawtext (
+  id INTEGER PRIMARY KEY,
+  f_lwlawid INTEGER,
+  f_lwphaseid INTEGER,
+  txt TEXT
+);
+CREATE TABLE lwlawtextErr (
+  id INTEGER PRIMARY KEY,
+  f_lwlawid INTEGER,
+  f_lwphaseid INTEGER,
+  desc1 TEXT
 );
 CREATE TABLE lwlawtype (
   id INTEGER PRIMARY KEY,
@@ -1293,7 +1317,10 @@ CREATE TABLE RailWay_GhanoonRel (
   sno TEXT,
   laststatus TEXT,
   sectionrel TEXT,
-  desc1 TEXT
+  desc1 TEXT,
+  desc2 TEXT,
+  fullpath TEXT,
+  secId TEXT
 );
 CREATE TABLE railwayapprovedinternal (
   id INTEGER PRIMARY KEY,
