@@ -16,18 +16,23 @@ INSERT INTO NORVEVIAPermission (id,permission,permissionfa,f_norveviapermissiont
  (4,'frmMain.mnuMNG_GroupENT','گروه جديد',1),
  (5,'frmMain.mnuMNG_GroupList','فهرست گروه ها',1),
  (6,'frmApprovalTanghih.hasChangeStatus','تغيير وضعيت قانون',2),
- (7,'Access2FullPrimaryPlanList4Codification','دسترسي به همه کدها',2);
-INSERT INTO NORVEVIAGroup_Permission (f_norveviagroupid,f_norveviapermissionid,isactive) VALUES (1,1,1),(1,2,1),(1,3,1),(1,4,1),(1,5,1),(1,6,1),(1,7,1),(2,1,1);
+ (7,'Access2FullPrimaryPlanList4Codification','دسترسي به همه کدها',2),
+ (8,'frmRailWayImport.btnInternalApproved','کانورت مصوبات داخلي حمل و نقل ريلي',2),
+ (9,'frmNORVEVIALawPlanApproving.expert','تاييد کارشناس',2),
+ (10,'frmNORVEVIALawPlanApproving.supervisor','تاييد ناظر',2);
+INSERT INTO NORVEVIAGroup_Permission (f_norveviagroupid,f_norveviapermissionid,isactive) VALUES (1,1,1),(1,2,1),(1,3,1),(1,4,1),(1,5,1),(1,6,1),(1,7,1),(1,8,1),(1,9,1),(1,10,1),(2,1,1);
 INSERT INTO NORVEVIAUser_lwplan (f_lwplanid,f_norveviauserid,isactive) VALUES (1,2,1);
 INSERT INTO NORVEVIAGroup_lwplan (f_lwplanid,f_norveviagroupid) VALUES (1,1),(2,1);
 INSERT INTO lwCodificationStep (id,caption) VALUES (1,'بررسي اوليه'),(2,'تنقيح');
--- plans (hierarchy ',parent,child,')
+-- plans (hierarchy ',parent,child,'); 758 the railway root plan, 21163 the thesaurus screen's plan
 INSERT INTO lwplan (id,caption,planlevel,plantype,f_parentid,desc1,hierarchy,lawsecid,ordno) VALUES
  (1,'1-کليات',1,1,0,'',',1,','',1),
  (2,'2-حمايت هاي قانوني و حقوق شهروندي',1,1,0,'',',2,','',2),
  (11,'1-1-تعاريف',2,1,1,'',',1,11,','',1),
  (12,'1-2-اصول',2,1,1,'',',1,12,','',2),
- (21,'2-1-حقوق بيماران',2,1,2,'',',2,21,','',1);
+ (21,'2-1-حقوق بيماران',2,1,2,'',',2,21,','',1),
+ (758,'حمل و نقل ريلي',1,1,0,'',',758,','',3),
+ (21163,'اصطلاحنامه',1,1,0,'',',21163,','',4);
 -- laws with their phase, approver and sections
 INSERT INTO cmorganization (id,caption,islawapprover) VALUES (1,'مجلس شوراي اسلامي',1),(2,'هيأت وزيران',1);
 INSERT INTO lwlawstatus (id,caption) VALUES (1,'معتبر'),(2,'منسوخ');
