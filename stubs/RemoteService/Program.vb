@@ -111,6 +111,7 @@ Public Module Program
         Next
         Dim v_atp As String = If(v_f.ContainsKey("atp"), v_f("atp"), "")
         Console.WriteLine(Now.ToString("HH:mm:ss") & " atp=" & If(v_atp.EndsWith("c6m125"), decrypt(v_atp.Replace("c6m125", "")), v_atp) & " " & decrypt(If(v_f.ContainsKey("wtac"), v_f("wtac"), "")))
+        Dim v_wasInTran As Boolean = Not v_cnn.AutoCommit
         Try
             If v_atp = "1450" Then
                 ' uploadFile: the file's bytes follow "&=&ggg===" (the client pads two zero bytes)
@@ -143,6 +144,12 @@ Public Module Program
             Return runSQL(v_sql, decrypt(If(v_f.ContainsKey("mfl"), v_f("mfl"), "")) = "1")
         Catch ex As Exception
             Console.WriteLine("  error: " & ex.Message)
+            ' a batch that failed inside its BEGIN TRANSACTION: roll back what it opened, so later requests don't run inside it
+            If Not v_wasInTran AndAlso Not v_cnn.AutoCommit Then
+                Using v_cmd As New System.Data.SQLite.SQLiteCommand("ROLLBACK", v_cnn)
+                    v_cmd.ExecuteNonQuery()
+                End Using
+            End If
             Return v_errText & " " & ex.Message
         End Try
     End Function
