@@ -205,4 +205,16 @@ Public Class EventsTests
                 End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PlanTreeOfPrimaryCodesGoesToTheCodedSection()
+        dismiss(Sub()
+                    Dim uc = hostUC()
+                    c(uc, "chkIsPlanPrimary").Checked = True : c(uc, "chkIsPlanTv").Checked = True : c(uc, "chkIsMatnShow").Checked = True
+                    Dim tv As TreeView = c(uc, "tvPlan")
+                    tv.SelectedNode = tv.Nodes.Cast(Of TreeNode).First(Function(n) n.Text.Contains("evplan"))
+                    Assert.Contains("madde1", CType(c(uc, "tv1"), TreeView).SelectedNode.Text)
+                    uc.FindForm.Close()
+                End Sub)
+    End Sub
+
 End Class
