@@ -275,4 +275,34 @@ Public Class ApprovedTests
         Assert.True(CInt(mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=12 and f_lwlawsecid=3 and planstate=2").Rows(0)(0)) > 0)
     End Sub
 
+    <Fact>
+    Public Sub LawTextManagement_ConvertsTheListedLawsAndLogsTheFailingOne()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlawtext delete from lwlawtextErr delete from lwlaw where id=9302 delete from lwsection where id=93021")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno) values (9302,'قانون بدون وضعيت حکم',1,9302) insert into lwsection (id,f_lwlawid,textorder,stateno,sectiontext) values (93021,9302,1,1,'حکم بدون وضعيت')")
+        Dim l_frm As New frmLawTextManagging
+        l_frm.Show()
+        l_frm.btnLoadLawList.PerformClick()
+        l_frm.btnConvertFromGrid.PerformClick()
+        Assert.Contains("ماده 1- در اين قانون", mdlDB.getDT("select txt from lwlawtext where f_lwlawid=1").Rows(0)(0).ToString)
+        Assert.Equal("1", mdlDB.getDT("select count(*) from lwlawtextErr where f_lwlawid=9302 and desc1 is not null").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmationSync_WritesTheConfirmedValuesIntoTheLaw()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9401 delete from lwlawConfirm where id=9401")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw) values (9401,'پيش از همسان سازي',1) insert into lwlawConfirm (id,caption,CAPTION1,isConfirmedCap,islaw,isConfirmedIsLaw,isLawTasmim,folderdesc,f_aipuserid_update,isAddedNew) values (9401,'پيش از همسان سازي','پس از مقابله',0,1,0,1,'پوشه',20224,1)")
+        Dim l_sync As New frmNORVEVIALawConfirmationSync With {.MdiParent = mdlDB.g_mdiForm}
+        l_sync.init()
+        l_sync.Show()
+        l_sync.btnSearch.PerformClick()
+        l_sync.btnSelectAll.PerformClick()
+        Using New ImportTests.AutoAnswer
+            l_sync.btnSyncLawConfirmation2LwLawTable.PerformClick()
+        End Using
+        Dim l_row As DataRow = mdlDB.getDT("select caption,desc1,isLawTasmim from lwlaw where id=9401").Rows(0)
+        Assert.Equal("پس از مقابله|پوشه|1", l_row(0) & "|" & l_row(1) & "|" & l_row(2))
+    End Sub
+
 End Class

@@ -4,7 +4,7 @@ Public Class ImportTests
     Implements IClassFixture(Of CoreFixture)
 
     ''' <summary>Answers every message box a job shows: a WinForms timer of the test's thread ticks inside the dialog's loop.</summary>
-    Private Class AutoAnswer
+    Friend Class AutoAnswer
         Implements IDisposable
         Private ReadOnly v_t As New System.Windows.Forms.Timer With {.Interval = 20}
         Public Sub New(Optional ByVal a_answer As DialogResult = DialogResult.Yes)
@@ -194,5 +194,17 @@ Public Class ImportTests
         Dim l_dt As DataTable = RenteFen.mdlDB.getmysqlDT("select sectiontext from lawapprovedsection order by id")
         Assert.Contains("ماده 1<br/>(حمل || نقل)</div>", l_dt.Rows(0)(0).ToString)
         Assert.Contains("ماده 2<br/>(نقل)</div>", l_dt.Rows(1)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub RailwayRelatedSectionsGetThePlan()
+        RenteFen.mdlDB.SQLExecCMD("delete from RailWay_GhanoonRel where id=990002 delete from lwlawplan where f_lwplanid=21 and f_lwlawsecid=3")
+        RenteFen.mdlDB.SQLExecCMD("insert into RailWay_GhanoonRel (id,caption,sno,iscompleted,laststatus,sectionrel) values (990002,'آيين نامه اجرايي',1002,0,'معتبر','کل متن')")
+        Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+            f.txtPlanId.Text = "21"
+            run(f, "btnProcessRepSec_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select iscompleted from RailWay_GhanoonRel where id=990002").Rows(0)(0).ToString)
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=21 and f_lwlawsecid=3").Rows(0)(0).ToString)
     End Sub
 End Class
