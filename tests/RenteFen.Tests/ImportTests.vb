@@ -214,4 +214,16 @@ Public Class ImportTests
         Dim l_dt As DataTable = RenteFen.mdlDB.getDT("select m.f_lwplanid,f.plancap from approvedmajles m inner join approvedmajlesfile f on f.id=m.f_approvedmajlesfileid where m.caption='قانون آزمون پوشه'")
         Assert.Equal("11|1-1-تعاريف", l_dt.Rows(0)(0) & "|" & l_dt.Rows(0)(1))
     End Sub
+
+    <Fact>
+    Public Sub RailwayRelatedSectionsGetThePlan()
+        RenteFen.mdlDB.SQLExecCMD("delete from RailWay_GhanoonRel where id=990002 delete from lwlawplan where f_lwplanid=21 and f_lwlawsecid=3")
+        RenteFen.mdlDB.SQLExecCMD("insert into RailWay_GhanoonRel (id,caption,sno,iscompleted,laststatus,sectionrel) values (990002,'آيين نامه اجرايي',1002,0,'معتبر','کل متن')")
+        Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+            f.txtPlanId.Text = "21"
+            run(f, "btnProcessRepSec_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select iscompleted from RailWay_GhanoonRel where id=990002").Rows(0)(0).ToString)
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=21 and f_lwlawsecid=3").Rows(0)(0).ToString)
+    End Sub
 End Class
