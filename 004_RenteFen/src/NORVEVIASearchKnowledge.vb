@@ -105,7 +105,7 @@ Public Class NORVEVIASearchKnowledge
                         If v_rowidxMe = -1 Then v_rowidxMe = v_rowidxMe2
                         v_NORVEVIASearchDetailServerID = dtSearchTxtMe("").DefaultView(v_rowidxMe).Item("id").ToString.Trim
                         SQLExecCMD("update NORVEVIASearchDetail   set  wc='" & a_wc & "' ,ldate='" & g_UserCurr.getDateCurr & "',ltime='" & getTime() & "',cnt=cnt+1 where id=" + v_NORVEVIASearchDetailServerID, a_callerName & "addOrUpdateSearchText..updateNORVEVIASerachDetail.id." & v_NORVEVIASearchDetailServerID & ".usrId." & g_UserCurr.UserId.ToString.Trim)
-                        SQLExecCMD("update NORVEVIASearch  set ldate='" & g_UserCurr.getDateCurr & "',ltime='" & getTime() & "',cnt=cnt+1,f_aipuserid_last=" & g_UserCurr.UserId.ToString.Trim & "  where id=" + dtSearchTxtMe("").DefaultView(v_rowidxMe).Item("f_aipsearchid").ToString.Trim, a_callerName & "addOrUpdateSearchText..updateNORVEVIASerach.id." & dtSearchTxtMe("").DefaultView(v_rowidxMe).Item("f_aipsearchid").ToString.Trim & ".usrId." & g_UserCurr.UserId.ToString.Trim)
+                        SQLExecCMD("update NORVEVIASearch  set ldate='" & g_UserCurr.getDateCurr & "',ltime='" & getTime() & "',cnt=cnt+1,f_aipuserid_last=" & g_UserCurr.UserId.ToString.Trim & "  where id=" + dtSearchTxtMe("").DefaultView(v_rowidxMe).Item("f_NORVEVIASearchid").ToString.Trim, a_callerName & "addOrUpdateSearchText..updateNORVEVIASerach.id." & dtSearchTxtMe("").DefaultView(v_rowidxMe).Item("f_NORVEVIASearchid").ToString.Trim & ".usrId." & g_UserCurr.UserId.ToString.Trim)
                     End If
 
                 End If

@@ -194,6 +194,13 @@ Public Module SqlServerDialect
                 v_l.RemoveRange(i, v_col - i)
                 Continue While
             End If
+            ' insert into T (..) (select ..) → insert into T (..) select ..: SQLite takes no brackets round an insert's select
+            If v_t.T = "(" AndAlso isW(v_next, "select") AndAlso tokAt(v_l, sig(v_l, i, -1))?.T = ")" AndAlso matching(v_l, i, 1) > 0 Then
+                v_l.RemoveAt(matching(v_l, i, 1))
+                v_l.RemoveAt(i)
+                v_depth0 -= 1
+                Continue While
+            End If
             ' nvarchar(max) → nvarchar: SQLite takes only a number as a type's size
             Dim v_open As Integer = sig(v_l, i, -1)
             If isW(v_t, "max") AndAlso v_next IsNot Nothing AndAlso v_next.T = ")" AndAlso v_open >= 0 AndAlso v_l(v_open).T = "(" Then
