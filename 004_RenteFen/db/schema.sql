@@ -241,7 +241,10 @@ CREATE TABLE cmorganization (
 CREATE TABLE DivanHealthOpinion941217 (
   id INTEGER PRIMARY KEY,
   cap TEXT,
-  date1 TEXT
+  date1 TEXT,
+  body1 TEXT,
+  code1 TEXT,
+  no1 TEXT
 );
 CREATE TABLE FarhangMotaradefMotazad (
   id INTEGER PRIMARY KEY,
@@ -1355,12 +1358,22 @@ CREATE TABLE railwayapprovedinternal (
   f_RailWayMogharInternalid INTEGER,
   plandesc1 TEXT,
   plandesc2 TEXT,
-  statusdesc TEXT
+  statusdesc TEXT,
+  f_urgencyid INTEGER,
+  f_orgapprovedtypeid INTEGER,
+  f_cmorganizationchartid INTEGER,
+  f_lwplanid INTEGER,
+  f_lwplanidSec INTEGER
 );
 CREATE TABLE RailWayMoghar2 (
   id INTEGER PRIMARY KEY,
   radif INTEGER,
-  sno1 TEXT
+  sno1 TEXT,
+  titlerail TEXT,
+  appdaterail TEXT,
+  bodyrail TEXT,
+  statuscaprail TEXT,
+  sno TEXT
 );
 CREATE TABLE RailWayMogharInternal (
   id INTEGER PRIMARY KEY,
