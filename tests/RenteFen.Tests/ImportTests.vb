@@ -226,4 +226,34 @@ Public Class ImportTests
         Assert.Equal("1", RenteFen.mdlDB.getDT("select iscompleted from RailWay_GhanoonRel where id=990002").Rows(0)(0).ToString)
         Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=21 and f_lwlawsecid=3").Rows(0)(0).ToString)
     End Sub
+
+    <Fact>
+    Public Sub RailwayRegulationRowsGetTheirNote()
+        RenteFen.mdlDB.SQLExecCMD("delete from RailWayMoghar2 where id=990003")
+        RenteFen.mdlDB.SQLExecCMD("insert into RailWayMoghar2 (id,radif,sno1,sno,titlerail,statuscaprail) values (990003,1,'1002',1002,'مقرره آزمون ريلي','معتبر')")
+        Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+            run(f, "btnReg_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("2", RenteFen.mdlDB.getDT("select f_lwlawid from lwlawnote where notetext like '%مقرره آزمون ريلي%'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WebsiteExportTakesOpinionsAndInternalRegulations()
+        Try
+            Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.v_mysqlServer, CInt(RenteFen.mdlDB.v_mysqlPort))
+            End Using
+        Catch
+            Return ' no MySQL server reachable
+        End Try
+        RenteFen.mdlDB.SQLExec("delete from DivanHealthOpinion941217 delete from railwayapprovedinternal delete from RailWayMogharInternal insert into DivanHealthOpinion941217 (id,cap,date1,body1,code1,no1) values (1,N'نظر آزمون','5/3/72',N'متن نظر','',N'101')" &
+                               " insert into RailWayMogharInternal (id,desc1) values (5,N'داخلي') insert into railwayapprovedinternal (id,f_RailWayMogharInternalid,caption,approveddate,approvedtext,f_urgencyid,f_orgapprovedtypeid,f_cmorganizationchartid,f_lwplanid,f_lwplanidSec) values (7,5,N'مقرره داخلي',N'1396/01/01',N'متن',1,2,3,4,6)")
+        Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
+            run(f, "frmConvert_Load", Nothing, EventArgs.Empty)
+            RenteFen.mdlDB.mysqlExec("delete from lawapproved; delete from lawapprovedsection; delete from lawapprovedplan; insert into lawapproved (id,islaw,isopinion) values (1,1,0); insert into lawapprovedsection (id) values (1); insert into lawapprovedplan (id) values (1)")
+            run(f, "btnConvertOpinion_Click", Nothing, EventArgs.Empty)
+            run(f, "btnInternalApprovedConvert_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("70101|متن نظر", RenteFen.mdlDB.getmysqlDT("select concat(l.sno,'|',s.sectiontext) from lawapproved l inner join lawapprovedsection s on s.f_lawapprovedid=l.id where l.isopinion=1").Rows(0)(0).ToString)
+        Assert.Equal("7|4", RenteFen.mdlDB.getmysqlDT("select concat(o.sno,'|',p.f_btplanid) from orgapproved o inner join orgapprovedplan p on p.f_orgapprovedid=o.id").Rows(0)(0).ToString)
+    End Sub
 End Class
