@@ -9,7 +9,9 @@ Public Module Program
     Private v_sepTextRowRet As String = "ReNORVEVIA,1sdA40,PIAT"
     Private v_errText As String = "خطا در اجرا"
     Private v_okText As String = "عمليات با موفقيت انجام شد"
-    Private v_cnn As System.Data.SQLite.SQLiteConnection
+    Public v_cnn As System.Data.SQLite.SQLiteConnection
+    ' one request at a time on v_cnn: SqlServer.exe, serving this stand-in in its own process, runs its batches under it too
+    Public ReadOnly v_lock As New Object
     Private v_dbPath As String
     Private v_isStopped As Boolean = False
 
@@ -29,7 +31,10 @@ Public Module Program
         Do
             Dim v_ctx As System.Net.HttpListenerContext = v_listener.GetContext()
             Try
-                Dim v_answer As String = handle(readAll(v_ctx.Request.InputStream))
+                Dim v_answer As String
+                SyncLock v_lock
+                    v_answer = handle(readAll(v_ctx.Request.InputStream))
+                End SyncLock
                 Dim v_bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(encrypt(v_answer))
                 v_ctx.Response.ContentType = "text/html; charset=utf-8"
                 v_ctx.Response.ContentLength64 = v_bytes.Length

@@ -1,13 +1,14 @@
 ' Stand-in for SQL Server (the aipmobile catalog the SqlClient jobs reach), which can't be had here. A TDS listener on
 ' 127.0.0.1: it answers the pre-login without encryption, takes a SQL login, and runs SQL batches and sp_executesql calls
-' on its own SQLite database made from 004_RenteFen/db/schema.sql, with the SQL Server dialect of stubs/RemoteService.
+' on its own SQLite database made from 004_RenteFen/db/schema.sql, with the SQL Server dialect of stubs/RemoteService;
+' given the remote-service ports, it serves the remote-service stand-in too, both on one database made as that one makes it.
 ' Columns go back as int/bigint, bit, float, nvarchar(max) or varbinary(max); under SET NO_BROWSETABLE ON (the key query
 ' of SqlCommandBuilder) their base tables and key columns go with them, under SET FMTONLY ON the columns only.
-' Start: mono SqlServer.exe [port] [dbFile]   (default 1433 and SqlServer.db in the temp folder)
+' Start: mono SqlServer.exe [port] [dbFile] [remote-service port[,port..]]   (default 1433 and SqlServer.db in the temp folder)
 Public Module Program
 
     Friend v_cnn As SQLiteConnection
-    Friend ReadOnly v_lock As New Object
+    Friend ReadOnly v_lock As Object = RemoteService.Program.v_lock
 
     Function Main(ByVal a_args As String()) As Integer
         Dim v_port As Integer = If(a_args.Length > 0, CInt(a_args(0)), 1433)
@@ -15,7 +16,16 @@ Public Module Program
         ' the port first: a stand-in that can't have its port must not recreate a db file another one uses
         Dim v_listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, v_port)
         v_listener.Start()
-        v_cnn = RemoteService.Program.createDB(v_dbPath, {"schema.sql"})
+        If a_args.Length > 2 Then
+            Dim v_rs As New Threading.Thread(Sub() RemoteService.Program.Main({a_args(2), v_dbPath})) With {.IsBackground = True}
+            v_rs.Start()
+            While RemoteService.Program.v_cnn Is Nothing
+                Threading.Thread.Sleep(50)
+            End While
+            v_cnn = RemoteService.Program.v_cnn
+        Else
+            v_cnn = RemoteService.Program.createDB(v_dbPath, {"schema.sql"})
+        End If
         Console.WriteLine("SqlServer listening on 127.0.0.1," & v_port & "  db: " & v_dbPath)
         Do
             Dim v_session As New Session(v_listener.AcceptTcpClient())

@@ -1,24 +1,27 @@
-''' <summary>Starts the remote-service stand-in when nothing answers on the ServiceURL port and signs in a test user.</summary>
+''' <summary>Starts the SQL Server stand-in, serving the remote-service stand-in on the same database, when nothing answers on the
+''' connection string's port, and signs in a test user.</summary>
 Public Class CoreFixture
     Implements IDisposable
     Private v_proc As System.Diagnostics.Process
     Private Shared ReadOnly v_port As Integer = New Uri(RenteFen.mdlDB.getAppSetting("ServiceURL", "http://127.0.0.1:8085/")).Port
+    Private Shared ReadOnly v_sqlPort As Integer = CInt(RenteFen.mdlDB.getConnectionString().Split(";"c).First(Function(p) p.StartsWith("Data Source")).Split(","c).Last)
 
     Public Sub New()
-        v_proc = startStub("RemoteService", v_port, "coretests")
+        v_proc = startStub("SqlServer", v_sqlPort, "coretests", v_port)
         RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAUser where usrname like 'coretest%'", "CoreTests")
         RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest','pw1','f','l',1,'1499/12/29',14991229,',')", "CoreTests")
         RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('coretest_old','pw1','f','l',1,'1300/01/01',13000101,',')", "CoreTests")
         Assert.Equal("", RenteFen.frmLogIn.logIn("coretest", "pw1", "CoreTests"))
     End Sub
 
-    ''' <summary>Starts stubs/a_name on the port (db a_db + port in the temp folder) when nothing answers there; Nothing when one does.</summary>
-    Friend Shared Function startStub(ByVal a_name As String, ByVal a_port As Integer, ByVal a_db As String) As System.Diagnostics.Process
+    ''' <summary>Starts stubs/a_name on the port (db a_db + port in the temp folder; the remote-service port after them when given)
+    ''' when nothing answers there; Nothing when one does.</summary>
+    Friend Shared Function startStub(ByVal a_name As String, ByVal a_port As Integer, ByVal a_db As String, Optional ByVal a_servicePort As Integer = 0) As System.Diagnostics.Process
         If isUp(a_port) Then Return Nothing
         Dim l_exe As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/" & a_name & "/bin/Debug/net48/" & a_name & ".exe"))
-        Dim l_proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & a_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), a_db & a_port & ".db")) With {.UseShellExecute = False})
+        Dim l_proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("mono", """" & l_exe & """ " & a_port & " " & System.IO.Path.Combine(System.IO.Path.GetTempPath(), a_db & a_port & ".db") & If(a_servicePort > 0, " " & a_servicePort, "")) With {.UseShellExecute = False})
         For i As Integer = 1 To 100
-            If isUp(a_port) Then Exit For
+            If isUp(If(a_servicePort > 0, a_servicePort, a_port)) Then Exit For
             System.Threading.Thread.Sleep(200)
         Next
         Return l_proc

@@ -1,16 +1,10 @@
-''' <summary>Starts the SQL Server stand-in (stubs/SqlServer) when nothing answers on the port of the program's connection string.</summary>
+''' <summary>For the SqlClient jobs: the SQL Server stand-in is the one CoreFixture starts.</summary>
 Public Class SqlServerFixture
-    Implements IDisposable
-    Private ReadOnly v_proc As System.Diagnostics.Process = CoreFixture.startStub("SqlServer", CInt(RenteFen.mdlDB.getConnectionString().Split(";"c).First(Function(p) p.StartsWith("Data Source")).Split(","c).Last), "sqlservertests")
 
     Public Sub New()
         ' connections the program holds to a stand-in of an earlier fixture are dead
         RenteFen.mdlDB.v_sqlCnn = Nothing
         System.Data.SqlClient.SqlConnection.ClearAllPools()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If v_proc IsNot Nothing AndAlso Not v_proc.HasExited Then v_proc.Kill()
     End Sub
 End Class
 
@@ -38,6 +32,7 @@ Public Class SqlServerTests
         RenteFen.mdlDB.v_sqliteNahadCnn.Close()
         RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
         Assert.Equal("991,992", sqlRows("select id from lwlaw where id in (991,992) order by id"))
+        Assert.Equal(2, RenteFen.mdlDB.getDT("select id from lwlaw where id in (991,992)").Rows.Count)
         Assert.Equal("0", sqlRows("select count(*) from lwlawplan"))
     End Sub
 
