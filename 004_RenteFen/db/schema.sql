@@ -194,7 +194,7 @@ CREATE TABLE approvedsecplan (
   f_lwlawid INTEGER,
   f_lwsecid INTEGER,
   plancap TEXT,
-  planid INTEGER
+  planid TEXT
 );
 CREATE TABLE brisabex (
   id INTEGER PRIMARY KEY,
