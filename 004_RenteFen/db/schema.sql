@@ -27,7 +27,7 @@ CREATE TABLE approved (
   rulegrouptitle TEXT,
   statuscap TEXT,
   statusdate TEXT,
-  stm INTEGER,
+  stm ROWVERSION,
   title TEXT,
   topiccap TEXT,
   topicid TEXT
@@ -53,6 +53,7 @@ CREATE TABLE approved1 (
   rulegrouptitle TEXT,
   statuscap TEXT,
   statusdate TEXT,
+  stm ROWVERSION,
   title TEXT,
   topiccap TEXT,
   topicid TEXT
@@ -186,7 +187,7 @@ CREATE TABLE approvedsec (
   plancaps TEXT,
   planids TEXT,
   sectext TEXT,
-  stm INTEGER,
+  stm ROWVERSION,
   textordno TEXT
 );
 CREATE TABLE approvedsecplan (

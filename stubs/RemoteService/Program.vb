@@ -49,7 +49,7 @@ Public Module Program
             Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, v_file)), v_c)
                 v_cmd.ExecuteNonQuery()
             End Using
-            If v_file = "schema.sql" Then bitTriggers(v_c)
+            If v_file = "schema.sql" Then bitTriggers(v_c) : stampTriggers(v_c)
         Next
         Return v_c
     End Function
@@ -64,6 +64,25 @@ Public Module Program
                     For Each v_ev As String In {"INSERT", "UPDATE OF " & c}
                         v_sb.AppendLine("CREATE TRIGGER bit_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & " WHEN new." & c & " NOT IN (0,1)" &
                                         " BEGIN UPDATE " & t & " SET " & c & "=(lower(new." & c & ")<>'false' AND new." & c & "<>0) WHERE rowid=new.rowid; END;")
+                    Next
+                End While
+            End Using
+        End Using
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, a_cnn)
+            v_cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>ROWVERSION (timestamp) columns take the database's next row stamp on every insert and update, as SQL Server sets them.</summary>
+    Private Sub stampTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
+        Dim v_sb As New System.Text.StringBuilder("CREATE TABLE rowstamp (v INTEGER); INSERT INTO rowstamp VALUES (0);" & vbLf)
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='ROWVERSION'", a_cnn)
+            Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
+                While v_rd.Read()
+                    Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
+                    For Each v_ev As String In {"INSERT", "UPDATE"}
+                        v_sb.AppendLine("CREATE TRIGGER stm_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & If(v_ev = "UPDATE", " WHEN new." & c & " IS old." & c, "") &
+                                        " BEGIN UPDATE rowstamp SET v=v+1; UPDATE " & t & " SET " & c & "=(SELECT v FROM rowstamp) WHERE rowid=new.rowid; END;")
                     Next
                 End While
             End Using

@@ -162,8 +162,8 @@ Public Class ImportTests
     Public Sub AndroidExportWritesTopicsAndLaws()
         RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=990003")
         RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption,hierarchy,planlevel,ordno) values (990003,'موضوع آزمون',',758,990003,',2,1)")
-        RenteFen.mdlDB.SQLExec("delete from approved delete from approvedsec insert into approved (id,title,rowno,rulegroup,appyear,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,originid,stm)" &
-                               " values (7,N'قانون همراه',1,1,1350,1,0,0,0,0,70,5) insert into approvedsec (id,f_approvedid,sectext,textordno,plancaps,originid,stm) values (8,70,N'ماده 1',1,N'سلامت',80,6)")
+        RenteFen.mdlDB.SQLExec("delete from approved delete from approvedsec insert into approved (id,title,rowno,rulegroup,appyear,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,originid)" &
+                               " values (7,N'قانون همراه',1,1,1350,1,0,0,0,0,70) insert into approvedsec (id,f_approvedid,sectext,textordno,plancaps,originid) values (8,70,N'ماده 1',1,N'سلامت',80)")
         Dim l_android As String = custDb("create table mmtopic (id integer, caption text, hierarchy text, fehrestlevel int, ordno int)", "create table aipebookset (id integer, convalue text)", "insert into aipebookset values (201,''),(202,'')",
             "create table approved (id integer, title text, rowno int, rulegroup int, rulegrouptitle text, approvaldate text, appyear int, executerid text, executercap text, topicid text, topiccap text, islaw int, ISREGULATION int, ISCORRECTIONLETTER int, ISOPINION int, ISCONGRESS int, effectivecap text, effectiveid text, statuscap text, originid int)",
             "create table approvedsec (id integer, f_approvedid int, sectext text, textordno int, planids text, plancaps text, effectiveids text, effectivecaps text, notetext text, originid int)")
@@ -174,7 +174,7 @@ Public Class ImportTests
             run(f, "StartConvert")
         End Using
         Assert.Equal(".758.990003.", cust("select hierarchy from mmtopic where id=990003"))
-        Assert.Equal("7|70|5|ماده 1", cust("select a.id||'|'||a.originid||'|'||(select convalue from aipebookset where id=201)||'|'||s.sectext from approved a, approvedsec s"))
+        Assert.Equal("7|70|" & SqlServerTests.sqlRows("select max(cast(stm as bigint)) from approved") & "|ماده 1", cust("select a.id||'|'||a.originid||'|'||(select convalue from aipebookset where id=201)||'|'||s.sectext from approved a, approvedsec s"))
     End Sub
 
     <Fact>
