@@ -137,6 +137,7 @@ Public Module Program
         Console.WriteLine(Now.ToString("HH:mm:ss") & " atp=" & If(v_atp.EndsWith("c6m125"), decrypt(v_atp.Replace("c6m125", "")), v_atp) & " " & decrypt(If(v_f.ContainsKey("wtac"), v_f("wtac"), "")))
         Dim v_wasInTran As Boolean = Not v_cnn.AutoCommit
         Try
+            logRequest(decrypt(If(v_f.ContainsKey("cpinf"), v_f("cpinf"), "")), decrypt(If(v_f.ContainsKey("wtac"), v_f("wtac"), "")))
             If v_atp = "1450" Then
                 ' uploadFile: the file's bytes follow "&=&ggg===" (the client pads two zero bytes)
                 Dim v_start As Integer = v_fileAt + 9
@@ -177,6 +178,20 @@ Public Module Program
             Return v_errText & " " & ex.Message
         End Try
     End Function
+
+    ''' <summary>The service's request log: one MMLog row for a request whose cpinf names a user ("Usr:" name), at the solar date and time.</summary>
+    Private Sub logRequest(ByVal a_pcInfo As String, ByVal a_actDesc As String)
+        If Not a_pcInfo.StartsWith("Usr:") Then Return
+        Dim v_pc As New System.Globalization.PersianCalendar
+        Dim v_now As DateTime = Now
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("insert into MMLog (actdesc,datetime1,f_aipuserid) select @a,@d,id from NORVEVIAUser where usrname=@u limit 1", v_cnn)
+            v_cmd.Parameters.AddWithValue("@a", a_actDesc)
+            v_cmd.Parameters.AddWithValue("@d", v_pc.GetYear(v_now) & "/" & v_pc.GetMonth(v_now).ToString("00") & "/" & v_pc.GetDayOfMonth(v_now).ToString("00") &
+                                               v_now.ToString(" HH:mm:ss:fff", System.Globalization.CultureInfo.InvariantCulture))
+            v_cmd.Parameters.AddWithValue("@u", Split(a_pcInfo.Substring(4), v_sepTextRet)(0))
+            v_cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 
     ''' <summary>Runs the SQL; rows in generateDT's form, or a one-row "-99999" answer when none.</summary>
     Public Function runSQL(ByVal a_sql As String, ByVal a_hasResult As Boolean) As String

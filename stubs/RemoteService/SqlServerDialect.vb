@@ -346,28 +346,34 @@ Public Module SqlServerDialect
                 If IsDBNull(a_args(1)) Then Return DBNull.Value
                 Dim v_type As String = CStr(a_args(0)).ToLower
                 Dim v_s As String = Convert.ToString(a_args(1), System.Globalization.CultureInfo.InvariantCulture)
-                If v_type.StartsWith("time") Then Return If(v_s.Contains(" "), v_s.Substring(v_s.IndexOf(" ") + 1), v_s)
+                If v_type.StartsWith("time") Then Return msDot(If(v_s.Contains(" "), v_s.Substring(v_s.IndexOf(" ") + 1), v_s))
                 If v_type = "date" Then Return v_s.Split(" "c)(0)
                 If v_type.StartsWith("int") OrElse v_type.StartsWith("bigint") Then Return CLng(Val(v_s))
                 If v_type.StartsWith("decimal") OrElse v_type.StartsWith("numeric") OrElse v_type.StartsWith("float") Then Return Val(v_s)
                 Return v_s
             Case "datediff"
                 If IsDBNull(a_args(1)) OrElse IsDBNull(a_args(2)) Then Return DBNull.Value
-                Dim v_span As TimeSpan = toDate(a_args(2)) - toDate(a_args(1))
+                ' the part's boundaries crossed, as SQL Server counts
+                Dim v_unit As Long = TimeSpan.TicksPerDay
                 Select Case CStr(a_args(0)).ToLower
-                    Case "second", "ss", "s" : Return CLng(v_span.TotalSeconds)
-                    Case "minute", "mi", "n" : Return CLng(v_span.TotalMinutes)
-                    Case "hour", "hh" : Return CLng(v_span.TotalHours)
-                    Case Else : Return CLng(v_span.TotalDays)
+                    Case "second", "ss", "s" : v_unit = TimeSpan.TicksPerSecond
+                    Case "minute", "mi", "n" : v_unit = TimeSpan.TicksPerMinute
+                    Case "hour", "hh" : v_unit = TimeSpan.TicksPerHour
                 End Select
+                Return toDate(a_args(2)).Ticks \ v_unit - toDate(a_args(1)).Ticks \ v_unit
         End Select
         Return DBNull.Value
     End Function
 
     Private Function toDate(ByVal a_v As Object) As DateTime
-        Dim v_s As String = CStr(a_v).Trim
+        Dim v_s As String = msDot(CStr(a_v).Trim)
         Dim v_ts As TimeSpan
         If TimeSpan.TryParse(v_s, v_ts) Then Return DateTime.MinValue.Add(v_ts)
         Return DateTime.Parse(v_s, System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>hh:mm:ss:fff (milliseconds after a colon, as SQL Server reads them) → hh:mm:ss.fff.</summary>
+    Private Function msDot(ByVal a_s As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(a_s, "(\d+:\d+:\d+):(\d+)\s*$", "$1.$2")
     End Function
 End Module

@@ -151,7 +151,7 @@ Public Class PlansTests
 
     <Fact>
     Public Sub TimeUsageGivesMinutesBetweenFirstAndLastAction()
-        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('a','1405/02/03 08:00:00'," & uid() & "),('b','1405/02/03 09:30:00'," & uid() & ")")
+        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('a','1405/02/03 08:10:00:000'," & uid() & "),('b','1405/02/03 11:00:00:000'," & uid() & ")")
         Using f As New RenteFen.frmNORVEVIAEvalution
             f.Show()
             f.init()
@@ -159,7 +159,7 @@ Public Class PlansTests
             f.cmbUser.SelectedValue = uid()
             f.loadData()
             Dim r As DataRow = rows(f.dgv1).Single()
-            Assert.Equal("90", r("mn").ToString)
+            Assert.Equal("170", r("mn").ToString)
             Assert.Equal("2", r("n").ToString)
         End Using
     End Sub
@@ -179,10 +179,26 @@ Public Class PlansTests
 
     <Fact>
     Public Sub UserActionsShowSecondsToNextAction()
-        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('x','1405/02/05 10:00:00'," & uid() & "),('y','1405/02/05 10:02:30'," & uid() & ")")
+        exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('x','1405/02/05 10:00:00:000'," & uid() & "),('y','1405/02/05 10:02:30:000'," & uid() & ")")
         Using f As New RenteFen.frmNORVEVIAUserActionDetail
             f.showUserActivities(uid(), "1405/02/05", "1405/02/05", "")
             Assert.Equal("150", rows(f.dgv1).First()("dl").ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RequestsAreLoggedAsTheUsersActionsOfToday()
+        dt("select 1 c")
+        Using f As New RenteFen.frmNORVEVIAEvalution
+            f.Show()
+            f.init()
+            f.cmbUser.SelectedValue = uid()
+            f.loadData()
+            Assert.True(CInt(rows(f.dgv1).Single()("n")) > 1)
+        End Using
+        Using f As New RenteFen.frmNORVEVIAUserActionDetail
+            f.showUserActivities(uid(), RenteFen.mdlDB.getDate(), RenteFen.mdlDB.getDate(), "")
+            Assert.Contains(rows(f.dgv1), Function(r) r("a1").ToString = "PlansTests")
         End Using
     End Sub
 
