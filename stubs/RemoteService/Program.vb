@@ -54,7 +54,7 @@ Public Module Program
             Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, v_file)), v_c)
                 v_cmd.ExecuteNonQuery()
             End Using
-            If v_file = "schema.sql" Then bitTriggers(v_c)
+            If v_file = "schema.sql" Then bitTriggers(v_c) : stampTriggers(v_c)
         Next
         Return v_c
     End Function
@@ -69,6 +69,25 @@ Public Module Program
                     For Each v_ev As String In {"INSERT", "UPDATE OF " & c}
                         v_sb.AppendLine("CREATE TRIGGER bit_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & " WHEN new." & c & " NOT IN (0,1)" &
                                         " BEGIN UPDATE " & t & " SET " & c & "=(lower(new." & c & ")<>'false' AND new." & c & "<>0) WHERE rowid=new.rowid; END;")
+                    Next
+                End While
+            End Using
+        End Using
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, a_cnn)
+            v_cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>ROWVERSION (timestamp) columns take the database's next row stamp on every insert and update, as SQL Server sets them.</summary>
+    Private Sub stampTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
+        Dim v_sb As New System.Text.StringBuilder("CREATE TABLE rowstamp (v INTEGER); INSERT INTO rowstamp VALUES (0);" & vbLf)
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='ROWVERSION'", a_cnn)
+            Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
+                While v_rd.Read()
+                    Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
+                    For Each v_ev As String In {"INSERT", "UPDATE"}
+                        v_sb.AppendLine("CREATE TRIGGER stm_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & If(v_ev = "UPDATE", " WHEN new." & c & " IS old." & c, "") &
+                                        " BEGIN UPDATE rowstamp SET v=v+1; UPDATE " & t & " SET " & c & "=(SELECT v FROM rowstamp) WHERE rowid=new.rowid; END;")
                     Next
                 End While
             End Using
@@ -123,6 +142,7 @@ Public Module Program
         Console.WriteLine(Now.ToString("HH:mm:ss") & " atp=" & If(v_atp.EndsWith("c6m125"), decrypt(v_atp.Replace("c6m125", "")), v_atp) & " " & decrypt(If(v_f.ContainsKey("wtac"), v_f("wtac"), "")))
         Dim v_wasInTran As Boolean = Not v_cnn.AutoCommit
         Try
+            logRequest(decrypt(If(v_f.ContainsKey("cpinf"), v_f("cpinf"), "")), decrypt(If(v_f.ContainsKey("wtac"), v_f("wtac"), "")))
             If v_atp = "1450" Then
                 ' uploadFile: the file's bytes follow "&=&ggg===" (the client pads two zero bytes)
                 Dim v_start As Integer = v_fileAt + 9
@@ -163,6 +183,20 @@ Public Module Program
             Return v_errText & " " & ex.Message
         End Try
     End Function
+
+    ''' <summary>The service's request log: one MMLog row for a request whose cpinf names a user ("Usr:" name), at the solar date and time.</summary>
+    Private Sub logRequest(ByVal a_pcInfo As String, ByVal a_actDesc As String)
+        If Not a_pcInfo.StartsWith("Usr:") Then Return
+        Dim v_pc As New System.Globalization.PersianCalendar
+        Dim v_now As DateTime = Now
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("insert into MMLog (actdesc,datetime1,f_aipuserid) select @a,@d,id from NORVEVIAUser where usrname=@u limit 1", v_cnn)
+            v_cmd.Parameters.AddWithValue("@a", a_actDesc)
+            v_cmd.Parameters.AddWithValue("@d", v_pc.GetYear(v_now) & "/" & v_pc.GetMonth(v_now).ToString("00") & "/" & v_pc.GetDayOfMonth(v_now).ToString("00") &
+                                               v_now.ToString(" HH:mm:ss:fff", System.Globalization.CultureInfo.InvariantCulture))
+            v_cmd.Parameters.AddWithValue("@u", Split(a_pcInfo.Substring(4), v_sepTextRet)(0))
+            v_cmd.ExecuteNonQuery()
+        End Using
+    End Sub
 
     ''' <summary>Runs the SQL; rows in generateDT's form, or a one-row "-99999" answer when none.</summary>
     Public Function runSQL(ByVal a_sql As String, ByVal a_hasResult As Boolean) As String
