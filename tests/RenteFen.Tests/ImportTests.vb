@@ -78,7 +78,7 @@ Public Class ImportTests
     <Fact>
     Public Sub RailwayImportReadsLabelsOfExportedFile()
         RenteFen.mdlDB.SQLExecCMD("delete from lwplan where id=761")
-        RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption) values (761,'بين الملل')")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwplan (id,caption,planlevel) values (761,'بين الملل',1)")
         Dim l_file As String = System.IO.Path.GetTempFileName()
         System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن آزمون", "شـناسـنامه قـانـون", "مرجع (مراجع) تصویب: مجلس شورای ملی", "وضعیت: معتبر"}))
         Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
