@@ -89,7 +89,8 @@ Public Class frmFav
             Exit Sub
         End If
         Dim l_laws As String = joinIds(IIf(a_isNew, "", v_lwlawids), sd(txtCaption.Tag))
-        Dim l_secs As String = joinIds(IIf(a_isNew, "", v_lwlawsectionids), sd(txtDesc1.Tag))
+        ' one section entry per law: with no sections given, -1 (the whole law) for each law
+        Dim l_secs As String = joinIds(IIf(a_isNew, "", v_lwlawsectionids), IIf(sd(txtDesc1.Tag).ToString.Trim.Length <= 1, System.Text.RegularExpressions.Regex.Replace(sd(txtCaption.Tag).ToString, "[^,]+", "-1"), sd(txtDesc1.Tag)))
         Try
             If a_isNew OrElse v_favId.Equals("") Then
                 favExec("insert into lwfav (caption,desc1,lwlawids,lwlawsectionids,f_lwplanid) values (@p0,@p1,@p2,@p3,@p4)",

@@ -168,6 +168,19 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub Fav_WholeLawsGetOneSectionEntryEach()
+        signIn()
+        Dim l_frm As New frmFav With {.v_lwPlanId = 11}
+        l_frm.txtCaption.Tag = ",1,2,"
+        l_frm.txtDesc1.Tag = ","
+        l_frm.Show()
+        l_frm.txtCaption.Text = "سبد قانون کامل"
+        l_frm.btnSaveNew.PerformClick()
+        Assert.Equal(",-1,-1,", mdlDB.getDT("select lwlawsectionids from lwfav where caption='سبد قانون کامل'").Rows(0)(0).ToString)
+        l_frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub DynamicSearch_FindsLawsByCaption()
         signIn()
         Dim l_frm As New frmNORVEVIAApprovedList With {.MdiParent = mdlDB.g_mdiForm}
