@@ -115,7 +115,7 @@ Partial Public Class UCAIPApprovedManagement
         mnuPlan_ShowPlanHasSec.Checked = Not mnuPlan_ShowAllPlan.Checked
     End Sub
     Private Sub mnuPlan_ShowPlan_CheckedChanged(sender As Object, e As EventArgs) Handles mnuPlan_ShowAllPlan.CheckedChanged, mnuPlan_ShowPlanHasSec.CheckedChanged
-        If sender.Checked Then refreshLawText()
+        If mnuPlan_ShowAllPlan.Checked <> mnuPlan_ShowPlanHasSec.Checked Then refreshLawText()
     End Sub
 
     Private Sub btnIncrease_Click(sender As Object, e As EventArgs) Handles btnIncrease.Click, btnDecrease.Click

@@ -103,6 +103,20 @@ Public Class EventsTests
     End Sub
 
     <Fact>
+    Public Sub PlanTreeMenuShowsAllPlansThenOnlyCodedOnes()
+        dismiss(Sub()
+                    Dim uc = hostUC()
+                    c(uc, "chkIsPlanTv").Checked = True : c(uc, "chkIsMatnShow").Checked = True
+                    Dim tv As TreeView = c(uc, "tvPlan"), l_coded As Integer = tv.GetNodeCount(True)
+                    raise(uc, "mnuPlan_ShowAllPlan")
+                    Assert.True(tv.GetNodeCount(True) > l_coded)
+                    raise(uc, "mnuPlan_ShowPlanHasSec")
+                    Assert.Equal(l_coded, tv.GetNodeCount(True))
+                    uc.FindForm.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SectionCodesAndNotesGoToTheChosenSection()
         dismiss(Sub()
                     Dim uc = hostUC()
