@@ -216,7 +216,7 @@ Public Class NORVEVIAUserCurr
 
     Public Function dtApprovedPlanPermission() As DataTable
         Return getDT("select p.permissionFA fa,p.permission en from NORVEVIAPermission p where p.permission like 'frmNORVEVIALawPlanApproving.%' and (" & _
-                     " p.id in (select F_NORVEVIAPermissionID from NORVEVIAUser_Permission where F_NORVEVIAUserID=" & UserId.ToString.Trim & ")" & _
+                     " p.id in (select F_NORVEVIAPermissionID from NORVEVIAUser_Permission where isnull(isActive,1)<>0 and F_NORVEVIAUserID=" & UserId.ToString.Trim & ")" & _
                      " OR p.id in (" & groupPermissionIdsSQL() & "))" & _
                      " order by p.id", cv_nameSpace & ".dtApprovedPlanPermission.usrID." & UserId.ToString.Trim)
     End Function

@@ -234,6 +234,14 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub ApprovingPermissionsLeaveOutTheUsersInactiveGrants()
+        RenteFen.mdlDB.SQLExecCMD("delete from NORVEVIAPermission where permission='frmNORVEVIALawPlanApproving.coreprobe'", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAPermission (permission,permissionFA,F_NORVEVIAPermissionTypeID) values ('frmNORVEVIALawPlanApproving.coreprobe','a',2)", "CoreTests")
+        RenteFen.mdlDB.SQLExecCMD("insert into NORVEVIAUser_Permission (F_NORVEVIAUserID,F_NORVEVIAPermissionID,isActive) select " & usr.UserId & ",id,0 from NORVEVIAPermission where permission='frmNORVEVIALawPlanApproving.coreprobe'", "CoreTests")
+        Assert.DoesNotContain(usr.dtApprovedPlanPermission().Rows.Cast(Of DataRow), Function(r) r("en").ToString = "frmNORVEVIALawPlanApproving.coreprobe")
+    End Sub
+
+    <Fact>
     Public Sub WithoutServiceUrlSettingTheProgramsOwnAddressesServe()
         Dim l_cfg As String = System.IO.Path.GetTempFileName()
         System.IO.File.WriteAllText(l_cfg, "<?xml version=""1.0""?><configuration><appSettings></appSettings></configuration>")
