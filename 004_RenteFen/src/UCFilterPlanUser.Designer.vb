@@ -69,6 +69,7 @@ Partial Class UCFilterPlanUser
         Me.Controls.Add(Me.lblPlan)
         Me.Controls.Add(Me.cmbPlan)
         Me.Name = "UCFilterPlanUser"
+        Me.Size = New System.Drawing.Size(400, 60)
         Me.ResumeLayout(False)
 
     End Sub

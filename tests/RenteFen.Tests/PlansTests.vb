@@ -40,6 +40,15 @@ Public Class PlansTests
     End Function
 
     <Fact>
+    Public Sub UserPlanFilterShowsItsLabelsInsideTheFilter()
+        Using f As New RenteFen.frmNORVEVIAUserPlanFilter
+            f.Show()
+            Dim l_uc = f.ucFltrUserPln
+            Assert.True(l_uc.lblPlan.Right <= l_uc.ClientSize.Width AndAlso l_uc.cmbPlan.Right < l_uc.lblPlan.Left)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PlanManagerAddsChildUnderSelectedPlanWithItsHierarchy()
         Using f As New RenteFen.frmPlanManager
             f.init()
