@@ -54,41 +54,30 @@ Public Module Program
             Using v_cmd As New System.Data.SQLite.SQLiteCommand(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, v_file)), v_c)
                 v_cmd.ExecuteNonQuery()
             End Using
-            If v_file = "schema.sql" Then bitTriggers(v_c) : stampTriggers(v_c)
+            If v_file = "schema.sql" Then columnTriggers(v_c)
         Next
         Return v_c
     End Function
 
-    ''' <summary>BIT columns keep 1/0 as SQL Server stores them, whatever 'True'/'False'/-1 an insert or update gives.</summary>
-    Private Sub bitTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
-        Dim v_sb As New System.Text.StringBuilder
-        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='BIT'", a_cnn)
-            Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
-                While v_rd.Read()
-                    Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
-                    For Each v_ev As String In {"INSERT", "UPDATE OF " & c}
-                        v_sb.AppendLine("CREATE TRIGGER bit_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & " WHEN new." & c & " NOT IN (0,1)" &
-                                        " BEGIN UPDATE " & t & " SET " & c & "=(lower(new." & c & ")<>'false' AND new." & c & "<>0) WHERE rowid=new.rowid; END;")
-                    Next
-                End While
-            End Using
-        End Using
-        Using v_cmd As New System.Data.SQLite.SQLiteCommand(v_sb.ToString, a_cnn)
-            v_cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    ''' <summary>ROWVERSION (timestamp) columns take the database's next row stamp on every insert and update, as SQL Server sets them.</summary>
-    Private Sub stampTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
+    ''' <summary>Columns kept as SQL Server keeps them: BIT columns 1/0, whatever 'True'/'False'/-1 an insert or update gives;
+    ''' ROWVERSION (timestamp) columns the database's next row stamp on every insert and update.</summary>
+    Private Sub columnTriggers(ByVal a_cnn As System.Data.SQLite.SQLiteConnection)
         Dim v_sb As New System.Text.StringBuilder("CREATE TABLE rowstamp (v INTEGER); INSERT INTO rowstamp VALUES (0);" & vbLf)
-        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type)='ROWVERSION'", a_cnn)
+        Using v_cmd As New System.Data.SQLite.SQLiteCommand("select m.name, p.name, upper(p.type) from sqlite_master m, pragma_table_info(m.name) p where m.type='table' and upper(p.type) in ('BIT','ROWVERSION')", a_cnn)
             Using v_rd As System.Data.SQLite.SQLiteDataReader = v_cmd.ExecuteReader()
                 While v_rd.Read()
                     Dim t As String = v_rd.GetString(0), c As String = v_rd.GetString(1)
-                    For Each v_ev As String In {"INSERT", "UPDATE"}
-                        v_sb.AppendLine("CREATE TRIGGER stm_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & If(v_ev = "UPDATE", " WHEN new." & c & " IS old." & c, "") &
-                                        " BEGIN UPDATE rowstamp SET v=v+1; UPDATE " & t & " SET " & c & "=(SELECT v FROM rowstamp) WHERE rowid=new.rowid; END;")
-                    Next
+                    If v_rd.GetString(2) = "BIT" Then
+                        For Each v_ev As String In {"INSERT", "UPDATE OF " & c}
+                            v_sb.AppendLine("CREATE TRIGGER bit_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & " WHEN new." & c & " NOT IN (0,1)" &
+                                            " BEGIN UPDATE " & t & " SET " & c & "=(lower(new." & c & ")<>'false' AND new." & c & "<>0) WHERE rowid=new.rowid; END;")
+                        Next
+                    Else
+                        For Each v_ev As String In {"INSERT", "UPDATE"}
+                            v_sb.AppendLine("CREATE TRIGGER stm_" & t & "_" & c & "_" & v_ev.Substring(0, 1) & " AFTER " & v_ev & " ON " & t & If(v_ev = "UPDATE", " WHEN new." & c & " IS old." & c, "") &
+                                            " BEGIN UPDATE rowstamp SET v=v+1; UPDATE " & t & " SET " & c & "=(SELECT v FROM rowstamp) WHERE rowid=new.rowid; END;")
+                        Next
+                    End If
                 End While
             End Using
         End Using
@@ -158,8 +147,7 @@ Public Module Program
             If v_atp.EndsWith("c6m125") Then
                 Dim v_method As String = decrypt(v_atp.Substring(0, v_atp.Length - 6))
                 If v_method = "srvDrtv" Then
-                    Dim v_pc As New System.Globalization.PersianCalendar
-                    Return v_pc.GetYear(Now) & "/" & v_pc.GetMonth(Now).ToString("00") & "/" & v_pc.GetDayOfMonth(Now).ToString("00")
+                    Return solarDate(Now)
                 End If
                 Return v_errText & " unknown method " & v_method
             End If
@@ -184,15 +172,19 @@ Public Module Program
         End Try
     End Function
 
+    ''' <summary>The solar date of a_t as yyyy/MM/dd.</summary>
+    Private Function solarDate(ByVal a_t As DateTime) As String
+        Dim v_pc As New System.Globalization.PersianCalendar
+        Return v_pc.GetYear(a_t) & "/" & v_pc.GetMonth(a_t).ToString("00") & "/" & v_pc.GetDayOfMonth(a_t).ToString("00")
+    End Function
+
     ''' <summary>The service's request log: one MMLog row for a request whose cpinf names a user ("Usr:" name), at the solar date and time.</summary>
     Private Sub logRequest(ByVal a_pcInfo As String, ByVal a_actDesc As String)
         If Not a_pcInfo.StartsWith("Usr:") Then Return
-        Dim v_pc As New System.Globalization.PersianCalendar
         Dim v_now As DateTime = Now
         Using v_cmd As New System.Data.SQLite.SQLiteCommand("insert into MMLog (actdesc,datetime1,f_aipuserid) select @a,@d,id from NORVEVIAUser where usrname=@u limit 1", v_cnn)
             v_cmd.Parameters.AddWithValue("@a", a_actDesc)
-            v_cmd.Parameters.AddWithValue("@d", v_pc.GetYear(v_now) & "/" & v_pc.GetMonth(v_now).ToString("00") & "/" & v_pc.GetDayOfMonth(v_now).ToString("00") &
-                                               v_now.ToString(" HH:mm:ss:fff", System.Globalization.CultureInfo.InvariantCulture))
+            v_cmd.Parameters.AddWithValue("@d", solarDate(v_now) & v_now.ToString(" HH:mm:ss:fff", System.Globalization.CultureInfo.InvariantCulture))
             v_cmd.Parameters.AddWithValue("@u", Split(a_pcInfo.Substring(4), v_sepTextRet)(0))
             v_cmd.ExecuteNonQuery()
         End Using

@@ -177,14 +177,20 @@ Public Class ImportTests
         Assert.Equal("7|70|" & SqlServerTests.sqlRows("select max(cast(stm as bigint)) from approved") & "|ماده 1", cust("select a.id||'|'||a.originid||'|'||(select convalue from aipebookset where id=201)||'|'||s.sectext from approved a, approvedsec s"))
     End Sub
 
-    <Fact>
-    Public Sub WebsiteExportAddsPlanCaptionsToEverySection()
+    ''' <summary>Whether a MySQL server answers at the program's MySQL setting.</summary>
+    Private Shared Function mysqlUp() As Boolean
         Try
             Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.v_mysqlServer, CInt(RenteFen.mdlDB.v_mysqlPort))
             End Using
+            Return True
         Catch
-            Return ' no MySQL server reachable
+            Return False
         End Try
+    End Function
+
+    <Fact>
+    Public Sub WebsiteExportAddsPlanCaptionsToEverySection()
+        If Not mysqlUp() Then Return
         Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
             run(f, "frmConvert_Load", Nothing, EventArgs.Empty) ' the login boxes take the settings' login, as mdlDB does
             RenteFen.mdlDB.mysqlExec(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../004_RenteFen/db/railway-mysql.sql")))
@@ -239,12 +245,7 @@ Public Class ImportTests
 
     <Fact>
     Public Sub WebsiteExportTakesOpinionsAndInternalRegulations()
-        Try
-            Using c As New System.Net.Sockets.TcpClient(RenteFen.mdlDB.v_mysqlServer, CInt(RenteFen.mdlDB.v_mysqlPort))
-            End Using
-        Catch
-            Return ' no MySQL server reachable
-        End Try
+        If Not mysqlUp() Then Return
         RenteFen.mdlDB.SQLExec("delete from DivanHealthOpinion941217 delete from railwayapprovedinternal delete from RailWayMogharInternal insert into DivanHealthOpinion941217 (id,cap,date1,body1,code1,no1) values (1,N'نظر آزمون','5/3/72',N'متن نظر','',N'101')" &
                                " insert into RailWayMogharInternal (id,desc1) values (5,N'داخلي') insert into railwayapprovedinternal (id,f_RailWayMogharInternalid,caption,approveddate,approvedtext,f_urgencyid,f_orgapprovedtypeid,f_cmorganizationchartid,f_lwplanid,f_lwplanidSec) values (7,5,N'مقرره داخلي',N'1396/01/01',N'متن',1,2,3,4,6)")
         Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
