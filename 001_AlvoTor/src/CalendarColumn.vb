@@ -54,26 +54,26 @@ Class CalendarColumn
             End If
 
             If (mDayClass.DayType And DayTypeEnum.Grayed) = DayTypeEnum.Grayed Then
-                foreBrush = New SolidBrush(Color.Gray)
+                foreBrush = Brushes.Gray
             End If
 
             If (mDayClass.DayType And DayTypeEnum.Selected) = DayTypeEnum.Selected Then
                 m_SelectedBound.X = CInt(bounds.X + bounds.Width / 2 - 9)
                 m_SelectedBound.Y = bounds.Y
                 g.FillEllipse( _
-                        New SolidBrush(Color.Blue), _
+                        Brushes.Blue, _
                         m_SelectedBound)
-                foreBrush = New SolidBrush(Color.White)
+                foreBrush = Brushes.White
             End If
 
             If (mDayClass.DayType And DayTypeEnum.Holiday) = DayTypeEnum.Holiday Then
-                foreBrush = New SolidBrush(Color.Red)
+                foreBrush = Brushes.Red
             End If
 
             If (mDayClass.DayType And DayTypeEnum.Today) = DayTypeEnum.Today Then
                 If m_TodayImage Is Nothing Then
-                    g.FillEllipse(New SolidBrush(Color.Red), bounds)
-                    foreBrush = New SolidBrush(Color.White)
+                    g.FillEllipse(Brushes.Red, bounds)
+                    foreBrush = Brushes.White
                 Else
                     g.DrawImage(m_TodayImage, bounds)
                 End If
@@ -85,6 +85,9 @@ Class CalendarColumn
             g.DrawString(mDayClass.DayText, fFont, foreBrush, _
                          iOrgx, _
                          bounds.Y)
+            If (mDayClass.DayType And DayTypeEnum.Bold) = DayTypeEnum.Bold Then
+                fFont.Dispose()
+            End If
         Else
             ' A DBNull value is drawn as empty text, not as an error.
             If IsDBNull(oValue) Then
