@@ -143,10 +143,6 @@ Public Class CalendarGrid
         Dim mCurrDay As Integer, i, iFDOW As Integer
         Dim mDate As Date
 
-        mDate = m_DCnv.S2M(aYear.ToString + "/" + Format(aMonth, "00") + "/01", "/")
-        ' Maps .NET DayOfWeek onto the Saturday-first columns: Saturday (6) becomes 0, Sunday (0)
-        ' becomes 1, Monday (1) becomes 2.
-        iFDOW = (mDate.DayOfWeek + 1) Mod 7
         Dim iDayNum As Integer, iNextDay As Integer
         ' Folds month 0 and 13 so the month-length and date-string steps below get a valid month
         ' and year.
@@ -157,6 +153,11 @@ Public Class CalendarGrid
             aMonth = 1
             aYear += 1
         End If
+
+        mDate = m_DCnv.S2M(aYear.ToString + "/" + Format(aMonth, "00") + "/01", "/")
+        ' Maps .NET DayOfWeek onto the Saturday-first columns: Saturday (6) becomes 0, Sunday (0)
+        ' becomes 1, Monday (1) becomes 2.
+        iFDOW = (mDate.DayOfWeek + 1) Mod 7
 
         iDayNum = GetMonthLength(aMonth - 1, aYear)
         mCurrDay = 1
@@ -248,7 +249,7 @@ Public Class CalendarGrid
 
     Sub DateAdd(ByVal aInterval As String, ByVal aNumber As Integer)
         Dim mSDate As String
-        mSDate = m_DCnv.SDateAdd(aInterval, aNumber, m_SelectionStart)
+        mSDate = m_DCnv.SDateAdd(aInterval, aNumber, SelectionStart)
         mSDate = m_DCnv.SDateAdd("d", -1, mSDate)
         mSDate = m_DCnv.SDateAdd("d", +1, mSDate)
         ShowMonth(m_DCnv.SYear(mSDate), m_DCnv.SMonth(mSDate))
