@@ -36,6 +36,7 @@ Partial Public Class SDateTextBox
     Private m_RightToLeft As System.Windows.Forms.RightToLeft = System.Windows.Forms.RightToLeft.Inherit
 
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
+        MyBase.OnKeyDown(e)
         Dim iPos As Integer = SelectionStart
         Dim iii As Integer = 1
 
@@ -142,7 +143,7 @@ Partial Public Class SDateTextBox
             Exit Sub
         End If
 
-        If iPos = 8 And (e.KeyCode = 111 Or e.KeyCode = 191) Then
+        If iPos = 9 And (e.KeyCode = 111 Or e.KeyCode = 191) Then
             Text = Text.Remove(9, 1)
             Text = Text.Insert(8, "0")
             SelectionStart = 8
@@ -155,6 +156,7 @@ Partial Public Class SDateTextBox
     End Sub
 
     Protected Overrides Sub OnKeyUp(ByVal e As System.Windows.Forms.KeyEventArgs)
+        MyBase.OnKeyUp(e)
         Dim iPos As Integer = SelectionStart
 
         If iPos = 4 Or iPos = 7 Then SelectionStart = iPos + 1
@@ -169,6 +171,7 @@ Partial Public Class SDateTextBox
         _isChanged = False
         ' The caret is placed after the fixed "13" prefix.
         SelectionStart = 2
+        MyBase.OnEnter(e)
 
     End Sub
 
@@ -177,7 +180,7 @@ Partial Public Class SDateTextBox
         ' may have put in.
         If Not _isChanged Then Text = m_sText : Exit Sub
         ' When month and day are both blank, the value becomes NullText.
-        If Text.IndexOf("__/__") > -1 Then
+        If Text.IndexOf("/__/__") > -1 Then
             Text = m_sNullText
             Exit Sub
         End If
@@ -186,7 +189,7 @@ Partial Public Class SDateTextBox
 
             ' A blank year becomes "1300", and a partial one is zero-filled, e.g. "13_5" becomes
             ' "1305".
-            If sDMY(0).IndexOf("__") > -1 Then
+            If sDMY(0).IndexOf("____") > -1 Then
                 sDMY(0) = "1300"
             ElseIf sDMY(0).IndexOf("_") > -1 Then
                 sDMY(0) = sDMY(0).Replace("_", "0")
@@ -197,14 +200,14 @@ Partial Public Class SDateTextBox
             ElseIf sDMY(1).IndexOf("_") > -1 Then
                 ' For example, "_3" becomes "3" and then "03".
                 sDMY(1) = sDMY(1).Replace("_", "")
-                sDMY(1) = Format(Integer.Parse(sDMY(1)), "00")
+                sDMY(1) = Format(Math.Max(1, Integer.Parse(sDMY(1))), "00")
             End If
 
             If sDMY(2).IndexOf("__") > -1 Then
                 sDMY(2) = "01"
             ElseIf sDMY(2).IndexOf("_") > -1 Then
                 sDMY(2) = sDMY(2).Replace("_", "")
-                sDMY(2) = Format(Integer.Parse(sDMY(2)), "00")
+                sDMY(2) = Format(Math.Max(1, Integer.Parse(sDMY(2))), "00")
             End If
 
             Text = sDMY(0) & "/" & sDMY(1) & "/" & sDMY(2)
