@@ -65,6 +65,7 @@ Public Class DateCnv
                 SK = 0
             End If
         Catch ex As Exception
+            SK = -100
         End Try
     End Function
 
@@ -312,7 +313,7 @@ L0:
             Case "d", "D", "Day"
                 ' The day step goes through the Gregorian date and back, so month lengths and leap
                 ' days are handled by S2M and M2S.
-                mDate = DateAdd(mInterval, mNumber, S2M(mSDate, "/"))
+                mDate = DateAdd("d", mNumber, S2M(mSDate, "/"))
                 SDateAdd = M2S(mDate)
         End Select
 
