@@ -3,7 +3,7 @@ Public Class frmWordMean
     ''' The caption is kept once so the count suffix always replaces the previous one instead of
     ''' piling up.
     ''' </summary>
-    Dim v_capForm As String = Me.Text
+    Dim v_capForm As String
 
     Private Sub frmWordMean_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
@@ -16,12 +16,12 @@ Public Class frmWordMean
 
     Public Sub init()
         WaitCursor(CType(Me, Form))
-        ' Load errors are swallowed, so the grid may stay empty, but the cursor is always
+        ' Load errors are reported, so the grid may stay empty, but the cursor is always
         ' restored.
         Try
             loadWordDic()
         Catch ex As Exception
-
+            showErrorMSG(ex, Me.Text)
         End Try
         DefCursor(CType(Me, Form))
     End Sub
@@ -34,6 +34,7 @@ Public Class frmWordMean
         ' The search box reads DataSource.DefaultView late-bound, so init must have bound a
         ' DataTable here before Enter is pressed there.
         dgv1.DataSource = dtWordDic
+        If v_capForm Is Nothing Then v_capForm = Me.Text
         Me.Text = v_capForm & "(" & dtWordDic.Rows.Count.ToString.Trim & ")"
     End Sub
 
@@ -65,6 +66,7 @@ Public Class frmWordMean
                 End If
                 sbUpdate.Append(" update FarhangMotaradefMotazad  set cap='" & arr(0).Trim & "' , capmean='" & arr(1).Trim & "'  where id=" & drWord.Item("id").ToString.Trim & " " & vbCrLf)
                 sbCount += 1
+                If v_capForm Is Nothing Then v_capForm = Me.Text
                 Text = v_capForm & " " & sbCount.ToString.Trim & " از " & rCount.ToString.Trim
                 Application.DoEvents()
 
@@ -93,19 +95,35 @@ Public Class frmWordMean
 
     Private Sub txtsearch_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
+            If dgv1.DataSource Is Nothing Then Exit Sub
             If txtsearch.Text.Trim.Equals("") Then
                 dgv1.DataSource.DefaultView.RowFilter = ""
             Else
-                ' Quotes are doubled to keep the text inside the RowFilter literal. Each field is
+                ' Quotes are doubled and wildcard characters bracketed to keep the text literal
+                ' inside the RowFilter. Each field is
                 ' matched against both the typed text and its getContentPersian form.
-                dgv1.DataSource.DefaultView.RowFilter = "cap like '%" & Replace(txtsearch.Text.Trim, "'", "''") & "%'  " & _
-                                                         "or capmean like '%" & Replace(txtsearch.Text, "'", "''") & "%' " & _
-                                                         "or cap like '%" & Replace(getContentPersian(txtsearch.Text).Trim, "'", "''") & "%'  " & _
-                                                         "or capmean like '%" & Replace(getContentPersian(txtsearch.Text), "'", "''") & "%' "
+                dgv1.DataSource.DefaultView.RowFilter = "cap like '%" & escapeLike(txtsearch.Text.Trim) & "%'  " & _
+                                                         "or capmean like '%" & escapeLike(txtsearch.Text) & "%' " & _
+                                                         "or cap like '%" & escapeLike(getContentPersian(txtsearch.Text).Trim) & "%'  " & _
+                                                         "or capmean like '%" & escapeLike(getContentPersian(txtsearch.Text)) & "%' "
             End If
             ' The count reflects the filtered view, not the whole table.
             Me.Text = v_capForm & "(" & dgv1.DataSource.DefaultView.Count.ToString.Trim & ")"
         End If
     End Sub
+
+    Private Function escapeLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
 End Class
