@@ -288,8 +288,8 @@ Public Class NORVEVIAAppConfirmationList
             If mmLeft(vl_searchText.Trim, 1).Equals("""") AndAlso mmRight(vl_searchText.Trim, 1).Equals("""") Then
                 vl_searchText = MReplace(vl_searchText, """", "")
                 If (chkIsCaption.Checked) Then
-                    a_searchTW = " ( c like '%" & vl_searchText & "%' "
-                    a_searchTW &= " OR c like '%" & getPersianAlphabetic(vl_searchText) & "%' "
+                    a_searchTW = " ( c like '%" & escLike(vl_searchText) & "%' "
+                    a_searchTW &= " OR c like '%" & escLike(getPersianAlphabetic(vl_searchText)) & "%' "
                     a_searchTW &= " ) "
 
                 End If
@@ -314,7 +314,7 @@ Public Class NORVEVIAAppConfirmationList
             a_wc &= IIf(a_wc.Equals(""), "", " AND ") & " ia<>0 "
         End If
 
-        a_gDT.DefaultView.RowFilter = IIf(a_wc.Equals(""), "", " (" & a_wc & ") AND ") & a_searchTW
+        a_gDT.DefaultView.RowFilter = IIf(a_wc.Equals(""), "", IIf(a_searchTW.Trim.Equals(""), a_wc, " (" & a_wc & ") AND ")).ToString & a_searchTW
 
 
     End Sub
@@ -326,13 +326,25 @@ Public Class NORVEVIAAppConfirmationList
             If a_s.Trim.Equals("") Then
             Else
                 a_s = a_s.Trim
-                pb_Clause = IIf(pb_Clause.Equals(""), "", pb_Clause & s_And).ToString.Trim & " ( c like '%" & a_s & "%' "
+                pb_Clause = IIf(pb_Clause.Equals(""), "", pb_Clause & s_And).ToString.Trim & " ( c like '%" & escLike(a_s) & "%' "
 
-                pb_Clause &= " OR c like '%" & getPersianAlphabetic(a_s) & "%' "
+                pb_Clause &= " OR c like '%" & escLike(getPersianAlphabetic(a_s)) & "%' "
                 pb_Clause &= " ) "
             End If
         Next
         Return pb_Clause
+    End Function
+
+    Private Function escLike(ByVal a_s As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In a_s
+            If ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then
+                sb.Append("[").Append(ch).Append("]")
+            Else
+                sb.Append(ch)
+            End If
+        Next
+        Return sb.ToString
     End Function
 
     Private Sub btnAddNewApproved_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNewApproved.Click
