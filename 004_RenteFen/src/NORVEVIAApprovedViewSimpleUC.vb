@@ -119,22 +119,23 @@ Public Class NORVEVIAApprovedViewSimpleUC
             If a_planID > 0 Then
                 dtKeyword = NORVEVIATanghihCommon.getKeywordDT(a_planID)
                 Dim st As String = applyHighlightAll(getBodyContentHTML(a_lawId), dtKeyword)
+                If v_lawId <> a_lawId Then Exit Sub
                 mdlDB.DisplayHtml(st, wb1, False, Nothing)
             Else
                 Dim st As String = getBodyContentHTML(a_lawId)
+                If v_lawId <> a_lawId Then Exit Sub
                 mdlDB.DisplayHtml(st, wb1, False, Nothing)
             End If
         End If
     End Sub
     ''' <summary>
-    ''' Replace works on the whole HTML string, tags and attributes included, and rows run in table
-    ''' order; a caption contained in an earlier caption or in the inserted span markup is wrapped
-    ''' again. The typed highlight is applied last.
+    ''' Captions are replaced only in text outside tags, and rows run in table order; a caption
+    ''' contained in an earlier caption is wrapped again inside it. The typed highlight is applied last.
     ''' </summary>
     Private Function applyHighlightAll(ByVal a_st As String, ByVal a_dtKeyword As DataTable) As String
         applyHighlightAll = a_st
         For Each drRow As DataRow In a_dtKeyword.Rows
-            applyHighlightAll = Replace(applyHighlightAll, drRow("caption").ToString.Trim, _
+            applyHighlightAll = wrapOutsideTags(applyHighlightAll, drRow("caption").ToString.Trim, _
                                         "<span style=""background-color:green;;color:white"">" + drRow("caption").ToString.Trim + "</span>")
         Next
         applyHighlightAll = applayHighlightAllCustom(applyHighlightAll, Me.txtMatnHighlight.Text)
@@ -184,6 +185,7 @@ Public Class NORVEVIAApprovedViewSimpleUC
                 Dim sectColor As Color = Color.Black
                 If resDV("F_CMBaseTableID_SectionStatus") < 1 Then
                     Beep()
+                    sectionResult = ""
                 ElseIf resDV("F_CMBaseTableID_SectionStatus") <> 1 Then
                     sectColor = getLawStatusColor_Color(resDV("F_CMBaseTableID_SectionStatus"))
                     sectionResult = "<p dir=""rtl"" id=""secId" + resDV("Id").ToString.Trim() + """ style=""color:" + getLawStatusColor(resDV("F_CMBaseTableID_SectionStatus")) + """>" _
@@ -220,6 +222,9 @@ Public Class NORVEVIAApprovedViewSimpleUC
             End If
             previousTextOrder = resDV("TextOrder")
         Next
+        If a_lawId <> v_lawId Then
+            Return ""
+        End If
         Try
 
             ' Tag keeps the page without any highlighting; F3 starts from Tag, so pressing it

@@ -321,9 +321,9 @@ Partial Public Class UCAIPApprovedManagement
         Dim l_dtKeyword As DataTable = NORVEVIATanghihCommon.getKeywordDT(getPlanCurrID().ToString.Trim)
         Dim l_st As String = a_st
         For Each dr As DataRow In l_dtKeyword.Rows
-            ' Each plan keyword is wrapped in a green span wherever its exact text appears.
-            ' Replace compares case-sensitively here.
-            l_st = Replace(l_st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
+            ' Each plan keyword is wrapped in a green span wherever its exact text appears outside tags.
+            ' The match is case-sensitive.
+            l_st = wrapOutsideTags(l_st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
         Next
         ' The user's own highlight terms are applied after the plan keywords.
         l_st = applayHighlightAllCustom(l_st, txtMatnHighlight.Text)
@@ -333,7 +333,7 @@ Partial Public Class UCAIPApprovedManagement
     Private Function applyHighlightAll(ByVal a_st As String, ByVal a_dtKeyword As DataTable) As String
         Dim l_st As String = a_st
         For Each dr As DataRow In a_dtKeyword.Rows
-            l_st = Replace(l_st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
+            l_st = wrapOutsideTags(l_st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
         Next
         l_st = applayHighlightAllCustom(l_st, txtMatnHighlight.Text)
         Return l_st

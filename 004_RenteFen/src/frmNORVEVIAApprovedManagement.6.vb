@@ -11,15 +11,15 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
     ''' <summary>
     ''' Keyword captions are highlighted first, then the custom terms typed in txtMatnHighlight. A
-    ''' blank caption leaves the text unchanged, because Replace returns the input when the search
-    ''' string is empty.
+    ''' blank caption leaves the text unchanged, because wrapOutsideTags returns the input when the word
+    ''' is empty.
     ''' </summary>
     Private Function applyHighlightAll(ByVal a_st As String) As String
         Dim dt As DataTable
         dt = NORVEVIATanghihCommon.getKeywordDT(getPlanCurrID().ToString.Trim)
         Dim st As String = a_st
         For Each dr As DataRow In dt.Rows
-            st = Replace(st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
+            st = wrapOutsideTags(st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
         Next
         st = mdlDB.applayHighlightAllCustom(st, Me.txtMatnHighlight.Text)
         Return st
@@ -33,7 +33,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         Dim st As String = a_st
 
         For Each dr As DataRow In a_dtKeyword.Rows
-            st = Replace(st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
+            st = wrapOutsideTags(st, dr("caption").ToString.Trim, "<span style=""background-color:green;;color:white"">" & dr("caption").ToString.Trim & "</span>")
         Next
         st = mdlDB.applayHighlightAllCustom(st, Me.txtMatnHighlight.Text)
         Return st

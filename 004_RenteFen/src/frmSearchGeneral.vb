@@ -247,6 +247,7 @@ Public Class frmSearchGeneral
             If v_lastTextOrder <> dtrv("TextOrder") Then
                 If dtrv("F_CMBaseTableID_SectionStatus") < 1 Then
                     Beep()
+                    v_addText = ""
                 Else
                     If dtrv("F_CMBaseTableID_SectionStatus") <> 1 Then
                         v_addText = "<p dir=""rtl"" id=""secId" & dtrv("Id").ToString.Trim & """ style=""color:" & getLawStatusColor(dtrv("F_CMBaseTableID_SectionStatus")) & """>" & Replace(Replace(dtrv("SectionText").ToString, "'", ""), """", "") & "</p>"

@@ -218,6 +218,12 @@ Partial Module mdlDB
         Return s
 
     End Function
+    ''' <summary>Wraps each a_word of a_html's text in a_wrapped, leaving tags and their attributes as they are.</summary>
+    Public Function wrapOutsideTags(ByVal a_html As String, ByVal a_word As String, ByVal a_wrapped As String) As String
+        If a_word.Equals("") Then Return a_html
+        Return System.Text.RegularExpressions.Regex.Replace(a_html, "(<[^>]*>)|" + System.Text.RegularExpressions.Regex.Escape(a_word), _
+            Function(m As System.Text.RegularExpressions.Match) If(m.Groups(1).Success, m.Value, a_wrapped))
+    End Function
 
     Public Sub DisplayHtml(ByVal html As String, ByRef a_wb As WebBrowser, ByVal a_isWriteDoc As Boolean, ByRef a_IEDoc As HtmlDocument)
         If a_wb.Document Is Nothing OrElse a_wb.Document.Body Is Nothing Then a_wb.Navigate("about:blank")
