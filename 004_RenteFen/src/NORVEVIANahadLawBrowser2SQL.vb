@@ -44,9 +44,9 @@ Public Class NORVEVIANahadLawBrowser2SQL
                 ' NVARCHAR(8000) first and only then NVARCHAR(MAX).
                 strSQL = Replace(strSQL, "`", "")
                 strSQL = Replace(strSQL, " Decimal ", " Decimal(18,0) ")
-                strSQL = Replace(strSQL, "VARCHAR", "NVARCHAR")
+                strSQL = Replace(Replace(strSQL, "NVARCHAR", "VARCHAR"), "VARCHAR", "NVARCHAR")
                 strSQL = Replace(strSQL, "Int32", "Integer")
-                strSQL = Replace(strSQL, " Text", "NVARCHAR(max) ")
+                strSQL = Replace(strSQL, " Text", " NVARCHAR(max) ")
                 strSQL = Replace(strSQL, "Int64", " BigInt ")
                 strSQL = Replace(strSQL, "Int16", " smallint ")
                 strSQL = Replace(strSQL, "Blob", " image ")
@@ -54,14 +54,13 @@ Public Class NORVEVIANahadLawBrowser2SQL
                 strSQL = Replace(strSQL, "NOT NULL PRIMARY KEY AUTOINCREMENT", "  NOT NULL ")
                 strSQL = Replace(strSQL, "NVARCHAR(8000)", "NVARCHAR(MAX)")
 
-                Try
-                    ' The drop runs before the exclusion check, so excluded tables are dropped as
-                    ' well. A missing table's error is swallowed.
-                    SQLExec("DROP TABLE " & rw("name").ToString.Trim)
-                Catch ex As Exception
-                End Try
-
                 If Not C_tblsExcluded.Contains("," & rw("name").ToString.Trim & ",") Then
+                    Try
+                        ' Only non-excluded tables are dropped. A missing table's error is swallowed.
+                        SQLExec("DROP TABLE " & rw("name").ToString.Trim)
+                    Catch ex As Exception
+                    End Try
+
                     SQLExec(strSQL)
                     ret &= rw("name").ToString.Trim & ","
                 End If
@@ -107,14 +106,22 @@ Public Class NORVEVIANahadLawBrowser2SQL
                 Dim l_lpsc As Integer = 1 'ياک سري 
                 Dim rC2X As Long = -1
                 Dim dTblA As DataTable = getSQLDT("select * from " & strTbl.Trim)
+                Dim C_keyCol As String = "ID"
+                If Not dTblA.Columns.Contains("ID") Then
+                    If dTblA.Columns.Contains("wordid") Then
+                        C_keyCol = "wordid"
+                    ElseIf dTblA.Columns.Contains("law_id") Then
+                        C_keyCol = "law_id"
+                    End If
+                End If
                 ' Find on the DefaultView needs this sort key, and the key must be the column
                 ' passed to Find.
-                dTblA.DefaultView.Sort = "ID"
+                dTblA.DefaultView.Sort = C_keyCol
 
                 Dim maxIDCurAut As Decimal = 0
                 ' isnull gives 0 for an empty target, so every source row with a positive ID is
                 ' inserted.
-                maxIDCurAut = getSQLDT("select isnull(max(id),0) from " & strTbl.Trim).Rows(0)(0)
+                maxIDCurAut = getSQLDT("select isnull(max(" & C_keyCol & "),0) from " & strTbl.Trim).Rows(0)(0)
                 Try
                     rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim)
                     rC2X = rdrS.Rows.Count
@@ -143,12 +150,12 @@ Public Class NORVEVIANahadLawBrowser2SQL
                     ElseIf l_lpsc = l_lpsl Then
                         ' The pass where the counter equals the pass count reads with no limit, so
                         ' it picks up the rows left over by the rounded-down chunk size.
-                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where id>" & C_idLastPrevLp.ToString.Trim & " order by id ")
+                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where " & C_keyCol & ">" & C_idLastPrevLp.ToString.Trim & " order by " & C_keyCol & " ")
                     Else
                         ' The chunk size is the row count divided by the pass count. For example,
                         ' 1000 rows over 6 passes gives Int(166.67) = 166 rows per limited pass.
                         ' Each pass continues after the last ID of the previous one.
-                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where id>" & C_idLastPrevLp.ToString.Trim & " order by id limit " & Str(Int(rC2X / l_lpsc)).Trim)
+                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where " & C_keyCol & ">" & C_idLastPrevLp.ToString.Trim & " order by " & C_keyCol & " limit " & Str(Int(rC2X / l_lpsc)).Trim)
                     End If
 
                     '--- write new Data
@@ -162,10 +169,10 @@ Public Class NORVEVIANahadLawBrowser2SQL
                         ' A source ID above the target's current maximum cannot exist in the
                         ' target, so the row is inserted without a lookup. Otherwise an ID not
                         ' found in the target becomes an insert and a found one becomes an update.
-                        If rw("ID") > maxIDCurAut Then
+                        If rw(C_keyCol) > maxIDCurAut Then
                             isInsert = True
                         Else
-                            If dTblA.DefaultView.Find(rw("ID")) < 0 Then
+                            If dTblA.DefaultView.Find(rw(C_keyCol)) < 0 Then
                                 isInsert = True
                             End If
                         End If
@@ -218,12 +225,19 @@ Public Class NORVEVIANahadLawBrowser2SQL
                                     Dim strVal As String = sd(rw(dCol.ColumnName)).ToString.Trim
                                     Dim type1 As String = dCol.DataType.Name.ToLower.Trim
                                     ' Text types are quoted with single quotes doubled. Other
-                                    ' types are inlined as text, and an empty value becomes null.
+                                    ' types are inlined in invariant form, dates quoted, and an
+                                    ' empty value becomes null.
                                     If type1.Equals("string") OrElse type1.Equals("ntext") OrElse type1.Equals("text") OrElse type1.Equals("nvarchar") OrElse type1.Equals("varchar") OrElse type1.Equals("char") Then
                                         strVal = "'" & getPersianAlphabetic(MReplace(strVal, "'", "''")) & "'"
                                     Else
                                         If strVal.Trim.Equals("") Then
                                             strVal = "null"
+                                        ElseIf type1.Equals("datetime") Then
+                                            strVal = "'" & CDate(rw(dCol.ColumnName)).ToString("yyyy-MM-dd'T'HH:mm:ss.fff", System.Globalization.CultureInfo.InvariantCulture) & "'"
+                                        ElseIf type1.Equals("boolean") Then
+                                            strVal = If(CBool(rw(dCol.ColumnName)), "1", "0")
+                                        Else
+                                            strVal = Convert.ToString(rw(dCol.ColumnName), System.Globalization.CultureInfo.InvariantCulture).Trim
                                         End If
                                     End If
 
@@ -255,7 +269,7 @@ Public Class NORVEVIANahadLawBrowser2SQL
                         If isInsert Then
                             strQ.Append(" INSERT INTO " & strTbl & " (" & strFields & ")  VALUES (" & strVals & ") " & vbCrLf)
                         Else
-                            strQ.Append(" UPDATE " & strTbl & " set " & strFields & " WHERE id=" & rw("ID").ToString.Trim & " " & vbCrLf)
+                            strQ.Append(" UPDATE " & strTbl & " set " & strFields & " WHERE " & C_keyCol & "=" & rw(C_keyCol).ToString.Trim & " " & vbCrLf)
                         End If
 
                         C_rCounter += 1
