@@ -359,13 +359,12 @@ Partial Public Class NORVEVIATanghihCommon
             ' appear rather than all of them.
             If lv_dt.Rows.Count = 0 Then
 
-                Dim lv_words3() As String = Split(a_cap, " ")
+                Dim lv_words3() As String = Split(Replace(Replace(a_cap, "]", ""), "[", ""), " ")
                 Dim lv_howManyWord As Integer = 0
                 For Each lv_word As String In lv_words3
                     If Not lv_word.Trim.Equals("") Then
                         lv_howManyWord += 1
                     End If
-                    lv_word = Replace(Replace(lv_word, "]", ""), "[", "")
                 Next
 
 
@@ -509,12 +508,12 @@ Partial Public Class NORVEVIATanghihCommon
             Dim lv_secId As String = getSecID(a_sno, lv_word, lv_fullPath).ToString.Trim
             ' Only the previous resolved id is compared, so a section repeated on consecutive
             ' lines is inserted once, but one repeated further apart is inserted again.
-            If isEqual(lv_secId, lv_findedSec) Then
+            If Not lv_secId.Trim.Equals("0") AndAlso isEqual(lv_secId, lv_findedSec) Then
                 Continue For
             End If
             lv_findedSec = lv_secId
-            ' When a line is not resolved, lv_findedSec becomes "0". A following unresolved line
-            ' then equals it and is skipped without the text search.
+            ' When a line is not resolved, lv_findedSec becomes "0". An unresolved line is never
+            ' skipped as a repeat, so each one gets the text search.
             If lv_secId.Trim.Equals("0") Then
                 Beep()
                 ' The DataView filter accepts doubled quotes the same way SQL does.
