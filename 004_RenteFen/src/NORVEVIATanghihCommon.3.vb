@@ -395,8 +395,8 @@ Partial Public Class NORVEVIATanghihCommon
     Public Shared Function getWordsDTCounted(ByVal a_callerName As String, ByVal a_getRefresh As Boolean) As DataTable
         Dim l_cNm As String = a_callerName & "NORVEVIATanghihCommon.getWordsDTCounted"
         ' Because of the left join, a keyword with no index rows still forms one group: its id is
-        ' null and count(*) gives 1, so c1 reads "caption   (1)".
-        If a_getRefresh OrElse v_dtWordCounted Is Nothing Then v_dtWordCounted = mdlDB.getDT("select li.f_lwkeywordid id,lk.caption c,lk.caption+'   ('+ ltrim(rtrim(str(count(*)))) +')' c1, isnull(lk.wordtype,0) wt from LWKeyword lk left join lwlawindex li on li.f_lwkeywordid=lk.ID group by li.f_lwkeywordid,lk.caption,lk.wordtype order by lk.caption", l_cNm)
+        ' taken from the keyword row and only matched index rows are counted, so c1 reads "caption   (0)".
+        If a_getRefresh OrElse v_dtWordCounted Is Nothing Then v_dtWordCounted = mdlDB.getDT("select lk.ID id,lk.caption c,lk.caption+'   ('+ ltrim(rtrim(str(count(li.f_lwkeywordid)))) +')' c1, isnull(lk.wordtype,0) wt from LWKeyword lk left join lwlawindex li on li.f_lwkeywordid=lk.ID group by lk.ID,lk.caption,lk.wordtype order by lk.caption", l_cNm)
         Return v_dtWordCounted
     End Function
 
@@ -456,6 +456,7 @@ Partial Public Class NORVEVIATanghihCommon
                 Beep()
             End If
         End If
+        l_dt.DefaultView.RowFilter = ""
         Return l_ret
     End Function
 
