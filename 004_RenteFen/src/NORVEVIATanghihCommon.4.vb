@@ -105,7 +105,7 @@ Partial Public Class NORVEVIATanghihCommon
         Try
 
             l_dt = NORVEVIATanghihCommon.getPlanDTPrim(a_callerName).Copy
-            l_dt.DefaultView.RowFilter = "  planlevel=2 AND (caption like '" & a_cap4Find.Trim & "' OR  caption like '" & getPersianAlphabetic(a_cap4Find).Trim & "' ) "
+            l_dt.DefaultView.RowFilter = "  planlevel=2 AND (caption like '" & Replace(a_cap4Find.Trim, "'", "''") & "' OR  caption like '" & Replace(getPersianAlphabetic(a_cap4Find).Trim, "'", "''") & "' ) "
             If l_dt.DefaultView.Count = 1 Then
                 a_planId = l_dt.DefaultView(0)("ID").ToString.Trim
                 a_planCap = l_dt.DefaultView(0)("caption").ToString.Trim
@@ -122,9 +122,9 @@ Partial Public Class NORVEVIATanghihCommon
                     'do noting
                 Else
                     If l_wcSym.Equals("") Then
-                        l_wcSym = " planlevel=2 AND (caption like '%" & l_capPart.Trim & "%' OR  caption like '%" & getPersianAlphabetic(l_capPart).Trim & "%' ) "
+                        l_wcSym = " planlevel=2 AND (caption like '%" & Replace(l_capPart.Trim, "'", "''") & "%' OR  caption like '%" & Replace(getPersianAlphabetic(l_capPart).Trim, "'", "''") & "%' ) "
                     Else
-                        l_wcSym &= " AND (caption like '%" & l_capPart.Trim & "%' OR  caption like '%" & getPersianAlphabetic(l_capPart).Trim & "%' ) "
+                        l_wcSym &= " AND (caption like '%" & Replace(l_capPart.Trim, "'", "''") & "%' OR  caption like '%" & Replace(getPersianAlphabetic(l_capPart).Trim, "'", "''") & "%' ) "
                     End If
                     l_dt.DefaultView.RowFilter = l_wcSym
                     If l_dt.DefaultView.Count = 1 Then
@@ -138,7 +138,7 @@ Partial Public Class NORVEVIATanghihCommon
                 Dim l_pathParts() As String = Split(a_fileNamePath, "\")
 
                 For l_i As Integer = UBound(l_pathParts) - 1 To LBound(l_pathParts) Step -1
-                    l_dt.DefaultView.RowFilter = "  planlevel=2 AND (caption like '" & l_pathParts(l_i).Trim & "' OR  caption like '" & getPersianAlphabetic(l_pathParts(l_i)).Trim & "' ) "
+                    l_dt.DefaultView.RowFilter = "  planlevel=2 AND (caption like '" & Replace(l_pathParts(l_i).Trim, "'", "''") & "' OR  caption like '" & Replace(getPersianAlphabetic(l_pathParts(l_i)).Trim, "'", "''") & "' ) "
                     If l_dt.DefaultView.Count = 1 Then
                         a_planId = l_dt.DefaultView(0)("ID").ToString.Trim
                         a_planCap = l_dt.DefaultView(0)("caption").ToString.Trim
@@ -153,9 +153,9 @@ Partial Public Class NORVEVIATanghihCommon
                             'do noting
                         Else
                             If l_wcSym.Equals("") Then
-                                l_wcSym = " planlevel=2 AND (caption like '%" & l_capPart.Trim & "%' OR  caption like '%" & getPersianAlphabetic(l_capPart).Trim & "%' ) "
+                                l_wcSym = " planlevel=2 AND (caption like '%" & Replace(l_capPart.Trim, "'", "''") & "%' OR  caption like '%" & Replace(getPersianAlphabetic(l_capPart).Trim, "'", "''") & "%' ) "
                             Else
-                                l_wcSym &= " AND (caption like '%" & l_capPart.Trim & "%' OR  caption like '%" & getPersianAlphabetic(l_capPart).Trim & "%' ) "
+                                l_wcSym &= " AND (caption like '%" & Replace(l_capPart.Trim, "'", "''") & "%' OR  caption like '%" & Replace(getPersianAlphabetic(l_capPart).Trim, "'", "''") & "%' ) "
                             End If
                             l_dt.DefaultView.RowFilter = l_wcSym
                             If l_dt.DefaultView.Count = 1 Then
@@ -225,7 +225,8 @@ Partial Public Class NORVEVIATanghihCommon
         a_callerName = a_callerName & ".getLawSectionPlanDT.secId." & a_lwSecId
         Dim l_dt As DataTable = Nothing
         Try
-            l_dt = getDT("select lp.*,p.caption  from lwplan p inner join lwlawplan lp on lp.f_lwplanid=p.id and (" & NORVEVIAUserCurr.getPlanAllWC4User("p.") & ") where " _
+            Dim l_wcPlan As String = NORVEVIAUserCurr.getPlanAllWC4User("p.")
+            l_dt = getDT("select lp.*,p.caption  from lwplan p inner join lwlawplan lp on lp.f_lwplanid=p.id " & IIf(l_wcPlan.Trim.Equals(""), "", " and (" & l_wcPlan & ") ") & " where " _
                                                  & IIf(a_isDeletedShow, "", " lp.recstate<>-1 AND ") _
                                                  & " lp.f_lwlawsecid=" & a_lwSecId _
                              , a_callerName)
@@ -233,6 +234,7 @@ Partial Public Class NORVEVIATanghihCommon
             l_dt.DefaultView.Sort = "id"
 
         Catch ex As Exception
+            showErrorMSG(ex, "خطا در دريافت اطلاعات طبقه بندي شده مصوبه")
         End Try
         Return l_dt
     End Function
@@ -247,10 +249,10 @@ Partial Public Class NORVEVIATanghihCommon
             For Each l_row As DataRowView In l_dt.DefaultView
                 If l_row("planstate") = 1 Then
                     l_s1.Append(l_row("caption") & "(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") " _
-                              & IIf(l_row("recstate") = 1, " حذف شده توسط(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") ", "") & vbCrLf)
+                              & IIf(l_row("recstate") = -1, " حذف شده توسط(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") ", "") & vbCrLf)
                 Else
                     l_s2.Append(l_row("caption") & "(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") " _
-                              & IIf(l_row("recstate") = 1, " حذف شده توسط(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") ", "") & vbCrLf)
+                              & IIf(l_row("recstate") = -1, " حذف شده توسط(" & l_row("username") & " " & l_row("regdate") & " " & l_row("regtime") & ") ", "") & vbCrLf)
                 End If
             Next
         Catch ex As Exception
@@ -288,6 +290,7 @@ Partial Public Class NORVEVIATanghihCommon
 
             Next
         Catch ex As Exception
+            showErrorMSG(ex, "خطا در دريافت اطلاعات طبقه بندي شده مصوبه")
         End Try
         l_s1.Append(a_seprator)
         l_s1.Append(l_s2)
