@@ -219,10 +219,10 @@ Partial Public Class NORVEVIATanghihCommon
                     Dim a_arr() = itm.Split("=")
                     If Not a_arr(0).Trim.Equals("") Then
                         If Not a_ignoredFlds.Trim.Equals("") Then
-                            ' This header check is case-sensitive. Keep names in a_ignoredFlds in
-                            ' the same case as in a_farsiCap so headers and cells are dropped
+                            ' This header check ignores case, like the cell check below, so
+                            ' headers and cells are dropped
                             ' together.
-                            If a_ignoredFlds.Contains("," & a_arr(0).Trim & ",") Then
+                            If a_ignoredFlds.ToLower.Contains("," & a_arr(0).ToLower.Trim & ",") Then
                                 Continue For
                             End If
                         End If
@@ -252,7 +252,20 @@ Partial Public Class NORVEVIATanghihCommon
                     WaitCursor(g_mdiForm)
                 Next
             Else
-
+                For Each strcol As String In a_capOrder.Split(",")
+                    If Not strcol.Trim.Equals("") Then
+                        If Not a_ignoredFlds.Trim.Equals("") Then
+                            If a_ignoredFlds.Contains("," & strcol.Trim & ",") Then
+                                Continue For
+                            End If
+                        End If
+                        If dt.Columns.Contains(strcol) Then
+                            intColumnCount += 1
+                            html.Append("<th style='background-color: #B8DBFD;border: 1px solid #ccc'>" & strcol & "</th>")
+                            WaitCursor(g_mdiForm)
+                        End If
+                    End If
+                Next
             End If
         End If
         html.Append("</tr>")
@@ -330,21 +343,23 @@ Partial Public Class NORVEVIATanghihCommon
                                 strTD = MReplace(strTD, "-------------------------------------", " <hr/> ")
                             End If
                             html.Append("<td style='width:" & intWd.ToString.Trim & "%;border: 1px solid #ccc'>" & strTD & "</td>")
+                        Else
+                            html.Append("<td style='width:" & intWd.ToString.Trim & "%;border: 1px solid #ccc'></td>")
                         End If
                     End If
                 Next
             End If
             html.Append("</tr>")
         Next
-        html.Append("<table>")
+        html.Append("</table>")
         WaitCursor(g_mdiForm)
         If Not a_fileNamePath.Trim.Equals("") Then
             Try
                 WaitCursor(g_mdiForm)
                 Dim utf8NoBom = New Text.UTF8Encoding(False)
-                ' The True argument appends to an existing file instead of replacing it. Text is
+                ' The False argument replaces an existing file instead of appending to it. Text is
                 ' written as UTF-8 without a byte order mark.
-                Dim file As New System.IO.StreamWriter(a_fileNamePath, True, utf8NoBom)
+                Dim file As New System.IO.StreamWriter(a_fileNamePath, False, utf8NoBom)
                 file.Write(html)
                 file.Close()
                 If MsgBox("فايل درخواستي ايجاد شد، آيا مايل هستيد آنرا باز کنيد؟", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -393,13 +408,13 @@ Partial Public Class NORVEVIATanghihCommon
         Next
         html.Append("</tr>")
         html.Append(a_tableData)
-        html.Append("<table>")
+        html.Append("</table>")
         WaitCursor(g_mdiForm)
         If Not a_fileNamePath.Trim.Equals("") Then
             Try
                 WaitCursor(g_mdiForm)
                 Dim utf8NoBom = New Text.UTF8Encoding(False)
-                Dim file As New System.IO.StreamWriter(a_fileNamePath, True, utf8NoBom)
+                Dim file As New System.IO.StreamWriter(a_fileNamePath, False, utf8NoBom)
                 file.Write(html)
                 file.Close()
                 If MsgBox("فايل درخواستي ايجاد شد، آيا مايل هستيد آنرا باز کنيد؟", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -445,7 +460,7 @@ Partial Public Class NORVEVIATanghihCommon
         Next
         html.Append("</tr>")
         html.Append(a_tableData)
-        html.Append("<table></body>")
+        html.Append("</table></body>")
         WaitCursor(g_mdiForm)
         Return html
 
