@@ -280,6 +280,7 @@ Partial Public Class NORVEVIATanghihCommon
 
                 Dim l_color As Color = Color.Black
                 If (drv("F_CMBaseTableID_SectionStatus") < 1) Then
+                    l_rowContent = "<p dir=""rtl"" id=""" & "secId" & drv("Id").ToString.Trim & """ style=""color:Black"">" & sd(drv("fullpath")) & "<br/>" & l_sectext & "</p>"
                 Else
 
                     ' For any status other than 1, the colour comes from the section's own status.
