@@ -243,14 +243,15 @@ Partial Public Class NORVEVIATanghihCommon
     End Sub
 
     Public Shared Sub insertLawSecNote(ByVal a_note As String, ByVal a_lawId As Decimal, ByVal a_secId As Decimal, ByVal a_lawtanghihid As Integer, ByVal a_lwlawstatusid As Integer)
-        insertLawSecNote(a_note, a_lawId, a_secId, a_lawtanghihid, a_lwlawstatusid, g_UserCurr.UserId)
+        insertLawSecNote(a_note, a_lawId, a_secId, a_lawtanghihid, a_lwlawstatusid, g_UserCurr.usrname)
     End Sub
 
     Public Shared Sub insertLawSecNote(ByVal a_note As String, ByVal a_lawId As Decimal, ByVal a_secId As Decimal, ByVal a_lawtanghihid As Integer, ByVal a_lwlawstatusid As Integer, ByVal a_userName As String)
         Dim l_pls As String = "NORVEVIATanghihCommon.insertLawSecNote"
 
-        ' Both statements are sent as one batch wrapped in a single transaction.
-        Dim l_sqlTxtBuilder As New StringBuilder(" BEGIN TRANSACTION " + vbCrLf)
+        ' Both statements are sent as one batch wrapped in a single transaction; XACT_ABORT rolls
+        ' it all back when either fails.
+        Dim l_sqlTxtBuilder As New StringBuilder(" SET XACT_ABORT ON " + vbCrLf + " BEGIN TRANSACTION " + vbCrLf)
         ' The law's revision and status ids change only when both are positive. Otherwise only the
         ' note is added and the law keeps its current values.
         If (a_lawtanghihid > 0 AndAlso a_lwlawstatusid > 0) Then

@@ -1,6 +1,6 @@
 ' Stand-in part: lets the SQL Server SQL the program sends run on SQLite. Registers the SQL Server functions the program's
 ' SQL calls and rewrites the few forms SQLite lacks (top N, + between strings, batches without ";", delete without from,
-' dbo. prefixes, N'..' literals, convert(type, ..), isnull/left/right as function names, begin/commit tran).
+' dbo. prefixes, N'..' literals, convert(type, ..), isnull/left/right as function names, begin/commit tran, set xact_abort).
 Public Module SqlServerDialect
 
     Private Class Tok
@@ -181,6 +181,11 @@ Public Module SqlServerDialect
                 End Select
             End If
             If isW(v_t, "tran") Then v_t.T = "transaction"
+            ' set xact_abort on/off: dropped; here a batch stops at its first error and its transaction is rolled back
+            If isW(v_t, "set") AndAlso isW(v_next, "xact_abort") Then
+                v_l.RemoveRange(i, sig(v_l, sig(v_l, i, 1), 1) - i + 1)
+                Continue While
+            End If
             ' truncate table T (SQL Server) → delete from T
             If isW(v_t, "truncate") AndAlso isW(v_next, "table") Then
                 v_t.T = "delete"
