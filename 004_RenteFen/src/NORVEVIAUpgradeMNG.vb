@@ -76,25 +76,25 @@ Public Class NORVEVIAUpgradeMNG
 
                 Dim oWebClient As WebClient = New WebClient()
                 Try
-                    System.IO.File.Delete(currdir & updatername)
-                Catch ex As Exception
-
-                End Try
-                oWebClient.DownloadFile(updateurl & updatername, currdir & updatername)
-                Dim ff() As String = Split(updatefilelist, ",")
-                For Each f As String In ff
-                    If f.Trim().Equals("") Then
-                        Continue For
-                    End If
                     Try
-                        oWebClient.DownloadFile(updateurl & f, currdir & f)
+                        System.IO.File.Delete(currdir & updatername)
                     Catch ex As Exception
 
                     End Try
-                Next
-
-                oWebClient.Dispose()
-                oWebClient = Nothing
+                    oWebClient.DownloadFile(updateurl & updatername, currdir & updatername)
+                    Dim ff() As String = Split(updatefilelist, ",")
+                    ' A file that fails to download ends the update in the Catch below, before the
+                    ' updater is started.
+                    For Each f As String In ff
+                        If f.Trim().Equals("") Then
+                            Continue For
+                        End If
+                        oWebClient.DownloadFile(updateurl & f.Trim(), currdir & f.Trim())
+                    Next
+                Finally
+                    oWebClient.Dispose()
+                    oWebClient = Nothing
+                End Try
 
 
                 Dim currdir_3 = Application.StartupPath
