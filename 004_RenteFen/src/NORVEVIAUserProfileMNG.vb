@@ -27,7 +27,7 @@ Public Class NORVEVIAUserProfileMNG
 
             ' Builds, for Arial at size 12, "font-family: "Arial",Tahoma, Times, serif;font-size:
             ' 12px;" with the outer double quotes kept. Tahoma, Times and serif are fallbacks.
-            g_matnStyle = """font-family: """ & fntDef.Font.FontFamily.Name & """,Tahoma, Times, serif;font-size: " & fntDef.Font.Size & "px;"""
+            g_matnStyle = """font-family: """ & fntDef.Font.FontFamily.Name & """,Tahoma, Times, serif;font-size: " & fntDef.Font.Size.ToString(System.Globalization.CultureInfo.InvariantCulture) & "px;"""
 
         End If
 

@@ -527,6 +527,7 @@ Partial Module mdlDB
     End Sub
 
     Public Sub setUserFontStr(ByVal a_fontName As String, ByVal a_fontSize As String)
+        If IsNumeric(a_fontSize) Then a_fontSize = CSng(a_fontSize).ToString(System.Globalization.CultureInfo.InvariantCulture)
         g_matnStyle = """font-family: " & a_fontName & ",Tahoma, Times, serif;font-size: " & a_fontSize & "px;"""
 
     End Sub
