@@ -198,6 +198,7 @@ Public Class NORVEVIAWordDocMNG
                 Next
                 If isApprovdTextHeader Then
                     Try
+                        stSqlIns.Clear()
                         stSqlIns.Append(" insert into railwayapprovedinternal (f_RailWayMogharInternalid,caption,approverdesc,approveddate,eblaghno,eblaghdate,executerdesc,executiondate,plandesc1,plandesc2,statusdesc,expiredate,effectivedesc,effectiondesc,desc1,approvedtext) values (" & a_RailWayMogharInternalID & ",'" & sqlText(caption) & "','" & sqlText(approverdesc) & "','" & sqlText(approveddate) & "','" & sqlText(eblaghno) & "','" & sqlText(eblaghdate) & "','" & sqlText(executerdesc) & "','" & sqlText(executiondate) & "','" & sqlText(plandesc1) & "','" & sqlText(plandesc2) & "','" & sqlText(statusdesc) & "','" & sqlText(expiredate) & "','" & sqlText(effectivedesc) & "','" & sqlText(effectiondesc) & "','")
                         stSqlIns.Append(sqlText(myDoc.Content.Text))
                         stSqlIns.Append("','")
@@ -461,7 +462,10 @@ Public Class NORVEVIAWordDocMNG
                 SQLExecCMD("delete from approvedmajles where usrname='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "' AND f_lwplanid=" & a_planId & " and reltype like '" & IIf(a_isPrimaryPln, "اصلي", "فرعي") & IIf(a_isProtocol, ".Protocol", "") & "' ", a_callerName & ".dellApprovedMajlesOfPln." & a_planId.Trim & "." & a_planCap & "." & IIf(a_isPrimaryPln, "اصلي", "فرعي") & IIf(a_isProtocol, ".Protocol", ""))
             Catch ex As Exception
                 Dim rslt As Microsoft.VisualBasic.MsgBoxResult = MsgBox("خطا در پاک کردن اطلاعات قبلي کد " & a_planCap & vbCrLf + ex.Message + vbCrLf + "آيا پردازش و کار ادامه پيدا کند؟", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "خطا در پاک کردن اطلاعات قبلي کد " & a_planCap)
-                If rslt <> MsgBoxResult.Yes Then Exit Sub
+                If rslt <> MsgBoxResult.Yes Then
+                    myApp.Quit()
+                    Exit Sub
+                End If
             End Try
             Dim radif As Int32 = 0, caption As String = "", appdate As String = "", approverdesc As String = "", relcap As String = "", desc2 As String = "", myRelCap As String = a_planCap
             Dim myDoc As Microsoft.Office.Interop.Word.Document = myApp.Documents.Open(a_fileNamePath)
@@ -517,7 +521,7 @@ Public Class NORVEVIAWordDocMNG
                         Else
                             Beep()
                         End If
-                        If (a_isPrimaryPln AndAlso cCnt = 5) OrElse cCnt = 6 Then
+                        If (a_isPrimaryPln AndAlso cCnt = 5) OrElse (Not (a_isPrimaryPln) AndAlso cCnt = 6) Then
                             Try
                                 myRelCap = a_planCap
                                 Dim sRowText As String = ""
@@ -618,7 +622,10 @@ Public Class NORVEVIAWordDocMNG
 
             Catch ex As Exception
                 Dim rslt As Microsoft.VisualBasic.MsgBoxResult = MsgBox("خطا در پاک کردن اطلاعات قبلي کد " & a_planCap & vbCrLf + ex.Message + vbCrLf + "آيا پردازش و کار ادامه پيدا کند؟", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "خطا در پاک کردن اطلاعات قبلي کد " & a_planCap)
-                If rslt <> MsgBoxResult.Yes Then Exit Sub
+                If rslt <> MsgBoxResult.Yes Then
+                    myApp.Quit()
+                    Exit Sub
+                End If
             End Try
             Dim radif As Int32 = -1, caption As String = "", appdate As String = "", approverdesc As String = "", relcap As String = "", desc2 As String = "", stepdesc As String = "", desc3 As String = "", myRelCap As String = a_planCap
             Dim myDoc As Microsoft.Office.Interop.Word.Document = myApp.Documents.Open(a_fileNamePath)
@@ -908,7 +915,10 @@ Public Class NORVEVIAWordDocMNG
                         SQLExecCMD("delete from approvedmajles where usrname='" & g_UserCurr.usrname & a_fileId & "' AND f_lwplanid=" & a_planId & " and f_approvedmajlesfileid=" & a_fileId, a_callerName & ".dellApprovedMajlesOfPln." & a_planId.Trim & "." & a_planCap & ".fileId" & a_fileId)
                     Catch ex As Exception
                         Dim rslt As Microsoft.VisualBasic.MsgBoxResult = MsgBox("خطا در پاک کردن اطلاعات قبلي کد " & a_planCap & vbCrLf + ex.Message + vbCrLf + "آيا پردازش و کار ادامه پيدا کند؟", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "خطا در پاک کردن اطلاعات قبلي کد " & a_planCap)
-                        If rslt <> MsgBoxResult.Yes Then Exit Sub
+                        If rslt <> MsgBoxResult.Yes Then
+                            myDoc.Close()
+                            Exit Sub
+                        End If
                     End Try
 
                 End If
@@ -930,6 +940,7 @@ Public Class NORVEVIAWordDocMNG
                             mTxt = mdlDB.MReplace(mTxt, vbCr, "")
                             mTxt = mdlDB.MReplace(mTxt, Chr(7), "")
                             If (mTxt.Trim.Equals("")) Then
+                                colHeaders.Add("|")
                                 Continue For
                             End If
                             radifFld = getFieldCap(mTxt)
@@ -964,18 +975,18 @@ Public Class NORVEVIAWordDocMNG
                                     If (radifFld.Trim.Equals("appdate")) Then
                                         appdate = getDateStrAll(mTxtValue.Trim)
                                         stSValues.Append(",'" + sqlText(appdate) + "'")
-                                        stSNote.Append(fldNames(1) & " : " & appdate & " " & vbCrLf)
+                                        stSNote.Append(fldNames(0) & " : " & appdate & " " & vbCrLf)
                                     ElseIf (radifFld.Trim.Equals("caption")) Then
                                         caption = mTxtValue.Trim
                                         stSValues.Append(",'" + sqlText(caption) + "'")
-                                        stSNote.Append(fldNames(1) & " : " & caption & " " & vbCrLf)
+                                        stSNote.Append(fldNames(0) & " : " & caption & " " & vbCrLf)
                                     ElseIf (radifFld.Trim.Equals("reltype")) Then
                                         relType = mTxtValue.Trim
                                         stSValues.Append(",'" & sqlText(mTxtValue.Trim) & "'")
-                                        stSNote.Append(fldNames(1) & " کد " & a_planCap & " : " & mTxtValue & " " & vbCrLf)
+                                        stSNote.Append(fldNames(0) & " کد " & a_planCap & " : " & mTxtValue & " " & vbCrLf)
                                     Else
                                         stSValues.Append(",'" & sqlText(mTxtValue.Trim) & "'")
-                                        stSNote.Append(fldNames(1) & " : " & mTxtValue & " " & vbCrLf)
+                                        stSNote.Append(fldNames(0) & " : " & mTxtValue & " " & vbCrLf)
                                     End If
                                 End If
                             End If
@@ -1050,6 +1061,9 @@ Public Class NORVEVIAWordDocMNG
                 If a_fileNamePath.Contains("متن") Then Exit For
             Next
         Catch ex As Exception
+            showErrorMSG(ex, "خطا در سطح اول پردازش فايل ورد")
+            myDoc.Close()
+            Exit Sub
         End Try
         Try
             Try
