@@ -312,8 +312,9 @@ Partial Public Class UCAIPApprovedManagement
                 DisplayHtml(l_html, wb1, False, Nothing)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "خطا در بارگذاري متن مصوبه")
         End Try
-        ' Exceptions above are caught and ignored, so the cursor is always restored here.
+        ' Exceptions above are caught and reported, so the cursor is always restored here.
         DefCursor(Me.FindForm())
     End Sub
 
