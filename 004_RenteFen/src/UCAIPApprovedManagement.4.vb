@@ -103,8 +103,8 @@ Partial Public Class UCAIPApprovedManagement
 
             l_wcLatestPlan = IIf(chkIsShowActivrPlanApproved.Checked, l_wcUserNames & " and f_lwplanid=" & getPlanCurrID(), "")
         Else
-            l_wcUserNames = "  username like '" & l_userName
-            l_wcUserNames = l_wcUserNames & IIf(chkIsDeletedShow.Checked, "' or username_deleter like '" & l_userName & "' ", "' and  recstate<>-1 ")
+            l_wcUserNames = "  username = '" & l_userName
+            l_wcUserNames = l_wcUserNames & IIf(chkIsDeletedShow.Checked, "' or username_deleter = '" & l_userName & "' ", "' and  recstate<>-1 ")
             l_wcUserNames = " and (" & l_wcUserNames & ") "
             l_wcLatestPlan = IIf(chkIsShowActivrPlanApproved.Checked, IIf(l_userName.Equals(""), IIf(chkIsDeletedShow.Checked, "", " and  recstate<>-1  "), l_wcUserNames) & " and f_lwplanid=" & getPlanCurrID(), "")
         End If
@@ -119,7 +119,7 @@ Partial Public Class UCAIPApprovedManagement
                            " and f_lwplanid in (" & l_wcPlanForce & ") "
                 Else
                     l_wcPlanForce = IIf(l_userName.Equals(""), IIf(chkIsDeletedShow.Checked, "", " and  recstate<>-1  "), _
-                                                                    " and (username like '" & l_userName & IIf(chkIsDeletedShow.Checked, "' or username_deleter like '" & l_userName & "') ", "'  and  recstate<>-1 ) ")) & _
+                                                                    " and (username = '" & l_userName & IIf(chkIsDeletedShow.Checked, "' or username_deleter = '" & l_userName & "') ", "'  and  recstate<>-1 ) ")) & _
                                     " and f_lwplanid in (" & l_wcPlanForce & ") " 'لحظ تاييد تغييرات و حذف مي بايست داشته باشد
                 End If
                 If chkIsSystemCondidatedApproved.Checked Then

@@ -46,7 +46,7 @@ Partial Public Class UCAIPApprovedManagement
                             " AND  " & IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID, " f_lwplanid in (" & subPlanFilter & ")") & " ) AND "
                 Else
                     subLWPlan = " " & _
-                            " f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username like '" & Replace(getUserName(), "'", "''") & "' " & _
+                            " f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username = '" & Replace(getUserName(), "'", "''") & "' " & _
                             " AND  " & IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID, " f_lwplanid in (" & subPlanFilter & ")") & " ) AND "
                 End If
             ElseIf chkPlanShowOnlyUserNot.Checked AndAlso chkPlanShowOnlyUserNot.Visible Then
@@ -54,7 +54,7 @@ Partial Public Class UCAIPApprovedManagement
                     subLWPlan = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username in (" & g_UserCurr.getUserListSameGroup("usrname", True, True) & ") " & _
                             " AND  " & IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID, " f_lwplanid in (" & subPlanFilter & ")") & " ) AND "
                 Else
-                    subLWPlan = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username like '" & Replace(getUserName(), "'", "''") & "' " & _
+                    subLWPlan = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username = '" & Replace(getUserName(), "'", "''") & "' " & _
                             " AND  " & IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID, " f_lwplanid in (" & subPlanFilter & ")") & " ) AND "
                 End If
             End If
@@ -144,10 +144,12 @@ Partial Public Class UCAIPApprovedManagement
         ' section loop.
         If ds.Rows.Count = 0 Then
             If hasNoteLaw Then
-                Return "<html><body id=""mmbody"" dir=""rtl""><p>" & getPersianHalfSpace(getPersianAlphabetic(sbLawNote.ToString.ToString)) & "</p></body></html>"
+                txtMatnHighlight.Tag = "<html><body id=""mmbody"" dir=""rtl""><p>" & getPersianHalfSpace(getPersianAlphabetic(sbLawNote.ToString.ToString)) & "</p></body></html>"
+                Return txtMatnHighlight.Tag
 
             Else
-                Return "<html><body id=""mmbody"" dir=""rtl""><p>(خالـــــــــي)</p></body></html>"
+                txtMatnHighlight.Tag = "<html><body id=""mmbody"" dir=""rtl""><p>(خالـــــــــي)</p></body></html>"
+                Return txtMatnHighlight.Tag
             End If
 
         End If
@@ -245,6 +247,9 @@ Partial Public Class UCAIPApprovedManagement
 
                     splStructure.Panel2Collapsed = True
                 End If
+            End If
+            If dtPlan Is Nothing AndAlso (chkPlanShowOnly.Checked OrElse chkNotPlanShowOnly.Checked) Then
+                dtPlan = NORVEVIATanghihCommon.getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_callerName & ".", rdoFirstContent.Checked, getPlanUserFilter)
             End If
         End If
 
@@ -375,11 +380,9 @@ Partial Public Class UCAIPApprovedManagement
                                 End If
                             Else
                                 If planRV("planstate") = 1 Then
-                                    planTexPriE &= IIf(planTexPriE.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(planRV("sectext")).ToString.Trim & "</a>:" & NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
-                                    planTexPriE &= NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
+                                    planTexPriE &= IIf(planTexPriE.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & System.Net.WebUtility.HtmlEncode(sd(planRV("sectext")).ToString.Trim) & "</a>:" & NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
                                 Else
-                                    planTexSubE &= IIf(planTexSubE.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & sd(planRV("sectext")).ToString.Trim & "</a>:" & NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
-                                    planTexSubE &= NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
+                                    planTexSubE &= IIf(planTexSubE.Trim.Equals(""), "", " | ") & "<a href=" & """" & "#" & """" & ">" & System.Net.WebUtility.HtmlEncode(sd(planRV("sectext")).ToString.Trim) & "</a>:" & NORVEVIATanghihCommon.getPlanDesc(planRV.Row)
                                 End If
                             End If
 
@@ -395,6 +398,10 @@ Partial Public Class UCAIPApprovedManagement
                     planNodeTexSec = "کدهاي فرعي:" & planTexSub
                     planNodeTexSaec = " کدهاي تقطيع اصلي :" & planTexPriE
                     planNodeTexSaec &= " کدهاي تقطيع فرعي :" & planTexSubE
+                ElseIf dtPlan IsNot Nothing Then
+                    For Each planR As DataRow In dtPlan.Select("f_lwlawsecid=" & dr("id").ToString.Trim)
+                        If planR("recstate") = 0 Then hasPlanIsDeleted = True
+                    Next
                 End If
                 Dim secSideIC As Boolean
                 If chkIsSecSystemCondid.Checked AndAlso planCondidateSystem Then

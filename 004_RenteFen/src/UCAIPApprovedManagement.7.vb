@@ -28,7 +28,7 @@ Partial Public Class UCAIPApprovedManagement
     Private Function getPlanUserFilter() As String
         Dim l_wc As String = ""
         If Not getUserId().Equals("0") Then
-            l_wc = IIf(chkIsNotUser.Checked, " not ", "") & IIf(getUserId() = -1, " lp.username in (" & g_UserCurr.getUserListSameGroup("usrname", True, True) & ") ", " lp.username like '" & Replace(getUserName(), "'", "''") & "' ")
+            l_wc = IIf(chkIsNotUser.Checked, " not ", "") & IIf(getUserId() = -1, " lp.username in (" & g_UserCurr.getUserListSameGroup("usrname", True, True) & ") ", " lp.username = '" & Replace(getUserName(), "'", "''") & "' ")
         End If
         If cmbLetter.SelectedIndex > -1 AndAlso Not cmbLetter.SelectedValue Is Nothing Then
             l_wc = IIf(l_wc.Equals(""), "", l_wc & " AND ") & IIf(chkIsNotLetter.Checked, " not ", "") & " lp.id in (select f_lwlawplanid from lwlawplan_planletter where f_lwplanletterid=" & cmbLetter.SelectedValue.ToString.Trim & ") "

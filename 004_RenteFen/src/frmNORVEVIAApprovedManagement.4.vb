@@ -152,12 +152,12 @@ Partial Public Class frmNORVEVIAApprovedManagement
         Else
             If Me.chkIsNotUser.Checked Then
                 vl_userFilter = "  not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where " & _
-                                                        " username like '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
-                                                        "'  or   username_deleter like '" & userNameSys & "' )  ", "'  and  recstate<>-1 ) ")
+                                                        " username = '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
+                                                        "'  or   username_deleter = '" & userNameSys & "' )  ", "'  and  recstate<>-1 ) ")
             Else
                 If Not userNameSys.Trim.Equals("") Then
-                    vl_userFilter = "   username like '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
-                                                           "'  or   username_deleter like '" & userNameSys & "'  ", "'  and  recstate<>-1  ")
+                    vl_userFilter = "   username = '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
+                                                           "'  or   username_deleter = '" & userNameSys & "'  ", "'  and  recstate<>-1  ")
                 End If
             End If
 
@@ -190,11 +190,11 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
                     If Me.chkIsNotUser.Checked Then
                         vl_userFilter = "  not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where " & _
-                                                                " username like '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
-                                                                "'  or   username_deleter like '" & userNameSys & "' ) ", "'  and  recstate<>-1 ) ")
+                                                                " username = '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
+                                                                "'  or   username_deleter = '" & userNameSys & "' ) ", "'  and  recstate<>-1 ) ")
                     Else
-                        vl_userFilter = "   username like '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
-                                                               "'  or   username_deleter like '" & userNameSys & "'  ", "'  and  recstate<>-1  ")
+                        vl_userFilter = "   username = '" & userNameSys & IIf(Me.chkIsDeletedShow.Checked = True, _
+                                                               "'  or   username_deleter = '" & userNameSys & "'  ", "'  and  recstate<>-1  ")
                     End If
 
                     vl_userFilter = " and (" & vl_userFilter & ") "

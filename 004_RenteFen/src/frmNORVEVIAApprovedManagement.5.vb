@@ -107,8 +107,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
             ' current plan.
             lteMod = IIf(chkIsShowActivrPlanApproved.Checked, wcCndUSER & " and f_lwplanid=" & Me.getPlanCurrID, "")
         Else
-            wcCndUSER = "  username like '" & userName
-            wcCndUSER = wcCndUSER & IIf(chkIsDeletedShow.Checked, "' or username_deleter like '" & userName & "' ", "' and  recstate<>-1 ")
+            wcCndUSER = "  username = '" & userName
+            wcCndUSER = wcCndUSER & IIf(chkIsDeletedShow.Checked, "' or username_deleter = '" & userName & "' ", "' and  recstate<>-1 ")
             wcCndUSER = " and (" & wcCndUSER & ") "
             ' An empty user name drops the user restriction and keeps only the recstate rule.
             lteMod = IIf(chkIsShowActivrPlanApproved.Checked, _
@@ -130,8 +130,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
                 Else
                     wcIsPlanAccessMod = IIf(userName.Equals(""), _
                                IIf(chkIsDeletedShow.Checked, "", " and  recstate<>-1  "), _
-                               " and (username like '" & userName & _
-                               IIf(chkIsDeletedShow.Checked, "' or username_deleter like '" & userName & "') ", "'  and  recstate<>-1 ) ")) & _
+                               " and (username = '" & userName & _
+                               IIf(chkIsDeletedShow.Checked, "' or username_deleter = '" & userName & "') ", "'  and  recstate<>-1 ) ")) & _
                     " and f_lwplanid in (" & wcIsPlanAccessMod & ") "
                 End If
                 If chkIsSystemCondidatedApproved.Checked Then

@@ -35,7 +35,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     v_userFilterSub = " " & " f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username in (" & g_UserCurr.getUserListSameGroup("usrname", True, True) & ")" & " " & " AND  " & _
                     IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID(), " f_lwplanid in (" & v_strplanids & ")") & " ) AND "
                 Else
-                    v_userFilterSub = " " & " f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username like '" & Replace(Me.getUserName(), "'", "''") & "'" & " " & " AND  " & _
+                    v_userFilterSub = " " & " f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username = '" & Replace(Me.getUserName(), "'", "''") & "'" & " " & " AND  " & _
                     IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID(), " f_lwplanid in (" & v_strplanids & ")") & " ) AND "
                 End If
             ElseIf chkPlanShowOnlyUserNot.Checked AndAlso chkPlanShowOnlyUserNot.Visible Then
@@ -43,7 +43,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     v_userFilterSub = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username in (" & g_UserCurr.getUserListSameGroup("usrname", True, True) & ")" & " " & " AND  " & _
                     IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID(), " f_lwplanid in (" & v_strplanids & ")") & " ) AND "
                 Else
-                    v_userFilterSub = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username like '" & Replace(Me.getUserName(), "'", "''") & "'" & " " & " AND  " & _
+                    v_userFilterSub = " not f_lwlawsecid in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username = '" & Replace(Me.getUserName(), "'", "''") & "'" & " " & " AND  " & _
                     IIf(chkIsShowActivrPlanApproved.Checked, " f_lwplanid=" & getPlanCurrID(), " f_lwplanid in (" & v_strplanids & ")") & " ) AND "
                 End If
             End If
@@ -216,6 +216,9 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     splStructure.Panel2Collapsed = True
                 End If
             End If
+            If DTPlan Is Nothing AndAlso (chkPlanShowOnly.Checked OrElse chkNotPlanShowOnly.Checked) Then
+                DTPlan = NORVEVIATanghihCommon.getLawPlanDT(a_lawId.ToString.Trim, chkIsDeletedShow.Checked, False, v_functionName & ".", rdoFirstContent.Checked, v_planFilter)
+            End If
 
 
         End If
@@ -382,6 +385,10 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     If Not txtCode3B.Trim.Equals("") Then
                         planText3 &= " کدهاي تقطيع فرعي :" & txtCode3B
                     End If
+                ElseIf DTPlan IsNot Nothing Then
+                    For Each RowPlan As DataRow In DTPlan.Select("f_lwlawsecid=" & Row("id").ToString.Trim)
+                        If RowPlan("recstate") = 0 Then hasSec = True
+                    Next
                 End If
 
                 If (chkIsSecSystemCondid.Checked AndAlso isSysCand) OrElse (chkNotPlanShowOnly.Checked AndAlso Not hasSec) OrElse (chkPlanShowOnly.Checked AndAlso hasSec) OrElse (chkNotPlanShowOnly.Checked = chkPlanShowOnly.Checked AndAlso chkIsSecSystemCondid.Checked = chkPlanShowOnly.Checked) Then
