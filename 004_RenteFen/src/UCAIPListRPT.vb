@@ -82,9 +82,17 @@ Public Class UCAIPListRPT
     Public Sub refreshChart(ByVal a_selectRpt As String, ByVal a_dgv As DataGridView)
         a_selectRpt = MReplace(a_selectRpt, ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(49) & ChrW(67) & ChrW(68), getDate())
 
-        v_dt = getDT(a_selectRpt, "")
+        Dim t_dt As DataTable = getDT(a_selectRpt, "")
         Dim cntInactive As Integer = 0
-        dgv1.DataSource = v_dt
+        If dgv1.InvokeRequired Then
+            dgv1.Invoke(New MethodInvoker(Sub()
+                                              v_dt = t_dt
+                                              dgv1.DataSource = v_dt
+                                          End Sub))
+        Else
+            v_dt = t_dt
+            dgv1.DataSource = v_dt
+        End If
     End Sub
     Public Sub loadChart()
         If v_selectText.Trim.Equals("") Then Exit Sub
@@ -111,8 +119,8 @@ Public Class UCAIPListRPT
         End Try
     End Sub
     Public Sub loadChart(ByVal a_dt As DataTable)
-        ' If a_dt is the table already bound, it is emptied here before rebinding.
-        clearDGV()
+        ' If a_dt is the table already bound, it is kept as is and rebound.
+        If dgv1.DataSource IsNot a_dt Then clearDGV()
         v_dt = a_dt
         dgv1.DataSource = v_dt
 
