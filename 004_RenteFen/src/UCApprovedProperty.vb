@@ -111,6 +111,11 @@ Public Class UCApprovedProperty
             ' inserted.
             If v_lastId.Trim.Equals("-1") OrElse (v_lastId.Trim.Equals("0")) OrElse v_lastId.Trim.Equals("") Then
                 SQLExecCMD("insert into lwlawproperty (f_lwlawid,caption,approvedate,sno,doticno,majlesno,F_CMORGANIZATIONID_approver,f_lwlawstatusid,desc1,f_aipuserid,regdate,regtime) values(" + v_lwlawid + ",'" + sqlText(txtcaption.Text) + "','" + sqlText(txtapprovedate.Text.Trim) + "'," + txtsno.Text.Trim + "," + txtdoticno.Text.Trim + ",'" + sqlText(txtmajlesno.Text.Trim) + "'," + appId + "," + statId + ",'" + sqlText(txtdesc1.Text) + "'," + g_UserCurr.UserId.ToString.Trim + ",'" + getDate() + "',ltrim(CONVERT(time,SYSDATETIME())) )", v_callerName + "saveProperty.lwid." + v_lwlawid)
+                ' The new row becomes the current record, so a later save updates it.
+                Dim dtNew As DataTable = mdlDB.getDT("select id from lwlawproperty where f_lwlawid=" + v_lwlawid + " order by id desc", v_callerName + "saveProperty.lastId.lwid." + v_lwlawid)
+                If (dtNew IsNot Nothing AndAlso dtNew.Rows.Count > 0) Then
+                    v_lastId = mdlDB.sd(dtNew.Rows(0)("id"))
+                End If
             Else
                 ' v_lastId also goes unquoted into the where clause.
                 If Not isSqlNumber(v_lastId) Then
