@@ -87,15 +87,18 @@ Public Class UCDateLimit
         Dim d As Integer = Val(sd(2)) + a_step
         Dim m As Integer = Val(sd(1))
         Dim y As Integer = Val(sd(0))
+        Dim pc As New System.Globalization.PersianCalendar()
+        Dim lastDay As Integer = 30
+        If m = 12 AndAlso y >= pc.GetYear(pc.MinSupportedDateTime) AndAlso y <= pc.GetYear(pc.MaxSupportedDateTime) AndAlso Not pc.IsLeapYear(y) Then lastDay = 29
         If d > 0 Then
             ' Months 1 to 6 count 31 days and months 7 to 11 count 30; for example 1402/06/31 plus
             ' one gives d=32, so 1402/07/01.
-            If d > 30 Then
-                ' Month 12 counts 30 days here before rolling into month 1 of the next year.
+            If d > 30 OrElse (m = 12 AndAlso d > lastDay) Then
+                ' Month 12 counts 30 days in a leap year and 29 otherwise before rolling into month 1 of the next year.
                 If m = 12 Then
                     m = 1
                     y += 1
-                    d = d - 30
+                    d = d - lastDay
                 Else
                     If d = 31 AndAlso m < 7 Then
                         'ok
