@@ -29,6 +29,11 @@ Public Class UCPaging
             lblResualt.Text = "تعداد : " + v_count.ToString.Trim + " صفحه  و " + v_countRec.ToString.Trim + " رکورد "
             Exit Sub
         End If
+        btnFirst.Visible = True
+        btnLast.Visible = True
+        btnNext.Visible = True
+        btnPrev.Visible = True
+        pnlNumbers.Visible = True
         lblResualt.Text = "تعداد : " + v_count.ToString.Trim + " صفحه  و " + v_countRec.ToString.Trim + " رکورد "
         initNums(1)
     End Sub
@@ -47,7 +52,12 @@ Public Class UCPaging
                 End Try
 
             Next
+            Dim v_old(pnlNumbers.Controls.Count - 1) As Control
+            pnlNumbers.Controls.CopyTo(v_old, 0)
             pnlNumbers.Controls.Clear()
+            For Each v_c As Control In v_old
+                If v_c IsNot lblN Then v_c.Dispose()
+            Next
         Catch ex As Exception
 
         End Try
@@ -102,6 +112,8 @@ Public Class UCPaging
         ' The number row is rebuilt only past its last shown page, starting at the new page.
         If v_pageNoCurr > v_pageNoCurrL Then
             initNums(v_pageNoCurr)
+        Else
+            highlightLabel(CType(pnlNumbers.Controls(v_pageNoCurr - v_pageNoCurrF), Label))
         End If
         If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goNext()
     End Sub
@@ -112,18 +124,25 @@ Public Class UCPaging
         v_pageNoCurr = v_pageNoCurr - 1
         If v_pageNoCurr < v_pageNoCurrF Then
             initNums(v_pageNoCurr)
+        Else
+            highlightLabel(CType(pnlNumbers.Controls(v_pageNoCurr - v_pageNoCurrF), Label))
         End If
         If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goPrev()
     End Sub
 
     Private Sub lblN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblN.Click
-        CType(sender, Label).BackColor = v_colorSelected
+        highlightLabel(CType(sender, Label))
+        v_pageNoCurr = CInt(Val(CType(sender, Label).Text.Trim))
+        ' The page number comes from the label's text.
+        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goToPage(Val(CType(sender, Label).Text.Trim))
+    End Sub
+
+    Private Sub highlightLabel(ByVal a_lbl As Label)
         If pnlNumbers.Tag IsNot Nothing Then
             CType(pnlNumbers.Tag, Label).BackColor = lblN.BackColor
         End If
-        pnlNumbers.Tag = sender
-        ' The page number comes from the label's text.
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goToPage(Val(CType(sender, Label).Text.Trim))
+        a_lbl.BackColor = v_colorSelected
+        pnlNumbers.Tag = a_lbl
     End Sub
 
 End Class
