@@ -127,7 +127,7 @@ Public Class UCSearchApproved
             Me.search()
 
         Catch ex As Exception
-
+            mdlDB.showErrorMSG(ex, "خطا در جستجو")
         End Try
 
         mdlDB.DefCursorMDI()
@@ -136,9 +136,9 @@ Public Class UCSearchApproved
         If a_navType.Trim.Equals("") Then Exit Sub
         Dim fldSelect As String
         If Me.IsPaggingVisible Then
-            fldSelect = " select distinct top " & ucPaging.v_pageRecCNT.ToString.Trim & " l.id,l.CAPTION c,l.sno,l.islaw la , l.lawno from lwlaw l left join lwsection ls on ls.F_LWLAWID=l.ID "
+            fldSelect = " select distinct top " & ucPaging.v_pageRecCNT.ToString.Trim & " l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
         Else
-            fldSelect = " select distinct  l.id,l.CAPTION c,l.sno,l.islaw la , l.lawno from lwlaw l left join lwsection ls on ls.F_LWLAWID=l.ID "
+            fldSelect = " select distinct  l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
         End If
 
 
@@ -146,12 +146,32 @@ Public Class UCSearchApproved
         ucTxt.capField = "l.caption"
         ucTxt.secField = "ls.sectiontext"
         whereClause = ucTxt.whereClause
+
+        Dim strDate As String = ""
+        ucDate.dateField = " l.approvedate "
+        strDate = ucDate.whereClause
+
+        Dim strStatus As String = ucStatusList.getSelected("", False, ",")
+        Dim strApprover As String = ucApproverList.getSelected("", False, ",")
+
+        If Not strStatus.Trim.Equals("") Then
+            strStatus = " l.F_CMBASETABLEID_LASTSTATUS in (" & strStatus & ") "
+            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strStatus
+        End If
+
+        If Not strDate.Equals("") Then
+            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strDate & " "
+        End If
+        If Not strApprover.Trim.Equals("") Then
+            strApprover = " l.F_CMORGANIZATIONIDApprover in (" & strApprover & ") "
+            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strApprover
+        End If
         Dim dt As DataTable = gv1.DataSource
         If a_navType.Equals("next") Then
             If dt Is Nothing Then
                 dt = mdlDB.getDT(fldSelect & IIf(whereClause.Equals(""), "", " where ") & whereClause & " order by sno asc", "search")
             Else
-                dt = mdlDB.getDT(fldSelect & " where l.sno>=" & dt.DefaultView.Item(dt.DefaultView.Count - 1)("sno").ToString.Trim & IIf(whereClause.Equals(""), "", " and ") & whereClause & " order by sno asc", "search")
+                dt = mdlDB.getDT(fldSelect & " where l.sno>=" & dt.Compute("max(sno)", "").ToString.Trim & IIf(whereClause.Equals(""), "", " and ") & whereClause & " order by sno asc", "search")
             End If
         ElseIf a_navType.Equals("prev") Then
             If dt Is Nothing Then
