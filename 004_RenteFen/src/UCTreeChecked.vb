@@ -51,7 +51,7 @@ Public Class UCTreeChecked
                 End If
                 ' Each level filters its own copy, because setting RowFilter on a shared
                 ' DefaultView would change the view that the enclosing loop is still reading.
-                getChildNodes(newNode, temp_dt.Copy, a_selecteds)
+                getChildNodes(newNode, temp_dt.Copy, ls_selecteds)
             Next
         Catch ex As Exception
 
