@@ -853,8 +853,8 @@ Public Class clsManager
                 l_recordCount = l_recordCount + 1
                 v_parentForm.text = l_frmCap & "start update from lwsection count " & l_recordCount.ToString.Trim & " of " & l_cnt.ToString.Trim
                 Application.DoEvents()
-                l_upd = "update lwsection set f_lwlawstatusid=" & sd(rw("f_lwlawstatusid")).ToString.Trim & _
-                                        ",f_lwlawtanghihid=" & sd(rw("f_lwlawtanghihid")).ToString.Trim & _
+                l_upd = "update lwsection set f_lwlawstatusid=" & IIf(sd(rw("f_lwlawstatusid")).ToString.Trim.Equals(""), " null ", sd(rw("f_lwlawstatusid")).ToString.Trim) & _
+                                        ",f_lwlawtanghihid=" & IIf(sd(rw("f_lwlawtanghihid")).ToString.Trim.Equals(""), " null ", sd(rw("f_lwlawtanghihid")).ToString.Trim) & _
                                         "  where id=" & rw("id").ToString.Trim
                 SQLiteExecCust(l_upd, l_trn)
                 v_parentForm.text = l_frmCap & "end update from lwsection count " & l_recordCount.ToString.Trim & " of " & l_cnt.ToString.Trim
@@ -1588,8 +1588,8 @@ Public Class clsManager
     ''' is part of the name.
     ''' </summary>
     Public Sub createIndexCust(a_tblName As String, a_fieldName As String, Optional a_IndexName As String = "")
+        Dim l_cap As String = Nothing
         Try
-            Dim l_cap As String
             l_cap = v_parentForm.text
             v_parentForm.text = l_cap & " در حال ايجاد ايندکس روي جدول " & a_tblName.Trim & " فيلد " & a_fieldName.Trim
             Dim l_indName As String
@@ -1601,6 +1601,8 @@ Public Class clsManager
             SQLiteExecCust("CREATE INDEX """ & l_indName & """ ON """ & a_tblName.Trim & """ (""" & a_fieldName & """ ASC)", Nothing)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+        Finally
+            If Not l_cap Is Nothing Then v_parentForm.text = l_cap
         End Try
     End Sub
     ''' <summary>
