@@ -150,8 +150,8 @@ Partial Public Class frmApprovalTanghih
                         If (lawsectionH.Trim.Equals("")) Then
                             MsgBox("اشکال در اطلاعات حکم" & vbCrLf & "امکان ثبت و تسري به احکام زير مجموعه نيست" & vbCrLf & "لطفا با مدير سامانه تماس بگيريد", vbCritical, "اطلاعات تسري خاليست!!!")
                         Else
-                            ' Inserts one note for every section whose HIERARCHY starts with this
-                            ' section's hierarchy. Each matched section's id becomes f_lwsecid.
+                            ' Inserts one note for every other section whose HIERARCHY starts with
+                            ' this section's hierarchy. Each matched section's id becomes f_lwsecid.
                             ' The other values match the direct insert above, so both column lists
                             ' must change together.
                             Dim sqlInsertAutoLawSub = "insert into lwlawnote " & _
@@ -186,7 +186,7 @@ Partial Public Class frmApprovalTanghih
                                    "," & cmblwLawTanghih.SelectedValue.ToString.Trim & _
                                    "," & cmblwLawStatus.SelectedValue.ToString.Trim & _
                                    ",0," & mdlDB.g_UserCurr.UserId.ToString.Trim & _
-                            "  from lwsectionf where HIERARCHY like '" & escapeLikePrefix(lawsectionH.Trim) & "%') "
+                            "  from lwsectionf where HIERARCHY like '" & escapeLikePrefix(lawsectionH.Trim) & "%' and id<>" & v_lawSecId.ToString.Trim & ") "
 
                             mdlDB.SQLExecCMD(sqlInsertAutoLawSub, callerName & ".insertAutoSubSection.noteNew")
                         End If
