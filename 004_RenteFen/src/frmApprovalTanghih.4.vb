@@ -20,6 +20,8 @@ Partial Public Class frmApprovalTanghih
 
             If v_effLaw = MsgBoxResult.Cancel Then
                 Exit Sub
+            ElseIf v_effLaw = MsgBoxResult.No Then
+                If dgvEff.DataSource IsNot Nothing Then dgvEff.DataSource.clear()
             ElseIf v_effLaw = MsgBoxResult.Yes Then
                 dgvEff.Visible = True
                 ' Bottom minus Height is the grid's Top, so this ends the section browser 2 pixels
@@ -141,9 +143,8 @@ Partial Public Class frmApprovalTanghih
         End Try
 
         Try
-            ' An empty plan id leaves v_lwplanId as it was. showCodification then reuses that
-            ' value to preselect the plan.
-            If Not mdlDB.sd(v_DV_row.Item("f_lwplanid")).ToString.Trim.Equals("") Then v_lwplanId = v_DV_row.Item("f_lwplanid")
+            ' An empty plan id clears v_lwplanId, so showCodification clears the plan choice.
+            If Not mdlDB.sd(v_DV_row.Item("f_lwplanid")).ToString.Trim.Equals("") Then v_lwplanId = v_DV_row.Item("f_lwplanid") Else v_lwplanId = ""
         Catch ex As Exception
 
         End Try
@@ -229,7 +230,7 @@ Partial Public Class frmApprovalTanghih
         End Try
 
         Try
-            If Not mdlDB.sd(v_DV_row.Item("f_lwplanid")).ToString.Trim.Equals("") Then v_lwplanId = v_DV_row.Item("f_lwplanid")
+            If Not mdlDB.sd(v_DV_row.Item("f_lwplanid")).ToString.Trim.Equals("") Then v_lwplanId = v_DV_row.Item("f_lwplanid") Else v_lwplanId = ""
         Catch ex As Exception
 
         End Try
@@ -343,7 +344,7 @@ Partial Public Class frmApprovalTanghih
 
         If v_RowIndx < 0 OrElse v_DT Is Nothing Then Exit Sub
 
-        showCodification(v_DT.DefaultView.Item(v_RowIndx).Item("f_lwlawid_eff"))
+        showCodification(mdlDB.sd(v_DT.DefaultView.Item(v_RowIndx).Item("f_lwlawid_eff")).ToString)
     End Sub
     Private Sub showCodification(ByVal a_lwLawId As String)
         Try
