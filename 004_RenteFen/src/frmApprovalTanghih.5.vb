@@ -20,7 +20,7 @@ Partial Public Class frmApprovalTanghih
         End If
         wb1.Focus()
         ' Ctrl+C goes to the focused browser so its selection reaches the clipboard.
-        SendKeys.Send("^(c)")
+        SendKeys.SendWait("^(c)")
         Dim str As String = Clipboard.GetText()
         ' An empty copy still overwrites the stored passage and unchecks chkIsTaghti.
         If (str.Trim.Equals("")) Then
@@ -41,8 +41,19 @@ Partial Public Class frmApprovalTanghih
     Private Function escapeFilterValue(ByVal value As String) As String
         If value Is Nothing Then Return value
         ' Doubling single quotes keeps the typed text inside the quoted literal of the RowFilter
-        ' expression.
-        Return value.Replace("'", "''")
+        ' expression; LIKE wildcards and brackets are enclosed in brackets to match literally.
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
     End Function
 
     Private Sub changeFilter()
