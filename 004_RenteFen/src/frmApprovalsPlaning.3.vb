@@ -206,6 +206,7 @@ Partial Public Class frmApprovalsPlaning
                     End If
                 End If
             End If
+            If v_qrWhere.Trim.Equals("") = True AndAlso (v_qrInPlans.Trim.Equals("") = True OrElse chkSearchInNotPlans.Checked <> chkSearchInPlans.Checked) Then v_qrWhere = " 1=1 "
             ' Both plan boxes checked or both unchecked means no in-plan or out-of-plan
             ' restriction. Only the plan-list filter above still applies.
             If chkSearchInNotPlans.Checked = chkSearchInPlans.Checked Then
@@ -529,7 +530,7 @@ Partial Public Class frmApprovalsPlaning
     Private Function getFirstSecText(ByVal a_lwSecID As Decimal) As String
         ' The earliest STATENO is the first version of the section. If no log row exists, "" is
         ' returned.
-        Dim v_dtxx As DataTable = getDT("select SECTIONTEXT from lwsectionlog where F_LWSECTIONID=" & a_lwSecID.ToString.Trim & "  order by STATENO limit 1", "")
+        Dim v_dtxx As DataTable = getDT("select top 1 SECTIONTEXT from lwsectionlog where F_LWSECTIONID=" & a_lwSecID.ToString.Trim & "  order by STATENO", "")
         If v_dtxx.Rows.Count > 0 Then
             Return v_dtxx.Rows(0).Item("SECTIONTEXT")
         End If
