@@ -90,11 +90,11 @@ Partial Public Class frmApprovalsPlaning
             ' values are adjacent. The -2 start lets the first row through unless its TextOrder is
             ' -2.
             If prevTextOrder <> rv("TextOrder") Then
-                ' A status below 1 only beeps. firstNzSectext is not reassigned, so it still holds
-                ' whatever it held before this row.
+                ' A status below 1 beeps and renders no section paragraph for this row.
                 If rv("F_CMBaseTableID_SectionStatus") < 1 Then
                     Beep()
-                ElseIf rv("F_CMBaseTableID_SectionStatus") <> 1 Then
+                    firstNzSectext = ""
+                ElseIf rv("F_CMBaseTableID_SectionStatus") <> 1 And rv("F_CMBaseTableID_SectionStatus") <> 11 Then
                     firstNzSectext = "<p dir=""rtl"" id=""secId" +
                         rv("Id").ToString().Trim() + """ style=""color:" +
                         mdlDB.getLawStatusColor(rv("F_CMBaseTableID_SectionStatus")) +
@@ -103,7 +103,7 @@ Partial Public Class frmApprovalsPlaning
 
                 Else
 
-                    ' For a section of status 1, a law status of 7, 5 or 9 colours it red instead
+                    ' For a section of status 1 or 11, a law status of 7, 5 or 9 colours it red instead
                     ' of the status colour.
                     Select Case t_lawStatus
                         Case 7, 5, 9
