@@ -171,7 +171,7 @@ Partial Public Class frmApprovedExport
             Dim csUsers As String = " select pl.id,pl.username u "
             csUsers += " from lwlawplan pl  "
             csUsers += " inner join lwsectionf ls on  pl.f_lwlawsecid=ls.id " & csTanghih
-            csUsers += " inner join lwlaw l on ls.f_lwlawid=l.id " & IIf(chkIsProtocol.Checked, "", "  and isnull(l.f_lwlawtypeid,0) <>5 ") & csStatus
+            csUsers += " inner join lwlaw l on ls.f_lwlawid=l.id " & IIf(chkIsProtocolNOT.Checked = chkIsProtocol.Checked, "", IIf(chkIsProtocol.Checked, "  and isnull(l.f_lwlawtypeid,0) = 5 ", "  and isnull(l.f_lwlawtypeid,0) <>5 ")) & csStatus
             csUsers += " where pl.recstate<>-1 " & wherePlanState & wherePlan
             btnApprovedLetter.Tag = csUsers
 
@@ -180,7 +180,7 @@ Partial Public Class frmApprovedExport
 
             ' These columns are added only when some note output is requested, and are filled
             ' inside the loop.
-            If (chkIsNasekh_law.Checked = False AndAlso chkIsNote.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsNasekh_approver.Checked = False) = False OrElse chkIsNasekh_SecText.Checked Then
+            If (chkIsNasekh_law.Checked = False AndAlso chkIsNote.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsNasekh_approver.Checked = False) = False OrElse chkIsNasekh_SecText.Checked OrElse chkIsStatus.Checked Then
                 dt.Columns.Add("LawNote", GetType(String))
                 dt.Columns.Add("c1", GetType(String))
                 dt.Columns.Add("p1", GetType(String))
@@ -190,7 +190,7 @@ Partial Public Class frmApprovedExport
             If chkIsStatus.Checked Then dt.Columns.Add("Status", GetType(String))
 
             Dim dtNasekh As System.Data.DataTable = Nothing
-            If (chkIsNasekh_law.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsNote.Checked = False) = False OrElse chkIsStatus.Checked Then
+            If (chkIsNasekh_law.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsNote.Checked = False) = False OrElse chkIsStatus.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
                 Me.Text = csHeader & " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
                 Application.DoEvents()
                 Application.DoEvents()

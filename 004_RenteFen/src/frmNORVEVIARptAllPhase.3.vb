@@ -211,7 +211,7 @@ Partial Public Class frmNORVEVIARptAllPhase
             qplanNoteUser = " select pl.id,pl.username u "
             qplanNoteUser = qplanNoteUser & " from lwlawplan pl  "
             qplanNoteUser = qplanNoteUser & " inner join lwsectionf ls on  pl.f_lwlawsecid=ls.id " & tanghihlist
-            qplanNoteUser &= " inner join lwlaw l on ls.f_lwlawid=l.id " & IIf(chkIsProtocol.Checked, "", "  and isnull(l.f_lwlawtypeid,0) <>5 ") & statusList
+            qplanNoteUser &= " inner join lwlaw l on ls.f_lwlawid=l.id " & IIf(chkIsProtocolNOT.Checked = chkIsProtocol.Checked, "", IIf(chkIsProtocol.Checked, "  and isnull(l.f_lwlawtypeid,0) = 5 ", "  and isnull(l.f_lwlawtypeid,0) <>5 ")) & statusList
             qplanNoteUser = qplanNoteUser & " where pl.recstate<>-1 " & qNotSelected & qPhase1
             btnApprovedLetter.Tag = qplanNoteUser
 
