@@ -25,7 +25,7 @@ Partial Public Class frmApprovedExport
         Dim myMSG, mySheetName, wordFileName As String
 
 
-        If myDT.Columns.Contains("p") = False AndAlso myDT.Columns.Contains("Status") = False AndAlso myDT.Columns.Contains("LawNote") = False Then
+        If myDT.Columns.Contains("p") = False OrElse myDT.Columns.Contains("Status") = False OrElse myDT.Columns.Contains("LawNote") = False Then
             showMSG("براي نمايش اين خروجي، حتما بايست ستونهاي مواد مرتبط، اطلاعات نسخ و همچنين عمليات تنقيحي انتخاب شده باشد", "اطلاعات ناقص است!!!")
             DefCursor(Me)
             Exit Sub
