@@ -342,7 +342,7 @@ Public Class frmApprovedPlanExpertList
         Dim i As Int32 = dgv1.CurrentCell.RowIndex
         If i < 0 Then Exit Sub
 
-        Dim vl_planId As String = getDT("select id,caption from lwplan where caption like '" & dg.DefaultView(i)("c").ToString.Trim.Replace("'", "''") & "'", "").Rows(0)("id").ToString.Trim
+        Dim vl_planId As String = getDT("select id,caption from lwplan where caption like '" & dg.DefaultView(i)("pln").ToString.Trim.Replace("'", "''") & "'", "").Rows(0)("id").ToString.Trim
 
         Dim vl_sql As String = "Select  l.id, l.caption c , l.approvedate d , l.approverdesc a , ls.fullpath p from lwlawplan lp "
         vl_sql &= " inner Join NORVEVIAUser u on lp.f_lwplanid=" & vl_planId & "   and lp.username=u.usrname "
