@@ -78,6 +78,8 @@ Public Class frmApprovedSameList
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)
         Catch ex As Exception
+            Me.mnu_updateSameApproved.Enabled = False
+            Me.mnu_updateLaw.Enabled = False
             MsgBox("خطا در دسترسي ها!!!" + Chr(13) + Chr(10) + "جهت جلوگيري از مشکلات حتما به مدير سامانه اطلاع دهيد" + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "")
         End Try
     End Sub
