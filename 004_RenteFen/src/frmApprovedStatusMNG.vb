@@ -244,7 +244,7 @@ Public Class frmApprovedStatusMNG
             End If
             Me.Text = l_capform & " - در حال بارگذاري اطلاعات مواد و تبصره داراي پلن لطفا منتظر بمانيد .... " : Application.DoEvents() : Application.DoEvents()
             Dim l_dtPlancaps As DataTable = Nothing
-            If chkIsShowPlanCaps.Checked Then l_dtPlancaps = getDT("select distinct lp.f_lwlawsecid id,p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid " & l_strWC1 & " order by p.planlevel,p.ordno", l_callerName & "getDTPlanCap")
+            If chkIsShowPlanCaps.Checked Then l_dtPlancaps = getDT("select distinct ls2.f_lwlawid id,p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid inner join lwsectionf ls2 on ls2.id=lp.f_lwlawsecid " & l_strWC1 & " order by p.planlevel,p.ordno", l_callerName & "getDTPlanCap")
 
             Me.Text = l_capform & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " : Application.DoEvents()
             Application.DoEvents()
@@ -274,7 +274,7 @@ Public Class frmApprovedStatusMNG
                 End If
 
                 If l_dtPlancaps IsNot Nothing Then
-                    l_dtPlancaps.DefaultView.RowFilter = "id=" & drRow("secId").ToString.Trim
+                    l_dtPlancaps.DefaultView.RowFilter = "id=" & drRow("id").ToString.Trim
                     str.Clear()
                     For Each rowv As DataRowView In l_dtPlancaps.DefaultView
                         str.Append(rowv("caption").ToString.Trim & ControlChars.NewLine)
@@ -305,7 +305,7 @@ Public Class frmApprovedStatusMNG
                     drRow("LawNote") = str.ToString
                     drRow("LawNote") = MReplace(MReplace(getPersianAlphabetic(sd(drRow("LawNote"))), "<br/>", ControlChars.CrLf), "<br>", ControlChars.CrLf)
                 End If
-                If chkIsShoSectionText.Checked Then
+                If chkIsShoSectionText.Checked AndAlso l_dt.Columns.Contains("st") Then
                     drRow("st") = MReplace(MReplace(getPersianAlphabetic(sd(drRow("st"))), "<br/>", ControlChars.CrLf), "<br>", ControlChars.CrLf)
                 End If
                 drRow.EndEdit()
@@ -319,6 +319,8 @@ Public Class frmApprovedStatusMNG
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+        Finally
+            DefCursor(g_mdiForm)
         End Try
 
 
@@ -567,7 +569,7 @@ Public Class frmApprovedStatusMNG
         WaitCursor(Me)
         insertLog_otherOP("toWord.Bef." & Me.Name & ".pln.Id." & sd(cmbPlan.SelectedValue).ToString.Trim & ".q." & Me.Tag)
 
-        Dim l_dtToXL As DataTable = dgv1.DataSource.copy
+        Dim l_dtToXL As DataTable = dgv1.DataSource.DefaultView.ToTable
         l_dtToXL.Columns.Remove("id")
         l_dtToXL.Columns.Remove("n")
         l_dtToXL.Columns.Remove("lt")
@@ -603,11 +605,13 @@ Public Class frmApprovedStatusMNG
                 WaitCursor(g_mdiForm)
                 WaitCursor(Me)
                 NORVEVIATanghihCommon.DatatableToHTML(l_dtToXL, filename, "r=رديف,c=عنوان,p=ماده مرتبط" & IIf(chkIsShowPlanCaps.Checked, ",PlansCap=کد مرتبط", "") & IIf(chkIsShoSectionText.Checked, ",st=متن ماده مرتبط", "") & "," & "LawNote=مستندات و دلايل", True, "", "")
-            End If
-            DefCursor(Me)
+                DefCursor(Me)
 
-            insertLog_otherOP("toWord.Aft." & Me.Name & ".pln.Id." & sd(cmbPlan.SelectedValue).ToString.Trim & ".q." & dgv1.Tag)
-            MsgBox("فايل با موفقت ايجاد شد" & ControlChars.NewLine & "فايل ايجاد شده قابل نمايش در نرم افزار ورد ميباشد", MsgBoxStyle.Information, filename & " created ")
+                insertLog_otherOP("toWord.Aft." & Me.Name & ".pln.Id." & sd(cmbPlan.SelectedValue).ToString.Trim & ".q." & dgv1.Tag)
+                MsgBox("فايل با موفقت ايجاد شد" & ControlChars.NewLine & "فايل ايجاد شده قابل نمايش در نرم افزار ورد ميباشد", MsgBoxStyle.Information, filename & " created ")
+            End If
+            saveFile.Dispose()
+            DefCursor(Me)
         Catch ex As Exception
             DefCursor(Me)
             MsgBox(ex.Message, MsgBoxStyle.Critical, filename & " created faild")
