@@ -48,9 +48,15 @@ Partial Public Class frmConvertBedasht
                 sqlExec.AppendLine("insert into orgapproved (f_urgency_id, is_old, caption, regdate, f_btclassificationtitleid, f_btapprovedtypeid, f_orgchartid_approver, appdate, f_orgchartid_notification, notificationdate, notification_number, rundate, f_btappstatusid, has_legal_confirmation, expiredate, desc1, body, status, f_mmuser_id, edition_date, f_orgchartid_proposer, is_editable, rejected_by_legal, sno) values(" & sd(rd("f_urgencyid")) & ",1,'" & sd(rd("caption")) & "','1396/09/01',4," & rd("f_orgapprovedtypeid") & "," & rd("f_cmorganizationchartid") & ",'" & sqlText(rd("approveddate")) & "'," & rd("f_cmorganizationchartid") & ",'" & sqlText(rd("eblaghdate")) & "','" & sqlText(rd("eblaghno")) & "','" & sqlText(rd("executiondate")) & "',7,0,'" & sqlText(rd("expiredate")) & "','" & sqlText(rd("f_RailWayMogharInternalid").ToString.Trim & "<br/>" & rd("desc1")) & "','" & sqlText(rd("approvedtext")) & "',1,64,''," & rd("f_cmorganizationchartid") & ",1,0," & rd("id") & ") ; ")
                 ' The link rows find their parent through max(id), so they count on the
                 ' orgapproved insert just above having the highest id.
-                sqlExec.AppendLine(" insert into orgapprovedchart (f_orgapprovedid,f_btorgchartid,f_btorgroletypeid) VALUES((select max(id) from orgapproved)," & rd("f_cmorganizationchartid") & ",3)  ; ")
-                sqlExec.AppendLine(" insert into orgapprovedplan  (f_orgapprovedid,f_btplanid) VALUES((select max(id) from orgapproved)," & rd("f_lwplanid") & ")  ; ")
-                sqlExec.AppendLine(" insert into orgapprovedsubplan  (f_orgapprovedid,f_btplanid) VALUES((select max(id) from orgapproved)," & rd("f_lwplanidSec") & ")  ; ")
+                If Not IsDBNull(rd("f_cmorganizationchartid")) Then
+                    sqlExec.AppendLine(" insert into orgapprovedchart (f_orgapprovedid,f_btorgchartid,f_btorgroletypeid) VALUES((select max(id) from orgapproved)," & rd("f_cmorganizationchartid") & ",3)  ; ")
+                End If
+                If Not IsDBNull(rd("f_lwplanid")) Then
+                    sqlExec.AppendLine(" insert into orgapprovedplan  (f_orgapprovedid,f_btplanid) VALUES((select max(id) from orgapproved)," & rd("f_lwplanid") & ")  ; ")
+                End If
+                If Not IsDBNull(rd("f_lwplanidSec")) Then
+                    sqlExec.AppendLine(" insert into orgapprovedsubplan  (f_orgapprovedid,f_btplanid) VALUES((select max(id) from orgapproved)," & rd("f_lwplanidSec") & ")  ; ")
+                End If
                 cnvrtCntr = cnvrtCntr + 1
 
                 addLog(lstRes, "executing batch query ...")
