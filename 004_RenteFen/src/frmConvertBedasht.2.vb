@@ -95,7 +95,7 @@ Partial Public Class frmConvertBedasht
                 value1 = ""
                 ' The parent path is read back from the database rather than from dt, because dt
                 ' still holds the values from before this run's updates.
-                Dim query2 As String = "select isnull(hierarchy,',')  from lwplan where id=" + drv!f_parentid.ToString.Trim
+                Dim query2 As String = "select coalesce(hierarchy,',')  from lwplan where id=" + drv!f_parentid.ToString.Trim
                 sqliteCn = Nothing
                 Dim dt_1 As DataTable = getSQLiteNahadDT(query2, sqliteCn, "")
                 If dt_1.Rows.Count > 0 Then
@@ -250,6 +250,10 @@ Partial Public Class frmConvertBedasht
             Text = "effective counter:" + comm.ToString.Trim + " from " + dtCount
             Application.DoEvents()
         Next
+        If Not l_effCap.Equals(",") AndAlso cur_effectedid > 0 Then
+            t_count += 1
+            qCom = qCom.Append("insert into approvedeffective (F_LWLawID,effectiveid,effectivecap) values (" + cur_effectedid.ToString.Trim + ",'" + eff_id + "','" + l_effCap.Replace("'", "''") + "') ; ")
+        End If
 
         ' Sends whatever is left from the last partial batch.
         executeAscSQL(qCom.ToString).Text = Text + " Effecive Count:" + t_count.ToString.Trim
