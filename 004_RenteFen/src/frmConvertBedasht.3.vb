@@ -240,8 +240,8 @@ Partial Public Class frmConvertBedasht
                         ' flushed every 100 laws.
                         bodyInsertCount += 1
                         If bodyInsertCount Mod 100 = 0 Then
-                            ' If this call throws, Clear is skipped, so the batch stays in the
-                            ' buffer and is sent again with the next flush.
+                            ' If this call throws, the Catch below clears the batch, so it is
+                            ' never sent twice.
                             executeAscSQL(strSqlInsert.ToString).Text = Text & " bodyInsertCount:" & bodyInsertCount.ToString.Trim
                             strSqlInsert.Clear()
                             Application.DoEvents()
@@ -272,6 +272,7 @@ Partial Public Class frmConvertBedasht
                     Catch ex As Exception
                         ' An error is shown and the loop goes on with the next law.
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
+                        strSqlInsert.Clear()
                     End Try
                 End If
                 strSqlInsert = strSqlInsert.Append("insert into approvedsec (id,f_approvedid,sectext,textordno,planids,plancaps,effectiveids,effectivecaps,notetext,originid) values (" & cntlaw.ToString.Trim & "," & oRow("F_LWLawID").ToString.Trim & ",'" & getContentPersian(Replace(Replace(sd(oRow("SectionText")).ToString, "'", ""), """", "")) & "'," & oRow("TextOrder").ToString.Trim & ",'','','','',''," & oRow("id").ToString.Trim & ") ;")
