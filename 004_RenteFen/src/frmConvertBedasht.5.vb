@@ -18,7 +18,7 @@ Partial Public Class frmConvertBedasht
             ' calls are kept together in every step.
             Application.DoEvents() : Application.DoEvents()
 
-            createAndroidDBIndx("caption", "aipfav", "IX_AIPCONF_Cap", "")
+            createAndroidDBIndx("aipfav", "caption", "IX_AIPCONF_Cap", "")
         Catch ex As Exception
             lstRes.Items.Add("androidExc error:" + ex.Message)
             Console.Out.WriteLine("androidExc error:" + ex.Message)
@@ -371,10 +371,9 @@ Partial Public Class frmConvertBedasht
             ' the joined text does not start with digits.
             Dim m_FirstShomareBandi As Double = Val(xx(0) + xx(1) + xx(2)) * 1000
             If l_isdayInvalid Then
-                ' Looks up the highest rowno already stored for the raw (uncleaned) approvaldate
-                ' text, not for l_date. The raw text is used as a LIKE pattern, so % or _ in it
-                ' would match other dates.
-                Dim m_MaxSameDateRow As Double = GetSQLDT("select isnull(max(rowno),0) from approved where ltrim(rtrim(approvaldate)) like '" + quoteEscape(r_R("approvaldate").ToString().Trim()) + "'").Rows(0)(0)
+                ' Looks up the highest rowno already stored for the cleaned date l_date, which is
+                ' the value written to approvaldate.
+                Dim m_MaxSameDateRow As Double = GetSQLDT("select isnull(max(rowno),0) from approved where ltrim(rtrim(approvaldate)) = '" + quoteEscape(l_date.Trim) + "'").Rows(0)(0)
                 If m_MaxSameDateRow > 0 Then
                     ' When a match exists, numbering continues from that stored rowno instead of
                     ' from the date-based base.
