@@ -18,10 +18,6 @@ Partial Public Class frmConvertBedasht
         lstRes.Items.Add(Me.Text)
         Me.Text = "Starting sending plan(topic) 2 mobile , please wait... at " & Now.ToLongTimeString()
         lstRes.Items.Add(Me.Text)
-        ' This delete runs outside the insert transaction below, so a rollback does not bring back
-        ' the old topic rows.
-        androidExec("delete from mmtopic")
-
         ' Rows arrive level by level and, within a level, by ordno.
         Dim tmpCmd As String = "select * from lwplan where hierarchy like ',758,%' order by planlevel,ordno"
         Dim dt As DataTable = getSQLiteNahadDT(tmpCmd, Nothing, "")
@@ -35,6 +31,9 @@ Partial Public Class frmConvertBedasht
         End With
         Dim mesg = ""
         Try
+            ' The old topic rows are deleted inside the same transaction as the inserts.
+            MyCmd.CommandText = "delete from mmtopic"
+            MyCmd.ExecuteNonQuery()
 
             For Each r As DataRow In dt.Rows
                 ' Holds the current row so the error box names the row that failed.
@@ -62,7 +61,7 @@ Partial Public Class frmConvertBedasht
         lstRes.Items.Add(Me.Text)
         Application.DoEvents()
         Application.DoEvents()
-        ' As with topics, this delete is not undone if the inserts below roll back.
+        ' Unlike the topic delete, this delete is not undone if the inserts below roll back.
         androidExec("delete from approved")
         Dim cntr As Integer = 0
         Me.Text = "fetching data from sql , please wait... at " & Now.ToLongTimeString()
