@@ -21,6 +21,7 @@ Public Class frmIPReport
         txtrptquery.Text = sd(a_row.Item("rptquery"))
         v_id = CInt(a_row.Item("id"))
         v_hierarchyUserCreator = sd(a_row.Item("hierarchyUserCreator"))
+        chkIsPublic.Checked = Not IsDBNull(a_row.Item("ispublic")) AndAlso CBool(a_row.Item("ispublic"))
     End Sub
 
     Private Sub save()
@@ -39,7 +40,7 @@ Public Class frmIPReport
                 SQLExecCMD("insert into NORVEVIAReport (rptname,desc1,rptquery,hierarchyUserCreator,ispublic) values ('" + MReplace(txtrptname.Text.Trim, "'", "''") + "','" + MReplace(txtdesc1.Text, "'", "''") + "','" + MReplace(txtrptquery.Text, "'", "''") + "','" + v_hierarchyUserCreator + "'," & IIf(chkIsPublic.Checked, "1", "0") & ")", _ef + ".insertreport." + txtrptname.Text.Trim + ".byUser." + g_UserCurr.usrname)
                 ' The new id is read back so that a later save updates this row instead of
                 ' inserting it again.
-                v_id = CInt(getDT("Select max(id) from NORVEVIAReport where rptname like '" + MReplace(txtrptname.Text.Trim, "'", "''") + "' ", _ef + ".getIdNewReport." + txtrptname.Text.Trim + ".byUser." + g_UserCurr.usrname).Rows(0).Item(0))
+                v_id = CInt(getDT("Select max(id) from NORVEVIAReport where rptname = '" + MReplace(txtrptname.Text.Trim, "'", "''") + "' ", _ef + ".getIdNewReport." + txtrptname.Text.Trim + ".byUser." + g_UserCurr.usrname).Rows(0).Item(0))
             Else
                 ' hierarchyUserCreator is not updated, so a report keeps the hierarchy of its
                 ' first creator.
@@ -155,10 +156,22 @@ Public Class frmIPReport
         If Asc(e.KeyChar) = 13 Then
             Dim dt As DataTable = dgv1.DataSource
             If dt Is Nothing Then Exit Sub
-            Dim f As String = MReplace(txtFilter.Text.Trim, "'", "''")
-            Dim fp As String = MReplace(getPersianAlphabetic(txtFilter.Text).Trim, "'", "''")
+            Dim f As String = escapeLikeFilter(MReplace(txtFilter.Text.Trim, "'", "''"))
+            Dim fp As String = escapeLikeFilter(MReplace(getPersianAlphabetic(txtFilter.Text).Trim, "'", "''"))
             dt.DefaultView.RowFilter = " rptname like '%" + f + "%' or  rptname like '%" + fp + "%'  OR  rptquery like '%" + f + "%' or  rptquery like '%" + fp + "%'   OR  desc1 like '%" + f + "%' or  desc1 like '%" + fp + "%' "
         End If
     End Sub
+
+    Private Function escapeLikeFilter(ByVal a_text As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In a_text
+            If c = "*"c Or c = "%"c Or c = "["c Or c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
 End Class
