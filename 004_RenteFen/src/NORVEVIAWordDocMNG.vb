@@ -457,7 +457,7 @@ Public Class NORVEVIAWordDocMNG
         Dim myApp As New Microsoft.Office.Interop.Word.Application
         Try
             Try
-                SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "' ", a_callerName & ".delNoteOfUsr." & g_UserCurr.usrname & IIf(a_isPrimaryPln, "1", "2") & IIf(a_isProtocol, ".Protocol", ""))
+                SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "' and f_lwlawid in (select id from lwlaw where sno in (select sno from approvedmajles where f_lwplanid=" & a_planId & " and usrname='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "')) ", a_callerName & ".delNoteOfUsr." & g_UserCurr.usrname & IIf(a_isPrimaryPln, "1", "2") & IIf(a_isProtocol, ".Protocol", ""))
                 SQLExecCMD("delete from lwlawplan where username='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "' and f_lwplanid=" & a_planId & " and planstate=" & IIf(a_isPrimaryPln, "1", "2"), a_callerName & ".dellwlawPlanOfUsr." & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1.", ".2.") & IIf(a_isProtocol, "Protocol.", "") & "plnID" & a_planId.Trim)
                 SQLExecCMD("delete from approvedmajles where usrname='" & g_UserCurr.usrname & IIf(a_isPrimaryPln, ".1", ".2") & IIf(a_isProtocol, ".Protocol", "") & "' AND f_lwplanid=" & a_planId & " and reltype like '" & IIf(a_isPrimaryPln, "اصلي", "فرعي") & IIf(a_isProtocol, ".Protocol", "") & "' ", a_callerName & ".dellApprovedMajlesOfPln." & a_planId.Trim & "." & a_planCap & "." & IIf(a_isPrimaryPln, "اصلي", "فرعي") & IIf(a_isProtocol, ".Protocol", ""))
             Catch ex As Exception
@@ -616,7 +616,7 @@ Public Class NORVEVIAWordDocMNG
         a_callerName = a_callerName & ".processDocTableCompelet"
         Try
             Try
-                SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & g_UserCurr.usrname & ".Nazer' ", a_callerName & ".delNoteOfUsr." & g_UserCurr.usrname & ".Nazer")
+                SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & g_UserCurr.usrname & ".Nazer' and f_lwlawid in (select id from lwlaw where sno in (select sno from approvedmajles where f_lwplanid=" & a_planId & " and usrname='" & g_UserCurr.usrname & ".Nazer')) ", a_callerName & ".delNoteOfUsr." & g_UserCurr.usrname & ".Nazer")
                 SQLExecCMD("delete from lwlawplan where username='" & g_UserCurr.usrname & ".Nazer' and f_lwplanid=" & a_planId, a_callerName & ".dellwlawPlanOfUsr." & g_UserCurr.usrname & ".Nazer.plnID" + a_planId.Trim)
                 SQLExecCMD("delete from approvedmajles where usrname='" & g_UserCurr.usrname & ".Nazer' AND f_lwplanid=" & a_planId & " and reltype like '%.Nazer' ", a_callerName & ".dellApprovedMajlesOfPln." & a_planId.Trim & "." & a_planCap & ".Nazer")
 

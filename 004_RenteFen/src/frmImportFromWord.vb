@@ -19,6 +19,7 @@ Public Class frmImportFromWord
     ''' plan list.
     ''' </summary>
     Private Sub frmImportFromWord_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        v_cap = Me.Text
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)
@@ -252,13 +253,13 @@ Public Class frmImportFromWord
         Dim maxPsydaFound As Integer = 0
         Dim f_lwPlanId As String = cmbPlan.SelectedValue
         Dim plancap As String = cmbPlan.Text
-        ' Clears earlier results so that a re-import does not duplicate them. Note that this first
-        ' delete removes every law-level note (f_lwsecid=0) of the current user, not only those of
-        ' this plan. The other two deletes are limited to this plan.
-        SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & sqlText(g_UserCurr.usrname) & "' ", THIS_FORM_NAME & ".delNoteOfUsr." & g_UserCurr.usrname)
+        ' Clears earlier results so that a re-import does not duplicate them. The first delete
+        ' removes the current user's law-level notes (f_lwsecid=0) for the laws matched by this
+        ' plan's earlier import. The other two deletes are limited to this plan.
+        SQLExecCMD("delete from lwlawnote where f_lwsecid=0 and username='" & sqlText(g_UserCurr.usrname) & "' and f_lwlawid in (select originid from approvedimported where f_lwplanid=" & f_lwPlanId & " and originid is not null) ", THIS_FORM_NAME & ".delNoteOfUsr." & g_UserCurr.usrname)
         SQLExecCMD("delete from lwlawplan where username='" & sqlText(g_UserCurr.usrname) & "' and f_lwplanid=" & f_lwPlanId, THIS_FORM_NAME & ".dellwLawPlanID" & f_lwPlanId.Trim & ".Usr." & g_UserCurr.usrname)
         SQLExecCMD("delete from approvedimported where f_lwplanid=" & f_lwPlanId, THIS_FORM_NAME & ".delOldData.PlnId" & f_lwPlanId.Trim)
-        loadData()
+        dgv1.DataSource = getDT("select * from approvedimported where f_lwplanid=" & f_lwPlanId, THIS_FORM_NAME & ".getApprovedImported.PlnId" & f_lwPlanId.Trim)
         dt = dgv1.DataSource
         Dim rowo As DataRow = Nothing
         ' Row ids are rowOrigin plus the Word row number. For example, if the current max id is
@@ -326,7 +327,7 @@ Public Class frmImportFromWord
 
                         ' A new row starts only when the number equals the current row number or
                         ' the next one, so numbers that appear inside cell text do not start rows.
-                        ' FieldType is set to 1 in both cases.
+                        ' FieldType is set to 1 only when a row starts.
                         If Not (RowTejarat + 1 = Val(st_l) OrElse RowTejarat = Val(st_l)) Then
                             Beep()
                         Else
@@ -343,17 +344,17 @@ Public Class frmImportFromWord
                             ' matched.
                             rowo.Item("title") = "-5000"
                             maxFound += 1
+                            FieldType = 1
                         End If
-                        FieldType = 1
                     Else
                         If FieldType = 0 Then
                             Beep()
                         Else
                             ' The field index can move on only when the line split into more than
-                            ' one non-blank part. Each test below keeps the current field while
-                            ' the part still looks like it belongs there. Otherwise FieldType
-                            ' advances by one.
-                            If getRealLenght(sList) > 1 Then
+                            ' one non-blank part or a row number was just read. Each test below
+                            ' keeps the current field while the part still looks like it belongs
+                            ' there. Otherwise FieldType advances by one.
+                            If getRealLenght(sList) > 1 OrElse FieldType = 1 Then
                                 ' Related-articles text stays in bodyn until a part names the
                                 ' relation type as main or secondary.
                                 If FieldType = 5 AndAlso (Not getContentPersian(st_l).Trim.Contains(getContentPersian("اصلی").Trim) AndAlso Not getContentPersian(st_l).Trim.Contains(getContentPersian("فرعی").Trim)) Then
@@ -440,6 +441,7 @@ Public Class frmImportFromWord
                                             ' give 3, 5 words give 4 (3.5 rounds to 4), and 3
                                             ' words give 2 (2.5 rounds to 2).
                                             cn = (cn / 2) + 1
+                                            Dim maxPer As Decimal = 0
                                             For cn_1 As Integer = LBound(ss) To UBound(ss)
                                                 Dim s_s = ss(cn_1)
                                                 Dim w As String = ""
@@ -471,7 +473,6 @@ Public Class frmImportFromWord
                                                     If Not w.Trim.Equals("") Then
                                                         tblTitle = getDT("select id,caption,approvedatelast,approverdesc,statuscap from lwlaw where " & w, THIS_FORM_NAME & ".3")
                                                         If tblTitle.Rows.Count > 0 Then
-                                                            Dim maxPer As Decimal = 0
                                                             For Each r As DataRow In tblTitle.Rows
                                                                 Dim wci As Integer = wordCount(st_l, " ")
 
@@ -672,8 +673,9 @@ Public Class frmImportFromWord
             End If
         Next
 
-        ' Staged rows are inserted one by one. A row whose insert fails is skipped without a
-        ' message, and the loop goes on.
+        ' Staged rows are inserted one by one. A row whose insert fails is reported and skipped,
+        ' and the loop goes on. A blank row without an id, which the bound grid can leave, is
+        ' skipped without a message.
         Try
             For Each r_x As DataRow In dt.Rows
                 Try
@@ -694,6 +696,7 @@ Public Class frmImportFromWord
                              & "'," & IIf(sd(r_x("originid")).ToString.Trim.Equals(""), "null", r_x("originid")) _
                              & ",'" & sqlText(r_x("statuscap")) & "')", THIS_FORM_NAME & ".10")
                 Catch ex As Exception
+                    If Not sd(r_x("id")).ToString.Trim.Equals("") Then MsgBox(r_x("id").ToString.Trim & vbCrLf & ex.Message, MsgBoxStyle.Critical, "save error")
                     Continue For
                 End Try
             Next
@@ -828,9 +831,9 @@ Public Class frmImportFromWord
         fn.Text = sysCaption
         fn.v_cap = sysCaption
         fn.v_planId = getPlanCurrID(cmbPlan)
-        ' planState is 1 only for a trimmed reltype exactly equal to "اصلي" (Arabic ya). Any other
-        ' text, including the Persian-ya spelling, gives 2.
-        fn.v_planState = IIf(db_dgv.DefaultView(rn).Item("reltype").ToString.Trim.Equals("اصلي"), "1", "2")
+        ' planState is 1 only for a trimmed reltype exactly equal to "اصلي", with either the Arabic
+        ' or the Persian ya. Any other text gives 2.
+        fn.v_planState = IIf(db_dgv.DefaultView(rn).Item("reltype").ToString.Trim.Equals("اصلي") OrElse db_dgv.DefaultView(rn).Item("reltype").ToString.Trim.Equals("اصلی"), "1", "2")
         fn.ShowDialog()
     End Sub
 
@@ -1248,8 +1251,8 @@ Public Class frmImportFromWord
             Dim operationLastCheked As String = GetSetting("MMLawTanghih", "MajlesProccessSecPlanConvert", "lastop", "")
             If Not operationLastCheked.Trim().Equals("") Then
                 ' The stored value is parsed as an invariant-culture integer, so only digits reach
-                ' the query text. An unparsable value throws, and the outer Try ends the method
-                ' without a message.
+                ' the query text. An unparsable value throws, and the error is passed on to the
+                ' caller.
                 operationLastCheked = Decimal.Parse(operationLastCheked.Trim(), Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
             End If
 
@@ -1270,8 +1273,8 @@ Public Class frmImportFromWord
             For Each rm As DataRow In dtApprM.Rows
                 cnt += 1
                 Try
-                    p_relCap = getPersianAlphabetic(sd(rm("p_relCap")).ToString()).Trim()
-                    p_relType = getPersianAlphabetic(sd(rm("p_relType")).ToString()).Trim()
+                    p_relCap = getPersianAlphabetic(sd(rm("relcap")).ToString()).Trim()
+                    p_relType = getPersianAlphabetic(sd(rm("reltype")).ToString()).Trim()
 
                     If p_relCap.Contains(getPersianAlphabetic("کل")) AndAlso p_relCap.Contains(getPersianAlphabetic("قانون")) Then
                         If p_relCap.Contains("مواد") AndAlso p_relCap.Contains("ماده") AndAlso p_relCap.Contains("واحده") AndAlso p_relCap.Contains("مقدمه") AndAlso p_relCap.Contains(getPersianAlphabetic("کنوانسيون")) AndAlso p_relCap.Contains("الحاقيه") Then
@@ -1296,11 +1299,11 @@ Public Class frmImportFromWord
                     SaveSetting("MMLawTanghih", "MajlesProccessSecPlanConvert", "lastop", rm("id").ToString.Trim)
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Next
         Catch ex As Exception
-
+            Throw
         End Try
 
 
