@@ -31,6 +31,7 @@ Public Class frmKeyword
             MsgBox("خطا در دسترسي ها!!!" & vbCrLf & _
                    "جهت جلوگيري از مشکلات حتما به مدير سامانه اطلاع دهيد" & vbCrLf + ex.Message, MsgBoxStyle.Critical, "")
         End Try
+        v_capForm = Me.Text
         Me.Text = v_capForm & " : " & v_lwplanCap
     End Sub
     Private Sub loadKeyword()
@@ -153,15 +154,15 @@ Public Class frmKeyword
             Dim l_cntOK As Integer = 0
             Dim l_cntAll As Integer = s_list.Count
             Dim v_wid As String = "-1"
-            ' Distinct compares untrimmed text, so "x" and " x" both get past it. Only rows
+            ' Items are trimmed before Distinct, so "x" and " x" count as one. Only rows
             ' already loaded are checked for duplicates.
-            For Each s_item As String In s_list.Distinct
-                ' Blank and existing items are counted too. For "a،b،a،" the message shows 3 of 4.
-                l_cntOK += 1
+            For Each s_item As String In s_list.Select(Function(x) x.Trim).Distinct
+                ' Only items that are inserted are counted.
                 If s_item.Trim.Equals("") OrElse _
                     CType(chk1.Tag, DataTable).DefaultView.Find(s_item.Trim) > -1 Then
                     Continue For
                 End If
+                l_cntOK += 1
                 v_wid = NORVEVIATanghihCommon.getWordId(s_item)
                 ' Single quotes are doubled so the caption stays inside its SQL literal.
                 l_SQL.Append(" insert into MMKeyword (caption,OrderNo,f_lwplanid,f_lwkeywordid) values ('" & s_item.Trim.Replace("'", "''") & "',1," & v_lwplanid.ToString.Trim & "," & v_wid & ") " & vbCrLf)

@@ -385,6 +385,7 @@ Partial Public Class frmRailWayImport
         Catch ex As Exception
             MsgBox("خطا در دسترسي ها!!!" & vbCrLf & "جهت جلوگيري از مشکلات حتما به مدير سامانه اطلاع دهيد" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "")
         End Try
+        v_capForm = Me.Text
         Dim qq As String = "select " & getApprovedRailQFlds() & " from approvedrailway order by title"
         Dim dt As DataTable = mdlDB.getSQLiteNahadDT(qq, Nothing, "")
         dt.DefaultView.AllowDelete = False
