@@ -265,6 +265,8 @@ Public Class frmKeywordWordProcessing
             End If
 
             a_text = MReplace(a_text, vbCrLf, " ")
+            a_text = MReplace(a_text, vbLf, " ")
+            a_text = MReplace(a_text, vbCr, " ")
 
             Dim l_strs() As String = Split(a_text, " ")
             Dim l_lastKey As String = "0"
@@ -405,6 +407,7 @@ Public Class frmKeywordWordProcessing
         Text = l_capForm & " منتظر متن بدون تگ.... "
         Application.DoEvents()
         While wb1.Document Is Nothing
+            Application.DoEvents()
         End While
         Text = l_capForm
         Application.DoEvents()
@@ -510,6 +513,8 @@ Public Class frmKeywordWordProcessing
         End Try
 
         chkKeyword.DataSource = v_dtKeyword
+        chkKeyword.DisplayMember = "caption"
+        chkKeyword.ValueMember = "id"
         ' v_ignoreListSelect stays True here; cntMenu1_ProcessAllLaws_Click clears it after this
         ' returns.
         v_ignoreListSelect = True
@@ -579,7 +584,7 @@ Public Class frmKeywordWordProcessing
             v_ignoreCellChange = False
 
         Catch ex As Exception
-
+            showErrorMSG(ex, "chkKeyword_SelectedIndexChanged err!!")
         End Try
     End Sub
 
@@ -722,7 +727,7 @@ Public Class frmKeywordWordProcessing
             ' law caption, with TextOrder 1, StateNo 0 and id 0.
             l_dt = getSQLiteNahadDT(" SELECT isnull(ls.SectionText,l.caption) SectionText, isnull(ls.TextOrder,1) TextOrder, isnull(ls.StateNo,0) StateNo,isnull(ls.F_CMBaseTableID_SectionStatus,l.F_CMBASETABLEID_LASTSTATUS) F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus,isnull(ls.id,0) id FROM lwsection ls " & _
                                 "right join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & _
-            " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC")
+            " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC")
         Else
             l_dt = getSQLiteNahadDT(" select SectionText, TextOrder, StateNo,F_CMBaseTableID_SectionStatus ,F_LWLawID,id from lwsectionf where F_LWLAWID=" & a_lawId.ToString.Trim & "  order by F_LWLawID ASC, textorder ASC ")
         End If
@@ -736,8 +741,8 @@ Public Class frmKeywordWordProcessing
         Dim l_rec As Integer = 0
         For Each l_row As DataRowView In l_dt.DefaultView
             ' Only the first row of each TextOrder is written. Rows are sorted by StateNo
-            ' ascending within a TextOrder, so rows with TextOrder and StateNo (1,0), (1,2), (2,0)
-            ' produce only (1,0) and (2,0). l_lastTextOrder starts at -2 so the first row is
+            ' descending within a TextOrder, so rows with TextOrder and StateNo (1,2), (1,0), (2,0)
+            ' produce only (1,2) and (2,0). l_lastTextOrder starts at -2 so the first row is
             ' always written.
             If l_lastTextOrder <> l_row.Item("TextOrder") Then
                 Select Case l_lstrstatus
@@ -885,7 +890,7 @@ Public Class frmKeywordWordProcessing
 
         Next
 
-        If l_cntDelete > 0 Then
+        If l_sqlBulk.Length > 0 Then
             l_sqlBulk.Append("COMMIT TRANSACTION " & vbCrLf)
             SQLExecCMD(l_sqlBulk.ToString)
         End If
@@ -1210,7 +1215,7 @@ Public Class frmKeywordWordProcessing
                     l_sqlBuk.Append(" update lwkeyword set cntrepeat=" & l_dtALL.DefaultView.Count.ToString.Trim & " where id=" & l_row.Item("id").ToString.Trim & vbCrLf)
                 End If
             Catch ex As Exception
-
+                showErrorMSG(ex, "WordRepeatCNT err!!")
             End Try
 
 
@@ -1224,7 +1229,7 @@ Public Class frmKeywordWordProcessing
                     SQLExecCMD(l_sqlBuk.ToString)
 
                 Catch ex As Exception
-
+                    showErrorMSG(ex, "WordRepeatCNT update err!!")
                 End Try
                 l_sqlBuk.Clear()
                 l_sqlBuk.Append(" BEGIN TRANSACTION " & vbCrLf)
@@ -1397,13 +1402,13 @@ Public Class frmKeywordWordProcessing
         End If
 
         ' A keyword can be linked to a given plan only once.
-        If getDT("select isnull(count(isnull(id,0)),0) from  MMKeyword where f_lwplanid=" & cmbPlan.SelectedValue.Trim & " AND f_lwkeywordid=" & l_keyID).Rows(0).Item(0) > 0 Then
+        If getDT("select isnull(count(isnull(id,0)),0) from  MMKeyword where f_lwplanid=" & sd(cmbPlan.SelectedValue).ToString.Trim & " AND f_lwkeywordid=" & l_keyID).Rows(0).Item(0) > 0 Then
             MsgBox("کليد واژه " & vbCrLf & l_caption & vbCrLf & "تکراريست", MsgBoxStyle.Critical, "اطلاعت تکراريست")
             Exit Sub
         End If
 
         ' The caption stored in MMKeyword is the keyword's getContentPersian form.
-        SQLExecCMD("insert into MMKeyword (Caption,OrderNo,f_lwplanid,f_lwkeywordid) values('" & Replace(l_cptper, "'", "''") & "',1," & cmbPlan.SelectedValue.Trim & "," & l_keyID & ")")
+        SQLExecCMD("insert into MMKeyword (Caption,OrderNo,f_lwplanid,f_lwkeywordid) values('" & Replace(l_cptper, "'", "''") & "',1," & sd(cmbPlan.SelectedValue).ToString.Trim & "," & l_keyID & ")")
 
         fetchPlanKeyword()
 
@@ -1570,9 +1575,9 @@ Public Class frmKeywordWordProcessing
 
         Dim l_html As String = "<p dir=""rtl"" style=""color:black""> " & sd(l_dt.DefaultView.Item(l_row).Item("p")) & IIf(l_lwSecId.Equals(""), "", "<br>" & l_secTxt & "</br>") & "</p>"
 
-        DisplayHtml(l_html, wb1)
+        DisplayHtml(l_html, l_fm.wb1)
         If l_fm.wb1.DocumentText.Trim.Equals("") Then
-            DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", wb1)
+            DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", l_fm.wb1)
         End If
         l_fm.v_lawId = l_dt.DefaultView.Item(l_row).Item("id").ToString.Trim
         l_fm.v_secId = l_dt.DefaultView.Item(l_row).Item("lid").ToString.Trim
@@ -1588,7 +1593,7 @@ Public Class frmKeywordWordProcessing
         Try
             showContentText(dgv1.CurrentCell.RowIndex, True, a_isLastMatn)
         Catch ex As Exception
-
+            showErrorMSG(ex, "showBodyMatn err!!")
         End Try
         DefCursor(Me)
     End Sub

@@ -258,12 +258,12 @@ Public Class frmLawNoteList
                         "ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus,ls.id " & _
                         "FROM lwsection ls inner join lwlaw l on l.id=ls.F_LWLawID" & _
                         " where l.id=" & a_lawId.ToString.Trim & _
-                        " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC ", _
+                        " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC ", _
                         strThisProc)
         Dim retV As String = getLawTopic(a_lawId)
         ' The -2 start value cannot equal a real TextOrder, so the first row is always emitted.
         ' Later rows are emitted only when TextOrder changes. Because rows are sorted by TextOrder
-        ' then StateNo, only the lowest StateNo of each TextOrder is shown. For example,
+        ' then StateNo descending, only the highest StateNo of each TextOrder is shown. For example,
         ' (1,1),(1,2),(2,1) gives two paragraphs.
         Dim lastTextOrderIndex As Integer = -2
         Dim lenSection As Integer = dtSections.DefaultView.Count

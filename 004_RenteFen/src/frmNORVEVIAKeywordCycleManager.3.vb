@@ -658,7 +658,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     + " isnull(ls.TextOrder,1) TextOrder," _
                     + " isnull(ls.StateNo,0) StateNo," _
                     + "isnull(ls.F_CMBaseTableID_SectionStatus,l.F_CMBASETABLEID_LASTSTATUS) F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus" +
-                     ",isnull(ls.id,0) id FROM lwsection ls right join lwlaw l on l.id=ls.F_LWLawID where l.id=" + a_lawId.ToString.Trim + " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC"
+                     ",isnull(ls.id,0) id FROM lwsection ls right join lwlaw l on l.id=ls.F_LWLawID where l.id=" + a_lawId.ToString.Trim + " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC"
             dt = getSQLiteNahadDT(strsql)
 
         Else
@@ -681,8 +681,8 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Dim v_i As Integer = 0
         For Each dr As DataRowView In dt.DefaultView
 
-            ' Only the first row of each TextOrder run is rendered. With StateNo ascending in the
-            ' first query, that is the row with the smallest StateNo.
+            ' Only the first row of each TextOrder run is rendered. With StateNo descending in the
+            ' first query, that is the row with the highest StateNo.
             If v_textOrder <> dr.Item("TextOrder") Then
                 ' For law statuses 7, 5 and 9 every section is drawn red, and the section's own
                 ' status is ignored.

@@ -160,6 +160,8 @@ Public Class frmNORVEVIAThesaurusEx
             If a_lwSecID.Trim.Equals("") OrElse a_lwSecID.Trim.Equals("0") Then a_lwSecID = "null"
             If a_text.Trim.Equals("") Then Exit Sub
             a_text = MReplace(a_text, vbCrLf, " ")
+            a_text = MReplace(a_text, vbLf, " ")
+            a_text = MReplace(a_text, vbCr, " ")
             Dim l_words() As String = Split(a_text, " ")
             Dim l_keyId As String = "0"
             Dim l_sb As StringBuilder = New StringBuilder("BEGIN TRANSACTION " & vbCrLf)
@@ -274,6 +276,8 @@ Public Class frmNORVEVIAThesaurusEx
 
     Public Sub addWords2List(ByVal a_text As String, ByRef a_dtWord As DataTable, ByRef a_wordId As Long)
         If sd(a_text).ToString.Trim.Equals("") Then Exit Sub
+        a_text = MReplace(a_text, vbLf, " ")
+        a_text = MReplace(a_text, vbCr, " ")
         Dim l_words() As String = Split(a_text, " ")
         For Each l_w As String In l_words
             removeInvalidChr(l_w)
@@ -822,12 +826,12 @@ Public Class frmNORVEVIAThesaurusEx
         Dim l_keyId As String = sd(chkKeyword.SelectedItem("id")).ToString.Trim
         If l_keyCap.Trim.Equals("") Then Exit Sub
         If getDT("select isnull(count(isnull(id,0)),0) from  MMKeyword where f_lwplanid=" _
-                 & cmbPlan.SelectedValue.Trim & " AND f_lwkeywordid=" & l_keyId, "").Rows(0)(0) > 0 Then
+                 & sd(cmbPlan.SelectedValue).ToString.Trim & " AND f_lwkeywordid=" & l_keyId, "").Rows(0)(0) > 0 Then
             MsgBox("کليد واژه " & vbCrLf & l_keyCap & vbCrLf & "تکراريست", MsgBoxStyle.Critical, "اطلاعت تکراريست")
             Exit Sub
         End If
         SQLExecCMD("insert into MMKeyword (Caption,OrderNo,f_lwplanid,f_lwkeywordid) " &
-                   "values('" & l_keyCapFA.Replace("'", "''") & "',1," & cmbPlan.SelectedValue.Trim & "," & l_keyId & ")", "")
+                   "values('" & l_keyCapFA.Replace("'", "''") & "',1," & sd(cmbPlan.SelectedValue).ToString.Trim & "," & l_keyId & ")", "")
         fetchPlanKeyword()
     End Sub
 

@@ -394,7 +394,7 @@ Public Class frmNORVEVIAWordProcessor
         If a_isLastStateMatn Then
             str = " SELECT isnull(ls.SectionText,l.caption) SectionText, isnull(ls.TextOrder,1) TextOrder, isnull(ls.StateNo,0) StateNo,isnull(ls.F_CMBaseTableID_SectionStatus,l.F_CMBASETABLEID_LASTSTATUS) F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus,isnull(ls.id,0) id " & _
             "FROM lwsection ls right join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & " " & _
-            "ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC"
+            "ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC"
             dt = getSQLiteNahadDT(str, Nothing, "")
         Else
             str = " select SectionText, TextOrder, StateNo,F_CMBaseTableID_SectionStatus ,F_LWLawID,id from lwsectionf where F_LWLAWID=" & a_lawId.ToString.Trim & "  order by F_LWLawID ASC, textorder ASC "
@@ -405,7 +405,7 @@ Public Class frmNORVEVIAWordProcessor
         str2 = getLawTopic(a_lawId)
         ' Starts at -2 so the first row is always emitted. A row whose TextOrder matches the
         ' previous row is skipped. Example: orders 1, 1, 2 emit rows 1 and 3. In the lwsection
-        ' branch the lowest StateNo per order is kept.
+        ' branch the highest StateNo per order is kept.
         Dim prevorder As Integer = -2
         Dim rowscnt As Integer = dt.DefaultView.Count
         ' Rows(0) assumes the law id exists in lwlaw. Statuses 7, 5 and 9 print every paragraph in

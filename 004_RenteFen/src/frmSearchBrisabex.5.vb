@@ -7,7 +7,7 @@ Partial Public Class frmSearchBrisabex
         If a_isLastStateMatn Then
             ' The right join yields one row even for a law with no sections: its caption becomes
             ' the text, with TextOrder 1, StateNo 0, section id 0 and the law's own last status.
-            l_dt = mdlDB.getSQLiteNahadDT(" SELECT isnull(ls.SectionText,l.caption) SectionText, isnull(ls.TextOrder,1) TextOrder, isnull(ls.StateNo,0) StateNo,isnull(ls.F_CMBaseTableID_SectionStatus,l.F_CMBASETABLEID_LASTSTATUS) F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus,isnull(ls.id,0) id FROM lwsection ls right join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC", Nothing, "")
+            l_dt = mdlDB.getSQLiteNahadDT(" SELECT isnull(ls.SectionText,l.caption) SectionText, isnull(ls.TextOrder,1) TextOrder, isnull(ls.StateNo,0) StateNo,isnull(ls.F_CMBaseTableID_SectionStatus,l.F_CMBASETABLEID_LASTSTATUS) F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,l.F_CMBASETABLEID_LASTSTATUS lwstatus,isnull(ls.id,0) id FROM lwsection ls right join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC", Nothing, "")
         Else
             l_dt = mdlDB.getSQLiteNahadDT(" select SectionText, TextOrder, StateNo,F_CMBaseTableID_SectionStatus ,F_LWLawID,id from lwsectionf where F_LWLAWID=" & a_lawId.ToString.Trim & "  order by F_LWLawID ASC, textorder ASC ", Nothing, "")
         End If
@@ -57,10 +57,10 @@ Partial Public Class frmSearchBrisabex
         If l_rowIndex < 0 OrElse l_dt Is Nothing Then Exit Sub
         Dim l_frmNote As New frmNote
         l_frmNote.Text = "يادداشت " & l_dt.DefaultView.Item(l_rowIndex).Item("Caption")
-        mdlDB.DisplayHtml("<p dir=""rtl"" style=""color:" & mdlDB.getLawStatusColor(Val(mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("F_CMBaseTableID_SectionStatus")))) & """> " & mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("SectionText")) & "</p>", wb1, False, Nothing)
+        mdlDB.DisplayHtml("<p dir=""rtl"" style=""color:" & mdlDB.getLawStatusColor(Val(mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("F_CMBaseTableID_SectionStatus")))) & """> " & mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("SectionText")) & "</p>", l_frmNote.wb1, False, Nothing)
 
         If l_frmNote.wb1.DocumentText.Trim.Equals("") Then
-            mdlDB.DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", wb1, False, Nothing)
+            mdlDB.DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", l_frmNote.wb1, False, Nothing)
         End If
         ' The note is tied to the law id and section id of the current row. The section id is
         ' empty when the row has no section.

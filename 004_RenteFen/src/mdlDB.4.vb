@@ -8,7 +8,7 @@ Partial Module mdlDB
         'get matn
         Dim v_dt As DataTable = getDT(" SELECT ls.SectionText, ls.TextOrder, ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,isnull(l.F_CMBASETABLEID_LASTSTATUS,0) lwstatus,ls.id " & _
                                       "FROM lwsection ls inner join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & _
-                                      " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo ASC", _
+                                      " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC", _
                                       v_cKey & ".getLwMatnPrim")
         'log
         Dim v_dtlog As DataTable = getDT("select F_LWSECTIONID,SectionText from lwsectionlog where F_LWLAWID=" & a_lawId.ToString.Trim, v_cKey & ".getSecLog")
