@@ -65,6 +65,7 @@ Public Class frmLWTopicNahad
             ' Adding checked items may raise ItemCheck before that item's row is in v_dtTopic, so
             ' the handler is muted while the list is filled.
             v_ignoreListChacked = True
+            chLst1.Items.Clear()
             For Each dr In dt.Rows
                 indx = 0
                 If (v_topicnahadIds.Contains("," + dr("id").ToString.Trim + ",")) Then
