@@ -149,7 +149,7 @@ Public Class frmLawNoteList
         Dim intRow As Integer = dgv1.CurrentCell.RowIndex
         ' The owner check is trimmed and case-insensitive. The owner's note is updated in place.
         ' Anyone else gets a new note on the law and section held in wb1.Tag and txtNote.Tag.
-        If dt1.Rows(intRow)("username").ToString.Trim.ToLower.Equals(g_UserCurr.usrname.Trim.ToLower) Then
+        If dt1.DefaultView(intRow)("username").ToString.Trim.ToLower.Equals(g_UserCurr.usrname.Trim.ToLower) Then
             ' edit first note
             '
             Call SQLExecCMD("update lwlawnote set notetext='" & Replace(txtNote.Text, "'", "''") & "'" & _
@@ -180,10 +180,10 @@ Public Class frmLawNoteList
                     "('" & Replace(txtNote.Text, "'", "''") & "'," & wb1.Tag.ToString.Trim & "," & txtNote.Tag.ToString.Trim & ",'" & Replace(g_UserCurr.usrname, "'", "''") & "'," & _
                     IIf(rdoIsGroupNote.Checked, "1", "0") & ",'" & dr1("regtime").ToString.Trim & "'," & _
                     g_UserCurr.UserId.ToString.Trim & ")", strThisProc & ".insertNote.usrname." & g_UserCurr.usrname & ".notetext." & mmLeft(txtNote.Text, 20))
-            ' The lookup matches on law, section, user and group flag, and takes the first row
-            ' returned. If nothing is found, the local row keeps no id.
+            ' The lookup matches on law, section, user and group flag, and takes the newest matching
+            ' row. If nothing is found, the local row keeps no id.
             Dim dtNewId As DataTable = getDT("select id from lwlawnote where f_lwlawid=" & wb1.Tag & " and f_lwsecid=" & txtNote.Tag & _
-                                             " and username='" & Replace(g_UserCurr.usrname, "'", "''") & "' and isGroupNote=" & IIf(rdoIsGroupNote.Checked, "1", "0"), _
+                                             " and username='" & Replace(g_UserCurr.usrname, "'", "''") & "' and isGroupNote=" & IIf(rdoIsGroupNote.Checked, "1", "0") & " order by id desc", _
                                              strThisProc & ".getNewInsertedNoteID.lwID." & wb1.Tag & ".SecId" & txtNote.Tag)
             If dtNewId.Rows.Count > 0 Then
                 dr1("id") = dtNewId.Rows(0)(0)
@@ -216,9 +216,9 @@ Public Class frmLawNoteList
             ' checks it, including DBNull, which gives empty text.
             rdoIsGroupNote.Checked = IIf(dt1.DefaultView(a_rowIndex)("isGroupNote").ToString.Trim.ToLower.Equals("false"), False, True)
             If a_isfullContent Then
-                wb1.DocumentText = getBodyContent(dt1.DefaultView(a_rowIndex)("f_lwlawid"))
                 wb1.Tag = dt1.DefaultView(a_rowIndex)("f_lwlawid")
                 txtNote.Tag = sd(dt1.DefaultView(a_rowIndex)("f_lwsecid")).ToString.Trim
+                wb1.DocumentText = getBodyContent(dt1.DefaultView(a_rowIndex)("f_lwlawid"))
             Else
                 wb1.Tag = dt1.DefaultView(a_rowIndex)("f_lwlawid")
                 txtNote.Tag = "0"
@@ -391,9 +391,10 @@ Public Class frmLawNoteList
         Me.Cursor = Cursors.WaitCursor
         System.Windows.Forms.Application.DoEvents()
         Try
-            ' Errors while building the full text are swallowed, and the cursor is still restored.
+            ' Errors while building the full text are shown, and the cursor is still restored.
             showContentText(dgv1.CurrentCell.RowIndex, True)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
         End Try
         Me.Cursor = Cursors.Default
         System.Windows.Forms.Application.DoEvents()
@@ -434,6 +435,7 @@ Public Class frmLawNoteList
             If retVal = MsgBoxResult.Yes Then
                 Dim strThisProc As String = v_callerName & Me.Name & ".DelNote.Id." & dt1.DefaultView(irow)("id").ToString.Trim
                 SQLExecCMD("delete from lwlawnote where id=" & dt1.DefaultView(irow)("id").ToString.Trim, strThisProc)
+                dt1.Rows.Remove(dt1.DefaultView(irow).Row)
                 MsgBox("حذف يادداشت با موفقيت انجام شد", MsgBoxStyle.Information, "موفقيت در حذف اطلاعات")
             End If
         Catch ex As Exception
@@ -574,11 +576,6 @@ Public Class frmLawNoteList
                 .v_userName = dtNote.DefaultView(irow)("username").ToString.ToLower.Trim
                 .btnDel.Visible = True
                 .btnDel.Enabled = True
-                ' These overwrite this form's own law and section ids, so any later loadNoteList
-                ' runs in law or section mode. That mode ignores the user filter and hides the
-                ' filter menu item.
-                v_lawId = Val(dtNote.DefaultView(irow)("f_lwlawid"))
-                v_lawSecId = Val(dtNote.DefaultView(irow)("f_lwsecid"))
                 ' Without section text, only the law caption is shown and v_secCapText is left
                 ' unset.
                 If sd(dtNote.DefaultView(irow)("SectionText")).ToString.Trim.Equals("") Then
