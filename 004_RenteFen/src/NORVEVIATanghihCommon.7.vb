@@ -229,9 +229,8 @@ Partial Public Class NORVEVIATanghihCommon
             l_sb.Append("</p>" & vbCrLf)
         Next
         l_sb.Append("</body></html>")
-        ' Every single quote in the returned HTML becomes three, and that altered text is also
-        ' what showLawTextRaw displays.
-        Return MReplace(l_sb.ToString(), "'", "'''")
+        ' The HTML is returned as stored, quotes included, for showLawTextRaw to display.
+        Return l_sb.ToString()
     End Function
 
 

@@ -70,7 +70,7 @@ Public Class frmLawTextManagging
         For Each l_rw As DataRow In l_dt.Rows
             ' Any failed insert ends the loop; laws already written stay in lwlawtext. The
             ' exception reaches the button handler's message box.
-            SQLExecCMD("insert into NORVEVIALawDCIT.dbo.lwlawtext (f_lwlawid,f_lwphaseid,txt) values(" & l_rw.Item("id").ToString.Trim & "," & l_rw.Item("pii").ToString.Trim & ",'" & getLawTextFirst(l_rw.Item("id"), l_rw.Item("pii"), l_rw.Item("c").ToString, l_prefAct) & "') ", l_prefAct & "InsertLawTextInlwlawtextTbl.lwID" & l_rw.Item("id").ToString.Trim)
+            SQLExecCMD("insert into NORVEVIALawDCIT.dbo.lwlawtext (f_lwlawid,f_lwphaseid,txt) values(" & l_rw.Item("id").ToString.Trim & "," & l_rw.Item("pii").ToString.Trim & ",N'" & getLawTextFirst(l_rw.Item("id"), l_rw.Item("pii"), l_rw.Item("c").ToString, l_prefAct) & "') ", l_prefAct & "InsertLawTextInlwlawtextTbl.lwID" & l_rw.Item("id").ToString.Trim)
             irow += 1
             ' Progress is shown as converted of total. DoEvents repaints the title during the long
             ' loop.
@@ -119,7 +119,7 @@ Public Class frmLawTextManagging
             End If
             Dim r As Integer = dgv.CurrentCell.RowIndex
             ' Passing True shows the loading steps in the form title while the text is built.
-            DisplayHtml(getLawTextFirst(dt.DefaultView.Item(r).Item("id"), dt.DefaultView.Item(r).Item("pii"), dt.DefaultView.Item(r).Item("c"), Me.Name & ".viewLawTextInWB.", True), wb1, True)
+            DisplayHtml(getLawTextFirst(dt.DefaultView.Item(r).Item("id"), dt.DefaultView.Item(r).Item("pii"), dt.DefaultView.Item(r).Item("c"), Me.Name & ".viewLawTextInWB.", True).Replace("''", "'"), wb1, True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "خطا در بارگذاري متن اوليه مصوبه")
         End Try
