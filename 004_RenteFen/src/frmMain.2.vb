@@ -13,7 +13,7 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Besides opening the calculator, this rebuilds expiredateno for every aipuser row by removing
+    ''' Besides opening the calculator, this rebuilds expiredateno for every aipuser row that has an expiredate by removing
     ''' the slashes from expiredate. All updates are sent as one batch in a single SQLExecCMD call.
     ''' </summary>
     Private Sub mnuFile_Calculate_Click(sender As Object, e As System.EventArgs) Handles mnuFile_Calculate.Click
@@ -25,7 +25,8 @@ Partial Public Class frmMain
         Dim dt As DataTable = getDT("select id,[expiredate] from aipuser", "")
         Dim tmpstr As New System.Text.StringBuilder("")
         For Each tmpRow As DataRow In dt.Rows
-            tmpstr.AppendLine(" update aipuser set expiredateno=" & MReplace(sd(tmpRow("expiredate")), "/", "") & "   where id=" & tmpRow("id").ToString.Trim & " " & vbCrLf)
+            Dim tmpNo As String = MReplace(sd(tmpRow("expiredate")), "/", "").Trim
+            If tmpNo <> "" Then tmpstr.AppendLine(" update aipuser set expiredateno=" & tmpNo & "   where id=" & tmpRow("id").ToString.Trim & " " & vbCrLf)
         Next
         SQLExecCMD(tmpstr.ToString, "")
         tmpstr.Clear()
