@@ -296,12 +296,13 @@ Partial Public Class frmMain
 
 
         ' DefCursor sits after the Try, so the cursor is restored even when a statement fails. Any
-        ' failure is swallowed silently, and the statements that already ran stay applied.
+        ' failure is reported, and the statements that already ran stay applied.
         WaitCursor(Me)
         Try
             'اصلاح ساختار فهرست گذاري 
 
             SQLExecCMD("update lwsection set hr ='.'+ltrim(rtrim(str(id)))+'.'  where isnull(f_parentid,0)=0 AND  f_lwlawid in (select id from lwlaw where islaw<>0 ) ", Me.Name & ".updateLWSectionHierarchy.hr.1")
+            SQLExecCMD("update lwsection set hr ='' where isnull(f_parentid,0)<>0 AND  f_lwlawid in (select id from lwlaw where islaw<>0 ) ", Me.Name & ".updateLWSectionHierarchy.hr.clear")
 
 
             ' Each pass fills one more tree level: only rows with an empty hr whose parent already
@@ -319,6 +320,7 @@ Partial Public Class frmMain
             SQLExecCMD("update lwsectionf set HIERARCHY =(select hr from lwsection where lwsectionf.id=lwsection.id)  where  f_lwlawid in (select id from lwlaw where islaw<>0 ) ", Me.Name & ".updateLWSectionHierarchy.hr.3")
 
         Catch ex As Exception
+            showErrorMSG(ex, "خطا در بازسازي ساختار فهرست گذاري")
         End Try
         DefCursor(Me)
 
