@@ -4,10 +4,11 @@ Public Class frmNORVEVIAApprovedChanges
     Public v_callerName As String = ""
     Private WithEvents v_uc As RenteFen.UCApprovedRelationList
     ''' <summary>
-    ''' Field initialisers run before the designer text is applied, so the Load handler captures
-    ''' this caption again.
+    ''' Field initialisers run before the designer text is applied, so LawCap or the Load handler,
+    ''' whichever runs first, captures this caption again.
     ''' </summary>
     Private vp_frmCap As String = Me.Text          'متن سر برگ فرم
+    Private vp_frmCapTaken As Boolean
 
     Private vp_isEffecterList As Boolean
     Private vp_lawCap As String
@@ -17,6 +18,10 @@ Public Class frmNORVEVIAApprovedChanges
         End Get
         Set(value As String)
             vp_lawCap = value
+            If Not vp_frmCapTaken Then
+                vp_frmCap = Me.Text
+                vp_frmCapTaken = True
+            End If
             ' The direction wording follows uc1.v_isEffecterList, not vp_isEffecterList.
             Me.Text = vp_frmCap & " -  مصوبات " & IIf(uc1.v_isEffecterList, " اثرگذار بر ", " متاثر از ") & vp_lawCap
         End Set
@@ -72,8 +77,11 @@ Public Class frmNORVEVIAApprovedChanges
     Public Sub showNaskh(ByVal a_isLawAll As Boolean)
     End Sub
     Private Sub frmNORVEVIAApprovedChanges_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' LawCap builds the title from this value, so setting LawCap before Load uses the earlier
-        ' captured text.
-        vp_frmCap = Me.Text
+        ' LawCap builds the title from this value and captures it itself when set before Load,
+        ' so it is taken only once.
+        If Not vp_frmCapTaken Then
+            vp_frmCap = Me.Text
+            vp_frmCapTaken = True
+        End If
     End Sub
 End Class
