@@ -185,7 +185,7 @@ Public Class NORVEVIAAppConfirmationList
     End Sub
     Public Sub search()
         Dim qs As String = ""
-        qs = " select isAddedNew jj, isnull(l.folderdesc,'') fd, isnull(l.folderno,'') fn,isnull(u.lname,'')+' '+ isnull(u.fname,'') uu,l.id,l.CAPTION c,isnull(CAPTION1,'') c1,isnull(isConfirmedCap,0) ic, ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,isnull(isConfirmedDate,0) idt,ISNULL(l.APPROVEDATE1,'') d2,l.approverdesc ap,isnull(approverdesc1,'') ap1 ,isnull(isConfirmedApproverId,0) ia ,l.F_CMORGANIZATIONIDApprover api , isnull(F_CMORGANIZATIONIDApprover1,-1) api1 ,isnull(l.islaw,0) la,isnull(l.islaw,0) la1, isnull(l.regdate,'') rd,isnull(l.regTime,'') rt , isnull(l.f_aipuserid_update,0) usi from lwlawConfirm l   left join NORVEVIAUser u on u.id=l.f_aipuserid_update "
+        qs = " select isAddedNew jj, isnull(l.folderdesc,'') fd, isnull(l.folderno,'') fn,isnull(u.lname,'')+' '+ isnull(u.fname,'') uu,l.id,l.CAPTION c,isnull(CAPTION1,'') c1,isnull(isConfirmedCap,0) ic, ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,isnull(isConfirmedDate,0) idt,ISNULL(l.APPROVEDATE1,'') d2,l.approverdesc ap,isnull(approverdesc1,'') ap1 ,isnull(isConfirmedApproverId,0) ia ,l.F_CMORGANIZATIONIDApprover api , isnull(F_CMORGANIZATIONIDApprover1,-1) api1 ,isnull(l.islaw,0) la,isnull(l.isConfirmedIsLaw,0) la1, isnull(l.regdate,'') rd,isnull(l.regTime,'') rt , isnull(l.f_aipuserid_update,0) usi from lwlawConfirm l   left join NORVEVIAUser u on u.id=l.f_aipuserid_update "
         Dim a_where As String = ""
         capField = "l.caption"
         a_where = whereClause
