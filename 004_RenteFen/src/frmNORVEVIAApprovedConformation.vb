@@ -149,6 +149,7 @@ Public Class frmNORVEVIAApprovedConformation
             AddHandler frm_.Action, AddressOf vp_frm_Action
             frm_.ShowDialog()
             RemoveHandler frm_.Action, AddressOf vp_frm_Action
+            frm_.Dispose()
             frm_ = Nothing
         Catch ex As Exception
             showErrorMSG(ex, "بروز خطا در فرآيند حذف مصوبه زير " + vbCrLf + tmp)
