@@ -110,7 +110,7 @@ Public Class frmNORVEVIAApprovedList : Inherits frmNORVEVIACommon : Implements I
 
         ' The highlight text joins the caption and body terms from both the "contains" and the
         ' "does not contain" boxes of the search control.
-        Dim l_matnHighlight As String = UcSearchApproved1.ucTxt.TextContainsCap & " " & UcSearchApproved1.ucTxt.TextContainsMatn & _
+        Dim l_matnHighlight As String = UcSearchApproved1.ucTxt.TextContainsCap & " " & UcSearchApproved1.ucTxt.TextContainsMatn & " " & _
                                         UcSearchApproved1.ucTxt.TextNotContainsCap & " " & UcSearchApproved1.ucTxt.TextNotContainsMatn
         l_uc.txtMatnHighlight.Text = l_matnHighlight
         l_uc.fetchLawText(a_lwlawid, a_lwlawCap, -1, "", True, Me.Name)
@@ -153,7 +153,7 @@ Public Class frmNORVEVIAApprovedList : Inherits frmNORVEVIACommon : Implements I
             l_frm.MdiParent = mdlDB.g_mdiForm
             l_frm.Show()
             l_frm.loadData()
-            Dim l_matnHighlight As String = UcSearchApproved1.ucTxt.TextContainsCap & " " & UcSearchApproved1.ucTxt.TextContainsMatn & _
+            Dim l_matnHighlight As String = UcSearchApproved1.ucTxt.TextContainsCap & " " & UcSearchApproved1.ucTxt.TextContainsMatn & " " & _
                                                 UcSearchApproved1.ucTxt.TextNotContainsCap & " " & UcSearchApproved1.ucTxt.TextNotContainsMatn
             l_frm.txtMatnHighlight.Text = l_matnHighlight
             l_frm.gotoLawWithID(CDec(a_lwLawId), True)
