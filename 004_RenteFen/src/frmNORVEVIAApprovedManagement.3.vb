@@ -83,7 +83,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
         End Try
         v_lastSysCondid = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "lastSysCondid", IIf(v_lastSysCondid, "1", "0"))) = 0
-        v_lastIsActivePlan = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "lastSysCondid", IIf(v_lastIsActivePlan, "1", "0"))) = 0
+        v_lastIsActivePlan = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "lastIsActivePlan", IIf(v_lastIsActivePlan, "1", "0"))) = 0
         v_lawSNO = Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, "lawSNO", v_lawSNO.ToString.Trim))
 
         chkIsLaw.Checked = Not Val(GetSetting("Tanghih", Me.v_callerName & g_UserCurr.usrname, chkIsLaw.Name, IIf(chkIsLaw.Checked, "1", "0"))) = 0

@@ -55,6 +55,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         SaveSetting("Tanghih", l_sec, "lastOPT", v_lastOPT.ToString.Trim)
         SaveSetting("Tanghih", l_sec, "lastWCTotal", v_lastWCTotal)
         SaveSetting("Tanghih", l_sec, "lastSysCondid", IIf(v_lastSysCondid, "1", "0"))
+        SaveSetting("Tanghih", l_sec, "lastIsActivePlan", IIf(v_lastIsActivePlan, "1", "0"))
         SaveSetting("Tanghih", l_sec, "lawSNO", (v_lawSNO - 1).ToString.Trim)
     End Sub
 
