@@ -41,8 +41,8 @@ Partial Public Class UCAIPApprovedManagement
                 l_sqlAppender = " (l.sno>=" & l_lawNoF & " or l.lawno>=" & l_lawNoF & " or l.ruleno>=" & l_lawNoF & " ) "
             End If
             If Not txtLawNoT.Text.Trim = "" Then
-                l_sqlAppender = IIf(l_sqlAppender.Trim = "", "", l_sqlAppender & " AND ") & _
-                                          " (l.sno<=" & l_lawNoT & " or l.lawno<=" & l_lawNoT & " or l.ruleno<=" & l_lawNoT & " ) "
+                l_sqlAppender = IIf(l_sqlAppender.Trim = "", " (l.sno<=" & l_lawNoT & " or l.lawno<=" & l_lawNoT & " or l.ruleno<=" & l_lawNoT & " ) ", _
+                                          " ((l.sno>=" & l_lawNoF & " and l.sno<=" & l_lawNoT & ") or (l.lawno>=" & l_lawNoF & " and l.lawno<=" & l_lawNoT & ") or (l.ruleno>=" & l_lawNoF & " and l.ruleno<=" & l_lawNoT & ") ) ")
             End If
         End If
         If Not l_sqlAppender.Trim.Equals("") Then

@@ -50,10 +50,17 @@ Partial Public Class frmNORVEVIAApprovedManagement
                                                " ) "
             End If
             If Not Me.txtLawNoT.Text.Trim.Equals("") Then
-                vl_wcApp = IIf(vl_wcApp.Trim.Equals(""), "", vl_wcApp & " AND ") & " (l.sno<=" & Val(Me.txtLawNoT.Text.Trim) & _
-                                    " or l.lawno<=" & Val(Me.txtLawNoT.Text.Trim) & _
-                                               " or l.ruleno<=" & Val(Me.txtLawNoT.Text.Trim) & _
-                                               " ) "
+                If Not vl_wcApp.Trim.Equals("") Then
+                    vl_wcApp = " ((l.sno>=" & Val(Me.txtLawNoF.Text.Trim) & " and l.sno<=" & Val(Me.txtLawNoT.Text.Trim) & ")" & _
+                                        " or (l.lawno>=" & Val(Me.txtLawNoF.Text.Trim) & " and l.lawno<=" & Val(Me.txtLawNoT.Text.Trim) & ")" & _
+                                                   " or (l.ruleno>=" & Val(Me.txtLawNoF.Text.Trim) & " and l.ruleno<=" & Val(Me.txtLawNoT.Text.Trim) & ")" & _
+                                                   " ) "
+                Else
+                    vl_wcApp = " (l.sno<=" & Val(Me.txtLawNoT.Text.Trim) & _
+                                        " or l.lawno<=" & Val(Me.txtLawNoT.Text.Trim) & _
+                                                   " or l.ruleno<=" & Val(Me.txtLawNoT.Text.Trim) & _
+                                                   " ) "
+                End If
             End If
         End If
         If Not vl_wcApp.Trim.Equals("") Then
@@ -335,6 +342,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                 cap = " اولين مصوبه "
             End If
             MsgBox(cap, MsgBoxStyle.Critical, "مصوبه اي براي نمايش پيدا نشد")
+            Call mdlDB.DefCursor(Me)
             Exit Sub
         End If
         Dim vl_str As String = "تاريخ تصويب:" & IIf(sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim.Equals(""), " (خالي) ", sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim) & Chr(13) & Chr(10)

@@ -36,7 +36,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         Dim lawNoF As String = Val(txtLawNoF.Text.Trim).ToString(System.Globalization.CultureInfo.InvariantCulture)
         Dim lawNoT As String = Val(txtLawNoT.Text.Trim).ToString(System.Globalization.CultureInfo.InvariantCulture)
         ' When From and To are the same text, this is an exact match on any of the three number
-        ' columns. Otherwise it is a range, and each bound may hit a different column.
+        ' columns. Otherwise it is a range that one of the three columns must fall in.
         If Not txtLawNoF.Text.Trim.Equals("") AndAlso Not txtLawNoT.Text.Trim.Equals("") AndAlso _
             txtLawNoT.Text.Trim = txtLawNoF.Text.Trim Then
             wc = " (l.sno=" & lawNoF & " or l.lawno=" & lawNoF & " or l.ruleno=" & lawNoF & " ) "
@@ -45,7 +45,8 @@ Partial Public Class frmNORVEVIAApprovedManagement
                 wc = " (l.sno>=" & lawNoF & " or l.lawno>=" & lawNoF & " or l.ruleno>=" & lawNoF & " ) "
             End If
             If txtLawNoT.Text.Trim <> "" Then
-                wc = IIf(wc.Trim.Equals(""), "", wc & " AND ") & " (l.sno<=" & lawNoT & " or l.lawno<=" & lawNoT & " or l.ruleno<=" & lawNoT & " ) "
+                wc = IIf(wc.Trim.Equals(""), " (l.sno<=" & lawNoT & " or l.lawno<=" & lawNoT & " or l.ruleno<=" & lawNoT & " ) ", _
+                         " ((l.sno>=" & lawNoF & " and l.sno<=" & lawNoT & ") or (l.lawno>=" & lawNoF & " and l.lawno<=" & lawNoT & ") or (l.ruleno>=" & lawNoF & " and l.ruleno<=" & lawNoT & ") ) ")
             End If
         End If
 
