@@ -115,7 +115,7 @@ Partial Public Class UCAIPApprovedManagement
             If Not l_wcPlanForce.Trim.Equals("") Then
                 If getUserId() = -1 Then
                     l_wcPlanForce = " and (username in (select usrname from NORVEVIAUser where id in (select f_aipuserid from NORVEVIAUser_Group where f_aipgroupid in (select f_aipgroupid from NORVEVIAUser_Group where f_aipuserid=" & g_UserCurr.UserId.ToString.Trim & ")))" & _
-                           IIf(chkIsDeletedShow.Checked, " or username_deleter like '" & l_userName & "') ", "  and  recstate<>-1 ) ") & _
+                           IIf(chkIsDeletedShow.Checked, " or username_deleter in (select usrname from NORVEVIAUser where id in (select f_aipuserid from NORVEVIAUser_Group where f_aipgroupid in (select f_aipgroupid from NORVEVIAUser_Group where f_aipuserid=" & g_UserCurr.UserId.ToString.Trim & ")))) ", "  and  recstate<>-1 ) ") & _
                            " and f_lwplanid in (" & l_wcPlanForce & ") "
                 Else
                     l_wcPlanForce = IIf(l_userName.Equals(""), IIf(chkIsDeletedShow.Checked, "", " and  recstate<>-1  "), _
@@ -138,19 +138,21 @@ Partial Public Class UCAIPApprovedManagement
         ' plan or the accessible plans are excluded.
         If chkSearchInNotPlans.Checked AndAlso Not chkSearchInPlans.Checked Then 'تمایل جست جو در قوانین فاقد هر گونه برنامه
             If l_wcLaw.Trim.Equals("") Then
-                l_wcNoThisCondition = " not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  where f_lwplanid " & _
-                                            IIf(chkIsShowActivrPlanApproved.Checked, " =" & getPlanCurrID(), " in(" & getPlanDomainWCForce(False, "") & ") ") & " )) "
+                l_wcNoThisCondition = " not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  " & _
+                                            IIf(chkIsShowActivrPlanApproved.Checked, " where f_lwplanid =" & getPlanCurrID(), IIf(getPlanDomainWCForce(False, "").Trim.Equals(""), "", " where f_lwplanid in(" & getPlanDomainWCForce(False, "") & ") ")) & " )) "
             Else
                 l_wcNoThisCondition = " ( not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  where f_lwplanid " & _
                                             IIf(chkIsShowActivrPlanApproved.Checked, " =" & getPlanCurrID(), " in(" & getPlanDomainWCForce(False, "") & ") ") & " )) " & _
                                             " AND " & l_wcLaw & ") "
             End If
             ' The count is redone only when the filter, the branch (v_lastOPT), the candidate
-            ' check or the active-plan check changes. Otherwise the shown count stays as it was.
-            If Not (v_lastWCTotal.Trim.Equals(wcTotal2.Trim) AndAlso v_lastOPT = 1 AndAlso v_lastSysCondid = chkIsSystemCondidatedApproved.Checked) OrElse Not v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked Then
+            ' check, the active-plan check or the plan condition changes. Otherwise the shown count
+            ' stays as it was.
+            If Not (v_lastWCTotal.Trim.Equals(wcTotal2.Trim) AndAlso v_lastOPT = 1 AndAlso v_lastSysCondid = chkIsSystemCondidatedApproved.Checked) OrElse Not v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked OrElse Not v_wcPlanForce.Trim.Equals(l_wcNoThisCondition.Trim) Then
                 v_lastSysCondid = chkIsSystemCondidatedApproved.Checked
                 v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked
                 v_lastWCTotal = wcTotal2
+                v_wcPlanForce = l_wcNoThisCondition
                 txtRecCount.Text = getDT(" select count(*) from lwlaw l where " & l_wcNoThisCondition & IIf(v_lastWCTotal.Trim.Equals(""), "", " AND ") & v_lastWCTotal, l_functionality_name & ".getRowCount1").Rows(0).Item(0).ToString.Trim
                 Dim l_recNoCurr As Integer = getDT(" select count(*) from lwlaw l where  " & l_wcNoThisCondition & IIf(wcTotal.Trim.Equals(""), "", " AND ") & wcTotal, l_functionality_name & "." & a_navType & ".navCNT1").Rows(0).Item(0)
                 If a_navType.Equals("next") Then

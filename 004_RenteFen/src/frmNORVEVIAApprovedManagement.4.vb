@@ -229,16 +229,17 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
             If vl_whereForcedBySystemCondidated.Trim.Equals("") = True Then
                 vl_whereForcedBySearchResults = " not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan " & _
-                " where f_lwplanid " & IIf(Me.chkIsShowActivrPlanApproved.Checked = True, " =" & getPlanCurrID(), " in(" & getPlanDomainWCForce(False, "") & ") ") & " )) "
+                IIf(Me.chkIsShowActivrPlanApproved.Checked = True, " where f_lwplanid =" & getPlanCurrID(), IIf(getPlanDomainWCForce(False, "").Trim.Equals(""), "", " where f_lwplanid in(" & getPlanDomainWCForce(False, "") & ") ")) & " )) "
             Else
                 vl_whereForcedBySearchResults = " ( not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan " & _
                 " where f_lwplanid " & IIf(Me.chkIsShowActivrPlanApproved.Checked = True, " =" & getPlanCurrID(), " in(" & getPlanDomainWCForce(False, "") & ") ") & " ))  AND " & vl_whereForcedBySystemCondidated & ") "
             End If
 
-            If Not (Me.v_lastWCTotal.Trim.Equals(vl_navWC.Trim) AndAlso Me.v_lastOPT = 1 AndAlso Me.v_lastSysCondid = Me.chkIsSystemCondidatedApproved.Checked) OrElse Not (Me.v_lastIsActivePlan = Me.chkIsShowActivrPlanApproved.Checked) Then
+            If Not (Me.v_lastWCTotal.Trim.Equals(vl_navWC.Trim) AndAlso Me.v_lastOPT = 1 AndAlso Me.v_lastSysCondid = Me.chkIsSystemCondidatedApproved.Checked) OrElse Not (Me.v_lastIsActivePlan = Me.chkIsShowActivrPlanApproved.Checked) OrElse Not Me.v_wcPlanForce.Trim.Equals(vl_whereForcedBySearchResults.Trim) Then
                 Me.v_lastSysCondid = Me.chkIsSystemCondidatedApproved.Checked
                 Me.v_lastIsActivePlan = Me.chkIsShowActivrPlanApproved.Checked
                 Me.v_lastWCTotal = vl_navWC
+                Me.v_wcPlanForce = vl_whereForcedBySearchResults
                 Me.txtRecCount.Text = mdlDB.getDT(" select count(*) from lwlaw l where " & vl_whereForcedBySearchResults & IIf(Me.v_lastWCTotal.Trim.Equals(""), "", " AND ") & Me.v_lastWCTotal, _
                                                   vl_lc & ".getRowCount1").Rows(0).Item(0).ToString.Trim
 

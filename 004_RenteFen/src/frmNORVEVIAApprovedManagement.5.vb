@@ -126,7 +126,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
             If Not wcIsPlanAccessMod.Trim.Equals("") Then
                 If CDbl(getUserId) = -1 Then
                     wcIsPlanAccessMod = " and (username in (select usrname from NORVEVIAUser where id in (select f_aipuserid from NORVEVIAUser_Group where f_aipgroupid in (select f_aipgroupid from NORVEVIAUser_Group where f_aipuserid=" & g_UserCurr.UserId.ToString.Trim & ")))" & _
-                    IIf(chkIsDeletedShow.Checked, " or username_deleter like '" & userName & "') ", "  and  recstate<>-1 ) ") & _
+                    IIf(chkIsDeletedShow.Checked, " or username_deleter in (select usrname from NORVEVIAUser where id in (select f_aipuserid from NORVEVIAUser_Group where f_aipgroupid in (select f_aipgroupid from NORVEVIAUser_Group where f_aipuserid=" & g_UserCurr.UserId.ToString.Trim & ")))) ", "  and  recstate<>-1 ) ") & _
                     " and f_lwplanid in (" & wcIsPlanAccessMod & ") "
                 Else
                     wcIsPlanAccessMod = IIf(userName.Equals(""), _
@@ -151,20 +151,22 @@ Partial Public Class frmNORVEVIAApprovedManagement
         ' domain. With keyword candidates on, a law must also be keyword-indexed (AND).
         If chkSearchInNotPlans.Checked AndAlso Not chkSearchInPlans.Checked Then 'قوانین فهرستی نشده
             If wcCndGAD.Trim.Equals("") Then
-                wcLawLocal = " not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  where f_lwplanid " & IIf(chkIsShowActivrPlanApproved.Checked, " =" & getPlanCurrID, " in(" & getPlanDomainWCForce() & ") ") & " )) "
+                wcLawLocal = " not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  " & IIf(chkIsShowActivrPlanApproved.Checked, " where f_lwplanid =" & getPlanCurrID, IIf(getPlanDomainWCForce().Trim.Equals(""), "", " where f_lwplanid in(" & getPlanDomainWCForce() & ") ")) & " )) "
             Else
-                wcLawLocal = " ( not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  where f_lwplanid " & IIf(chkIsShowActivrPlanApproved.Checked, " =" & getPlanCurrID, " in(" & getPlanDomainWCForce() & ") ") & " ))  AND " & wcCndGAD & ") "
+                wcLawLocal = " ( not l.id in (select distinct F_LWLAWID from lwsection where id in (select f_lwlawsecid from lwlawplan  " & IIf(chkIsShowActivrPlanApproved.Checked, " where f_lwplanid =" & getPlanCurrID, IIf(getPlanDomainWCForce().Trim.Equals(""), "", " where f_lwplanid in(" & getPlanDomainWCForce() & ") ")) & " ))  AND " & wcCndGAD & ") "
             End If
             ' v_lastOPT is part of the key, so switching modes always recounts. On a key match the
             ' count queries are skipped, and txtRecNo is set only by the first and last
             ' assignments below.
             If v_lastWCTotal.Trim.Equals(wcCndNav.Trim) AndAlso
                 v_lastOPT = 1 AndAlso v_lastSysCondid = chkIsSystemCondidatedApproved.Checked AndAlso
-                v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked Then
+                v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked AndAlso
+                v_wcPlanForce.Trim.Equals(wcLawLocal.Trim) Then
             Else
                 v_lastSysCondid = chkIsSystemCondidatedApproved.Checked
                 v_lastIsActivePlan = chkIsShowActivrPlanApproved.Checked
                 v_lastWCTotal = wcCndNav
+                v_wcPlanForce = wcLawLocal
                 txtRecCount.Text = getDT(" select count(*) from lwlaw l where " & wcLawLocal & IIf(v_lastWCTotal.Trim.Equals(""), "", " AND ") & v_lastWCTotal, currMethName & ".getRowCount1").Rows(0).Item(0).ToString.Trim
                 ' Numbering example for "next": there are 10 in total, and 7 have sno above the
                 ' current one. The fetched record is the smallest of those 7, so its position is
