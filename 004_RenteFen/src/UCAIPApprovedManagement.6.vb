@@ -304,6 +304,7 @@ Partial Public Class UCAIPApprovedManagement
                 End If
                 ' For a status below 1, including a null status read as 0, secClr stays black.
                 If dr("F_CMBaseTableID_SectionStatus") < 1 Then
+                    TextStatusL = "<p dir=""rtl"" id=""secId" & dr("Id").ToString.Trim & """ style=""color:Black" & strCondidateSystem & """>" & fullPathHtml & "<br/>" & uid_SecHtml & "</p>"
                 ElseIf dr("F_CMBaseTableID_SectionStatus") <> 1 Then
                     secClr = getLawStatusColor_Color(dr("F_CMBaseTableID_SectionStatus"))
 

@@ -261,7 +261,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
                     sSysCand = ";border-style:solid;background-color:yellow"
                 End If
                 If (Row("F_CMBaseTableID_SectionStatus") < 1) Then
-
+                    prevText = "<p dir=""rtl"" id=""secId" & Row("Id").ToString.Trim & """ style=""color:Black" & sSysCand & """>" & sd(Row("fullpath")) & "<br/>" & strSec & "</p>"
                 ElseIf Row("F_CMBaseTableID_SectionStatus") <> 1 Then
 
 
