@@ -1269,7 +1269,7 @@ Public Class frmKeywordWordProcessing
         ' Setting -1 and then 0 raises SelectedIndexChanged even when index 0 was already
         ' selected, so the first plan's keywords load.
         cmbPlan.SelectedIndex = -1
-        cmbPlan.SelectedIndex = 0
+        If cmbPlan.Items.Count > 0 Then cmbPlan.SelectedIndex = 0
 
     End Sub
 

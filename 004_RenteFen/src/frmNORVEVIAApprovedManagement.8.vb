@@ -243,7 +243,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         ' selected. This needs at least one row in cmbPlan, since ComboBox rejects index 0 on an
         ' empty list.
         cmbPlan.SelectedIndex = -1
-        cmbPlan.SelectedIndex = 0
+        If cmbPlan.Items.Count > 0 Then cmbPlan.SelectedIndex = 0
 
 
     End Sub
@@ -269,7 +269,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
             Else
                 v_toCause = v_whereCauseFilter
             End If
-            v_dt = getDT("select id,caption,planlevel,f_parentid,hierarchy,ordno from lwPlan " & v_toCause & " order by planlevel,ordno", v_caller)
+            v_dt = getDT("select id,caption,planlevel,f_parentid,hierarchy,ordno,keynahadIds from lwPlan " & v_toCause & " order by planlevel,ordno", v_caller)
         End If
         Dim v_dtRaw As DataTable = v_dt.Copy
         If a_dt Is Nothing Then
@@ -313,7 +313,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
             Next
 
             ' Plans with linked sections get plantype 1. The others are drawn red.
-            Dim v_nod As New PlanNode(v_rcd("id"), v_rcd("caption"), v_rcd("f_parentid"), "", "", v_rcd("planlevel"), v_strHierarchy.ToString, -1, "", v_rcd("keynahadIds"))
+            Dim v_nod As New PlanNode(v_rcd("id"), v_rcd("caption"), v_rcd("f_parentid"), "", "", v_rcd("planlevel"), v_strHierarchy.ToString, -1, "", sd(v_rcd("keynahadIds")))
             If v_hasLawSec Then
                 v_nod.plantype = 1
             Else
@@ -467,7 +467,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         v_frm.Text = "يادداشت " & txtApproved.Text
         v_frm.wb1.DocumentText = "<p dir=""rtl"">" & v_node.sectionText & "</p>"
         ' Shows a placeholder instead of a blank page when the section has no text.
-        If v_frm.wb1.DocumentText.Trim.Equals("") Then
+        If String.IsNullOrWhiteSpace(v_node.sectionText) Then
             v_frm.wb1.DocumentText = "<p dir=""rtl"">" & "خـــــــالـــــــي" & "</p>"
         End If
         v_frm.v_lawId = v_node.lawId.ToString.Trim

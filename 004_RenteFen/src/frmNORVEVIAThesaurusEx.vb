@@ -725,7 +725,7 @@ Public Class frmNORVEVIAThesaurusEx
         DefCursor(Me)
         v_ignorePlanChanged = False
         cmbPlan.SelectedIndex = -1
-        cmbPlan.SelectedIndex = 0
+        If cmbPlan.Items.Count > 0 Then cmbPlan.SelectedIndex = 0
 
     End Sub
 

@@ -54,7 +54,7 @@ Partial Public Class frmPlanRemoveAllSecALaw
         ' Setting -1 before 0 makes the index change, so SelectedIndexChanged fires even if 0 was
         ' already selected.
         cmbPlan.SelectedIndex = -1
-        cmbPlan.SelectedIndex = 0
+        If cmbPlan.Items.Count > 0 Then cmbPlan.SelectedIndex = 0
     End Sub
 
     Private Sub btnDelLogical_Click(sender As System.Object, e As System.EventArgs) Handles btnDelLogical.Click
