@@ -466,6 +466,10 @@ Public Class frmNORVEVIADashboard
         Dim l_numRpt As Integer = -1, l_rightY, l_rightX, l_numRowPerLine, l_uCWidth, l_uCheight As Integer, l_usrNam, l_Caption As String
         Dim l_lastLineY As Integer = 0, l_lastLineX As Integer = 0, l_lastLineDownY As Integer = 0
         '=======================================================
+        For Each l_oldUC As UCAIPChart In Me.v_lstUC
+            RemoveHandler l_oldUC.Action, AddressOf UCAction_Action
+            l_oldUC.Dispose()
+        Next
         Me.v_lstUC.Clear()
         Me.Controls.Clear()
         '=======================================================
