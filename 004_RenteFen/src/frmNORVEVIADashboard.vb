@@ -560,7 +560,8 @@ Public Class frmNORVEVIADashboard
 
         Dim l_capForm As String = Me.Text
         Dim li As Integer = 0
-        For Each l_uc In Me.v_lstUC
+        For Each l_uc In Me.v_lstUC.ToArray()
+            If l_uc.IsDisposed Then Exit For
             li += 1
             ' Each chart is loaded in turn with a two-second pause after it, so ten charts keep
             ' the window busy for about 20 seconds.
@@ -717,7 +718,8 @@ Public Class frmNORVEVIADashboard
         Application.DoEvents()
         Dim l_capForm As String = Me.Text
         Dim li As Integer = 0
-        For Each l_uc In Me.v_lstUC
+        For Each l_uc In Me.v_lstUC.ToArray()
+            If l_uc.IsDisposed Then Exit For
             li += 1
             l_uc.loadChart()
             Me.Text = l_capForm & " :  در حال بارگذاري اطلاعات نمودار  " & li.ToString.Trim & " .... "

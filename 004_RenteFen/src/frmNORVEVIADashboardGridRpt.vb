@@ -30,6 +30,9 @@ Public Class frmNORVEVIADashboardGridRpt
                        " where udr.isActive<>0 and udr.F_NORVEVIAUserDashboardID=" & l_dashId.ToString & " order by udr.OrdNo", _
                       l_rgFnc & ".getUsrDashRpt.Usr." & g_UserCurr.usrname)
 
+        For Each w_oldUC As UCAIPListRPT In v_lstUC
+            w_oldUC.Dispose()
+        Next
         v_lstUC.Clear()
         ' Every panel is rebuilt from the query result, so the list and the form's controls are
         ' emptied together.
@@ -96,7 +99,7 @@ Public Class frmNORVEVIADashboardGridRpt
                 Try
                     t_uc.CaptionTextBox.BackColor = Color.FromArgb(100 - t_lastOrderNo * 2, 255 - t_lastOrderNo * 2, 255 - t_lastOrderNo * 2)
                 Catch ex2 As exception
-                    t_uc.CaptionTextBox.BackColor = Color.FromArgb(255 - t_lastOrderNo, t_lastOrderNo, 255 - t_lastOrderNo)
+                    t_uc.CaptionTextBox.BackColor = Color.FromArgb(255 - Math.Min(t_lastOrderNo, 255), Math.Min(t_lastOrderNo, 255), 255 - Math.Min(t_lastOrderNo, 255))
                 End Try
             End Try
 
@@ -115,7 +118,8 @@ Public Class frmNORVEVIADashboardGridRpt
         Dim l_rptCnt As Integer = 0
         ' Charts load only after all panels are placed. With a 2-second pause after each, N
         ' reports take at least 2N seconds.
-        For Each w_uc As UCAIPListRPT In v_lstUC
+        For Each w_uc As UCAIPListRPT In v_lstUC.ToArray()
+            If w_uc.IsDisposed Then Exit For
             l_rptCnt += 1
             w_uc.loadChart()
             Me.Text = l_ttlText & " :  در حال بارگذاري اطلاعات نمودار  " & l_rptCnt.ToString.Trim & " .... "
@@ -246,7 +250,8 @@ Public Class frmNORVEVIADashboardGridRpt
         Application.DoEvents()
         Dim l_ttlText As String = Me.Text
         Dim l_rptCnt As Integer = 0
-        For Each w_uc As UCAIPListRPT In v_lstUC
+        For Each w_uc As UCAIPListRPT In v_lstUC.ToArray()
+            If w_uc.IsDisposed Then Exit For
             l_rptCnt += 1
             w_uc.loadChart()
             Me.Text = l_ttlText & " :  در حال بارگذاري اطلاعات نمودار  " & l_rptCnt.ToString.Trim & " .... "
