@@ -61,11 +61,15 @@ Public Class frmNORVEVIAExportSetting
             txtExportName.Text = cmbExportSettingName.Text
 
             ' If nothing is saved under this name, no boxes are checked. Boxes already checked
-            ' stay checked.
+            ' are cleared first.
             Dim s As String = GetSetting("ObraLin", Me.Name, "ExportSetting_" & getContentPersian(txtExportName.Text.Trim), "")
 
             Dim ss() As String = Split(s, ",")
             Dim dt As DataTable = Me.chkLColumn.DataSource()
+
+            For i As Integer = 0 To Me.chkLColumn.Items.Count - 1
+                Me.chkLColumn.SetItemChecked(i, False)
+            Next
 
             For Each sTmp As String In ss
                 If sTmp.Trim.Equals("") Then Continue For
