@@ -38,6 +38,7 @@ Public Class frmNORVEVIAGroupENT
     ''' -1 means the group has not been saved yet. Saving the child tables needs a positive id.
     ''' </summary>
     Private v_id As Integer = -1
+    Private v_saveOk As Boolean = False
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
@@ -194,6 +195,7 @@ Public Class frmNORVEVIAGroupENT
     ''' </summary>
     Private Sub save()
         Dim caller As String = v_callerName + Me.Name + ".save"
+        v_saveOk = False
         Try
             If saveValidation() = False Then
                 Exit Try
@@ -227,6 +229,7 @@ Public Class frmNORVEVIAGroupENT
             SaveGroupReport()
             mdlDB.g_UserCurr.setTrusty(btnNORVEVIAGroupPlan, Me)
             RaiseEvent Action(Me, "save")
+            v_saveOk = True
             MsgBox("اطلاعات با موفقيت ثبت شد", MsgBoxStyle.Information, "")
 
         Catch ex As Exception
@@ -314,7 +317,9 @@ Public Class frmNORVEVIAGroupENT
     End Sub
     Private Sub saveNew()
         save()
-        newForm()
+        If v_saveOk Then
+            newForm()
+        End If
     End Sub
     ''' <summary>
     ''' Rights on the form's controls are applied first. A failure there is reported, but loading
@@ -648,7 +653,7 @@ Public Class frmNORVEVIAGroupENT
         If v_ignoreCheckedRpt Then
             Exit Sub
         End If
-        If mdlDB.g_UserCurr.UserId = v_id Then
+        If v_userIds.Contains("," + mdlDB.g_UserCurr.UserId.ToString.Trim + ",") OrElse v_userIdsOLD.Contains("," + mdlDB.g_UserCurr.UserId.ToString.Trim + ",") Then
             e.NewValue = e.CurrentValue
             Exit Sub
         End If
