@@ -65,7 +65,7 @@ Partial Class frmNORVEVIAGroupPlan
         Me.btnSavePrimPlan.Text = "ثبت "
         Me.btnSavePrimPlan.UseVisualStyleBackColor = False
         '
-        'frmNORVEVIAUserPlan
+        'frmNORVEVIAGroupPlan
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -75,7 +75,7 @@ Partial Class frmNORVEVIAGroupPlan
         Me.Controls.Add(Me.btnSavePrimPlan)
         Me.Controls.Add(Me.tv1)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.Name = "frmNORVEVIAUserPlan"
+        Me.Name = "frmNORVEVIAGroupPlan"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "انتخاب کدهاي موضوعي (پلان موضوعي)"
