@@ -201,6 +201,9 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     If Not sd(r("topiccap")).ToString.Trim.Equals("") AndAlso Not IsDBNull(r("topiccap")) AndAlso Not r.Row.IsNull("topiccap") Then
                         m_oldTopicCap = r("topiccap").ToString.Trim
                         m_oldTopicCOde = r("HIERARCHY").ToString.Trim
+                    Else
+                        m_oldTopicCap = ""
+                        m_oldTopicCOde = ""
                     End If
 
                 End If
@@ -433,7 +436,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
                 l_result = Replace(l_result, l_caption.ToString.Trim, "<span style=""background-color:yellow;;color:black"">" & l_caption.ToString.Trim & "</span>")
                 '========== 1393/10/30 remove wildcard character for alphabetic persian
-                l_result = Replace(l_result, getPersianAlphabetic(l_caption.ToString).Trim, "<span style=""background-color:yellow;;color:black"">" & l_caption.ToString.Trim & "</span>")
+                l_result = Replace(l_result, getPersianAlphabetic(l_caption.ToString).Trim, "<span style=""background-color:yellow;;color:black"">" & getPersianAlphabetic(l_caption.ToString).Trim & "</span>")
 
 
             End If

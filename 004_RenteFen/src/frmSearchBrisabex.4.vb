@@ -50,9 +50,8 @@ Partial Public Class frmSearchBrisabex
                     ' grid shows the view's sorted order.
                     Dim wordcap As String = dtKey.DefaultView(dgvWord.CurrentCell.RowIndex)("caption")
                     str = Replace(str, wordcap.ToString.Trim, "<span style=""background-color:yellow;;color:black"">" + wordcap.ToString.Trim + "</span>")
-                    ' The alphabetic form is searched too, but the wrapped text is always the
-                    ' caption as shown in the grid.
-                    str = Replace(str, mdlDB.getPersianAlphabetic(wordcap.ToString).Trim, "<span style=""background-color:yellow;;color:black"">" + wordcap.ToString.Trim + "</span>")
+                    ' The alphabetic form is searched too, and the text found is wrapped as it is.
+                    str = Replace(str, mdlDB.getPersianAlphabetic(wordcap.ToString).Trim, "<span style=""background-color:yellow;;color:black"">" + mdlDB.getPersianAlphabetic(wordcap.ToString).Trim + "</span>")
                 End If
             End If
 
