@@ -137,6 +137,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             ElseIf (v_type = 2) Then
                 searchShoora(True)
             End If
+            v_currentRowIndex = -1
         End If
 
     End Sub
@@ -248,7 +249,9 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         ' be read through DefaultView.Item, never through Rows.
         v_dtWord.DefaultView.Sort = "caption"
         Dim v_count As Integer = 0
-        showContentText(1, False, True)
+        If CType(dgv1.DataSource, DataTable).DefaultView.Count > 1 Then
+            showContentText(1, False, True)
+        End If
         Dim cntAll As Double = 0
         Dim cntKeys As Double = 0
         For Each dr As DataRow In dt.Rows
@@ -315,8 +318,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                         If v_counterWord < 0 Then
                             v_wordCntNotInWhiteCounter += 1
                         Else
-                            v_counterWord = v_dtWord.DefaultView.Find(v_arrWord(I).Trim)
-                            If v_counterWord < 0 Then
+                            If v_dtWord.DefaultView.Find(v_arrWord(I).Trim) < 0 Then
                                 v_wordCntNotInWhiteCounter += 1
                             End If
 
@@ -441,6 +443,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Next
 
         dgvWord.DataSource = v_dtWord
+        v_currentRowIndex = -1
 
         ' Sorted by wordid so the reference rows kept in dgvWord.Tag can be looked up per word
         ' with Find.
@@ -641,7 +644,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             showContentText(dgv1.CurrentCell.RowIndex, True, a_isLastMatn)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
         End Try
 
         DefCursor(Me)
@@ -674,8 +677,8 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Dim v_count As Integer = dt.DefaultView.Count
 
         strsql = "select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" + a_lawId.ToString.Trim
-        ' Rows(0) expects the law to exist. If it does not, the exception reaches the empty Catch
-        ' in showBodyMatn and the placeholder text stays shown.
+        ' Rows(0) expects the law to exist. If it does not, the exception reaches the Catch
+        ' in showBodyMatn, a message is shown and the placeholder text stays shown.
         Dim lawstatus As Integer = CType(getSQLiteNahadDT(strsql).Rows(0).Item(0), Integer)
 
         Dim v_i As Integer = 0

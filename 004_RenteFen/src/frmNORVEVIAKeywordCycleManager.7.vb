@@ -172,6 +172,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             Dim v_CoundAllRules As Integer = 0
             ' This stays True while the grid is rebound, so handlers that check it can ignore
             ' events raised by the binding.
+            v_currentRowIndex = -1
             v_ignoreCellChange = True
             dgv1.DataSource = getProccessedDT(v_dtfiltered, v_strTopicFilter, v_CoundAllRules)
             Me.Text = "مشاهده محتوي قوانين و مقررات تعداد يافت شده : " & ncountall & " تعداد پردازش شده: " & dgv1.DataSource.Rows.Count.ToString.Trim & " تعداد مصوبه: " & v_CoundAllRules.ToString.Trim

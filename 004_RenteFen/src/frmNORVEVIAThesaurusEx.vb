@@ -936,6 +936,7 @@ Public Class frmNORVEVIAThesaurusEx
         Try
             showContentText(dgv1.CurrentCell.RowIndex)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
         End Try
         DefCursor(Me)
     End Sub

@@ -692,7 +692,7 @@ Public Class frmNORVEVIAWordProcessor
     End Sub
 
     ''' <summary>
-    ''' Errors are swallowed so the cursor is always restored.
+    ''' Errors are shown, and the cursor is always restored.
     ''' </summary>
     Private Sub showBodyMatn(Optional ByVal a_isLastMatn As Boolean = True)
         If dgv1.CurrentCell Is Nothing Then Exit Sub
@@ -700,7 +700,7 @@ Public Class frmNORVEVIAWordProcessor
         Try
             showContentText(dgv1.CurrentCell.RowIndex, True, a_isLastMatn)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
         End Try
         DefCursor(Me)
     End Sub

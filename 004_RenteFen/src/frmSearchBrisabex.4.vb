@@ -188,7 +188,7 @@ Partial Public Class frmSearchBrisabex
             ElseIf v_type = 2 Then
                 searchShoora(True)
             End If
-
+            v_currentRowIndex = -1
         End If
     End Sub
 
@@ -288,7 +288,9 @@ Partial Public Class frmSearchBrisabex
         dtWord.DefaultView.Sort = "caption"
 
         Dim totalProccessed As Integer = 0
-        showContentText(1, , True)
+        If CType(dgv1.DataSource, DataTable).DefaultView.Count > 1 Then
+            showContentText(1, , True)
+        End If
         Dim totalWordCount As Double = 0
         Dim totalKeyWordCount As Double = 0
 
@@ -478,6 +480,7 @@ Partial Public Class frmSearchBrisabex
             Application.DoEvents()
         Next
         dgvWord.DataSource = dtWord
+        v_currentRowIndex = -1
         ' dtsec is sorted by wordid and kept in dgvWord.Tag, so that a word's occurrences can be
         ' looked up by its id.
         dtsec.DefaultView.Sort = "wordid"
@@ -693,12 +696,11 @@ Partial Public Class frmSearchBrisabex
         End If
         WaitCursor(Me)
 
-        ' Exceptions while drawing the body are dropped so that the default cursor is always
-        ' restored.
+        ' Exceptions while drawing the body are shown, and the default cursor is always restored.
         Try
             showContentText(dgv1.CurrentCell.RowIndex, True, a_isLastMatn)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "body error")
         End Try
         DefCursor(Me)
     End Sub

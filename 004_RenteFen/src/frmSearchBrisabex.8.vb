@@ -146,6 +146,7 @@ Partial Public Class frmSearchBrisabex
             v_dtfiltered.DefaultView.Sort = "id,TextOrder,StateNo"
             Dim ncountall As String = v_dtfiltered.Rows.Count.ToString.Trim
             Dim v_CoundAllRules As Integer = 0
+            v_currentRowIndex = -1
             v_ignoreCellChange = True
             dgv1.DataSource = getProccessedDT(v_dtfiltered, v_strTopicFilter, v_CoundAllRules)
             Me.Text = "مشاهده محتوي قوانين و مقررات تعداد يافت شده : " & ncountall & " تعداد پردازش شده: " & dgv1.DataSource.Rows.Count.ToString.Trim & " تعداد مصوبه: " & v_CoundAllRules.ToString.Trim
