@@ -515,7 +515,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         End If
 
         ' Only the row of the current cell is processed.
-        If Me.dgv1.CurrentCell.RowIndex < 0 Then
+        If Me.dgv1.CurrentCell Is Nothing OrElse Me.dgv1.CurrentCell.RowIndex < 0 Then
             Exit Sub
         End If
         v_ignoreDGVWord = True

@@ -17,9 +17,9 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         End If
         Dim frmNote As New frmNote
         frmNote.Text = "يادداشت " & l_dt.DefaultView.Item(l_rowIndx).Item("Caption")
-        DisplayHtml("<p dir=""rtl"" style=""color:" & getLawStatusColor(Val(sd(l_dt.DefaultView.Item(l_rowIndx).Item("F_CMBaseTableID_SectionStatus")))) & """> " & sd(l_dt.DefaultView.Item(l_rowIndx).Item("SectionText")) & "</p>", wb1, False, Nothing)
-        If frmNote.wb1.DocumentText.Trim.Equals("") Then
-            DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", wb1, False, Nothing)
+        DisplayHtml("<p dir=""rtl"" style=""color:" & getLawStatusColor(Val(sd(l_dt.DefaultView.Item(l_rowIndx).Item("F_CMBaseTableID_SectionStatus")))) & """> " & sd(l_dt.DefaultView.Item(l_rowIndx).Item("SectionText")) & "</p>", frmNote.wb1, False, Nothing)
+        If sd(l_dt.DefaultView.Item(l_rowIndx).Item("SectionText")).ToString.Trim.Equals("") Then
+            DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", frmNote.wb1, False, Nothing)
         End If
         frmNote.v_lawId = l_dt.DefaultView.Item(l_rowIndx).Item("id").ToString.Trim
         frmNote.v_secId = l_dt.DefaultView.Item(l_rowIndx).Item("lwsecid").ToString.Trim
@@ -163,7 +163,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         If dgv1.DataSource Is Nothing Then
             Exit Sub
         End If
-        If dgv1.CurrentCell.RowIndex < 0 Then
+        If dgv1.CurrentCell Is Nothing OrElse dgv1.CurrentCell.RowIndex < 0 Then
             Exit Sub
         End If
         v_ignoreDGVWord = True

@@ -532,7 +532,7 @@ Partial Public Class frmSearchBrisabex
             Exit Sub
         End If
 
-        If dgv1.CurrentCell.RowIndex < 0 Then
+        If dgv1.CurrentCell Is Nothing OrElse dgv1.CurrentCell.RowIndex < 0 Then
             Exit Sub
         End If
 
