@@ -88,6 +88,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Dim p_noChangeFavs As String = ","
         Dim p_currentIds As String = ","
         For Each p_dr As DataRow In p_dt.Rows
+            If Not favHoldsPair(p_dr, p_spLawAndRowIndex(0).Trim, p_spLawAndRowIndex(1).Trim) Then Continue For
             p_currentIds &= p_dr("id").ToString.Trim & ","
             ' a_stFavIds is expected in the same ",id,id," form, so the comma-wrapped Contains
             ' matches whole ids only.
@@ -155,11 +156,12 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
         ' Read the basket captions again after the updates so the grid shows the saved state,
         ' joined with "-".
-        Dim p_last As String = "select caption from lwfav where lwlawids like '%," & p_spLawAndRowIndex(0).Trim & ",%'  and lwlawsectionids like '%," & p_spLawAndRowIndex(1).Trim & ",%'  order by caption"
+        Dim p_last As String = "select caption,lwlawids,lwlawsectionids from lwfav where lwlawids like '%," & p_spLawAndRowIndex(0).Trim & ",%'  and lwlawsectionids like '%," & p_spLawAndRowIndex(1).Trim & ",%'  order by caption"
 
         Dim p_dt2 As DataTable = getSQLiteNahadDT(p_last, Nothing, "")
         Dim p_allCap As String = ""
         For Each p_dr As DataRow In p_dt2.Rows
+            If Not favHoldsPair(p_dr, p_spLawAndRowIndex(0).Trim, p_spLawAndRowIndex(1).Trim) Then Continue For
             If p_allCap.Trim.Equals("") Then
                 p_allCap = p_dr("caption").ToString.Trim
             Else
@@ -177,6 +179,15 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         p_dtMain.DefaultView.Item(CInt(p_spLawAndRowIndex(2))).Row.EndEdit()
         p_dtMain.DefaultView.AllowEdit = False
     End Sub
+
+    Friend Shared Function favHoldsPair(ByVal a_dr As DataRow, ByVal a_lawId As String, ByVal a_secId As String) As Boolean
+        Dim p_spLawids() As String = Split(CStr(sd(a_dr("lwlawids"))), ",")
+        Dim p_spSecids() As String = Split(CStr(sd(a_dr("lwlawsectionids"))), ",")
+        For i As Integer = 0 To Math.Min(UBound(p_spLawids), UBound(p_spSecids))
+            If p_spLawids(i).Trim.Equals(a_lawId) AndAlso p_spSecids(i).Trim.Equals(a_secId) Then Return True
+        Next
+        Return False
+    End Function
 
     Private Sub showFavLaws(ByVal a_stFavIds As String)
         ' The flag lets callers suppress reloading while baskets are being set.

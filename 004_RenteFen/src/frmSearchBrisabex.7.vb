@@ -130,6 +130,7 @@ Partial Public Class frmSearchBrisabex
         Dim p_stSavellTmp As String
         Dim p_stSavelsTmp As String
         For Each p_drTmp As DataRow In p_dtTmp.Rows
+            If Not frmNORVEVIAKeywordCycleManager.favHoldsPair(p_drTmp, p_lawidSec(0).Trim, p_lawidSec(1).Trim) Then Continue For
             p_strNewIds = p_strNewIds & p_drTmp.Item("id").ToString.Trim & ","
             ' A chosen basket that already holds the pair keeps it unchanged. Its id is still
             ' recorded in p_strNewIds above, so the add pass below does not append the pair a
@@ -188,11 +189,12 @@ Partial Public Class frmSearchBrisabex
             SQLiteNahadExec("update lwfav set lwlawids='" & p_strCurFavs.Trim & "',lwlawsectionids='" & p_strNewIds.Trim & "'" & _
                 " where id=" & p_drFav.Item("id").ToString.Trim, Nothing, "")
         Next
-        p_dt = getSQLiteNahadDT("select caption from lwfav where lwlawids like '%," & p_lawidSec(0).Trim & ",%' " & _
+        p_dt = getSQLiteNahadDT("select caption,lwlawids,lwlawsectionids from lwfav where lwlawids like '%," & p_lawidSec(0).Trim & ",%' " & _
                         " and lwlawsectionids like '%," & p_lawidSec(1).Trim & ",%' " & _
                         " order by caption", Nothing, "")
         p_stCapFav = ""
         For Each p_dr As DataRow In p_dt.Rows
+            If Not frmNORVEVIAKeywordCycleManager.favHoldsPair(p_dr, p_lawidSec(0).Trim, p_lawidSec(1).Trim) Then Continue For
             If p_stCapFav.Trim.Equals("") Then
                 p_stCapFav = p_dr.Item("caption").ToString.Trim
             Else
