@@ -180,6 +180,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
             v_ignoreCellChange = False
 
         Catch ex As Exception
+            v_ignoreCellChange = False
             MsgBox("بروز خطا در نمايش ليست مصوبات پلان" & vbCrLf & sd(cmbPlan.Text) & vbCrLf & ex.Message, MsgBoxStyle.Critical, "خطا در نمايش ليست مصوبات")
         End Try
         DefCursor(Me)
