@@ -156,7 +156,7 @@ Public Class frmNORVEVIALawConfirmationSync
     Private Sub btnSyncLawConfirmation2LwLawTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyncLawConfirmation2LwLawTable.Click
         Dim tbl As DataTable = gv1.DataSource
         If tbl Is Nothing Then Exit Sub
-        If MsgBox("آيا از اعمال تغييرات روي پايگاه اطلاعات تنقيح مطمئن هستيد ؟", MsgBoxStyle.Question & MsgBoxStyle.YesNo, "اطمينان از ادامه پردازش؟؟") <> MsgBoxResult.Yes Then Exit Sub
+        If MsgBox("آيا از اعمال تغييرات روي پايگاه اطلاعات تنقيح مطمئن هستيد ؟", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "اطمينان از ادامه پردازش؟؟") <> MsgBoxResult.Yes Then Exit Sub
 
         WaitCursorMDI()
         WaitCursor(Me)
