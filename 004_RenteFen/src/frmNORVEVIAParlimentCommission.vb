@@ -23,7 +23,7 @@ Public Class frmNORVEVIAParlimentCommission
         Try
             If v_id = -1 Then
                 SQLExecCMD("insert into NORVEVIAMajlesCommission (caption,creationdate,activedatefrom,activedateuntil,desc1) values ('" & txtcaption.Text.Trim.Replace("'", "''") & "','" & txtcreationdate.Text.Replace("'", "''") & "','" & txtactivedatefrom.Text.Replace("'", "''") & "','" & txtactivedateuntil.Text.Replace("'", "''") & "','" & txtdesc1.Text.Replace("'", "''") & "')", methodName & ".insertparlimentcommission.byUser." & g_UserCurr.usrname)
-                v_id = getDT("Select max(id) from NORVEVIAMajlesCommission where caption like N'" & txtcaption.Text.Trim.Replace("'", "''") & "' ", methodName & ".getIdNewMajlescommission.byUser." & g_UserCurr.usrname).Rows(0).Item(0)
+                v_id = getDT("Select max(id) from NORVEVIAMajlesCommission where caption = '" & txtcaption.Text.Trim.Replace("'", "''") & "' ", methodName & ".getIdNewMajlescommission.byUser." & g_UserCurr.usrname).Rows(0).Item(0)
             Else
                 SQLExecCMD("update NORVEVIAMajlesCommission Set caption='" & txtcaption.Text.Trim.Replace("'", "''") & "',creationdate='" & txtcreationdate.Text.Trim.Replace("'", "''") & "',activedatefrom='" & txtactivedatefrom.Text.Trim.Replace("'", "''") & "',activedateuntil='" & txtactivedateuntil.Text.Trim.Replace("'", "''") & "',desc1='" & txtdesc1.Text.Trim.Replace("'", "''") & "' where id=" & v_id.ToString.Trim, methodName & ".updateParlimentcommission.byUser." & g_UserCurr.usrname)
             End If

@@ -34,7 +34,7 @@ Public Class frmNORVEVIAParlimentDuration
                 SQLExecCMD("insert into NORVEVIAMajleDuration (caption,startdate,enddate,desc1) values ('" & sqlText(txtcaption.Text.Trim) & "','" & sqlText(txtstartdate.Text) & "','" & sqlText(txtenddate.Text) & "','" & sqlText(txtdesc1.Text) & "')", _
                                      funcName & ".insertparlimentduration.byUser." & g_UserCurr.usrname)
                 'get id
-                v_id = getDT("Select max(id) from NORVEVIAMajleDuration where caption = N'" & sqlText(txtcaption.Text.Trim) & "' ", _
+                v_id = getDT("Select max(id) from NORVEVIAMajleDuration where caption = '" & sqlText(txtcaption.Text.Trim) & "' ", _
                              funcName & ".getIdNewMajlesDuration.byUser." & g_UserCurr.usrname).Rows(0)(0)
             Else
                 'UPDATE record

@@ -42,7 +42,7 @@ Public Class frmNORVEVIAParlimentMember
         Try
             If v_id = -1 Then
                 SQLExecCMD("insert into NORVEVIAMajlesMember (caption,F_NORVEVIAMajlesRegionID,F_NORVEVIAMajleDurationID,desc1) values ('" & sqlText(txtcaption.Text.Trim) & "'," & Val(sd(cmbRegion.SelectedValue)).ToString & "," & Val(sd(cmbDuration.SelectedValue)).ToString & ",'" & sqlText(txtdesc1.Text) & "')", funcName & ".insertMember.byUser." & g_UserCurr.usrname)
-                v_id = getDT("select max(id) from NORVEVIAMajlesMember where caption = N'" & sqlText(txtcaption.Text.Trim) & "'", funcName & ".getIdNewMember").Rows(0).Item(0)
+                v_id = getDT("select max(id) from NORVEVIAMajlesMember where caption = '" & sqlText(txtcaption.Text.Trim) & "'", funcName & ".getIdNewMember").Rows(0).Item(0)
             Else
                 SQLExecCMD("update NORVEVIAMajlesMember set caption='" & sqlText(txtcaption.Text.Trim) & "',F_NORVEVIAMajlesRegionID=" & Val(sd(cmbRegion.SelectedValue)).ToString & ",F_NORVEVIAMajleDurationID=" & Val(sd(cmbDuration.SelectedValue)).ToString & ",desc1='" & sqlText(txtdesc1.Text) & "' where id=" & v_id.ToString, funcName & ".updateMember.byUser." & g_UserCurr.usrname)
             End If

@@ -38,7 +38,7 @@ Public Class frmNORVEVIAParlimentRegion
         Try
             If v_id = -1 Then
                 SQLExecCMD("insert into NORVEVIAMajlesRegion (caption,province,desc1) values ('" & sqlText(txtcaption.Text.Trim) & "','" & sqlText(txtprovince.Text.Trim) & "','" & sqlText(txtdesc1.Text) & "')", funcName & ".insertRegion.byUser." & g_UserCurr.usrname)
-                v_id = getDT("select max(id) from NORVEVIAMajlesRegion where caption = N'" & sqlText(txtcaption.Text.Trim) & "'", funcName & ".getIdNewRegion").Rows(0).Item(0)
+                v_id = getDT("select max(id) from NORVEVIAMajlesRegion where caption = '" & sqlText(txtcaption.Text.Trim) & "'", funcName & ".getIdNewRegion").Rows(0).Item(0)
             Else
                 SQLExecCMD("update NORVEVIAMajlesRegion set caption='" & sqlText(txtcaption.Text.Trim) & "',province='" & sqlText(txtprovince.Text.Trim) & "',desc1='" & sqlText(txtdesc1.Text) & "' where id=" & v_id.ToString, funcName & ".updateRegion.byUser." & g_UserCurr.usrname)
             End If

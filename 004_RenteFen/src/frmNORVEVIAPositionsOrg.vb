@@ -33,7 +33,7 @@ Public Class frmNORVEVIAPositionsOrg
                            ")", cMthd & ".insertparlimentposition" & ".byUser." & g_UserCurr.usrname)
                 ' The new id is read back as the highest id among rows with this caption, so v_id
                 ' points at the newest row carrying that title.
-                v_id = getDT("Select max(id) from NORVEVIAMajlesPosition where caption = N'" & txtcaption.Text.Trim.Replace("'", "''") & "' ", cMthd & ".getIdNewMajlesposition" & ".byUser." & g_UserCurr.usrname).Rows(0)(0)
+                v_id = getDT("Select max(id) from NORVEVIAMajlesPosition where caption = '" & txtcaption.Text.Trim.Replace("'", "''") & "' ", cMthd & ".getIdNewMajlesposition" & ".byUser." & g_UserCurr.usrname).Rows(0)(0)
             Else
                 SQLExecCMD("update NORVEVIAMajlesPosition Set " & _
                            "caption='" & txtcaption.Text.Trim.Replace("'", "''") & "'," & _
