@@ -66,6 +66,7 @@ Public Class frmNORVEVIAPositionsOrg
             dt.DefaultView.AllowEdit = False
             dt.DefaultView.AllowNew = False
             dgv1.DataSource = dt
+            If iRow > dgv1.Rows.Count - 1 Then iRow = dgv1.Rows.Count - 1
             If iRow > -1 Then
                 dgv1.ClearSelection()
                 ' Column 0 (ID) is hidden, and a hidden cell cannot become the current cell, so
