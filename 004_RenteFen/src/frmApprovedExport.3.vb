@@ -29,7 +29,7 @@ Partial Public Class frmApprovedExport
             Dim csWhereUserListRelation As String = lstUserRelation.getSelected("", False, ",")
             ' A selection containing "-1" stands for all users in the current user's group.
             If lstUser.getSelected("", False, ",").Contains("-1") Then csWhereUserList = g_UserCurr.dtUserListSameGroupWC("usrname", True)
-            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then csWhereUserListRelation = g_UserCurr.dtUserListSameGroupWC("usrname", True)
+            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then csWhereUserListRelation = g_UserCurr.dtUserListSameGroupWC("id", False)
             Dim csStatus As String = ucStatusList.getSelected("", False, ",")
             If Not csStatus.Trim.Equals("") Then
                 If csStatus.Contains("7") Then
@@ -378,9 +378,8 @@ Partial Public Class frmApprovedExport
                     " ( تعداد مصوبه : " & CountLaws.ToString.Trim & " تعداد مواد و تبصره و ...: " & CountSection.ToString.Trim & " )"
                 Application.DoEvents()
             Next
-            ' This filter needs the LawNote column, which exists only under the options checked at
-            ' the LawNote column setup.
-            If chkShowOnlyEmptyPhase2And3.Checked Then dt.DefaultView.RowFilter = " trim(isnull(LawNote,''))='' "
+            ' Without the LawNote column no row has a note, so all rows stay.
+            If chkShowOnlyEmptyPhase2And3.Checked AndAlso dt.Columns.Contains("LawNote") Then dt.DefaultView.RowFilter = " trim(isnull(LawNote,''))='' "
             Call setGridDT(dt)
 
             ' The text panel is shown only when section text is loaded.

@@ -41,7 +41,7 @@ Public Class frmApprovedStatusMNG
             Dim l_strUser As String = lstUser.getSelected("usrname", True, ",")
             Dim l_strUserOP As String = lstUserRelation.getSelected("", False, ",")
             If lstUser.getSelected("", False, ",").Contains("-1") Then l_strUser = g_UserCurr.dtUserListSameGroupWC("usrname", True)
-            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then l_strUserOP = g_UserCurr.dtUserListSameGroupWC("usrname", True)
+            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then l_strUserOP = g_UserCurr.dtUserListSameGroupWC("id", False)
 
             Dim l_strWC_ln As String = ucStatusList.getSelected("", False, ",")
             If Not l_strWC_ln.Trim.Equals("") Then

@@ -59,13 +59,13 @@ Partial Public Class frmNORVEVIARptAllPhase
             ' group.
             If lstUser.getSelected("", False, ",").Contains("-1") Then UserList = g_UserCurr.dtUserListSameGroupWC("usrname", True)
             If lstUserNot.getSelected("", False, ",").Contains("-1") Then UserNotList = g_UserCurr.dtUserListSameGroupWC("usrname", True)
-            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then UserRelationList = g_UserCurr.dtUserListSameGroupWC("usrname", True)
-            If lstUserRelationNot.getSelected("", False, ",").Contains("-1") Then UserRelationNotList = g_UserCurr.dtUserListSameGroupWC("usrname", True)
+            If lstUserRelation.getSelected("", False, ",").Contains("-1") Then UserRelationList = g_UserCurr.dtUserListSameGroupWC("id", False)
+            If lstUserRelationNot.getSelected("", False, ",").Contains("-1") Then UserRelationNotList = g_UserCurr.dtUserListSameGroupWC("id", False)
             ' Excluded users turn into a subquery that removes sections they hold non-deleted plan
             ' links for.
             If Not UserNotList.Trim.Equals("") Then UserNotList = " AND ls.id not in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username in (" + UserNotList + ")) "
             ' Excluded related users remove sections they wrote notes on.
-            If Not UserRelationNotList.Trim.Equals("") Then UserRelationNotList = " AND ls.id not in (select f_lwsecid from lwlawnote where username in (" + UserRelationNotList + ")) "
+            If Not UserRelationNotList.Trim.Equals("") Then UserRelationNotList = " AND ls.id not in (select f_lwsecid from lwlawnote where f_aipuserid in (" + UserRelationNotList + ")) "
 
             statusList = ucStatusList.getSelected("", False, ",")
             If Not statusList.Trim.Equals("") Then
@@ -223,7 +223,7 @@ Partial Public Class frmNORVEVIARptAllPhase
             Else
                 colPlansCap.Visible = False
             End If
-            If chkIsNasekh_law.Checked OrElse chkIsNote.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
+            If chkIsNasekh_law.Checked OrElse chkIsNote.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked OrElse chkIsStatus.Checked Then
                 dtPlanSect.Columns.Add("LawNote", GetType(String))
                 dtPlanSect.Columns.Add("c1", GetType(String))
                 dtPlanSect.Columns.Add("p1", GetType(String))
@@ -258,7 +258,7 @@ Partial Public Class frmNORVEVIARptAllPhase
             ''''''''''''''''''''''بدست آوردن اطلاعات اعتبار نسخ نسبت به مواد تفکیکي''
 
             Dim dtLawEffectives As DataTable = Nothing
-            If chkIsNasekh_law.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsNote.Checked OrElse chkIsStatus.Checked Then
+            If chkIsNasekh_law.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsNote.Checked OrElse chkIsStatus.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
                 Me.Text = v + " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
                 Application.DoEvents()
                 Application.DoEvents()
@@ -450,8 +450,8 @@ Partial Public Class frmNORVEVIARptAllPhase
             Next
             ' Filters after the loop, because LawNote is filled only during it. Only rows with no
             ' note text stay visible.
-            If chkShowOnlyEmptyPhase2And3.Checked Then
-                dtPlanSect.DefaultView.RowFilter = " ltrim(rtrim(LawNote))='' "
+            If chkShowOnlyEmptyPhase2And3.Checked AndAlso dtPlanSect.Columns.Contains("LawNote") Then
+                dtPlanSect.DefaultView.RowFilter = " Trim(IsNull(LawNote,''))='' "
             End If
             setGridDT(dtPlanSect)
             splContent.Panel2Collapsed = Not chkIsShoSectionText.Checked

@@ -191,11 +191,11 @@ Public Class frmSectionWithPlnList
             End If
 
             If lstUserRelation.getSelected("", False, ",").Contains("-1") Then
-                strUserRelatedSelected = g_UserCurr.dtUserListSameGroupWC("usrname", True)
+                strUserRelatedSelected = g_UserCurr.dtUserListSameGroupWC("id", False)
             End If
 
             If lstUserRelationNot.getSelected("", False, ",").Contains("-1") Then
-                strUserRelatedNotSelected = g_UserCurr.dtUserListSameGroupWC("usrname", True)
+                strUserRelatedNotSelected = g_UserCurr.dtUserListSameGroupWC("id", False)
             End If
             ' Excluded users become NOT IN subqueries that are appended to the join condition at
             ' 1333.
@@ -203,7 +203,7 @@ Public Class frmSectionWithPlnList
                 strUserNotSelected = " AND ls.id not in (select f_lwlawsecid from lwlawplan where recstate<>-1 and username in (" + strUserNotSelected + ")) "
             End If
             If Not strUserRelatedNotSelected.Trim.Equals("") Then
-                strUserRelatedNotSelected = " AND ls.id not in (select f_lwsecid from lwlawnote where username in (" + strUserRelatedNotSelected + ")) "
+                strUserRelatedNotSelected = " AND ls.id not in (select f_lwsecid from lwlawnote where f_aipuserid in (" + strUserRelatedNotSelected + ")) "
             End If
 
             strStatusNotSelected = ucStatusList.getSelected("", False, ",")
@@ -548,9 +548,9 @@ Public Class frmSectionWithPlnList
 
             ' The RowFilter is applied only after every row has been processed, so
             ' rowCountSelected and rowCountAll both still count the filtered-out rows.
-            If chkShowOnlyEmptyPhase2And3.Checked Then
+            If chkShowOnlyEmptyPhase2And3.Checked AndAlso dtSearch.Columns.Contains("LawNote") Then
 
-                dtSearch.DefaultView.RowFilter = " ltrim(rtrim(LawNote))='' "
+                dtSearch.DefaultView.RowFilter = " Trim(IsNull(LawNote,''))='' "
 
             End If
 
