@@ -188,6 +188,8 @@ Partial Public Class frmApprovedExport
                         ' split on that marker to add the rowspan cells.
                         If intRowNumInSection = 1 Then
                             strtmpRowData = intCounter.ToString.Trim & "))))) " & strLawName & "</td>" & strtmpRowData & "</tr>"
+                        Else
+                            strtmpRowData = "<tr>" & strtmpRowData & "</tr>"
                         End If
 
 
@@ -197,7 +199,7 @@ Partial Public Class frmApprovedExport
                         ' group.
                         strtmpRowData = ""
                         Dim strtmpRowHtml As String = ""
-                        strtmpRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strSecName & "</td>"
+                        strtmpRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & stripSecPathSep(strSecName) & "</td>"
                         If chkIsShoSectionText.Checked Then
                             strtmpRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strShoSectionText & "</td>"
                         End If
@@ -245,7 +247,7 @@ Partial Public Class frmApprovedExport
                         strSecNameRow = "<td style='font-size: 10pt;width:4%;" & sectext_style & "border: 1px solid #ccc'>" & intCounter.ToString.Trim & "</td>"
                         strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strLawName & "</td>"
 
-                        strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strSecName & "</td>"
+                        strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & stripSecPathSep(strSecName) & "</td>"
 
                         If chkIsShoSectionText.Checked Then
                             strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strShoSectionText & "</td>"
@@ -419,7 +421,7 @@ Partial Public Class frmApprovedExport
                     strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strLawName & "</td>"
                 End If
 
-                strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strSecName & "</td>"
+                strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & stripSecPathSep(strSecName) & "</td>"
 
                 If chkIsShoSectionText.Checked Then
                     strSecNameRow &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strShoSectionText & "</td>"
@@ -453,6 +455,31 @@ Partial Public Class frmApprovedExport
             ElseIf intRowNumInSection > 1 Then
                 If Not strtmpRowData.Trim.Equals("") Then
                     strRowData &= strtmpRowData
+                Else
+                    ' The last sub-row started on the final row, so it is built here.
+                    Dim strLastRowHtml As String = ""
+                    strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strSecName & "</td>"
+                    If chkIsShoSectionText.Checked Then
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strShoSectionText & "</td>"
+                    End If
+                    If chkIsShowPlanCaps.Checked Then
+                        If dt.Columns.Contains("PlansCap") Then
+                            strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strPlansCaption & "</td>"
+                        End If
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:6%;" & sectext_style & "border: 1px solid #ccc'>" & strShowPlanCaps & "</td>"
+                    End If
+                    If chkIsStatus.Checked AndAlso dt.Columns.Contains("Status") Then
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & StatusText & "</td>"
+                    End If
+                    If a_isEffecterSepratedCol Then
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strEffCap & "</td>"
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strEffSec & "</td>"
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strShowEffectSec & "</td>"
+                    End If
+                    If Not a_isEffecterSepratedCol AndAlso dt.Columns.Contains("LawNote") Then
+                        strLastRowHtml &= "<td style='font-size: 10pt;width:" & MaxStstusColWidth.ToString.Trim & "%;" & sectext_style & "border: 1px solid #ccc'>" & strLawNote & "</td>"
+                    End If
+                    strRowData &= "<tr>" & strLastRowHtml & "</tr>"
                 End If
                 ' Same split on the marker as in the loop: the counter and law name cells get
                 ' rowspan equal to the number of sub-rows.
@@ -570,5 +597,18 @@ Partial Public Class frmApprovedExport
         DefCursor(Me)
 
     End Sub
+
+    ''' <summary>
+    ''' Strips one leading and one trailing separator for display, so "-3-12-" becomes "3-12".
+    ''' </summary>
+    Private Function stripSecPathSep(ByVal a_secPath As String) As String
+        If Strings.Left(a_secPath, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
+            a_secPath = Strings.Right(a_secPath, a_secPath.Length - txtSecPathSep.Text.Length)
+        End If
+        If Strings.Right(a_secPath, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
+            a_secPath = Strings.Left(a_secPath, a_secPath.Length - txtSecPathSep.Text.Length)
+        End If
+        Return a_secPath
+    End Function
 
 End Class

@@ -161,13 +161,14 @@ Partial Public Class frmNORVEVIARptAllPhase
                         If litem = 1 Then
                             strTD = idx.ToString.Trim & "))))) " & c & "</td>" & strTD & "</tr>"
                         Else
+                            strTD = "<tr>" & strTD & "</tr>"
                         End If
                     Else
                         ' The key changed within the same law. The previous sub-row is emitted
                         ' from the values gathered so far, before p and st are reset below.
                         strTD = ""
                         Dim tr1 As String = ""
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
+                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
                         If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
                         If chkIsShowPlanCaps.Checked Then
                             If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
@@ -199,7 +200,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                         tr1 = "<td style='font-size: 10pt;width:4%;" & f & "border: 1px solid #ccc'>" & idx.ToString.Trim & "</td>"
                         tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c & "</td>"
 
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
+                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
                         If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
                         If chkIsShowPlanCaps.Checked Then
                             If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
@@ -358,7 +359,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                     tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c & "</td>"
                 End If
 
-                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
+                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
                 If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
                 If chkIsShowPlanCaps.Checked Then
                     If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
@@ -377,7 +378,29 @@ Partial Public Class frmNORVEVIARptAllPhase
                 ao &= tr1
                 strb.AppendLine(ao)
             ElseIf litem > 1 Then
-                If Not strTD.Trim.Equals("") Then ao &= strTD
+                If Not strTD.Trim.Equals("") Then
+                    ao &= strTD
+                Else
+                    Dim tr1 As String = ""
+
+                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
+                    If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                    If chkIsShowPlanCaps.Checked Then
+                        If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
+                        tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                    End If
+                    If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+
+                    If a_isEffecterSepratedCol Then
+                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
+                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
+                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                    End If
+                    If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+
+                    tr1 = "<tr>" & tr1 & "</tr>"
+                    ao &= tr1
+                End If
                 Dim newao() As String = Split(ao, "))))) ")
                 ao = "<tr><td style='font-size: 10pt;width:" & "4" & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(0).Trim & "</td>" & "<td  style='font-size: 10pt;width:" & wd.ToString.Trim & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(1)
                 strb.AppendLine(ao)
@@ -470,6 +493,17 @@ Partial Public Class frmNORVEVIARptAllPhase
         RenteFen.mdlDB.DefCursor(g_mdiForm)
         RenteFen.mdlDB.DefCursor(Me)
     End Sub
+
+    Private Function stripSecPathSep(a_p As String) As String
+        Dim tmpP As String = a_p
+        If (Microsoft.VisualBasic.Left(tmpP, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text)) Then
+            tmpP = Microsoft.VisualBasic.Right(tmpP, tmpP.Length - txtSecPathSep.Text.Length)
+        End If
+        If (Microsoft.VisualBasic.Right(tmpP, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text)) Then
+            tmpP = Microsoft.VisualBasic.Left(tmpP, tmpP.Length - txtSecPathSep.Text.Length)
+        End If
+        Return tmpP
+    End Function
 
 
 End Class
