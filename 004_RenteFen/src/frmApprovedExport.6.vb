@@ -111,13 +111,14 @@ Partial Public Class frmApprovedExport
 
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+                    myMSG = ""
                 End Try
 
             End If
 
             DefCursor(Me)
             insertLog_otherOP("toWord.Aft.toWord.Bef.export2HTML_TNGNasekhMansookh" & a_tanghihCaption & "." & Me.Name & ".pln.Id." & sd(cmbPlan.SelectedValue).ToString.Trim & ".q." & Me.chkIsNasekh_law.Tag)
-            MsgBox(myMSG, MsgBoxStyle.Information, wordFileName & " created ")
+            If Not myMSG.Equals("") Then MsgBox(myMSG, MsgBoxStyle.Information, wordFileName & " created ")
 
         Catch ex As Exception
             DefCursor(Me)

@@ -19,10 +19,11 @@ Partial Public Class frmNORVEVIARptAllPhase
         ' The filters are set on a copy so the grid's own view stays unfiltered.
         Dim dt As DataTable = dgv1.DataSource.copy()
         Dim html As New System.Text.StringBuilder("<HTML>")
-        If Not dt.Columns.Contains("p") AndAlso _
-           Not dt.Columns.Contains("Status") AndAlso _
+        If Not dt.Columns.Contains("p") OrElse _
+           Not dt.Columns.Contains("Status") OrElse _
            Not dt.Columns.Contains("LawNote") Then
             showMSG("براي نمايش اين خروجي، حتما بايست ستونهاي مواد مرتبط، اطلاعات نسخ و همچنين عمليات تنقيحي انتخاب شده باشد", "اطلاعات ناقص است!!!")
+            DefCursor(Me)
             Exit Sub
         End If
 
@@ -86,7 +87,7 @@ Partial Public Class frmNORVEVIARptAllPhase
 
                     ' False means no byte order mark is written.
                     Dim UTF8 As New UTF8Encoding(False)
-                    Dim writer As New StreamWriter(filename, True, UTF8)
+                    Dim writer As New StreamWriter(filename, False, UTF8)
                     writer.Write(html)
                     writer.Close()
 
@@ -97,6 +98,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                     msg = "فايل با موفقت ايجاد شد" & vbCrLf & "فايل ايجاد شده قابل نمايش در نرم افزار ورد ميباشد"
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+                    msg = ""
                 End Try
 
             End If
@@ -104,7 +106,7 @@ Partial Public Class frmNORVEVIARptAllPhase
             ' This log entry is written whether or not the file was saved.
             insertLog_otherOP("toWord.Aft.toWord.Bef.export2HTML_TNGNasekhMansookh" & a_tanghihCaption & "." & Me.Name & ".pln.Id." & sd(cmbPlan.SelectedValue).ToString.Trim & ".q." & chkIsNasekh_law.Tag)
 
-            MsgBox(msg, MsgBoxStyle.Information, filename & " created ")
+            If Not msg.Equals("") Then MsgBox(msg, MsgBoxStyle.Information, filename & " created ")
 
         Catch ex As Exception
             DefCursor(Me)
