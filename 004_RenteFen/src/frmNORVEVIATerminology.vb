@@ -38,6 +38,7 @@ Public Class frmNORVEVIATerminology
     Private Sub txtsearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch.KeyPress
 
         ' Only Enter applies the filter.
+        If dgv1.DataSource Is Nothing Then Return
         If Asc(e.KeyChar) = 13 Then
             If txtsearch.Text.Trim.Equals("") Then
                 dgv1.DataSource.DefaultView.RowFilter = ""
@@ -71,7 +72,7 @@ Public Class frmNORVEVIATerminology
         Try
             loadTerminology()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
         End Try
         DefCursor(Me)
     End Sub
