@@ -197,6 +197,7 @@ Public Class frmNORVEVIAThesaurusEx
                                         "where caption like '" & l_w.Replace("'", "''") & "'", "").Rows(0)(0).ToString.Trim
                     Catch ex As Exception
                         addErr2Grid("خطا : " & l_w & vbCrLf & ex.Message & vbCrLf & "lastErr=" & l_lastErr & vbCrLf & "امکان ثبت و بازيابي واژه")
+                        Continue For
                     End Try
                     Dim l_dr = a_dtKeyword.NewRow
                     l_dr("c") = l_w.Trim
@@ -254,6 +255,7 @@ Public Class frmNORVEVIAThesaurusEx
         Application.DoEvents()
         While wb1.Document Is Nothing
             Beep()
+            Application.DoEvents()
         End While
         Me.Text = myText
         Application.DoEvents()
@@ -410,6 +412,8 @@ Public Class frmNORVEVIAThesaurusEx
             dgv1.DataSource = l_dtG
             v_ignoreCellChange = False
         Catch ex As Exception
+            Dim l_DT As DataTable = dgv1.DataSource
+            If l_DT IsNot Nothing Then l_DT.Clear()
             Beep()
         End Try
 
@@ -453,6 +457,10 @@ Public Class frmNORVEVIAThesaurusEx
             l_st = Replace(l_st, sd(l_w), "<span style=""background-color:yellow;color:red"">" & sd(l_w) & "</span>")
             l_st = Replace(l_st, getContentPersian(sd(l_w)).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(sd(l_w)).Trim & "</span>")
         Next
+        If l_i = 1 Then
+            l_st = Replace(l_st, l_Koml, "<span style=""background-color:yellow;color:red"">" & l_Koml & "</span>")
+            l_st = Replace(l_st, getContentPersian(l_Koml).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(l_Koml).Trim & "</span>")
+        End If
         Return l_st
 
     End Function
@@ -554,7 +562,7 @@ Public Class frmNORVEVIAThesaurusEx
             l_currRowCNT = l_currRowCNT + 1
             setFormCapCNT(Me, v_capForm & " تعداد حذفي: " & l_delCnt.ToString.Trim & "  ", l_currRowCNT, l_allRowCNT)
         Next
-        If l_delCnt > 0 Then
+        If l_SQL.Length > 0 Then
             l_SQL.Append("COMMIT TRANSACTION " & vbCrLf)
             SQLExecCMD(l_SQL.ToString, "")
         End If
@@ -594,9 +602,9 @@ Public Class frmNORVEVIAThesaurusEx
                 If sd(l_w).ToString.Trim.Equals("") Then Continue For
                 l_i = l_i + 1
                 If l_filter.Equals("") Then
-                    l_filter = " (c like '" & l_likeChr & sd(l_w).ToString.Trim & l_likeChr & "' OR c like '" & l_likeChr & getContentPersian(sd(l_w).ToString.Trim) & l_likeChr & "') "
+                    l_filter = " (c like '" & l_likeChr & sd(l_w).ToString.Trim.Replace("'", "''") & l_likeChr & "' OR c like '" & l_likeChr & getContentPersian(sd(l_w).ToString.Trim).Replace("'", "''") & l_likeChr & "') "
                 Else
-                    l_filter = l_filter & " OR (c like '" & l_likeChr & sd(l_w).ToString.Trim & l_likeChr & "' OR c like '" & l_likeChr & getContentPersian(sd(l_w).ToString.Trim) & l_likeChr & "') "
+                    l_filter = l_filter & " OR (c like '" & l_likeChr & sd(l_w).ToString.Trim.Replace("'", "''") & l_likeChr & "' OR c like '" & l_likeChr & getContentPersian(sd(l_w).ToString.Trim).Replace("'", "''") & l_likeChr & "') "
                 End If
             Next
             v_dtKeyword.DefaultView.RowFilter = l_filter
@@ -608,13 +616,17 @@ Public Class frmNORVEVIAThesaurusEx
         v_ignoreListSelect = True
         DisplayHtml(" ", wb1, False, Nothing)
         Dim l_dt As DataTable = dgvKeywords.DataSource
+        If l_dt Is Nothing Then
+            v_ignoreListSelect = False
+            Exit Sub
+        End If
         Dim l_likeChr As String = IIf(chkIsWordHoly.Checked, "", "%")
         If txtWordFIlter.Text.Trim.Equals("") Then
             l_dt.DefaultView.RowFilter = ""
             Me.Text = v_capForm & "  تعداد واژه ها " & l_dt.Rows.Count.ToString.Trim & " از " & l_dt.Rows.Count.ToString.Trim
             Application.DoEvents()
         Else
-            Dim l_words() As String = Split(txtWordFIlter.Text, " ")
+            Dim l_words() As String = Split(txtWordFIlter.Text.Replace("'", "''"), " ")
             Dim l_filter As String = ""
             Dim l_i As Integer = 0
             For Each l_w As String In l_words
@@ -636,11 +648,15 @@ Public Class frmNORVEVIAThesaurusEx
         v_ignoreListSelect = True
         DisplayHtml(" ", wb1, False, Nothing)
         Dim l_dt As DataTable = dgv1.DataSource
+        If l_dt Is Nothing Then
+            v_ignoreListSelect = False
+            Exit Sub
+        End If
         Dim l_likeChr As String = IIf(chkIsWordHoly.Checked, "", "%")
         If txtContentFilter.Text.Trim.Equals("") Then
             l_dt.DefaultView.RowFilter = ""
         Else
-            Dim l_words() As String = Split(txtContentFilter.Text, " ")
+            Dim l_words() As String = Split(txtContentFilter.Text.Replace("'", "''"), " ")
             Dim l_filter As String = ""
             Dim l_i As Integer = 0
             For Each l_w As String In l_words
@@ -893,8 +909,8 @@ Public Class frmNORVEVIAThesaurusEx
                 If dgv1.CurrentCell.RowIndex > -1 Then
                     Dim l_rowInedex As Integer = dgv1.CurrentCell.RowIndex
                     l_laws = l_laws & l_dt.DefaultView(l_rowInedex)("id").ToString.Trim & ","
-                    If Not sd(l_dt.DefaultView(l_rowInedex)("id")).ToString.Trim.Equals("") AndAlso Not IsDBNull(l_dt.DefaultView(l_rowInedex)("id")) Then
-                        l_sections = l_sections & l_dt.DefaultView(l_rowInedex)("id").ToString.Trim & ","
+                    If Not sd(l_dt.DefaultView(l_rowInedex)("lid")).ToString.Trim.Equals("") AndAlso Not IsDBNull(l_dt.DefaultView(l_rowInedex)("lid")) Then
+                        l_sections = l_sections & l_dt.DefaultView(l_rowInedex)("lid").ToString.Trim & ","
                     End If
                 End If
             End If
