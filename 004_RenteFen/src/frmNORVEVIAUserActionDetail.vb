@@ -87,13 +87,20 @@ Public Class frmNORVEVIAUserActionDetail
                 v_wherePart = v_where2
             End If
 
-            ' Without a selected user no user condition is added.
+            ' Without a selected user the list is limited to the users in g_UserCurr.dtUserListAccessed.
             If cmbUser.SelectedItem IsNot Nothing AndAlso cmbUser.SelectedValue IsNot Nothing AndAlso cmbUser.SelectedIndex > -1 Then
                 If v_wherePart.Trim.Equals("") Then
                     v_wherePart = " l1.f_aipuserid =" & cmbUser.SelectedValue.ToString.Trim
                 Else
                     v_wherePart = v_wherePart & " AND l1.f_aipuserid =" & cmbUser.SelectedValue.ToString.Trim
                 End If
+            Else
+                Dim v_ids As String = ""
+                For Each v_uRow As DataRow In g_UserCurr.dtUserListAccessed.Rows
+                    v_ids = v_ids & IIf(v_ids.Equals(""), "", ",") & Val(sd(v_uRow("id")).ToString.Trim)
+                Next
+                v_ids = IIf(v_ids.Equals(""), " 1=0 ", " l1.f_aipuserid in (" & v_ids & ") ")
+                v_wherePart = IIf(v_wherePart.Trim.Equals(""), v_ids, v_wherePart & " AND " & v_ids)
             End If
 
             ' Without any condition no where clause is added at all.
