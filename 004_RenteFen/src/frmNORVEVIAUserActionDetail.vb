@@ -23,6 +23,7 @@ Public Class frmNORVEVIAUserActionDetail
         Dim dt As DataTable = getDT("select left(datetime1,10) d, * from MMLog where id=" & Val(a_logId), v_callerNameLoc)
         If dt Is Nothing OrElse dt.Rows.Count <= 0 Then
             showMSG("شناسه سابقه صحیح نیست", "خطا در شناسه")
+            DefCursor(Me)
             Exit Sub
         End If
 

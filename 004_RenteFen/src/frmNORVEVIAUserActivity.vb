@@ -26,6 +26,7 @@ Public Class frmNORVEVIAUserActivity
         Dim v_logDT = getDT("select left(datetime1,10) d, * from MMLog where id=" & Val(a_logId).ToString(), LastErrMethod)
         If v_logDT Is Nothing OrElse v_logDT.Rows.Count <= 0 Then
             showMSG("شناسه سابقه صحیح نیست", "خطا در شناسه")
+            DefCursor(Me)
             Exit Sub
         End If
         ' The range is the log's own day, the first 10 characters of datetime1, used as both start
