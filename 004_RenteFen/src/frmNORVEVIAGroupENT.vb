@@ -220,7 +220,7 @@ Public Class frmNORVEVIAGroupENT
                 mdlDB.SQLExecCMD("insert into NORVEVIAGroup (caption,regdatetime,lastupdatetim,isActive,[expireDate],desc1,hierarchyUserCreator,expiredateno,F_NORVEVIAUserID_admin,F_NORVEVIAUserID_adminAlter,F_NORVEVIAGroupTypeID) values ('" + Replace(txtcaption.Text.Trim, "'", "''") + "','" + txtregdatetime.Text.Trim + " '+convert(varchar,CONVERT(time,SYSDATETIME())),'" + txtlastupdatetim.Text + " '+convert(varchar,CONVERT(time,SYSDATETIME()))," + IIf(chkIsActive.Checked = True, "1", "0") + ",'" + Replace(txtexpireDate.Text.Trim, "'", "''") + "','" + Replace(txtdesc1.Text.Trim, "'", "''") + "','" + st + "'," + getExpireDateNo() + "," + getGroupAdmin() + "," + getGroupAdminAlter() + "," + getGroupType() + ")", caller + ".insertgroup." + txtcaption.Text.Trim + ".byUser." + mdlDB.g_UserCurr.usrname)
                 ' Finds the new id by name. This relies on saveValidation having rejected any
                 ' other group with the same caption.
-                v_id = mdlDB.getDT("Select id from NORVEVIAGroup where caption like '" + Replace(txtcaption.Text.Trim, "'", "''") + "' ", caller + ".getIdNewGroup." + txtcaption.Text.Trim + ".byUser." + mdlDB.g_UserCurr.usrname).Rows(0)(0)
+                v_id = mdlDB.getDT("Select id from NORVEVIAGroup where caption = '" + Replace(txtcaption.Text.Trim, "'", "''") + "' ", caller + ".getIdNewGroup." + txtcaption.Text.Trim + ".byUser." + mdlDB.g_UserCurr.usrname).Rows(0)(0)
             Else
                 mdlDB.SQLExecCMD("update NORVEVIAGroup Set caption ='" + Replace(txtcaption.Text.Trim, "'", "''") + "',isActive=" + IIf(chkIsActive.Checked, "1", "0") + ",lastupdatetim='" + txtlastupdatetim.Text.Trim + " '+convert(varchar,CONVERT(time,SYSDATETIME())),[expireDate]='" + Replace(txtexpireDate.Text.Trim, "'", "''") + "',desc1='" + Replace(txtdesc1.Text.Trim, "'", "''") + "',expiredateno=" + getExpireDateNo() + ",F_NORVEVIAUserID_admin=" + getGroupAdmin() + " , F_NORVEVIAUserID_adminAlter=" + getGroupAdminAlter() + "  where id=" + v_id.ToString.Trim, caller + ".updateGroup." + txtcaption.Text.Trim + ".byUser." + mdlDB.g_UserCurr.usrname)
             End If
@@ -363,7 +363,7 @@ Public Class frmNORVEVIAGroupENT
             Exit Function
         End If
         ' The row being edited is left out of the duplicate count. For a new group v_id is -1.
-        If mdlDB.getDT("select isnull(count(*),0) from NORVEVIAGroup where id<>" + v_id.ToString.Trim + " AND caption like '" + Replace(txtcaption.Text.Trim, "'", "''") + "'", caller + ".checkExistGroup").Rows(0)(0) <> 0 Then
+        If mdlDB.getDT("select isnull(count(*),0) from NORVEVIAGroup where id<>" + v_id.ToString.Trim + " AND caption = '" + Replace(txtcaption.Text.Trim, "'", "''") + "'", caller + ".checkExistGroup").Rows(0)(0) <> 0 Then
             saveValidation = False
             MsgBox("نام گروه نميتواند تکراري باشد", MsgBoxStyle.Critical, "اشکال در اطلاعات وارد شده")
             Exit Function

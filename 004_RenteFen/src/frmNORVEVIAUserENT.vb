@@ -7,6 +7,7 @@ Public Class frmNORVEVIAUserENT
     Public Event Action(ByRef a_sender As Object, ByVal a_request As String)
 
     Private v_id As Integer = -1
+    Private v_saveOk As Boolean = False
 
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -37,8 +38,8 @@ Public Class frmNORVEVIAUserENT
                     ElseIf TypeOf (ctls) Is ComboBox Then
                         ctls.Text = ""
                         CType(ctls, ComboBox).SelectedIndex = -1
-                    ElseIf TypeOf (ctl) Is CheckBox Then
-                        CType(ctl, CheckBox).Checked = False
+                    ElseIf TypeOf (ctls) Is CheckBox Then
+                        CType(ctls, CheckBox).Checked = False
                     ElseIf TypeOf (ctls) Is DataGridView Then
                         Dim DT As DataTable = CType(CType(ctls, DataGridView).DataSource, DataTable)
                         If DT IsNot Nothing Then DT.Rows.Clear()
@@ -110,6 +111,7 @@ Public Class frmNORVEVIAUserENT
     Private Sub save()
 
         Dim v_frmPath As String = Me.Name & ".save"
+        v_saveOk = False
         Try
             If saveValidation() Then
                 txtlastupdatetim.Text = getDateTime.Trim
@@ -148,6 +150,7 @@ Public Class frmNORVEVIAUserENT
                 g_UserCurr.setTrusty(Me.btnNORVEVIAUserPlan, Me)
 
                 RaiseEvent Action(Me, "save")
+                v_saveOk = True
                 MsgBox("اطلاعات با موفقيت ثبت شد", MsgBoxStyle.Information)
 
             End If
@@ -247,7 +250,7 @@ Public Class frmNORVEVIAUserENT
 
     Private Sub saveNew()
         save()
-        newForm()
+        If v_saveOk Then newForm()
     End Sub
 
     Private Sub frmUserENT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -287,7 +290,7 @@ Public Class frmNORVEVIAUserENT
             Return v_res
         End If
 
-        Dim v_dt1 As DataTable = getDT("select isnull(count(*),0) from NORVEVIAUser where id<>" & v_id.ToString.Trim & " AND usrname like '" & sqlText(txtusrname.Text.Trim) & "'", v_frmPath & ".checkExistUser")
+        Dim v_dt1 As DataTable = getDT("select isnull(count(*),0) from NORVEVIAUser where id<>" & v_id.ToString.Trim & " AND usrname = '" & sqlText(txtusrname.Text.Trim) & "'", v_frmPath & ".checkExistUser")
         If v_dt1.Rows(0)(0) <> 0 Then
             v_res = False
             MsgBox("نام کاربر نميتواند تکراري باشد", MsgBoxStyle.Critical, "اشکال در اطلاعات وارد شده")

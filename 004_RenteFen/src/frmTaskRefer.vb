@@ -94,8 +94,8 @@ Public Class frmTaskRefer
                     ElseIf TypeOf (ctlgb) Is ComboBox Then
                         ctlgb.Text = ""
                         CType(ctlgb, ComboBox).SelectedIndex = -1
-                    ElseIf TypeOf (ctl) Is CheckBox Then
-                        CType(ctl, CheckBox).Checked = False
+                    ElseIf TypeOf (ctlgb) Is CheckBox Then
+                        CType(ctlgb, CheckBox).Checked = False
                     ElseIf TypeOf (ctlgb) Is DataGridView Then
                         Dim dt As DataTable = CType(DirectCast(ctlgb, DataGridView).DataSource, DataTable)
                         If dt IsNot Nothing Then
