@@ -22,7 +22,7 @@ Public Class frmNORVEVIAUserPlanFilter
             ucFltrUserPln.cmbUser.SelectedIndex = -1
         Else
             ' The user is matched by its text, while the plan is matched by its value.
-            ucFltrUserPln.cmbUser.SelectedText = a_userNameDef
+            ucFltrUserPln.cmbUser.Text = a_userNameDef
         End If
     End Sub
 
