@@ -287,6 +287,7 @@ Public Class frmNORVEVIAWordProcessor
         Application.DoEvents()
         While wb1.Document Is Nothing
             Beep()
+            Application.DoEvents()
         End While
         Me.Text = orgStr
         Application.DoEvents()
@@ -683,7 +684,7 @@ Public Class frmNORVEVIAWordProcessor
         End If
         Dim txt2Show As String = "<p dir=""rtl"" style=""color:black""> " & mdlDB.sd(dt.DefaultView(rndex)("p")) & IIf(SecID.Equals(""), "", "<br>" & SecText & "</br>") & "</p>"
         mdlDB.DisplayHtml(txt2Show, Me.wb1, False, Nothing)
-        If Frm.wb1.DocumentText.Trim.Equals("") Then
+        If (mdlDB.sd(dt.DefaultView(rndex)("p")).ToString & SecText).Trim.Equals("") Then
             mdlDB.DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", Me.wb1, False, Nothing)
         End If
         Frm.v_lawId = dt.DefaultView(rndex)("id").ToString.Trim
@@ -836,31 +837,37 @@ Public Class frmNORVEVIAWordProcessor
                 If rowKy("wordtype").ToString.Trim.Equals("1") Then
                     Dim dt As DataTable = Me.dgvWhiteWord.DataSource
                     dt.DefaultView.AllowEdit = True
-                    dt.DefaultView.RowFilter = " id in " & WordIDs.Trim
+                    Dim gridRF As String = dt.DefaultView.RowFilter
+                    dt.DefaultView.RowFilter = " id = " & rowKy("id").ToString.Trim
                     If dt.DefaultView.Count > 0 Then
                         dt.DefaultView(0)(a_fldName) = a_desc
                         dt.DefaultView(0).EndEdit()
                     End If
+                    dt.DefaultView.RowFilter = gridRF
                     dt.DefaultView.AllowEdit = False
                     Me.dgvWhiteWord.DataSource = dt
                 ElseIf rowKy("wordtype").ToString.Trim.Equals("2") Then
                     Dim dt As DataTable = Me.dgvGrayWord.DataSource
                     dt.DefaultView.AllowEdit = True
-                    dt.DefaultView.RowFilter = " id in " & WordIDs.Trim
+                    Dim gridRF As String = dt.DefaultView.RowFilter
+                    dt.DefaultView.RowFilter = " id = " & rowKy("id").ToString.Trim
                     If dt.DefaultView.Count > 0 Then
                         dt.DefaultView(0)(a_fldName) = a_desc
                         dt.DefaultView(0).EndEdit()
                     End If
+                    dt.DefaultView.RowFilter = gridRF
                     dt.DefaultView.AllowEdit = False
                     Me.dgvGrayWord.DataSource = dt
                 ElseIf rowKy("wordtype").ToString.Trim.Equals("3") Then
                     Dim dt As DataTable = Me.dgvBlackWord.DataSource
                     dt.DefaultView.AllowEdit = True
-                    dt.DefaultView.RowFilter = " id in " & WordIDs.Trim
+                    Dim gridRF As String = dt.DefaultView.RowFilter
+                    dt.DefaultView.RowFilter = " id = " & rowKy("id").ToString.Trim
                     If dt.DefaultView.Count > 0 Then
                         dt.DefaultView(0)(a_fldName) = a_desc
                         dt.DefaultView(0).EndEdit()
                     End If
+                    dt.DefaultView.RowFilter = gridRF
                     dt.DefaultView.AllowEdit = False
                     Me.dgvBlackWord.DataSource = dt
                 End If

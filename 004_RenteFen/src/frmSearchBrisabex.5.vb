@@ -59,7 +59,7 @@ Partial Public Class frmSearchBrisabex
         l_frmNote.Text = "يادداشت " & l_dt.DefaultView.Item(l_rowIndex).Item("Caption")
         mdlDB.DisplayHtml("<p dir=""rtl"" style=""color:" & mdlDB.getLawStatusColor(Val(mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("F_CMBaseTableID_SectionStatus")))) & """> " & mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("SectionText")) & "</p>", l_frmNote.wb1, False, Nothing)
 
-        If l_frmNote.wb1.DocumentText.Trim.Equals("") Then
+        If mdlDB.sd(l_dt.DefaultView.Item(l_rowIndex).Item("SectionText")).ToString.Trim.Equals("") Then
             mdlDB.DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", l_frmNote.wb1, False, Nothing)
         End If
         ' The note is tied to the law id and section id of the current row. The section id is
