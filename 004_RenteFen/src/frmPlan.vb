@@ -140,6 +140,7 @@ Public Class frmPlan
         Catch ex As Exception
             DefCursor(Me)
             DefCursorMDI()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
         End Try
     End Sub
 #End Region
@@ -179,7 +180,7 @@ Public Class frmPlan
             nd.Tag = ""
             nd.Checked = False
             If v_planState = 3 Then
-                If vp_SeletedNodes.Contains("," & rw("id").ToString.Trim & ",") Then
+                If ("," & vp_SeletedNodes).Contains("," & rw("id").ToString.Trim & ",") Then
                     nd.Checked = True
                 End If
             ElseIf v_dtLawPlan.DefaultView.Find(rw("id")) > -1 Then
@@ -268,6 +269,7 @@ Public Class frmPlan
                 End If
             Next
             loadLawPlanDT()
+            v_dtLawPlanC = Nothing
             If Not v_elm Is Nothing AndAlso Not v_ignoreElementEditing Then
                 Dim nextSibElm As HtmlElement = v_elm.NextSibling
                 If Not nextSibElm Is Nothing Then
@@ -472,7 +474,7 @@ Public Class frmPlan
     End Sub
 
     Private Sub frmPlan_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        If hasChanged() Then
+        If Not (v_planState = 3 OrElse vp_btnSaveText.Trim.Equals("انتخاب")) AndAlso hasChanged() Then
             If MsgBox("تغييرات انجام شده ثبت نشده است. آيا ميخواهيد فرم بسته شود؟", _
                MsgBoxStyle.Question Or MsgBoxStyle.YesNo, _
                "از بستن فرم مطمئن هستيد؟") = MsgBoxResult.Yes Then
