@@ -549,7 +549,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                 v_lawIdTmp = " id=""secId" & drv("Id").ToString.Trim & "lawId" & drv("f_lwlawid").ToString.Trim
             End If
 
-            If chkIsFehrest.Checked = True OrElse chkIsFehrestPrim.Checked = True OrElse chkIsFehrestSec.Checked = True Then
+            If chkIsFehrest.Checked = True OrElse chkIsFehrestPrim.Checked = True OrElse chkIsFehrestSec.Checked = True OrElse Not (chkApprovedBaseInfo.Checked OrElse chkApprovedSecText.Checked OrElse chkApprovedSecTextSec.Checked) Then
 
                 v_sectext = v_sectext & "<p dir=""rtl""style=""color:Blue""" & v_idLaw & " ><b>عنوان قانون: </b>" & drv("c") & "<br/><b> تاريخ تصويب: </b>" & drv("dt") & "<b>" & " شماره شناسنامه:" & "</b>" & sd(drv("lawno")).ToString.Trim & "</p>"
 
@@ -564,7 +564,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     If v_tg.Equals("") Then
                         v_lawIdTmp = v_lawIdTmp & """"
                     Else
-                        v_lawIdTmp = v_lawIdTmp & "tgtgtgId" & v_tg & """"
+                        v_lawIdTmp = v_lawIdTmp & "tgtgtgId" & v_tg.Replace("&", "&amp;").Replace("""", "&quot;").Replace("<", "&lt;").Replace(">", "&gt;") & """"
                         v_tg = "<p  dir=""rtl""style=""color:yellow;background-color:green;border-style: solid""><b> تقطيع:</b><br/>" & v_tg & "</p>"
                     End If
                     If chkShowWithUser.Checked Then
@@ -705,6 +705,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
             chkShowWithUser.Checked = True
 
             v_ignoreCheckedChange = False
+            cmbUser.Visible = chkShowWithUser.Checked
 
         End If
         btnRefresh.Enabled = True
@@ -848,7 +849,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
         Dim v_sectext As String = ""
         v_sectext = "<p dir=""rtl"">" & a_secText & "</p>"
 
-        DisplayHtml(v_sectext, v_frmPlanSelect.wbSecText, True, Me.v_IEDoc)
+        DisplayHtml(v_sectext, v_frmPlanSelect.wbSecText, True)
         v_frmPlanSelect.Show()
     End Sub
     Private Sub AddNote2LawSec()
