@@ -102,6 +102,7 @@ Partial Public Class frmPlanRemoveAllSecALaw
             ' both removed. Neither checked was rejected above, so the final Else means secondary
             ' only.
             Dim l_addedPlanState As String = ""
+            Dim l_addedRecState As String = If(a_isLogicalRemove, " AND (recstate IS NULL OR recstate<>-1) ", "")
             If chkIsPrinary.Checked AndAlso chkIsSecondaryPlan.Checked Then
                 'Do nothing
             ElseIf chkIsPrinary.Checked Then
@@ -113,7 +114,7 @@ Partial Public Class frmPlanRemoveAllSecALaw
 
             ' This count must use the same filter as the update and delete below, so the number
             ' the user confirms is the number of rows removed. Change all three together.
-            Dim l_dtCount As DataTable = getDT("select count(*) c from lwlawplan where username like '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID=" & v_lawID.ToString.Trim & "  ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, v_callerName & Me.Name & ".removePlan.getCount.plnId." & cmbPlan.SelectedValue.ToString.Trim & ".usr." & cmbUser.SelectedText & ".userDeleterId." & g_UserCurr.UserId.ToString.Trim)
+            Dim l_dtCount As DataTable = getDT("select count(*) c from lwlawplan where username = '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & l_addedRecState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID=" & v_lawID.ToString.Trim & "  ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, v_callerName & Me.Name & ".removePlan.getCount.plnId." & cmbPlan.SelectedValue.ToString.Trim & ".usr." & cmbUser.SelectedText & ".userDeleterId." & g_UserCurr.UserId.ToString.Trim)
             ' With zero matching rows, nothing is run and no confirmation is shown.
             If l_dtCount.Rows(0)(0) = 0 Then
                 showMSG("اطلاعاتي براي حذف وجود ندارد", "تعداد کدگذاري قابل حذف")
@@ -124,13 +125,13 @@ Partial Public Class frmPlanRemoveAllSecALaw
                 Dim l_cFuncName As String = v_callerName & Me.Name & ".removePlanLogical.plnId." & cmbPlan.SelectedValue.ToString.Trim & ".usr." & cmbUser.SelectedText & ".userDeleterId." & g_UserCurr.UserId.ToString.Trim
                 ' Logical removal keeps the rows: recstate=-1 marks them and the deleter, date and
                 ' time are recorded.
-                SQLExecCMD(" update lwlawplan set recstate=-1,username_deleter='" & toSqlText(g_UserCurr.usrname) & "',regdatedel='" & toSqlText(getDate()) & "',regtimedel=CONVERT(time,SYSDATETIME())  where username like '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID=" & v_lawID.ToString.Trim & "  ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, l_cFuncName)
+                SQLExecCMD(" update lwlawplan set recstate=-1,username_deleter='" & toSqlText(g_UserCurr.usrname) & "',regdatedel='" & toSqlText(getDate()) & "',regtimedel=CONVERT(time,SYSDATETIME())  where username = '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & l_addedRecState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID=" & v_lawID.ToString.Trim & "  ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, l_cFuncName)
             Else
                 Dim l_cFuncName As String = v_callerName & Me.Name & ".removePlanPhysical.plnId." & cmbPlan.SelectedValue.ToString.Trim & ".usr." & cmbUser.SelectedText & ".userDeleterId." & g_UserCurr.UserId.ToString.Trim
                 ' The permanent delete asks a third time, after the button prompt and the count
                 ' prompt.
                 If MsgBox("اين حذف قابل برگشت نيست، آيا از حذف مطمئن هستيد؟", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "اطمينان از حذف غيرقابل برگشت؟؟") <> MsgBoxResult.Yes Then Exit Sub
-                SQLExecCMD(" delete from lwlawplan where username like '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID =" & v_lawID.ToString.Trim & " ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, l_cFuncName)
+                SQLExecCMD(" delete from lwlawplan where username = '" & toSqlText(cmbUser.SelectedItem("usrname")) & "' " & l_addedPlanState & " and f_lwlawsecid in (select id from lwsectionf where F_LWLAWID =" & v_lawID.ToString.Trim & " ) and f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim, l_cFuncName)
 
             End If
 
