@@ -129,9 +129,9 @@ Public Class frmPlanReport
                 sbCur.Clear()
 
                 Dim strcolor As String
-                ' Sections are matched to a law by lawno alone, so two captions sharing a lawno
-                ' both list the sections of both.
-                dt.DefaultView.RowFilter = "lawno=" & dr("lawno").ToString.Trim
+                ' Sections are matched to a law by lawno and caption, so two captions sharing a
+                ' lawno each list only their own sections.
+                dt.DefaultView.RowFilter = "lawno=" & dr("lawno").ToString.Trim & " AND ISNULL(caption,'')='" & dr("caption").ToString.Replace("'", "''") & "'"
                 sbCur.Append("<p style=""border-style: solid"">")
                 strcolor = Color.Black.ToArgb.ToString.Trim
                 If dt.DefaultView.Count > 0 Then
@@ -185,7 +185,7 @@ Public Class frmPlanReport
     ''' and getLawTypeIds, so whichever runs last wins.
     ''' </summary>
     Private Sub getLawTanghihIds()
-        Dim dt As DataTable = mdlDB.getSQLiteNahadDT("select id,f_lwlawtanghihid from lwlaw where f_lwlawtanghihid=-1 order by f_lwlawtanghihid ", Nothing, "")
+        Dim dt As DataTable = mdlDB.getSQLiteNahadDT("select id,f_lwlawtanghihid from lwlaw where f_lwlawtanghihid in (-1,1,2,3) order by f_lwlawtanghihid ", Nothing, "")
         Dim tanghihSazmani As String = ""
         Dim tanghihSotooni As String = ""
         Dim tanghihShora As String = ""
