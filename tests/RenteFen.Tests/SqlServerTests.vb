@@ -67,4 +67,22 @@ Public Class SqlServerTests
         End Using
         Assert.Equal(",990006,990007,", sqlRows("select executerid from approvedexecuter where F_LWLawID=990005"))
     End Sub
+
+    <Fact>
+    Public Sub EffectiveConversionWritesTheLastLawsGroup()
+        RenteFen.mdlDB.SQLExecCMD("delete from LWLAWCHANGE where id in (990010,990011) insert into LWLAWCHANGE (id,F_LWLAWID_EFFECTED,F_LWLAWID_EFFECTIVE) values (990010,99900010,1),(990011,99900010,2)")
+        Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
+            For Each l_chk As CheckBox In {f.chkNullDate, f.chkTopic, f.chkExecuter, f.chkBody, f.chkLaws, f.chkUpdate, f.chkOpinion, f.chkLawOpinionMerg, f.chkAndroid, f.chkIsIndexCreate}
+                l_chk.Checked = False
+            Next
+            ImportTests.run(f, "btnStart_Click", Nothing, EventArgs.Empty)
+            For i As Integer = 1 To 200
+                If f.lstRes.Items.Cast(Of Object).Any(Function(x) x.ToString.Contains(" rows ") OrElse x.ToString.Contains(" error ")) Then Exit For
+                Application.DoEvents()
+                System.Threading.Thread.Sleep(50)
+            Next
+        End Using
+        ' the affected law with the highest id closes the run: its group is written too
+        Assert.Equal(",1,2,", sqlRows("select effectiveid from approvedeffective where F_LWLawID=99900010"))
+    End Sub
 End Class
