@@ -150,6 +150,22 @@ Public Class EventsTests
     End Sub
 
     <Fact>
+    Public Sub TanghihNoteSpreadToSubsectionsGivesTheSectionOneNote()
+        RenteFen.mdlDB.SQLExecCMD("update lwsectionf set hierarchy=',9900013,',sectionlevel=1 where id=9900013 delete from lwlawnote where f_lwlawid=990003")
+        Using f As New RenteFen.frmApprovalTanghih, a As New ImportTests.AutoAnswer
+            f.v_lawId = 990003 : f.v_lawSecId = 9900013
+            f.Show()
+            RenteFen.mdlDB.setCombo(c(f, "cmblwLawStatus"), RenteFen.NORVEVIATanghihCommon.getDTLawStatus(""), "caption", "id")
+            RenteFen.mdlDB.setCombo(c(f, "cmblwLawTanghih"), RenteFen.NORVEVIATanghihCommon.getDTLawTanghih(""), "caption", "id")
+            c(f, "cmblwLawTanghih").SelectedIndex = c(f, "cmblwLawTanghih").FindStringExact("evtng")
+            c(f, "cmblwLawStatus").SelectedIndex = 0
+            c(f, "txtNote").Text = "evspread" : c(f, "chkIsTasariKol2Joz").Checked = True
+            raise(f, "btnSave")
+        End Using
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawnote where f_lwsecid=9900013 and notetext='evspread'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub PlanSearchListsLawsOfThePlan()
         dismiss(Sub()
                     Dim f As New RenteFen.frmApprovalsPlaning
