@@ -318,4 +318,61 @@ Public Class ApprovedTests
         Assert.Equal("پس از مقابله|پوشه|1", l_row(0) & "|" & l_row(1) & "|" & l_row(2))
     End Sub
 
+    <Fact>
+    Public Sub Validation_ShowsPlanCaptionsAndSectionText()
+        Dim l_mgr As clsManager = signIn()
+        mdlDB.SQLExecCMD("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext,regdate) values (11,2,'norvevia',1,0,'','" & mdlDB.g_UserCurr.getDateCurr & "')")
+        l_mgr.showApprovedStatus("st")
+        l_mgr.fAppStatus.cmbPlan.SelectedValue = "11"
+        l_mgr.fAppStatus.chkIsShowPlanCaps.Checked = True
+        l_mgr.fAppStatus.chkIsShoSectionText.Checked = True
+        Using New ImportTests.AutoAnswer
+            l_mgr.fAppStatus.btnSearch.PerformClick()
+        End Using
+        Assert.Contains("1-1-تعاريف", CType(l_mgr.fAppStatus.dgv1.DataSource, DataTable).Select("id=1")(0)("PlansCap").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub IdentificationInfo_SavingTwiceKeepsOnePropertyRow()
+        Dim l_mgr As clsManager = signIn()
+        mdlDB.SQLExecCMD("delete from lwlawproperty where f_lwlawid=1")
+        l_mgr.showNORVEVIALawConformity("conf")
+        Dim l_frm As NORVEVIALawConformity = l_mgr.fNORVEVIALawConformity
+        l_frm.UcSearchApproved1.ucTxt.TextContainsCap = "حمايت"
+        l_frm.UcSearchApproved1.search()
+        l_frm.selectedRow(CType(l_frm.UcSearchApproved1.gv1.DataSource, DataTable).DefaultView(0))
+        Using New ImportTests.AutoAnswer
+            l_frm.UcApprovedProperty1.btnsave.PerformClick()
+            l_frm.UcApprovedProperty1.btnsave.PerformClick()
+        End Using
+        Assert.Equal("1", mdlDB.getDT("select count(*) from lwlawproperty where f_lwlawid=1").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub PlanExpertList_DoubleClickShowsThePlansLaws()
+        signIn()
+        Dim l_frm As New frmApprovedPlanExpertList
+        l_frm.Show()
+        l_frm.init("t.")
+        l_frm.btnReportRefresh.PerformClick()
+        Using New ImportTests.AutoAnswer
+            ImportTests.run(l_frm, "dgv1_MouseDoubleClick", l_frm.dgv1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
+        End Using
+        Assert.True(CType(l_frm.dgv2.DataSource, DataTable).Columns.Contains("a"))
+    End Sub
+
+    <Fact>
+    Public Sub LawNoteList_DeletedNoteLeavesTheList()
+        Dim l_mgr As clsManager = signIn()
+        mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,isGroupNote,regtime) values ('يادداشت حذفي',1,1,'norvevia',0,'1405/01/03')")
+        l_mgr.showLawNoteList("notes")
+        Dim l_list As frmLawNoteList = l_mgr.fLawNoteList
+        Dim l_dt As DataTable = CType(l_list.dgv1.DataSource, DataTable)
+        l_list.dgv1.CurrentCell = l_list.dgv1.Rows(l_dt.DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("notetext").ToString = "يادداشت حذفي")).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Using New ImportTests.AutoAnswer
+            l_list.btnDelNote.PerformClick()
+        End Using
+        Assert.DoesNotContain(l_dt.Select(), Function(r) r("notetext").ToString = "يادداشت حذفي")
+    End Sub
+
 End Class
