@@ -9,7 +9,7 @@ Public Class KeywordsTests
         If v_ready Then Exit Sub
         For Each q As String In {"delete from lwlaw where id between 770001 and 770002", "delete from lwsection where id between 7700011 and 7700012", "delete from lwphase where id=770001",
                 "delete from lwsectiontopic where f_lwlawid=770001", "delete from lwtopic where id between 770001 and 770003", "delete from lwplan where id=77001",
-                "delete from lwlawplan where f_lwplanid=77001", "delete from Terminologi where id=77001", "delete from FarhangMotaradefMotazad where id=77001",
+                "delete from lwlawplan where f_lwplanid=77001", "delete from Terminologi where id=77001", "delete from FarhangMotaradefMotazad where id between 77001 and 77002",
                 "insert into lwlaw (id,caption,islaw,approverdesc,f_cmbasetableid_laststatus) values (770001,'قانون پژوهانه نخست',1,'مجلس',1)",
                 "insert into lwlaw (id,caption,islaw,approverdesc) values (770002,'قانون پژوهانه دوم',1,'مجلس')",
                 "insert into lwphase (id,f_lwlawid) values (770001,770001)",
@@ -26,6 +26,7 @@ Public Class KeywordsTests
                 "insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate) values (77001,7700012,1,0)",
                 "insert into Terminologi (id,word,detail) values (77001,'اصطلاح پژوهانه','شرح')",
                 "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77001,'واژه پژوهانه','معني')",
+                "insert into FarhangMotaradefMotazad (id,cap,capmean) values (77002,'نامه [اداري]','مکتوب')",
                 "delete from lwkeyword where id=77001", "insert into lwkeyword (id,caption,wordtype) values (77001,'واژهنامهآزما',0)",
                 "delete from lwplan where id=21163", "insert into lwplan (id,caption,planlevel,f_parentid,hierarchy,ordno,plantype) values (21163,'اصطلاحنامه',1,0,',21163,',1,1)",
                 "delete from NORVEVIADastourThesaurus where id=77001", "delete from NORVEVIADastourThesaurusContent where id=77001",
@@ -33,7 +34,7 @@ Public Class KeywordsTests
                 "insert into NORVEVIADastourThesaurusContent (id,approvedcap,approvedsec,rel_thesaurus_id,approvedsecid) values (77001,'قانون پژوهانه','<p>بند <b>اصطلاحنامه</b></p>',77001,7700011)"}
             RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
         Next
-        For Each n As String In {"v_dtWords", "v_dtThesaurusExWords", "vp_dtPlanList", "vp_dtPlanSec"}
+        For Each n As String In {"v_dtWords", "v_dtThesaurusExWords", "vp_dtPlanList", "vp_dtPlanSec", "vp_dtMotaradef"}
             GetType(RenteFen.NORVEVIATanghihCommon).GetField(n, BF Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Next
         v_ready = True
@@ -133,6 +134,16 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub WordMean_FindsAnEntryByItsBracketedWord()
+        Using f As New RenteFen.frmWordMean
+            f.init()
+            f.txtsearch.Text = "[اداري]"
+            run(f, "txtsearch_KeyPress", f.txtsearch, Enter)
+            Assert.Equal("مکتوب", rows(f.dgv1).Single()("capmean"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Normalsazi_ShowsTheNormalFormOfEachWord()
         Using f As New RenteFen.frmNormalsazi
             f.txtWords.Text = "کتاب" & vbCrLf & "یک"
@@ -147,6 +158,30 @@ Public Class KeywordsTests
             f.init()
             dismiss(Sub() run(f.cntMenu1_ProcessAllLaws, "OnClick", EventArgs.Empty))
             Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawindex i inner join lwkeyword k on k.id=i.f_lwkeywordid where k.caption='پژوهانه' and i.f_lwlawid=770001 and i.f_lwsectionid=7700011").Rows(0)(0).ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LawIndexing_FullTextShowsTheLatestStateOfASection()
+        For Each q As String In {"delete from lwlaw where id=770004", "delete from lwsection where f_lwlawid=770004",
+                "insert into lwlaw (id,caption,islaw,f_cmbasetableid_laststatus) values (770004,'قانون دو متن',0,1)",
+                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno,f_cmbasetableid_sectionstatus) values (7700041,770004,'متن نخستين',1,'0',1)",
+                "insert into lwsection (id,f_lwlawid,sectiontext,textorder,stateno,f_cmbasetableid_sectionstatus) values (7700042,770004,'متن اصلاحي',1,'2',1)"}
+            RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
+        Next
+        Using f As New RenteFen.frmKeywordWordProcessing
+            Dim l_html As String = run(f, "getBodyContent", 770004D, True)
+            Assert.Contains("متن اصلاحي", l_html)
+            Assert.DoesNotContain("متن نخستين", l_html)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Thesaurus_WordFilterBeforeProcessingLeavesTheScreenUsable()
+        Using f As New RenteFen.frmNORVEVIAThesaurusEx
+            Assert.Empty(dismiss(Sub() f.init()))
+            f.txtWordFIlter.Text = "قانون"
+            run(f, "txtFilter_KeyPress", f.txtWordFIlter, Enter)
         End Using
     End Sub
 
