@@ -219,6 +219,17 @@ Public Class EventsTests
     End Sub
 
     <Fact>
+    Public Sub ExportAllKeepsTheLastPartOfALaw()
+        dismiss(Sub()
+                    Dim f = exportForm()
+                    CType(c(f, "dgv1").DataSource, DataTable).Rows(1)("id") = "990001"
+                    raise(f, "cntMnuExport_ExportRptAll")
+                    Assert.Contains("madde2", c(f, "wb1").Tag.ToString)
+                    f.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExportRowMenuOpensTanghihRelationsAndCodificationOfTheRow()
         dismiss(Sub()
                     Dim f = exportForm()

@@ -90,6 +90,39 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub SectionsWithPlansListsSectionsWithStatusAloneAndEmptyNotesOnly()
+        answeringYes(Sub()
+                         Using f As New RenteFen.frmNORVEVIARptAllPhase
+                             f.Show()
+                             f.cmbPlan.SelectedValue = "11"
+                             For Each c As CheckBox In {f.chkIsNasekh_law, f.chkIsNote, f.chkIsNasekhNote, f.chkIsNasekh_approver, f.chkIsNasekh_SecText}
+                                 c.Checked = False
+                             Next
+                             f.chkShowOnlyEmptyPhase2And3.Checked = True
+                             f.btnSearch.PerformClick()
+                             Assert.Contains(rows(f.dgv1), Function(r) r("secId").ToString = "1")
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SectionsWithPlansMergedExportKeepsTheLastPartOfALaw()
+        Dim t As New DataTable
+        For Each n As String In Split("id,secId,c,p,LawNote", ",") : t.Columns.Add(n) : Next
+        t.Rows.Add("1", "1", "law", "madde1", "")
+        t.Rows.Add("1", "2", "law", "madde2", "note")
+        answeringYes(Sub()
+                         Using f As New RenteFen.frmNORVEVIARptAllPhase
+                             f.Show()
+                             f.cmbPlan.SelectedValue = "11"
+                             f.dgv1.DataSource = t
+                             f.GetType().GetMethod("export2XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {True, False})
+                             Assert.Contains("madde2", CStr(f.wb1.Tag))
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DashboardManagerSavesDashboardAndItsReport()
         exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestRpt','select 1 a',1,',')")
         Dim l_req As New List(Of String)
@@ -127,6 +160,18 @@ Public Class PlansTests
             f.loadData()
             Assert.Contains(rows(f.dgv1), Function(r) r("rptname").ToString = "plnTestOwn")
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportManagerKeepsAPublicReportPublicOnSave()
+        exec("delete from NORVEVIAReport where rptname='plnTestPublic'")
+        exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestPublic','select 1',1,'," & uid() & ",')")
+        Using f As New RenteFen.frmIPReport
+            f.loadData()
+            f.editForm(CType(f.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).First(Function(r) r("rptname").ToString = "plnTestPublic"))
+            answeringYes(Sub() run(f, "save"))
+        End Using
+        Assert.Equal("1", dt("select ispublic from NORVEVIAReport where rptname='plnTestPublic'").Rows(0)(0).ToString)
     End Sub
 
     <Fact>
