@@ -375,4 +375,13 @@ Public Class ApprovedTests
         Assert.DoesNotContain(l_dt.Select(), Function(r) r("notetext").ToString = "يادداشت حذفي")
     End Sub
 
+    <Fact>
+    Public Sub Paging_NextHighlightsTheNewPage()
+        Using p As New UCPaging
+            p.init(45, Nothing)
+            ImportTests.run(p, "btnNext_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("2", CType(p.pnlNumbers.Tag, Label).Text)
+        End Using
+    End Sub
+
 End Class

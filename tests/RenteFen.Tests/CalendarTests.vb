@@ -58,4 +58,17 @@ Public Class CalendarTests
         Assert.Equal("1403/07/30", g.SelectionStart)
     End Sub
 
+    ''' <summary>Month 13 (page down from Esfand) lays out Farvardin of the next year; DateAdd with nothing selected steps from today.</summary>
+    <Fact>
+    Public Sub CalendarGridFoldsMonth13AndStepsFromToday()
+        Dim g As New AlvoTor.CalendarGrid
+        g.InitMonthTable()
+        g.ShowMonth(1403, 13)
+        Assert.Equal(New DataGridCell(0, 6), g.FindDay("1404/01/01"))
+        Dim h As New AlvoTor.CalendarGrid
+        h.InitMonthTable()
+        h.DateAdd("d", 1)
+        Assert.Equal(New PelnoNex.DateCnv().M2S(Now.AddDays(1)), h.SelectionStart)
+    End Sub
+
 End Class

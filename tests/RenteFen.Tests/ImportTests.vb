@@ -257,4 +257,16 @@ Public Class ImportTests
         Assert.Equal("70101|متن نظر", RenteFen.mdlDB.getmysqlDT("select concat(l.sno,'|',s.sectiontext) from lawapproved l inner join lawapprovedsection s on s.f_lawapprovedid=l.id where l.isopinion=1").Rows(0)(0).ToString)
         Assert.Equal("7|4", RenteFen.mdlDB.getmysqlDT("select concat(o.sno,'|',p.f_btplanid) from orgapproved o inner join orgapprovedplan p on p.f_orgapprovedid=o.id").Rows(0)(0).ToString)
     End Sub
+    <Fact>
+    Public Sub SectionIdsCopyWhenOneOfThemIsNull()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwsection where id=990004")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwsection (id,f_lwlawid,f_lwlawstatusid) values (990004,990002,6)")
+        custDb("create table lwsection (id integer, f_lwlawstatusid int, f_lwlawtanghihid int)", "insert into lwsection (id) values (990004)")
+        Using New AutoAnswer
+            manager().updateTanghihDataLawAndSec()
+        End Using
+        RenteFen.mdlDB.SQLExecCMD("delete from lwsection where id=990004")
+        Assert.Equal("6", cust("select f_lwlawstatusid from lwsection"))
+    End Sub
+
 End Class

@@ -392,4 +392,13 @@ Public Class PlansTests
         Dim r As DataRow = dt("select f_aipuserid_sender,f_lwCodificationStepid from lwplanletter where caption='plnTestNewLetter'").Rows(0)
         Assert.Equal(uid() & "|2", r(0).ToString & "|" & r(1).ToString)
     End Sub
+    <Fact>
+    Public Sub DateLimitNextDayRollsEsfand29OfCommonYear()
+        Using u As New RenteFen.UCDateLimit
+            u.DateFrom = "1402/12/29"
+            ImportTests.run(u, "btnNextDay_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("1403/01/01", u.DateFrom)
+        End Using
+    End Sub
+
 End Class

@@ -103,4 +103,19 @@ Public Class SDateTextBoxTests
         Assert.False(t.Controls(0).Enabled)
     End Sub
 
+    <Fact>
+    Public Sub SlashPadsDayAndLeavingKeepsWhatWasTyped()
+        Dim t As New Box With {.NullText = "-"}
+        t.DoEnter()
+        t.Text = "1402/03/5_" : t.SelectionStart = 9
+        t.Type("/")
+        Assert.Equal("1402/03/05", t.Text)
+        t.Text = "13__/__/07" : t.DoLeave()
+        Assert.Equal("1300/01/07", t.Text)
+        t.Text = "14__/05/07" : t.DoLeave()
+        Assert.Equal("1400/05/07", t.Text)
+        t.Text = "1402/0_/07" : t.DoLeave()
+        Assert.Equal("1402/01/07", t.Text)
+    End Sub
+
 End Class
