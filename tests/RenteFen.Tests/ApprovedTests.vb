@@ -384,4 +384,47 @@ Public Class ApprovedTests
         End Using
     End Sub
 
+    Private Shared Function openManagement() As frmNORVEVIAApprovedManagement
+        Dim l_frm As New frmNORVEVIAApprovedManagement With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.loadData()
+        Return l_frm
+    End Function
+
+    <Fact>
+    Public Sub ApprovedManagement_ShowsTheTextOfASectionWithNoStatus()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9501 delete from lwsection where id=95011 delete from lwsectionf where id=95011")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno) values (9501,'قانون بي وضعيت',1,9501) insert into lwsection (id,f_lwlawid,textorder,stateno,sectiontext) values (95011,9501,1,1,'بند بي وضعيت') insert into lwsectionf (id,f_lwlawid,textorder,stateno,sectiontext) values (95011,9501,1,1,'بند بي وضعيت')")
+        Dim l_frm As frmNORVEVIAApprovedManagement = openManagement()
+        l_frm.chkIsMatnShow.Checked = True
+        l_frm.gotoLawWithID(9501, True)
+        Assert.Contains("بند بي وضعيت", mdlDB.sd(l_frm.wb1.Tag))
+    End Sub
+
+    <Fact>
+    Public Sub ApprovedManagement_PlanTreeShowsTheLawsCodes()
+        signIn()
+        Dim l_frm As frmNORVEVIAApprovedManagement = openManagement()
+        l_frm.gotoLawWithID(1, True)
+        l_frm.chkIsMatnShow.Checked = True
+        l_frm.chkIsPlanPrimary.Checked = True
+        Using New ImportTests.AutoAnswer(DialogResult.OK)
+            l_frm.chkIsPlanTv.Checked = True
+        End Using
+        Assert.True(l_frm.tvPlan.Nodes.Count > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ApprovedManagement_NumberRangeLeavesOutLawsOutsideIt()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id in (9503,9504)")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno,lawno,ruleno) values (9503,'شماره ها بيرون بازه',1,9503,300,100) insert into lwlaw (id,caption,islaw,sno,lawno) values (9504,'شماره در بازه',1,9504,250)")
+        Dim l_frm As frmNORVEVIAApprovedManagement = openManagement()
+        l_frm.gotoLawWithID(1, True)
+        l_frm.txtLawNoF.Text = "200" : l_frm.txtLawNoT.Text = "299"
+        l_frm.gotoLawWithSNO(1, False)
+        Assert.Equal(9504, l_frm.v_lawSNO)
+    End Sub
+
 End Class
