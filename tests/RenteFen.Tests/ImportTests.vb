@@ -63,6 +63,58 @@ Public Class ImportTests
         Assert.Equal("مجلس|ماده 2", l_dt.Rows(0)(0) & "|" & l_dt.Rows(0)(1))
     End Sub
 
+    ''' <summary>A .docx holding one table with the given rows.</summary>
+    Private Shared Function docx(ParamArray a_rows()() As String) As String
+        Dim l_doc As String = System.IO.Path.GetTempFileName() & ".docx"
+        Dim cell = Function(t As String) New DocumentFormat.OpenXml.Wordprocessing.TableCell(New DocumentFormat.OpenXml.Wordprocessing.Paragraph(New DocumentFormat.OpenXml.Wordprocessing.Run(New DocumentFormat.OpenXml.Wordprocessing.Text(t))))
+        Using d = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Create(l_doc, DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+            d.AddMainDocumentPart().Document = New DocumentFormat.OpenXml.Wordprocessing.Document(New DocumentFormat.OpenXml.Wordprocessing.Body(New DocumentFormat.OpenXml.Wordprocessing.Table(
+                a_rows.Select(Function(r) New DocumentFormat.OpenXml.Wordprocessing.TableRow(r.Select(cell))))))
+        End Using
+        Return l_doc
+    End Function
+
+    <Fact>
+    Public Sub WordImportOfMainCodeWritesOneRecordPerRowAndKeepsOtherPlansNotes()
+        Dim l_usr As String = RenteFen.mdlDB.g_UserCurr.usrname & ".1"
+        RenteFen.mdlDB.SQLExecCMD("delete from approvedmajles where f_lwplanid=990031 delete from lwlawnote where username='" & l_usr & "' and notetext='يادداشت کد ديگر'")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username) values ('يادداشت کد ديگر',2,0,'" & l_usr & "')")
+        Dim l_doc As String = docx({"رديف", "عنوان", "تاريخ", "مرجع", "ارتباط", "توضيحات"}, {"1", "قانون شش ستوني", "1350/01/01", "مجلس", "ماده 2", "توضيح"})
+        Using New AutoAnswer
+            Call New RenteFen.NORVEVIAWordDocMNG().processDocTable(l_doc, "990031", "کد", True, "ImportTests", False)
+        End Using
+        Assert.Equal("0", RenteFen.mdlDB.getDT("select count(*) from approvedmajles where f_lwplanid=990031 and caption=''").Rows(0)(0).ToString)
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawnote where username='" & l_usr & "' and notetext='يادداشت کد ديگر'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub WordFileImportSkipsColumnsWithoutHeader()
+        Dim l_doc As String = docx({"رديف", "", "عنوان", "نوع ارتباط"}, {"1", "بي عنوان", "قانون ستون خالي", "اصلي"})
+        Using New AutoAnswer
+            Call New RenteFen.NORVEVIAWordDocMNG().processDocTableCompeletAnyWordFile(l_doc, "11", "1-1-تعاريف", "ImportTests", "990032", "ImportTests", "0", New Microsoft.Office.Interop.Word.Application)
+        End Using
+        Assert.Equal("اصلي", RenteFen.mdlDB.getDT("select reltype from approvedmajles where f_approvedmajlesfileid=990032 and caption='قانون ستون خالي'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
+    Public Sub TextImportStagesTheRowsOfThePlanAndKeepsOtherNotes()
+        Dim l_usr As String = RenteFen.mdlDB.g_UserCurr.usrname
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlawnote where username='" & l_usr & "' and notetext='يادداشت پلان ديگر'")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username) values ('يادداشت پلان ديگر',2,0,'" & l_usr & "')")
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {String.Join(vbCr, {"1", "قانون نمونه حمايت از حقوق شهروندي", "1390/05/10", "مجلس شوراي اسلامي", "ماده 2", "اصلی", "توضيح"}),
+                                                                 "2", "قانون متني آزمون", String.Join(vbCr, {"1391/02/20", "هيأت وزيران", "ماده 1", "اصلی", "توضيح"})}))
+        Dim l_plan As String
+        Using f As New RenteFen.frmImportFromWord, a As New AutoAnswer
+            run(f, "frmImportFromWord_Load", Nothing, EventArgs.Empty)
+            f.cmbPlan.SelectedIndex = 0
+            l_plan = f.cmbPlan.SelectedValue.ToString
+            run(f, "convertWord2SQL", l_file)
+        End Using
+        Assert.Equal({"1:قانون نمونه حمايت از حقوق شهروندي", ":قانون متني آزمون"}, RenteFen.mdlDB.getDT("select originid,titlen from approvedimported where f_lwplanid=" & l_plan & " order by id").Rows.Cast(Of DataRow).Select(Function(r) r("originid") & ":" & r("titlen")))
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawnote where username='" & l_usr & "' and notetext='يادداشت پلان ديگر'").Rows(0)(0).ToString)
+    End Sub
+
     <Fact>
     Public Sub RailwayDiscrepancyListShowsDifferingCaption()
         RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990001 delete from RailWay_GhanoonRel where id=990001")

@@ -199,6 +199,21 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub WordBook_NoteOnALawKeepsItsSectionShown()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlawindex where f_lwkeywordid=77001 insert into lwlawindex (f_lwlawid,f_lwsectionid,f_lwkeywordid) values (1,1,77001)", "KeywordsTests")
+        Using f As New RenteFen.frmNORVEVIAWordProcessor
+            f.init()
+            f.txtFilter.Text = "واژهنامهآزما"
+            run(f, "txtFilter_KeyPress", f.txtFilter, Enter)
+            f.chkKeyword.SelectedIndex = 0
+            run(f, "chkKeyword_DoubleClick", f.chkKeyword, EventArgs.Empty)
+            f.dgv1.CurrentCell = f.dgv1.Rows(0).Cells(1)
+            dismiss(Sub() run(f.cntApproved_Note, "OnClick", EventArgs.Empty))
+            Assert.Contains("ماده 1", f.wb1.Tag.ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Thesaurus_ListsSectionsOfTheTermAndTheirWords()
         Using f As New RenteFen.frmNORVEVIAThesaurusEx
             Assert.Empty(dismiss(Sub() f.init()))
