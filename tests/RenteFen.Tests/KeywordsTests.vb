@@ -235,4 +235,15 @@ Public Class KeywordsTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub PlanKeywords_SplitListSavesAWordTypedTwiceOnce()
+        RenteFen.mdlDB.SQLExecCMD("delete from MMKeyword where f_lwplanid=77001", "KeywordsTests")
+        Using f As New RenteFen.frmKeyword With {.v_lwplanid = 77001}
+            run(f, "loadKeyword")
+            f.txtCaption.Text = "کليدپژوهانه، کليدپژوهانه"
+            dismiss(Sub() run(f, "saveFromSpliterList"))
+        End Using
+        Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from MMKeyword where f_lwplanid=77001", "KeywordsTests").Rows(0)(0).ToString)
+    End Sub
+
 End Class

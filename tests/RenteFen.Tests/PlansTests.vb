@@ -340,6 +340,30 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub RemovingPlanFromWholeLawTakesOnlyTheChosenUsersLiveCodes()
+        exec("delete from lwlawplan where username in ('pln_u','plnxu')")
+        exec("delete from NORVEVIAUser where usrname='pln_u'")
+        exec("insert into NORVEVIAUser (usrname,usrpass,fname,lname,isActive,expireDate,expiredateno,hierarchyUserCreator) values ('pln_u','pw1','f','l',1,'1499/12/29',14991229,',')")
+        exec("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,username_deleter) values (11,1,'pln_u',1,0,null),(11,2,'pln_u',1,-1,'plnold'),(11,1,'plnxu',1,0,null)")
+        Assert.Equal("", RenteFen.frmLogIn.logIn("pln_u", "pw1", "PlansTests"))
+        Try
+            Using f As New RenteFen.frmPlanRemoveAllSecALaw
+                f.Show()
+                f.txtSNO.Text = "1001"
+                run(f, "getApproved")
+                f.cmbPlan.SelectedValue = "11"
+                f.chkIsPrinary.Checked = True
+                answeringYes(Sub() f.btnDelLogical.PerformClick())
+            End Using
+        Finally
+            RenteFen.frmLogIn.logIn("coretest", "pw1", "PlansTests")
+        End Try
+        Assert.Equal("-1", dt("select recstate from lwlawplan where username='pln_u' and f_lwlawsecid=1").Rows(0)(0).ToString)
+        Assert.Equal("plnold", dt("select username_deleter from lwlawplan where username='pln_u' and f_lwlawsecid=2").Rows(0)(0).ToString)
+        Assert.Equal("0", dt("select recstate from lwlawplan where username='plnxu'").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub CollectingSetsLawTypeFromBrisabexFlags()
         exec("insert into lwlaw (id,caption,lawno,f_lwlawtypeid) values (901,'plnTestLaw','901',1)")
         exec("insert into brisabex (ruleno,IsBarname) values ('901',1)")
