@@ -229,6 +229,37 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub ConfirmationList_FiltersAsTheSearchBoxChanges()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlawConfirm where id=9202")
+        mdlDB.SQLExecCMD("insert into lwlawConfirm (id,caption,islaw,isConfirmedCap,f_aipuserid_update,isAddedNew) values (9202,'مصوبه [متن تاييد شده]',1,1,20224,1)")
+        Dim l_list As New frmNORVEVIAApprovedConformation With {.MdiParent = mdlDB.g_mdiForm}
+        l_list.Show()
+        l_list.init()
+        Dim l_uc As NORVEVIAAppConfirmationList = l_list.NorveviaAppConfirmationList1
+        l_uc.search()
+        l_uc.chkIsCapOK.Checked = True
+        l_uc.txtSearch.Text = "[متن"
+        Assert.Equal("9202", CType(l_uc.gv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).Single()("id").ToString)
+        l_uc.txtSearch.Text = ""
+        Assert.Contains(CType(l_uc.gv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView), Function(r) r("id").ToString = "9202")
+    End Sub
+
+    <Fact>
+    Public Sub AdminErrorDetection_ShowsEachSectionOfTheLawPicked()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9103 delete from lwsectionf where f_lwlawid=9103")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno) values (9103,'قانون بدون متن نهايي',1,9103) insert into lwsectionf (id,f_lwlawid,textorder,fullpath,sectiontext,f_cmbasetableid_sectionstatus) values (91031,9103,1,'ماده 1','حکم اول',1),(91032,9103,2,'ماده 2','حکم دوم',null)")
+        Dim l_frm As New NORVEVIAAdminErrorDetection
+        l_frm.Show()
+        l_frm.btnNoLatesContent.PerformClick()
+        Dim l_rows As List(Of DataRowView) = CType(l_frm.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList
+        l_frm.dgv1.CurrentCell = l_frm.dgv1(0, l_rows.FindIndex(Function(r) r("id").ToString = "9103"))
+        ImportTests.run(l_frm, "dgv1_CellMouseDoubleClick", Nothing, Nothing)
+        Assert.Contains("secId91032", mdlDB.sd(l_frm.wb1.Tag))
+    End Sub
+
+    <Fact>
     Public Sub ExportSetting_SavesTheColumnsChosen()
         signIn()
         Dim l_dt As New DataTable

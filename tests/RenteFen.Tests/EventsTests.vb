@@ -247,6 +247,21 @@ Public Class EventsTests
     End Sub
 
     <Fact>
+    Public Sub ExportToAFileAgainReplacesIt()
+        Dim l_path As String = System.IO.Path.GetTempFileName(), dt As New DataTable, l_html As String = ""
+        dt.Columns.Add("c") : dt.Columns.Add("p")
+        dt.Rows.Add("evlaw1", "madde1")
+        Using New ImportTests.AutoAnswer(DialogResult.No)
+            For i As Integer = 1 To 2
+                l_html = RenteFen.NORVEVIATanghihCommon.DatatableToHTML(dt, l_path, "c=عنوان,st=متن,p=ماده", True, "", "")
+            Next
+        End Using
+        Assert.Equal(l_html, System.IO.File.ReadAllText(l_path))
+        Assert.Equal(3 + 3, System.Text.RegularExpressions.Regex.Matches(l_html, "<t[hd] ").Count)
+        Assert.EndsWith(">madde1</td></tr></table>", l_html)
+    End Sub
+
+    <Fact>
     Public Sub ExportAllReportsLawsWithoutNote()
         RenteFen.mdlDB.SQLExecCMD("insert into lwlawplan (f_lwplanid,f_lwlawsecid,planstate,recstate,username,sectext) values (99001,9900013,1,0,'coretest','')", "EventsTests")
         Try

@@ -296,6 +296,24 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub RailwayRegulationLinesWithoutSectionNumbersFindTheirSectionsByText()
+        RenteFen.mdlDB.SQLExecCMD("delete from RailWayMoghar2 where id=990004 delete from cmbasetable where id=99501 delete from lwlawstructure where id=99501 delete from lwlaw where id=99501 delete from lwsection where f_lwlawid=99501 delete from lwlawnote where f_lwlawid=99501")
+        RenteFen.mdlDB.SQLExecCMD("insert into cmbasetable (id,caption,F_CMBASETABLETYPEID) values (99501,'ماده',5) insert into lwlawstructure (id,F_BASETABLEID_SECTIONTYPE,f_lwlawid) values (99501,99501,99501) insert into lwlaw (id,caption,sno,islaw) values (99501,'قانون آزمون متن ريلي',99501,1)" &
+                                  " insert into lwsection (id,f_lwlawid,F_LWLAWSTRUCTUREID,textorder,sectiontext) values (995011,99501,99501,1,'ماده 1- تعريف آزمون'),(995012,99501,99501,2,'ماده 2- حکم آزمون')" &
+                                  " insert into RailWayMoghar2 (id,radif,sno1,sno,titlerail,bodyrail,statuscaprail) values (990004,1,'99501',99501,'مقرره آزمون متن','ماده 1- تعريف آزمون" & vbCrLf & "ماده 2- حکم آزمون','معتبر')")
+        Try
+            Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+                f.txtPlanId.Text = "21"
+                run(f, "btnReg_Click", Nothing, EventArgs.Empty)
+            End Using
+        Finally
+            RenteFen.mdlDB.SQLExecCMD("delete from RailWayMoghar2 where id=990004")
+        End Try
+        Assert.Equal("2", RenteFen.mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=21 and f_lwlawsecid in (995011,995012)").Rows(0)(0).ToString)
+        Assert.Equal(RenteFen.mdlDB.g_UserCurr.usrname, RenteFen.mdlDB.getDT("select username from lwlawnote where f_lwlawid=99501").Rows(0)(0).ToString)
+    End Sub
+
+    <Fact>
     Public Sub WebsiteExportTakesOpinionsAndInternalRegulations()
         If Not mysqlUp() Then Return
         RenteFen.mdlDB.SQLExec("delete from DivanHealthOpinion941217 delete from railwayapprovedinternal delete from RailWayMogharInternal insert into DivanHealthOpinion941217 (id,cap,date1,body1,code1,no1) values (1,N'نظر آزمون','5/3/72',N'متن نظر','',N'101')" &
