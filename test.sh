@@ -4,6 +4,9 @@ set -e
 cd "$(dirname "$0")"
 dotnet build RenteFen.slnx -nologo -v q
 export MONO_IOMAP=all
+# a large nursery keeps collections (and the finalizers of earlier tests' forms) from running mid-test: under Mono a
+# finalized WebBrowser resets the engine every other browser shares, and libgdiplus can free a font twice
+export MONO_GC_PARAMS=nursery-size=512m
 if [ -z "$DISPLAY" ]; then Xvfb :99 >/dev/null 2>&1 & export DISPLAY=:99; sleep 1; fi
 out=$(mktemp)
 set +e
