@@ -102,28 +102,14 @@ Public Class frmWordMean
                 ' Quotes are doubled and wildcard characters bracketed to keep the text literal
                 ' inside the RowFilter. Each field is
                 ' matched against both the typed text and its getContentPersian form.
-                dgv1.DataSource.DefaultView.RowFilter = "cap like '%" & escapeLike(txtsearch.Text.Trim) & "%'  " & _
-                                                         "or capmean like '%" & escapeLike(txtsearch.Text) & "%' " & _
-                                                         "or cap like '%" & escapeLike(getContentPersian(txtsearch.Text).Trim) & "%'  " & _
-                                                         "or capmean like '%" & escapeLike(getContentPersian(txtsearch.Text)) & "%' "
+                dgv1.DataSource.DefaultView.RowFilter = "cap like '%" & escapeRowFilterLike(txtsearch.Text.Trim) & "%'  " & _
+                                                         "or capmean like '%" & escapeRowFilterLike(txtsearch.Text) & "%' " & _
+                                                         "or cap like '%" & escapeRowFilterLike(getContentPersian(txtsearch.Text).Trim) & "%'  " & _
+                                                         "or capmean like '%" & escapeRowFilterLike(getContentPersian(txtsearch.Text)) & "%' "
             End If
             ' The count reflects the filtered view, not the whole table.
             Me.Text = v_capForm & "(" & dgv1.DataSource.DefaultView.Count.ToString.Trim & ")"
         End If
     End Sub
-
-    Private Function escapeLike(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            ElseIf c = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString
-    End Function
 
 End Class

@@ -40,39 +40,11 @@ Public Class UCSearchApproved
         splMainSearch.Panel1Collapsed = Not (splMainSearch.Panel1Collapsed)
     End Sub
     Public Sub search()
-        Dim fldSelect As String
+        Dim fldSelect As String = selectList()
         Dim fldSelectCount As String
-        If Me.IsPaggingVisible Then
-            fldSelect = " select distinct top " & ucPaging.v_pageRecCNT.ToString.Trim & " l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
-        Else
-            fldSelect = " select distinct  l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
-        End If
         fldSelectCount = " select count(distinct l.id) from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
 
-        Dim whereClause As String = ""
-        ucTxt.capField = "l.caption"
-        ucTxt.secField = "ls.sectiontext"
-        whereClause = ucTxt.whereClause
-
-        Dim strDate As String = ""
-        ucDate.dateField = " l.approvedate "
-        strDate = ucDate.whereClause
-
-        Dim strStatus As String = ucStatusList.getSelected("", False, ",")
-        Dim strApprover As String = ucApproverList.getSelected("", False, ",")
-
-        If Not strStatus.Trim.Equals("") Then
-            strStatus = " l.F_CMBASETABLEID_LASTSTATUS in (" & strStatus & ") "
-            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strStatus
-        End If
-
-        If Not strDate.Equals("") Then
-            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strDate & " "
-        End If
-        If Not strApprover.Trim.Equals("") Then
-            strApprover = " l.F_CMORGANIZATIONIDApprover in (" & strApprover & ") "
-            whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strApprover
-        End If
+        Dim whereClause As String = searchWhereClause()
 
 
         Dim dt As DataTable = mdlDB.getDT(fldSelect & IIf(whereClause.Equals(""), "", " where ") & whereClause & " order by sno asc", "search")
@@ -132,16 +104,18 @@ Public Class UCSearchApproved
 
         mdlDB.DefCursorMDI()
     End Sub
-    Private Sub goNavigation(a_navType As String)
-        If a_navType.Trim.Equals("") Then Exit Sub
+    ''' <summary>The law list's columns and tables, limited to one page when paging is shown; search and paging share it.</summary>
+    Private Function selectList() As String
         Dim fldSelect As String
         If Me.IsPaggingVisible Then
             fldSelect = " select distinct top " & ucPaging.v_pageRecCNT.ToString.Trim & " l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
         Else
             fldSelect = " select distinct  l.id,l.CAPTION c,l.sno,isnull(l.islaw,0) la , l.lawno , l.statuscap st ,ISNULL(l.APPROVEDATE,l.APPROVEDATELast) d1,l.approverdesc ap,l.majlesno mno from lwlaw l left join lwsectionf ls on ls.F_LWLAWID=l.ID "
         End If
-
-
+        Return fldSelect
+    End Function
+    ''' <summary>The filters of the search panel (text, date, status, approver) as one where clause, "" when none is set.</summary>
+    Private Function searchWhereClause() As String
         Dim whereClause As String = ""
         ucTxt.capField = "l.caption"
         ucTxt.secField = "ls.sectiontext"
@@ -166,6 +140,13 @@ Public Class UCSearchApproved
             strApprover = " l.F_CMORGANIZATIONIDApprover in (" & strApprover & ") "
             whereClause &= IIf(whereClause.Equals(""), "", " AND ") & strApprover
         End If
+        Return whereClause
+    End Function
+    Private Sub goNavigation(a_navType As String)
+        If a_navType.Trim.Equals("") Then Exit Sub
+        Dim fldSelect As String = selectList()
+
+        Dim whereClause As String = searchWhereClause()
         Dim dt As DataTable = gv1.DataSource
         If a_navType.Equals("next") Then
             If dt Is Nothing Then

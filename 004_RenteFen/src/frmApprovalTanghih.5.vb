@@ -38,24 +38,6 @@ Partial Public Class frmApprovalTanghih
         End If
     End Sub
 
-    Private Function escapeFilterValue(ByVal value As String) As String
-        If value Is Nothing Then Return value
-        ' Doubling single quotes keeps the typed text inside the quoted literal of the RowFilter
-        ' expression; LIKE wildcards and brackets are enclosed in brackets to match literally.
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In value
-            Select Case c
-                Case "["c, "]"c, "*"c, "%"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub changeFilter()
         Dim dt As DataTable = dgNoteList.DataSource
         If dt Is Nothing Then Exit Sub
@@ -91,16 +73,16 @@ Partial Public Class frmApprovalTanghih
             If (chkIsFilterCap.Checked) Then
                 ' Each chosen field is matched against the text as typed and against its
                 ' getPersianAlphabetic form.
-                res = " (lawcaption like '%" + escapeFilterValue(txtFilter.Text) + "%'  or lawcaption like '%" + escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) + "%' or effcap  like '%" + escapeFilterValue(txtFilter.Text) + "%'  or  effcap like '%" + escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) + "%' )  "
+                res = " (lawcaption like '%" + escapeRowFilterLike(txtFilter.Text) + "%'  or lawcaption like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) + "%' or effcap  like '%" + escapeRowFilterLike(txtFilter.Text) + "%'  or  effcap like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) + "%' )  "
             End If
             If (chkIsFilterUser.Checked) Then
-                res = IIf(res.Equals(""), "", res + " or ") & " (username like '%" & escapeFilterValue(txtFilter.Text) & "%' OR username like '%" & escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) & "%') "
+                res = IIf(res.Equals(""), "", res + " or ") & " (username like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR username like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
             End If
             If (chkIsFilterMatn.Checked) Then
-                res = IIf(res.Equals(""), "", res + " or ") & "  ( st like '%" & escapeFilterValue(txtFilter.Text) & "%' OR st like '%" & escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) & "%'  OR  sectexteff like '%" & escapeFilterValue(txtFilter.Text) & "%' OR sectexteff like '%" & escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) & "%' ) "
+                res = IIf(res.Equals(""), "", res + " or ") & "  ( st like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR st like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%'  OR  sectexteff like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR sectexteff like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%' ) "
             End If
             If (chkIsFilterNote.Checked) Then
-                res = IIf(res.Equals(""), "", res + " or ") & " (notetext like '%" & escapeFilterValue(txtFilter.Text) & "%' or notetext like '%" & escapeFilterValue(getPersianAlphabetic(txtFilter.Text)) & "%') "
+                res = IIf(res.Equals(""), "", res + " or ") & " (notetext like '%" & escapeRowFilterLike(txtFilter.Text) & "%' or notetext like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
             End If
         End If
         If (resUser.Trim.Equals("")) Then

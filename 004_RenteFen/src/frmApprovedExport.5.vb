@@ -151,13 +151,7 @@ Partial Public Class frmApprovedExport
 
                         ' For display, one leading and one trailing separator are stripped, so
                         ' "-3-12-" becomes "3-12".
-                        Dim strSecPath = strSecName
-                        If Strings.Left(strSecPath, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
-                            strSecPath = Strings.Right(strSecPath, strSecPath.Length - txtSecPathSep.Text.Length)
-                        End If
-                        If Strings.Right(strSecPath, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
-                            strSecPath = Strings.Left(strSecPath, strSecPath.Length - txtSecPathSep.Text.Length)
-                        End If
+                        Dim strSecPath = stripSecPathSep(strSecName)
 
                         ' strtmpRowData holds the pending HTML of the current sub-row. Each merged
                         ' row overwrites it, so only the last, fully accumulated version is

@@ -128,8 +128,8 @@ Public Class frmCMKeyword
             Dim v_dtCMKey As DataTable = chLst1.DataSource
             ' Single quotes are doubled so the search text stays inside the RowFilter string
             ' literal.
-            Dim v_search As String = escapeLike(txtCaption.Text.Trim()).Replace("'", "''")
-            Dim v_searchPersian As String = escapeLike(getContentPersian(txtCaption.Text.Trim())).Replace("'", "''")
+            Dim v_search As String = escapeRowFilterLike(txtCaption.Text.Trim())
+            Dim v_searchPersian As String = escapeRowFilterLike(getContentPersian(txtCaption.Text.Trim()))
             If (v_keynahadIds.Trim().Equals("")) Then
                 v_dtCMKey.DefaultView.RowFilter = " caption like '%" & v_searchPersian & "%'" & " or caption like '%" & v_search & "%'"
             Else
@@ -145,18 +145,6 @@ Public Class frmCMKeyword
         v_ignoreListChacked = False
         DefCursor(Me)
     End Sub
-
-    Private Function escapeLike(a_text As String) As String
-        Dim v_sb As New System.Text.StringBuilder()
-        For Each c As Char In a_text
-            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
-                v_sb.Append("[").Append(c).Append("]")
-            Else
-                v_sb.Append(c)
-            End If
-        Next
-        Return v_sb.ToString()
-    End Function
 
     Private Sub txtCaption_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCaption.KeyDown
         If (e.KeyCode = Keys.Down) Then

@@ -156,22 +156,10 @@ Public Class frmIPReport
         If Asc(e.KeyChar) = 13 Then
             Dim dt As DataTable = dgv1.DataSource
             If dt Is Nothing Then Exit Sub
-            Dim f As String = escapeLikeFilter(MReplace(txtFilter.Text.Trim, "'", "''"))
-            Dim fp As String = escapeLikeFilter(MReplace(getPersianAlphabetic(txtFilter.Text).Trim, "'", "''"))
+            Dim f As String = escapeRowFilterLike(txtFilter.Text.Trim)
+            Dim fp As String = escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text).Trim)
             dt.DefaultView.RowFilter = " rptname like '%" + f + "%' or  rptname like '%" + fp + "%'  OR  rptquery like '%" + f + "%' or  rptquery like '%" + fp + "%'   OR  desc1 like '%" + f + "%' or  desc1 like '%" + fp + "%' "
         End If
     End Sub
-
-    Private Function escapeLikeFilter(ByVal a_text As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In a_text
-            If c = "*"c Or c = "%"c Or c = "["c Or c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
 
 End Class

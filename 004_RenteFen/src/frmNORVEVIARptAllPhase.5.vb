@@ -136,13 +136,7 @@ Partial Public Class frmNORVEVIARptAllPhase
 
                         ' The outer separators are stripped for display only, so "-3-5-" shows as
                         ' "3-5".
-                        Dim tmpP As String = p
-                        If (Microsoft.VisualBasic.Left(tmpP, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text)) Then
-                            tmpP = Microsoft.VisualBasic.Right(tmpP, tmpP.Length - txtSecPathSep.Text.Length)
-                        End If
-                        If (Microsoft.VisualBasic.Right(tmpP, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text)) Then
-                            tmpP = Microsoft.VisualBasic.Left(tmpP, tmpP.Length - txtSecPathSep.Text.Length)
-                        End If
+                        Dim tmpP As String = stripSecPathSep(p)
                         strTD = "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & tmpP & "</td>"
                         If chkIsShoSectionText.Checked Then strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
                         If chkIsShowPlanCaps.Checked Then

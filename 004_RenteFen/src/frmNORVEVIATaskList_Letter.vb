@@ -29,7 +29,7 @@ Public Class frmNORVEVIATaskList_Letter
     Private Sub filter()
         Dim l_dt As DataTable = dgv1.DataSource
         If l_dt Is Nothing Then Exit Sub
-        Dim l_s As String = txtsearch.Text.Trim.Replace("'", "''").Replace("[", "[[]").Replace("%", "[%]").Replace("*", "[*]")
+        Dim l_s As String = escapeRowFilterLike(txtsearch.Text.Trim)
         l_dt.DefaultView.RowFilter = IIf(l_s.Equals(""), "", "caption like '%" & l_s & "%' or no1 like '%" & l_s & "%' or urC like '%" & l_s & "%' or usC like '%" & l_s & "%'")
     End Sub
 

@@ -15,26 +15,6 @@ Public Class frmNORVEVIATerminology
         Me.Text = v_capForm & "(" & DTSource.Rows.Count.ToString.Trim & ")"
     End Sub
 
-    ''' <summary>
-    ''' Doubles quotes to keep the text inside the filter literal, and brackets wildcard characters
-    ''' so LIKE matches them literally.
-    ''' </summary>
-    Private Function escapeFilter(ByVal value As String) As String
-        If value Is Nothing Then Return value
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In value
-            Select Case ch
-                Case "'"c
-                    sb.Append("''")
-                Case "["c, "]"c, "*"c, "%"c
-                    sb.Append("[").Append(ch).Append("]")
-                Case Else
-                    sb.Append(ch)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub txtsearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch.KeyPress
 
         ' Only Enter applies the filter.
@@ -44,10 +24,10 @@ Public Class frmNORVEVIATerminology
                 dgv1.DataSource.DefaultView.RowFilter = ""
             Else
                 ' Matches either column against the typed text or its Persian-normalized form.
-                dgv1.DataSource.DefaultView.RowFilter = "Word like '%" & escapeFilter(txtsearch.Text.Trim) & "%' " &
-                    " or Detail like '%" & escapeFilter(txtsearch.Text) & "%' " & _
-                    "or Word like '%" & escapeFilter(getContentPersian(txtsearch.Text).Trim) & "%' " & _
-                    " or Detail like '%" & escapeFilter(getContentPersian(txtsearch.Text)) & "%' "
+                dgv1.DataSource.DefaultView.RowFilter = "Word like '%" & escapeRowFilterLike(txtsearch.Text.Trim) & "%' " &
+                    " or Detail like '%" & escapeRowFilterLike(txtsearch.Text) & "%' " & _
+                    "or Word like '%" & escapeRowFilterLike(getContentPersian(txtsearch.Text).Trim) & "%' " & _
+                    " or Detail like '%" & escapeRowFilterLike(getContentPersian(txtsearch.Text)) & "%' "
 
             End If
             ' Count is of the filtered view, e.g. "title(12)".

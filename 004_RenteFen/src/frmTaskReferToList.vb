@@ -203,29 +203,6 @@ Public Class frmTaskReferToList
         filterUser()
     End Sub
 
-    ''' <summary>
-    ''' RowFilter LIKE treats * and % as wildcards and [ ] as bracket syntax, so each is wrapped in
-    ''' brackets to match literally; a single quote is doubled because values sit inside '...'
-    ''' literals. Nothing becomes "".
-    ''' </summary>
-    Private Function escapeFilterValue(ByVal value As String) As String
-        If value Is Nothing Then
-            Return ""
-        End If
-        Dim sb As New System.Text.StringBuilder
-        For Each ch As Char In value
-            Select Case ch
-                Case "["c, "]"c, "*"c, "%"c
-                    sb.Append("[").Append(ch).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(ch)
-            End Select
-        Next
-        Return sb.ToString
-    End Function
-
     Public Sub filterUser()
         Dim search As String = txtsearch.Text.Trim
         Dim dt As DataTable = dgv1.DataSource
@@ -245,8 +222,8 @@ Public Class frmTaskReferToList
 
         ' The Persian-alphabetic form is derived from the raw text before search is overwritten
         ' with its escaped copy, so conversion never sees the added brackets.
-        Dim searchAlphabetic As String = escapeFilterValue(getPersianAlphabetic(search))
-        search = escapeFilterValue(search)
+        Dim searchAlphabetic As String = escapeRowFilterLike(getPersianAlphabetic(search))
+        search = escapeRowFilterLike(search)
         ' Each column matches either the typed text or its alphabetic form; for "ab" the filter
         ' holds terms like usC like '%ab%'.
         Dim filter As String = " (usC like '%" & search & "%' or usC like '%" & searchAlphabetic & "%') "

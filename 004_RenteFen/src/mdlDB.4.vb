@@ -218,6 +218,22 @@ Partial Module mdlDB
         Return s
 
     End Function
+    ''' <summary>Text for a DataView RowFilter LIKE literal: quotes doubled, and * % [ ] bracketed so they match literally.</summary>
+    Public Function escapeRowFilterLike(ByVal a_value As String) As String
+        If a_value Is Nothing Then Return a_value
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In a_value
+            Select Case ch
+                Case "'"c
+                    sb.Append("''")
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
     ''' <summary>Wraps each a_word of a_html's text in a_wrapped, leaving tags and their attributes as they are.</summary>
     Public Function wrapOutsideTags(ByVal a_html As String, ByVal a_word As String, ByVal a_wrapped As String) As String
         If a_word.Equals("") Then Return a_html

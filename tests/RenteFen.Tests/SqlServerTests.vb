@@ -49,39 +49,33 @@ Public Class SqlServerTests
         Assert.Equal("990008", sqlRows("select originid from approvedrailway where title='قانون راه آهن داخلي'"))
     End Sub
 
-    <Fact>
-    Public Sub ExecuterConversionRunsItsBatch()
-        RenteFen.mdlDB.SQLExecCMD("delete from LWEXECUTOR where f_lwlawid=990005 delete from cmorganization where id in (990006,990007)")
-        RenteFen.mdlDB.SQLExecCMD("insert into cmorganization (id,caption) values (990006,'وزارت'),(990007,'سازمان') insert into LWEXECUTOR (f_lwlawid,F_CMORGANIZATIONID) values (990005,990006),(990005,990007)")
+    ''' <summary>Runs the conversion with only a_step of the SQL steps checked and waits for its batch, which runs on its own connection (frmAsyncDML) and reports to the log list.</summary>
+    Private Shared Sub runConversionStep(ByVal a_step As String)
         Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
-            For Each l_chk As CheckBox In {f.chkNullDate, f.chkTopic, f.chkEffective, f.chkBody, f.chkLaws, f.chkUpdate, f.chkOpinion, f.chkLawOpinionMerg, f.chkAndroid, f.chkIsIndexCreate}
-                l_chk.Checked = False
+            For Each l_chk As CheckBox In {f.chkNullDate, f.chkTopic, f.chkExecuter, f.chkEffective, f.chkBody, f.chkLaws, f.chkUpdate, f.chkOpinion, f.chkLawOpinionMerg, f.chkAndroid, f.chkIsIndexCreate}
+                l_chk.Checked = l_chk.Name.Equals(a_step)
             Next
             ImportTests.run(f, "btnStart_Click", Nothing, EventArgs.Empty)
-            ' the batch runs on its own connection (frmAsyncDML); its outcome comes to the log list
             For i As Integer = 1 To 200
                 If f.lstRes.Items.Cast(Of Object).Any(Function(x) x.ToString.Contains(" rows ") OrElse x.ToString.Contains(" error ")) Then Exit For
                 Application.DoEvents()
                 System.Threading.Thread.Sleep(50)
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExecuterConversionRunsItsBatch()
+        RenteFen.mdlDB.SQLExecCMD("delete from LWEXECUTOR where f_lwlawid=990005 delete from cmorganization where id in (990006,990007)")
+        RenteFen.mdlDB.SQLExecCMD("insert into cmorganization (id,caption) values (990006,'وزارت'),(990007,'سازمان') insert into LWEXECUTOR (f_lwlawid,F_CMORGANIZATIONID) values (990005,990006),(990005,990007)")
+        runConversionStep("chkExecuter")
         Assert.Equal(",990006,990007,", sqlRows("select executerid from approvedexecuter where F_LWLawID=990005"))
     End Sub
 
     <Fact>
     Public Sub EffectiveConversionWritesTheLastLawsGroup()
         RenteFen.mdlDB.SQLExecCMD("delete from LWLAWCHANGE where id in (990010,990011) insert into LWLAWCHANGE (id,F_LWLAWID_EFFECTED,F_LWLAWID_EFFECTIVE) values (990010,99900010,1),(990011,99900010,2)")
-        Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
-            For Each l_chk As CheckBox In {f.chkNullDate, f.chkTopic, f.chkExecuter, f.chkBody, f.chkLaws, f.chkUpdate, f.chkOpinion, f.chkLawOpinionMerg, f.chkAndroid, f.chkIsIndexCreate}
-                l_chk.Checked = False
-            Next
-            ImportTests.run(f, "btnStart_Click", Nothing, EventArgs.Empty)
-            For i As Integer = 1 To 200
-                If f.lstRes.Items.Cast(Of Object).Any(Function(x) x.ToString.Contains(" rows ") OrElse x.ToString.Contains(" error ")) Then Exit For
-                Application.DoEvents()
-                System.Threading.Thread.Sleep(50)
-            Next
-        End Using
+        runConversionStep("chkEffective")
         ' the affected law with the highest id closes the run: its group is written too
         Assert.Equal(",1,2,", sqlRows("select effectiveid from approvedeffective where F_LWLawID=99900010"))
     End Sub
