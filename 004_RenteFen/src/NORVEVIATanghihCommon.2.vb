@@ -171,7 +171,7 @@ Partial Public Class NORVEVIATanghihCommon
             Dim lv_cap2 As String = mdlDB.sd(Replace(mdlDB.getContentPersian(a_cap).Trim, "  ", " ")).ToString.Trim
             ' Stage 1 compares the whole title in several spellings. The patterns carry no %, so
             ' LIKE behaves as equality unless the title itself holds wildcard characters.
-            lv_dt = mdlDB.getDT("select sno,caption,isnull(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
+            lv_dt = mdlDB.getDT("select sno,caption,coalesce(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
                                                          "approverdesc  from lwlaw" & _
                                                          " where islaw<>0 and ( " & _
            "ltrim(rtrim(replace(caption,'  ',' '))) like '" & sqlQuoteText(lv_cap) & "' " & _
@@ -217,7 +217,7 @@ Partial Public Class NORVEVIATanghihCommon
                     End If
                 Next
                 If lv_strQ.Trim <> "" Then
-                    lv_dt = mdlDB.getDT("select sno,caption,isnull(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
+                    lv_dt = mdlDB.getDT("select sno,caption,coalesce(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
                                                                "approverdesc  from lwlaw" & _
                                                                " where  islaw<>0 and ( " & _
                         " " & lv_strQ & _
@@ -302,7 +302,7 @@ Partial Public Class NORVEVIATanghihCommon
                         End If
                     Next
                     If lv_strQ1.Trim <> "" Then
-                        lv_dt = mdlDB.getDT("select sno,caption,isnull(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
+                        lv_dt = mdlDB.getDT("select sno,caption,coalesce(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
                                                                "approverdesc  from lwlaw" & _
                                                                " where  islaw<>0 and ( " & _
                             lv_strQ1 & _
@@ -344,7 +344,7 @@ Partial Public Class NORVEVIATanghihCommon
                         End If
                     Next
                     If lv_strQ2.Trim <> "" Then
-                        lv_dt = mdlDB.getDT("select sno,caption,isnull(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
+                        lv_dt = mdlDB.getDT("select sno,caption,coalesce(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
                                                                "approverdesc  from lwlaw" & _
                                                                " where  islaw<>0 and ( " & _
                             " " & lv_strQ2 & _
@@ -433,7 +433,7 @@ Partial Public Class NORVEVIATanghihCommon
                     lv_strQ3.Append(" ) ")
                 Next
                 If lv_strQ3.Length > 0 Then
-                    lv_dt = mdlDB.getDT("select sno,caption,isnull(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
+                    lv_dt = mdlDB.getDT("select sno,caption,coalesce(APPROVEDATE,'') APPROVEDATELast,100.00001 perc1,id originid," & _
                            "approverdesc" & _
                        " from lwlaw" & _
                        " where  islaw<>0 and ( " & _

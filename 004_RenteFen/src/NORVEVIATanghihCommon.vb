@@ -324,7 +324,7 @@ Partial Public Class NORVEVIATanghihCommon
         If a_sno.Trim.Equals("") Then
             Return 0
         End If
-        Dim l_dtLwSec As DataTable = getDT("select se.id,se.SECTIONLEVEL, b.id sectypeId,isnull(se.SECTIONTYPENOTEXT,'') SECTIONTYPENOTEXT,se.SECTIONTYPENO,se.FULLPATH,se.TEXTORDER from   lwsection se inner join  lwlawstructure s on se.F_LWLAWSTRUCTUREID=s.ID inner join cmbasetable b on s.F_BASETABLEID_SECTIONTYPE=b.id  where se.F_LWLAWID in (select id from lwlaw where sno=" + Val(a_sno).ToString + ") order by se.TEXTORDER", l_pls + "..getSecDT.SNO" + a_sno.Trim)
+        Dim l_dtLwSec As DataTable = getDT("select se.id,se.SECTIONLEVEL, b.id sectypeId,coalesce(se.SECTIONTYPENOTEXT,'') SECTIONTYPENOTEXT,se.SECTIONTYPENO,se.FULLPATH,se.TEXTORDER from   lwsection se inner join  lwlawstructure s on se.F_LWLAWSTRUCTUREID=s.ID inner join cmbasetable b on s.F_BASETABLEID_SECTIONTYPE=b.id  where se.F_LWLAWID in (select id from lwlaw where sno=" + Val(a_sno).ToString + ") order by se.TEXTORDER", l_pls + "..getSecDT.SNO" + a_sno.Trim)
         Dim l_dtSecTypes As DataTable = getDT("select distinct id,CAPTION from  cmbasetable  where id in (select F_BASETABLEID_SECTIONTYPE from lwlawstructure s where s.F_LWLAWID in (select id from lwlaw where sno=" + Val(a_sno).ToString + ") )", l_pls + "..getLwStructure.SNO" + a_sno.Trim)
         Dim l_sectypeId As Decimal = 0
         Dim l_sectypeCap As String = ""

@@ -264,7 +264,7 @@ Public Class frmImportFromWord
         Dim rowo As DataRow = Nothing
         ' Row ids are rowOrigin plus the Word row number. For example, if the current max id is
         ' 40, rowOrigin is 41 and row 1 gets id 42.
-        Dim rowOrigin As Decimal = getDT("select isnull(max(id),0)+1 from approvedimported ", THIS_FORM_NAME & ".getApprovedImportedMaxID").Rows(0).Item(0)
+        Dim rowOrigin As Decimal = getDT("select coalesce(max(id),0)+1 from approvedimported ", THIS_FORM_NAME & ".getApprovedImportedMaxID").Rows(0).Item(0)
         Dim firstRowTitleLawCaption As String = ""
         Dim rowTitleCaptionAsMohit As String = getRowCapTejarat()
         ' FieldType is the index of the cell being filled. 0 means no row is open, 1 means a row
@@ -578,7 +578,7 @@ Public Class frmImportFromWord
                                                 ' This is the law's first section. isnull gives 0
                                                 ' when the law has no sections, and the link is then
                                                 ' written with section 0.
-                                                Dim firstSecIdOfPlan As Decimal = getDT("select isnull(min(id),0) from lwsection where f_lwlawid=" & rowo.Item("originid").ToString.Trim(), THIS_FORM_NAME & ".4").Rows(0).Item(0)
+                                                Dim firstSecIdOfPlan As Decimal = getDT("select coalesce(min(id),0) from lwsection where f_lwlawid=" & rowo.Item("originid").ToString.Trim(), THIS_FORM_NAME & ".4").Rows(0).Item(0)
 
                                                 ' planstate is 1 for a main relation and 2
                                                 ' otherwise. Both the Arabic and the Persian

@@ -53,7 +53,7 @@ Partial Public Class frmRailWayImport
         Catch ex As Exception
 
         End Try
-        strSQL = "select isnull(max(id),0)+1 from approvedrailway "
+        strSQL = "select coalesce(max(id),0)+1 from approvedrailway "
         appCategory = getSQLiteNahadDT(strSQL, Nothing, "").Rows(0).Item(0)
         noteBuilder = New StringBuilder("")
         For ii As Integer = LBound(mainDocArr) To UBound(mainDocArr)
