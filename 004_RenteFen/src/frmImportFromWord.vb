@@ -658,7 +658,7 @@ Public Class frmImportFromWord
                                             & "احکام مرتبط با کد:" & rowo.Item("bodyn").ToString.Trim() & vbCrLf _
                                             & "کد " & plancap.Trim() & " " & rowo.Item("lwplanrel").ToString.Trim() & vbCrLf _
                                             & " کد اصلي: " & rowo.Item("desc").ToString.Trim()
-                            SQLExecCMD("insert into lwlawnote (id,notetext,f_lwlawid,f_lwsecid,username,f_aipuserid) values((select isnull(max(id),0)+1 from lwlawnote),'" & sqlText(topilTextRail) & "'," & rowo.Item("originid").ToString.Trim() & ",0,'" & sqlText(g_UserCurr.usrname) & "' ," & g_UserCurr.UserId.ToString.Trim() & " ) ", THIS_FORM_NAME & ".9")
+                            SQLExecCMD("insert into lwlawnote (id,notetext,f_lwlawid,f_lwsecid,username,f_aipuserid) values((select coalesce(max(id),0)+1 from lwlawnote),'" & sqlText(topilTextRail) & "'," & rowo.Item("originid").ToString.Trim() & ",0,'" & sqlText(g_UserCurr.usrname) & "' ," & g_UserCurr.UserId.ToString.Trim() & " ) ", THIS_FORM_NAME & ".9")
 
                         Catch ex As Exception
                             MsgBox(ex.Message, MsgBoxStyle.Critical, ("lwlawnote error"))

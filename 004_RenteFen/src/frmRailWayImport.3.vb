@@ -369,7 +369,7 @@ Partial Public Class frmRailWayImport
             dt2.Columns.Remove("appcategorycap")
             ' The data adapter is built on the approvedrailway field list with the appcategorycap
             ' alias removed, since that column is not stored.
-            getSQLDAComplete("select " & Replace(getApprovedRailQFlds(), ",appcategory appcategorycap", "") & " from approvedrailway").Update(dt)
+            getSQLDAComplete("select " & Replace(getApprovedRailQFlds(), ",'' appcategorycap", "") & " from approvedrailway").Update(dt)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, tblNm & " error")
         End Try

@@ -25,6 +25,10 @@ Partial Public Class frmRailWayImport
         Dim planIdNum As Long
         If Not Long.TryParse(f_lwplanid, planIdNum) Then f_lwplanid = "0"
         Dim dtPlan As DataTable = mdlDB.getSQLiteNahadDT("select caption from lwplan where id=" & f_lwplanid, Nothing, "")
+        If dtPlan Is Nothing OrElse dtPlan.Rows.Count = 0 Then
+            MsgBox("شناسه پلان نامعتبر است", MsgBoxStyle.Critical, "")
+            Exit Sub
+        End If
         Dim plancap As String = dtPlan.Rows(0)(0).ToString.Trim
         lblPlanCap.Text = plancap
 
@@ -348,7 +352,7 @@ Partial Public Class frmRailWayImport
                 dtApproved.Rows(dtApproved.Rows.Count - 1)("bodyrail") = addBody
                 If Not lwlawid_body.Trim.Equals("") Then
                     Try
-                        Dim qldNoteIns As String = "insert into lwlawnote (id,notetext,f_lwlawid,f_lwsecid,username,f_aipuserid) values((select isnull(max(id),0)+1 from lwlawnote),'" & Replace(mNote & vbCrLf & addBody, "'", "''") & "'," & lwlawid_body.Trim & ",0,'system' ," & g_UserCurr.UserId.ToString.Trim & " ) "
+                        Dim qldNoteIns As String = "insert into lwlawnote (id,notetext,f_lwlawid,f_lwsecid,username,f_aipuserid) values((select coalesce(max(id),0)+1 from lwlawnote),'" & Replace(mNote & vbCrLf & addBody, "'", "''") & "'," & lwlawid_body.Trim & ",0,'system' ," & g_UserCurr.UserId.ToString.Trim & " ) "
                         mdlDB.SQLiteNahadExec(qldNoteIns, Nothing, "")
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "lwlawnote error")
@@ -362,7 +366,7 @@ Partial Public Class frmRailWayImport
         Try
             Dim dApp As DataTable = dtApproved.Copy()
             dApp.Columns.Remove("appcategorycap")
-            mdlDB.getSQLDAComplete("select " & Replace(getApprovedRailQFlds(), ",appcategory appcategorycap", "") & " from approvedrailway").Update(dtApproved)
+            mdlDB.getSQLDAComplete("select " & Replace(getApprovedRailQFlds(), ",'' appcategorycap", "") & " from approvedrailway").Update(dtApproved)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, title & " error")
         End Try
