@@ -44,6 +44,7 @@ Partial Public Class frmRailWayImport
                     dt = getSQLiteNahadDT(SQ, Nothing, "")
                 End If
                 If dt.Rows.Count = 0 Then
+                    qry = ""
                     For Each wd As String In allWds
                         If Not wd.Trim.Equals("") Then
                             tmp = getMean(wd)
@@ -68,7 +69,7 @@ Partial Public Class frmRailWayImport
 
             End If
             If dt.Rows.Count = 0 Then
-                Dim allWdsB() As String = Split(a_cap, " ")
+                Dim allWdsB() As String = Split(Replace(Replace(a_cap, "]", ""), "[", ""), " ")
                 Dim num_wd As Integer = 0
 
                 For Each wd As String In allWdsB
@@ -230,6 +231,7 @@ Partial Public Class frmRailWayImport
 
                 ' Each non-blank word starts its own window query. dt is replaced on every pass,
                 ' so after the loop it holds only the last window's rows.
+                Dim b_match As Decimal = 0
                 For i As Integer = LBound(allWds) To UBound(allWds)
                     Dim wd As String = allWds(i)
                     Dim qry As String = ""
@@ -259,7 +261,6 @@ Partial Public Class frmRailWayImport
                             Dim SQ As String = "select sno,caption from lwlaw where " & qry
                             dt = getSQLiteNahadDT(SQ, Nothing, "")
                             If dt.Rows.Count > 0 Then
-                                Dim b_match As Decimal = 0
                                 For Each dr As DataRow In dt.Rows
                                     Dim a_capWCnt As Integer = wordCount(a_cap, " ")
                                     Dim cnt1 As Integer = wordCount(dr.Item("caption").ToString.Trim, " ")
