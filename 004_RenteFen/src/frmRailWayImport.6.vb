@@ -462,7 +462,7 @@ Partial Public Class frmRailWayImport
 
 
         Catch ex As Exception
-            showErrorMSG(ex, "بروزرساني انواع مصوبات موافقتنامه هاي بين المللي")
+            Throw
         End Try
 
     End Sub
