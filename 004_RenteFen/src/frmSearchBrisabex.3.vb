@@ -240,6 +240,9 @@ Partial Public Class frmSearchBrisabex
                     If Not mdlDB.sd(dr("topiccap")).ToString.Trim.Equals("") AndAlso Not IsDBNull(dr("topiccap")) AndAlso Not dr.Row.IsNull("topiccap") Then
                         v_topicCap = dr("topiccap").ToString.Trim
                         v_topicHIERARCHY = dr("HIERARCHY").ToString.Trim
+                    Else
+                        v_topicCap = ""
+                        v_topicHIERARCHY = ""
                     End If
                 End If
 
