@@ -26,7 +26,8 @@ Public Class frmTanghih
 #Region " Show "
 
    Public Sub showTng()
-      If v_lawId = -1 Then Me.Close()
+      If v_lawId = -1 Then Me.Close() : Return
+      chlMatn.Items.Clear() : chlAddKey.Items.Clear()
       Me.Text = Me.Text + " مصوبه: " + v_lawCap
       Dim eles() As String
 
@@ -42,7 +43,7 @@ Public Class frmTanghih
          End If
       Next
 
-      Dim checkwordarray() As String = {"منسوخ", "نسخ", "معتبر", "اعتبار", "نامعتبر", "نا معتبر", "اصلاح", "الحاق", "تغيير", "منتفي", "موقت", "جايگزين", "تفسير", "معلق", "راکد", "مغاير", "لازم الاجرا", "لازم الرعايه", "منتفي"}
+      Dim checkwordarray() As String = {"منسوخ", "نسخ", "معتبر", "اعتبار", "نامعتبر", "نا معتبر", "اصلاح", "الحاق", "تغيير", "منتفي", "موقت", "جايگزين", "تفسير", "معلق", "راکد", "مغاير", "لازم الاجرا", "لازم الرعايه"}
       For Each str As String In checkwordarray
          If str.Trim.Equals("") Then
          Else
