@@ -8,6 +8,7 @@ Public Class frmTanghih
    Public v_lawId As Decimal = -1
    Public v_lawCap As String = ""
    Public v_callerName As String = ""
+   Private v_capForm As String = ""
 #End Region
 
 #Region " Form Event "
@@ -28,7 +29,8 @@ Public Class frmTanghih
    Public Sub showTng()
       If v_lawId = -1 Then Me.Close() : Return
       chlMatn.Items.Clear() : chlAddKey.Items.Clear()
-      Me.Text = Me.Text + " مصوبه: " + v_lawCap
+      If v_capForm.Equals("") Then v_capForm = Me.Text
+      Me.Text = v_capForm + " مصوبه: " + v_lawCap
       Dim eles() As String
 
       eles = Split(v_lawCap, " ")

@@ -1,17 +1,29 @@
 Public Class frmTanghihList
+    Private m_busy As Boolean = False
+    Private m_closeAsked As Boolean = False
+
     ''' <summary>
     ''' search catches its own exceptions, so the cursor is always restored here.
     ''' </summary>
     Private Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
+        If m_busy Then Return
+        m_busy = True
         WaitCursor(Me)
         search()
         DefCursor(Me)
+        m_busy = False
+        If m_closeAsked Then Close()
+    End Sub
+
+    Private Sub frmTanghihList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' A close asked for during a search is done when the search ends.
+        If m_busy Then e.Cancel = True : m_closeAsked = True
     End Sub
 
     Private Sub search()
         Dim PName As String = Me.Name & ".search"
+        Dim oldTxt As String = Text
         Try
-            Dim oldTxt As String = Text
             Text = oldTxt & " - در حال بارگذاري اطلاعات مصوبات داراي پلن لطفا منتظر بمانيد .... "
             ' DoEvents lets the new title text paint before the long queries block the UI thread.
             Application.DoEvents()
@@ -186,10 +198,13 @@ Public Class frmTanghihList
             colLawNo.DisplayIndex = 10
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+        Finally
+            Text = oldTxt
         End Try
     End Sub
 
     Private Sub btnExport2XML_Click(sender As System.Object, e As System.EventArgs) Handles btnExport2XML.Click
+        If m_busy Then Return
         If dgv1.DataSource Is Nothing Then Return
         ' Removing id and lawno from a copy leaves the bound grid table unchanged. The copy
         ' belongs to no DataSet, so it can be added to ds below.
