@@ -159,6 +159,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
     Private Sub export2XML()
         Dim dt As DataTable
         dt = CType(dgv1.DataSource, DataTable)
+        If dt Is Nothing Then Exit Sub
 
         ' DataTable.WriteXml throws when TableName is empty. This renames the grid's bound table
         ' itself.

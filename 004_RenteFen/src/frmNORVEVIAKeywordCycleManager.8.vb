@@ -82,6 +82,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     words = Split(txtSearch.Text, " ")
                 End If
                 For i As Integer = LBound(words) To UBound(words)
+                    If (words(i).Trim.Equals("")) Then Continue For
                     Dim word As String = Replace(words(i), "'", "''")
                     whereSec = ""
                     If (chkIsCaption.Checked) Then whereSec = " l.caption like '%" & word & "%' "

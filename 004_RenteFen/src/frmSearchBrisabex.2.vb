@@ -39,8 +39,7 @@ Partial Public Class frmSearchBrisabex
 
                 Dim words() As String
                 ' With whole-phrase matching, the full text is one pattern. Otherwise it is split
-                ' on single spaces, so two spaces in a row leave an empty piece whose pattern '%%'
-                ' matches any non-null value.
+                ' on single spaces, skipping the empty pieces of repeated or trailing spaces.
                 If (chkIsWordComplete.Checked) Then
                     ReDim words(0)
                     words(0) = txtSearch.Text
@@ -49,6 +48,7 @@ Partial Public Class frmSearchBrisabex
                 End If
 
                 For i As Integer = LBound(words) To UBound(words)
+                    If (words(i).Trim.Equals("")) Then Continue For
                     ' Quotes are doubled so a word containing ' stays inside its SQL string
                     ' literal.
                     Dim word As String = Replace(words(i), "'", "''")
@@ -192,6 +192,7 @@ Partial Public Class frmSearchBrisabex
                 End If
 
                 For i As Integer = LBound(words) To UBound(words)
+                    If (words(i).Trim.Equals("")) Then Continue For
                     Dim word As String = Replace(words(i), "'", "''")
 
                     whereSec = ""

@@ -206,6 +206,7 @@ Partial Public Class frmSearchBrisabex
     End Sub
     Private Sub export2XML()
         Dim dt As DataTable = dgv1.DataSource
+        If dt Is Nothing Then Exit Sub
         ' WriteXml needs the table name set before writing.
         dt.TableName = "mmdotic"
         Dim fsave As New SaveFileDialog

@@ -99,6 +99,7 @@ Public Class frmTopicProcessing
                 vSearchKeys = Split(txtSearch.Text)
             End If
             For i As Integer = LBound(vSearchKeys) To UBound(vSearchKeys)
+                If vSearchKeys(i).Trim.Equals("") Then Continue For
 
                 vAndCls = ""
                 ' Doubling single quotes keeps the key inside the SQL string literal, so ab'c
@@ -125,6 +126,7 @@ Public Class frmTopicProcessing
                     End If
                 End If
 
+                If vAndCls.Trim.Equals("") Then Continue For
                 If vWhereCls.Trim.Equals("") Then
                     vWhereCls = "( " + vAndCls + " ) "
                 Else
@@ -163,6 +165,7 @@ Public Class frmTopicProcessing
                     vWhereCls = vWhereCls + " AND  (" + vAndCls + " ) "
                 End If
             End If
+            If vWhereCls.Trim.Equals("") Then vWhereCls = " 1=1 "
 
             Dim vSQL As String = " select org.caption apcaption, l.RULENO,l.LAWNO,ap.APPROVEDATE,l.caption ,ls.SectionText,ls.TextOrder,ls.StateNo,ls.F_CMBaseTableID_SectionStatus , t.caption topiccap  from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID  inner join lwsection ls on lst.F_SECTIONID=ls.id inner join lwlaw l on l.id=ls.F_lwlawid  inner join LWPHASE p on l.id=p.F_LWLAWID inner join lwapprover ap on p.id=ap.F_LWPHASEID  INNER JOIN cmorganization org on org.id=ap.F_CMORGANIZATIONID  where " + vWhereCls + "  ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC "
             Dim conn As SQLiteConnection = Nothing
@@ -181,10 +184,15 @@ Public Class frmTopicProcessing
 
     Private Sub btnExport2XML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport2XML.Click
         Dim dt2Export As DataTable = CType(dgv1.DataSource, DataTable)
+        If dt2Export Is Nothing Then Exit Sub
         ' WriteXml names each row element after TableName.
         dt2Export.TableName = "mmdotic"
-        dt2Export.WriteXml("e:\mmdotic.xml")
-        MsgBox("export 2 xml e:\mmdotic.xml completed")
+        Try
+            dt2Export.WriteXml("e:\mmdotic.xml")
+            MsgBox("export 2 xml e:\mmdotic.xml completed")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
+        End Try
     End Sub
 
  
