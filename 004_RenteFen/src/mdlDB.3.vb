@@ -116,12 +116,15 @@ Partial Module mdlDB
         dbFilePath.CheckPathExists = True
         dbFilePath.InitialDirectory = l_st
         dbFilePath.RestoreDirectory = True
+        Dim l_histKey As String
         If a_txtBox.Name.Equals("txtSQLiteNahadDBFilePath") Then
-            ' DefaultExt also serves as the SaveSetting key, so each box keeps its own history
+            ' l_histKey is the SaveSetting key, so each box keeps its own history
             ' entry.
-            dbFilePath.DefaultExt = "LawBrowser4.db"
+            l_histKey = "LawBrowser4.db"
+            dbFilePath.DefaultExt = "db"
         Else
-            dbFilePath.DefaultExt = "mmdotic.mmn"
+            l_histKey = "mmdotic.mmn"
+            dbFilePath.DefaultExt = "mmn"
         End If
 
         dbFilePath.Filter = a_extention
@@ -130,7 +133,7 @@ Partial Module mdlDB
         ' old values.
         If dbFilePath.FileName.Trim <> "" Then
             a_txtBox.Text = dbFilePath.FileName
-            SaveSetting("aipmdoticpnl", "history", dbFilePath.DefaultExt, a_txtBox.Text)
+            SaveSetting("aipmdoticpnl", "history", l_histKey, a_txtBox.Text)
         End If
     End Sub
 
@@ -291,7 +294,7 @@ Partial Module mdlDB
     End Function
 
     Function getLawBodyHTML1(ByVal a_lawId As Decimal) As String
-        Dim l_sql As String = " SELECT ls.SectionText, ls.TextOrder, ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,isnull(l.F_CMBASETABLEID_LASTSTATUS,0) lwstatus,ls.id FROM lwsection ls inner join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC"
+        Dim l_sql As String = " SELECT ls.SectionText, ls.TextOrder, ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,coalesce(l.F_CMBASETABLEID_LASTSTATUS,0) lwstatus,ls.id FROM lwsection ls inner join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC"
         Dim dtSection, dtLog As DataTable
         Dim r As String
         Dim prevOrder, lawStatus As Integer

@@ -6,7 +6,7 @@ Partial Module mdlDB
         Dim v_cKey As String = "mdlDB.getLawBodyHTML.lwID." & a_lawId.ToString.Trim
         '--------------------
         'get matn
-        Dim v_dt As DataTable = getDT(" SELECT ls.SectionText, ls.TextOrder, ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,isnull(l.F_CMBASETABLEID_LASTSTATUS,0) lwstatus,ls.id " & _
+        Dim v_dt As DataTable = getDT(" SELECT ls.SectionText, ls.TextOrder, ls.StateNo,ls.F_CMBaseTableID_SectionStatus ,ls.F_LWLawID,coalesce(l.F_CMBASETABLEID_LASTSTATUS,0) lwstatus,ls.id " & _
                                       "FROM lwsection ls inner join lwlaw l on l.id=ls.F_LWLawID where l.id=" & a_lawId.ToString.Trim & _
                                       " ORDER BY ls.F_LWLawID ASC , ls.TextOrder ASC,  ls.StateNo DESC", _
                                       v_cKey & ".getLwMatnPrim")
@@ -17,7 +17,7 @@ Partial Module mdlDB
         Dim v_dtTaghti As DataTable = getDT("select lp.sectext,lp.f_lwlawsecid  from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid where  not lp.sectext is null and rtrim(ltrim(lp.sectext))<>''", v_cKey & ".getSecPlansTaghti")
         v_dtTaghti.DefaultView.Sort = "sectext"
         'topic
-        Dim v_dtTopic As DataTable = getDT("select t.caption topiccap ,lst.F_LWLAwID,isnull(lst.F_SectionID,0) F_SectionID from lwsectiontopic lst inner join lwtopic t on lst.F_TOPICID=t.id where lst.F_LWLAwID=" & a_lawId.ToString.Trim, v_cKey & ".getSecTopic")
+        Dim v_dtTopic As DataTable = getDT("select t.caption topiccap ,lst.F_LWLAwID,coalesce(lst.F_SectionID,0) F_SectionID from lwsectiontopic lst inner join lwtopic t on lst.F_TOPICID=t.id where lst.F_LWLAwID=" & a_lawId.ToString.Trim, v_cKey & ".getSecTopic")
         v_dtTopic.DefaultView.Sort = "F_SectionID"
         'plan
         Dim v_dtall As DataTable = getDT("select p.caption,lp.sectext,p.planlevel,lp.planstate,lp.f_lwlawsecid  from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid where lp.f_lwlawsecid in (select id from lwsection where f_lwlawid=" & a_lawId.ToString.Trim & ") ", v_cKey & ".getSecPlansAll")
