@@ -172,6 +172,7 @@ Partial Public Class frmApprovalsPlaning
                     planAsli.DefaultView.RowFilter = "f_lwlawsecid=" + rv("id").ToString().Trim()
                     Dim t_ktitle As String = ""
                     Dim t_kfar As String = ""
+                    Dim t_capsTitle, t_capsFar As New List(Of String)
 
                     Dim t_kta As String = ""
 
@@ -182,28 +183,30 @@ Partial Public Class frmApprovalsPlaning
                         isPlanFinded = True
 
                         ' Plans with no section text are split by planstate: 1 goes to the main
-                        ' list and anything else to the secondary list. The Contains check also
-                        ' skips a caption that is a substring of one already listed.
+                        ' list and anything else to the secondary list. The Contains check
+                        ' skips a caption already listed.
                         If mdlDB.sd(vi("sectext")).ToString().Trim().Equals("") Then
                             If vi("planstate") = 1 Then
-                                If Not t_ktitle.Contains(vi("caption").ToString().Trim()) Then
+                                If Not t_capsTitle.Contains(vi("caption").ToString()) Then
+                                    t_capsTitle.Add(vi("caption").ToString())
                                     t_ktitle = t_ktitle & vi("caption") & "-"
                                 End If
                             Else
-                                If Not t_kfar.Contains(vi("caption").ToString().Trim()) Then
+                                If Not t_capsFar.Contains(vi("caption").ToString()) Then
+                                    t_capsFar.Add(vi("caption").ToString())
                                     t_kfar = t_kfar & vi("caption") & "-"
                                 End If
                             End If
                         Else
 
                             If firststr.Trim().Equals(mdlDB.sd(vi("sectext")).ToString().Trim()) Then
-                                t_kta = t_kta + vi("caption").ToString().Trim()
+                                t_kta = t_kta + vi("caption").ToString().Trim() & "-"
                             Else
 
                                 ' Plan rows are sorted by sectext then caption, so rows sharing a
-                                ' sectext arrive together. A repeated sectext appends its caption
-                                ' with no separator. For example, rows (A,x),(A,y),(B,z) give `<a
-                                ' href="#">A</a>:x-y | <a href="#">B</a>:z-`.
+                                ' sectext arrive together. A repeated sectext appends only its
+                                ' caption. For example, rows (A,x),(A,y),(B,z) give `<a
+                                ' href="#">A</a>:x-y- | <a href="#">B</a>:z-`.
                                 t_kta = t_kta & IIf(t_kta.Trim().Equals(""), "", " | ") &
                                     "<a href=" & Chr(34) &
                                     "#" & Chr(34) & ">" & mdlDB.sd(vi("sectext")).ToString().Trim() &
@@ -411,6 +414,7 @@ Partial Public Class frmApprovalsPlaning
                     planAsli.DefaultView.RowFilter = "f_lwlawsecid=" + rv("id").ToString().Trim()
                     Dim t_ktitle As String = ""
                     Dim t_kfar As String = ""
+                    Dim t_capsTitle, t_capsFar As New List(Of String)
 
                     Dim t_kta As String = ""
                     Dim firststr As String = ""
@@ -419,18 +423,20 @@ Partial Public Class frmApprovalsPlaning
                         isPlanFinded = True
                         If (mdlDB.sd(vi("sectext")).ToString().Trim().Equals("")) Then
                             If vi("planstate") = 1 Then
-                                If Not t_ktitle.Contains(vi("caption").ToString().Trim()) Then
+                                If Not t_capsTitle.Contains(vi("caption").ToString()) Then
+                                    t_capsTitle.Add(vi("caption").ToString())
                                     t_ktitle = t_ktitle & vi("caption") & "-"
                                 End If
                             Else
-                                If Not t_kfar.Contains(vi("caption").ToString().Trim()) Then
+                                If Not t_capsFar.Contains(vi("caption").ToString()) Then
+                                    t_capsFar.Add(vi("caption").ToString())
                                     t_kfar = t_kfar & vi("caption") & "-"
                                 End If
                             End If
                         Else
 
                             If firststr.Trim().Equals(mdlDB.sd(vi("sectext")).ToString().Trim()) Then
-                                t_kta = t_kta + vi("caption").ToString().Trim()
+                                t_kta = t_kta + vi("caption").ToString().Trim() & "-"
                             Else
                                 t_kta = t_kta & IIf(t_kta.Trim().Equals(""), "", " | ") &
                                     "<a href=" & Chr(34) &

@@ -77,6 +77,7 @@ Partial Module mdlDB
                     v_dtall.DefaultView.RowFilter = "f_lwlawsecid=" & DRV("id").ToString.Trim()
                     Dim v_strplainM As String = ""
                     Dim v_strplainA As String = ""
+                    Dim v_capsM, v_capsA As New List(Of String)
                     Dim v_strplainTq As String = ""
                     Dim LastSectx As String = ""
                     For Each TDR As DataRowView In v_dtall.DefaultView
@@ -84,17 +85,19 @@ Partial Module mdlDB
                         If sd(TDR("sectext")).ToString.Trim.Equals("") Then
                             'main plan
                             If TDR("planstate") = 1 Then
-                                If Not v_strplainM.Contains(TDR("caption").ToString.Trim) Then
+                                If Not v_capsM.Contains(TDR("caption").ToString) Then
+                                    v_capsM.Add(TDR("caption").ToString)
                                     v_strplainM = v_strplainM & TDR("caption") & "-"
                                 End If
                             Else
-                                If Not v_strplainA.Contains(TDR("caption").ToString.Trim) Then
+                                If Not v_capsA.Contains(TDR("caption").ToString) Then
+                                    v_capsA.Add(TDR("caption").ToString)
                                     v_strplainA = v_strplainA & TDR("caption") & "-"
                                 End If
                             End If
                         Else
                             If LastSectx.Trim.Equals(sd(TDR("sectext")).ToString.Trim) Then
-                                v_strplainTq &= TDR("caption").ToString.Trim
+                                v_strplainTq &= TDR("caption").ToString.Trim & "-"
                             Else
                                 v_strplainTq = v_strplainTq & IIf(v_strplainTq.Trim.Equals(""), "", " | ") &
                                     "<a href=" & Chr(34) & "#" & Chr(34) & ">" & sd(TDR("sectext")).ToString.Trim & "</a>" &
@@ -139,6 +142,7 @@ Partial Module mdlDB
         v_dtall.DefaultView.Sort = "sectext,caption"
         Dim v_strplainM As String = ""
         Dim v_strplainA As String = ""
+        Dim v_capsM, v_capsA As New List(Of String)
         Dim v_strplainTq As String = ""
         Dim LastSectx As String = ""
         a_hasPlan = False
@@ -147,17 +151,19 @@ Partial Module mdlDB
             If sd(TDR("sectext")).ToString.Trim.Equals("") Then
                 'main plan
                 If TDR("planstate") = 1 Then
-                    If Not v_strplainM.Contains(TDR("caption").ToString.Trim) Then
+                    If Not v_capsM.Contains(TDR("caption").ToString) Then
+                        v_capsM.Add(TDR("caption").ToString)
                         v_strplainM = v_strplainM & TDR("caption") & "-"
                     End If
                 Else
-                    If Not v_strplainA.Contains(TDR("caption").ToString.Trim) Then
+                    If Not v_capsA.Contains(TDR("caption").ToString) Then
+                        v_capsA.Add(TDR("caption").ToString)
                         v_strplainA = v_strplainA & TDR("caption") & "-"
                     End If
                 End If
             Else
                 If LastSectx.Trim.Equals(sd(TDR("sectext")).ToString.Trim) Then
-                    v_strplainTq &= TDR("caption").ToString.Trim
+                    v_strplainTq &= TDR("caption").ToString.Trim & "-"
                 Else
                     v_strplainTq = v_strplainTq & IIf(v_strplainTq.Trim.Equals(""), "", " | ") &
                         "<a href=" & Chr(34) & "#" & Chr(34) & ">" & sd(TDR("sectext")).ToString.Trim & "</a>" &
