@@ -75,7 +75,7 @@ Partial Module mdlDB
 
         ElseIf a_word.Contains("هیات") Then
             Dim lst As String = MReplace(a_word, "هیات", "هیأت")
-            lst &= MReplace(a_word, "هیات", "هيأت")
+            lst &= vbCrLf & MReplace(a_word, "هیات", "هيأت")
             lst &= vbCrLf & MReplace(a_word, "هیات", "هیئت")
             lst &= vbCrLf & MReplace(a_word, "هیات", "هيئت")
             Return lst
@@ -90,7 +90,7 @@ Partial Module mdlDB
         ElseIf a_word.Contains("هیأت") Then
             Dim lst As String = MReplace(a_word, "هیأت", "هیات")
 
-            lst &= MReplace(a_word, "هیأت", "هيات")
+            lst &= vbCrLf & MReplace(a_word, "هیأت", "هيات")
             lst &= vbCrLf & MReplace(a_word, "هیأت", "هیئت")
             lst &= vbCrLf & MReplace(a_word, "هیأت", "هيئت")
             Return lst
@@ -105,7 +105,7 @@ Partial Module mdlDB
         ElseIf a_word.Contains("هیئت") Then
             Dim lst As String = MReplace(a_word, "هیئت", "هیأت")
 
-            lst &= MReplace(a_word, "هیئت", "هيأت")
+            lst &= vbCrLf & MReplace(a_word, "هیئت", "هيأت")
             lst &= vbCrLf & MReplace(a_word, "هیئت", "هیات")
             lst &= vbCrLf & MReplace(a_word, "هیئت", "هيات")
 
@@ -113,7 +113,7 @@ Partial Module mdlDB
 
         ElseIf a_word.Contains("پزشگ") Then
             Dim lst As String = MReplace(a_word, "پزشگ", "پزشک")
-            lst &= MReplace(a_word, "پزشگ", "پزشك")
+            lst &= vbCrLf & MReplace(a_word, "پزشگ", "پزشك")
             lst &= vbCrLf & "طبيب"
             lst &= vbCrLf & "طبیب"
             lst &= vbCrLf & "دکتر"
@@ -121,7 +121,7 @@ Partial Module mdlDB
 
         ElseIf a_word.Contains("پزشک") Then
             Dim lst As String = MReplace(a_word, "پزشک", "پزشگ")
-            lst &= MReplace(a_word, "پزشک", "پزشك")
+            lst &= vbCrLf & MReplace(a_word, "پزشک", "پزشك")
             lst &= vbCrLf & "طبيب"
             lst &= vbCrLf & "طبیب"
             lst &= vbCrLf & "دکتر"
@@ -129,7 +129,7 @@ Partial Module mdlDB
 
         ElseIf a_word.Contains("پزشك") Then
             Dim lst As String = MReplace(a_word, "پزشك", "پزشک")
-            lst &= MReplace(a_word, "پزشك", "پزشگ")
+            lst &= vbCrLf & MReplace(a_word, "پزشك", "پزشگ")
             lst &= vbCrLf & "طبيب"
             lst &= vbCrLf & "طبیب"
             lst &= vbCrLf & "دکتر"
