@@ -329,9 +329,9 @@ Partial Module mdlDB
             End If
 
             If a_content.Contains("موجر") Then
-                a_content = Replace(a_content, "موجر", "موجر")
-            ElseIf a_content.Contains("موجر") Then
-                a_content = Replace(a_content, "موجر", "موجر")
+                a_content = Replace(a_content, "موجر", "مؤجر")
+            ElseIf a_content.Contains("مؤجر") Then
+                a_content = Replace(a_content, "مؤجر", "موجر")
             End If
 
 
@@ -401,7 +401,7 @@ Partial Module mdlDB
 
         Dim ret As String = "Black"
 
-        Select Case a_statusId
+        Select Case stNo
 
 
             Case 1
