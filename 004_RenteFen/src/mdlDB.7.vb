@@ -9,7 +9,7 @@ Partial Module mdlDB
     Public Function getLawStatusColor_Color(ByVal a_statusId As String) As System.Drawing.Color
         Dim v_statusId As Integer = CInt(IIf(a_statusId.Trim.Equals(""), 1, Val(a_statusId)))
         Dim l_color As System.Drawing.Color = System.Drawing.Color.Black
-        Select Case a_statusId
+        Select Case v_statusId
             Case 1 'The Valid
                 Return System.Drawing.Color.Black
             Case 2 'Correspondence
