@@ -67,7 +67,7 @@ Partial Module mdlDB
         Get
             If v_dtLwTopic Is Nothing Then
                 Dim caller As String = "mdlDB.dtTopicNahad"
-                v_dtLwTopic = getDT("select ID,CAPTION,isnull(F_PARENTID,0) 'F_PARENTID', HIERARCHY from lwtopic where id=-1", caller)
+                v_dtLwTopic = getDT("select ID,CAPTION,coalesce(F_PARENTID,0) 'F_PARENTID', HIERARCHY from lwtopic where id=-1", caller)
                 getNahadTopicTree(Nothing, v_dtLwTopic)
             End If
 
@@ -86,7 +86,7 @@ Partial Module mdlDB
         Application.DoEvents()
         Dim v_dtx As DataTable = a_dt
         If a_dt Is Nothing Then
-            Dim v_k = "select ID,CAPTION,isnull(F_PARENTID,0) 'F_PARENTID', HIERARCHY from lwtopic order by F_PARENTID,caption"
+            Dim v_k = "select ID,CAPTION,coalesce(F_PARENTID,0) 'F_PARENTID', HIERARCHY from lwtopic order by F_PARENTID,caption"
             v_dtx = getSQLiteNahadDT(v_k)
         End If
         Dim v_dtNext As DataTable = v_dtx.Copy()
@@ -137,6 +137,7 @@ Partial Module mdlDB
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
         Return v_androidCnn
     End Function
@@ -220,7 +221,7 @@ Partial Module mdlDB
 
     Public Function getSQliteDACompleteCust(ByVal a_selectText As String, Optional ByRef a_cnn As SQLiteConnection = Nothing, Optional ByRef a_tran As SQLiteTransaction = Nothing) As SQLiteDataAdapter
         Dim v_cnn As SQLiteConnection = Nothing
-        v_cnn = IIf(Not a_cnn Is Nothing, a_cnn, getSQLiteCnnCust())
+        v_cnn = If(Not a_cnn Is Nothing, a_cnn, getSQLiteCnnCust())
         Dim v_da = New SQLiteDataAdapter(a_selectText, v_cnn)
         Dim cmb = New SQLiteCommandBuilder(v_da)
         v_da.InsertCommand = cmb.GetInsertCommand
@@ -423,11 +424,12 @@ Partial Module mdlDB
                 Try
                     v_sqlCnn.Open()
                 Catch ex As Exception
-
+                    Throw
                 End Try
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
         Return v_sqlCnn
     End Function
@@ -439,6 +441,7 @@ Partial Module mdlDB
             rvCnn.Open()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "SQL New Cnn open faild!!")
+            Throw
         End Try
         Return rvCnn
     End Function
