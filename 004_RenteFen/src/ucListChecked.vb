@@ -67,7 +67,8 @@ Public Class UCListChecked
             v_dt.AcceptChanges()
 
         Catch ex As Exception
-
+            vp_ignoreCheckedChange = False
+            Throw
         End Try
         vp_ignoreCheckedChange = False
 
@@ -109,7 +110,8 @@ Public Class UCListChecked
             v_dt.AcceptChanges()
 
         Catch ex As Exception
-
+            vp_ignoreCheckedChange = False
+            Throw
         End Try
         vp_ignoreCheckedChange = False
 
