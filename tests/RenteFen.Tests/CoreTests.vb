@@ -97,6 +97,25 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub LocalDbModeLoadsTheTopicTree()
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        Try
+            RenteFen.mdlDB.v_SQLiteNadadFilePath = l_file
+            RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
+            RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+            RenteFen.mdlDB.v_useInternetDb = False
+            RenteFen.mdlDB.SQLExecCMD("create table lwtopic (ID integer, CAPTION text, F_PARENTID integer, HIERARCHY text)")
+            RenteFen.mdlDB.SQLExecCMD("insert into lwtopic values (1,'root',null,',1,'),(2,'kid',1,',1,2,')")
+            RenteFen.mdlDB.dtTopicNahad = Nothing
+            Assert.Equal({"root", "kid-root"}, RenteFen.mdlDB.dtTopicNahad.Rows.Cast(Of DataRow).Select(Function(r) r("caption").ToString).ToArray())
+        Finally
+            RenteFen.mdlDB.v_useInternetDb = True
+            RenteFen.mdlDB.dtTopicNahad = Nothing
+            If RenteFen.mdlDB.v_sqliteNahadCnn IsNot Nothing Then RenteFen.mdlDB.v_sqliteNahadCnn.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UserFontComesFromTheUsersSettings()
         SaveSetting("ObraLin", usr.usrname & "UsrPrf", "FNTN", "Arial")
         SaveSetting("ObraLin", usr.usrname & "UsrPrf", "FNTS", "18")
