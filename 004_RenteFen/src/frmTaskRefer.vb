@@ -48,6 +48,7 @@ Public Class frmTaskRefer
             Else
                 SQLExecCMD("update lwplanletter set" & _
                       " querytext='" & Replace(v_codeQ, "'", "''") & "'" & _
+                          ",f_lwCodificationStepid=" & sd(cmbCodeStep.SelectedValue).ToString.Trim & _
                           ",f_aipuserid_sender=" & sd(cmbUserSender.SelectedValue).ToString.Trim & _
                           ",f_aipuserid_rec=" & sd(cmbUser_rec.SelectedValue).ToString.Trim & _
                           ",no1='" & Replace(txtNo1.Text, "'", "''") & "'" & _
