@@ -51,6 +51,14 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub TanghihListWithPlan_GivesBackItsTitleAfterTheSearch()
+        Dim l_mgr As clsManager = signIn()
+        l_mgr.showTanghihListWithPlan("tl")
+        l_mgr.fTngList.btnSearch.PerformClick()
+        Assert.Equal("tl", l_mgr.fTngList.Text)
+    End Sub
+
+    <Fact>
     Public Sub ApprovedRef_ShowsTheSourceAsked()
         signIn()
         Dim l_frm As New frmNORVEVIAApproved

@@ -74,11 +74,28 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub WordFrequency_ExportBeforeAnyWordIsShownWritesNothing()
+        Using f As New RenteFen.frmTopicProcessing
+            run(f, "btnExport2XML_Click", f.btnExport2XML, EventArgs.Empty)
+            Assert.Null(f.dgv1.DataSource)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SearchBrisabex_FindsTitleWordUnderItsTopics()
         Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
             f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
             Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchBrisabex_AnyWordWithATrailingSpaceFindsOnlyItsLaw()
+        Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
+            f.txtSearch.Text = "نخست " : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = False : f.chkIsAND.Checked = False
+            Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
+            Assert.Equal({770001}, rows(f.dgv1).Select(Function(r) CInt(r("id"))).Distinct())
         End Using
     End Sub
 

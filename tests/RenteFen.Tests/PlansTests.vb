@@ -416,6 +416,22 @@ Public Class PlansTests
         Dim r As DataRow = dt("select f_aipuserid_sender,f_lwCodificationStepid from lwplanletter where caption='plnTestNewLetter'").Rows(0)
         Assert.Equal(uid() & "|2", r(0).ToString & "|" & r(1).ToString)
     End Sub
+
+    <Fact>
+    Public Sub LetterStepChangedOnEditIsSaved()
+        exec("delete from lwCodificationStep where id in (5,6)")
+        exec("insert into lwCodificationStep (id,caption) values (5,'plnTestStep5'),(6,'plnTestStep6')")
+        RenteFen.mdlDB.setCurrUser(New RenteFen.NORVEVIAUserCurr(dt("select * from NORVEVIAUser where id=" & uid()).Rows(0)))
+        exec("insert into lwplanletter (caption,f_lwplanid,f_lwCodificationStepid,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg) values ('plnTestStepLetter',1,5," & uid() & "," & uid() & ",0)")
+        Using e As New RenteFen.frmTaskRefer
+            e.Show()
+            e.editForm(CInt(dt("select max(id) from lwplanletter").Rows(0)(0)))
+            Assert.True(e.cmbCodeStep.Enabled)
+            e.cmbCodeStep.SelectedValue = "6"
+            answeringYes(Sub() e.btnPlanReferSave.PerformClick())
+        End Using
+        Assert.Equal("6", dt("select f_lwCodificationStepid from lwplanletter where caption='plnTestStepLetter'").Rows(0)(0).ToString)
+    End Sub
     <Fact>
     Public Sub DateLimitNextDayRollsEsfand29OfCommonYear()
         Using u As New RenteFen.UCDateLimit
