@@ -772,8 +772,8 @@ Public Class frmApprovedStatusMNG
             l_dt.DefaultView.RowFilter = ""
             setGridDT(l_dt)
         Else
-            Dim l_text As String = Replace(txtFilter.Text, "'", "''")
-            Dim l_textPersian As String = Replace(getPersianAlphabetic(txtFilter.Text), "'", "''")
+            Dim l_text As String = escapeRowFilterLike(txtFilter.Text)
+            Dim l_textPersian As String = escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text))
             Dim l_strFilter As String = " (c like '%" & l_text & "%'  or c like '%" & l_textPersian & "%')  "
             If l_dt.Columns.Contains("st") Then l_strFilter &= " or (st like '%" & l_text & "%' OR st like '%" & l_textPersian & "%') "
             If l_dt.Columns.Contains("p") Then l_strFilter &= " or (p like '%" & l_text & "%' OR p like '%" & l_textPersian & "%') "

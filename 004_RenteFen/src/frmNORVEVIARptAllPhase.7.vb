@@ -104,7 +104,7 @@ Partial Public Class frmNORVEVIARptAllPhase
         Dim curDT As DataTable = dgv1.DataSource
         If curDT Is Nothing Then Exit Sub
         Dim l_in As String = "", l_not As String = ""
-        Dim l_txt As String = txtFilter.Text.Trim.Replace("'", "''"), l_txtNot As String = txtFilterNot.Text.Trim.Replace("'", "''")
+        Dim l_txt As String = escapeRowFilterLike(txtFilter.Text.Trim), l_txtNot As String = escapeRowFilterLike(txtFilterNot.Text.Trim)
         For Each l_col As Object() In New Object() {New Object() {"c", chkIsFilterCap, chkIsFilterCapNot}, New Object() {"p", chkIsFilterFullPath, chkIsFilterFullPathNot},
                                                     New Object() {"st", chkIsFilterMatn, chkIsFilterMatnNot}, New Object() {"LawNote", chkIsFilterNote, chkIsFilterNoteNot}}
             If Not curDT.Columns.Contains(l_col(0)) Then Continue For
@@ -186,6 +186,7 @@ Partial Public Class frmNORVEVIARptAllPhase
         frm2.v_activePlanId = Val(sd(cmbPlan.SelectedValue))
         DisplayHtml("<p dir=""rtl"">" & IIf(l_row.Row.Table.Columns.Contains("st"), sd(l_row("st")), sd(l_row("c"))) & "</p>", frm2.wbSecText, True)
         frm2.ShowDialog()
+        frm2.Dispose()
     End Sub
 #End Region
 

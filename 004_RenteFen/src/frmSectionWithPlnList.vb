@@ -666,6 +666,8 @@ Public Class frmSectionWithPlnList
                 Dim html As String = NORVEVIATanghihCommon.DatatableToHTML(curDT, tmpFile, "r=رديف,c=عنوان,p=ماده مرتبط" & Iif(chkIsShowPlanCaps.Checked, ",PlansCap=کد مرتبط", "") & Iif(chkIsShoSectionText.Checked, ",st=متن ماده مرتبط", "") & "," & "LawNote=مستندات و دلايل", True, "", strCols)
                 DisplayHtml(html, wb1, True)
                 splContent.Panel2Collapsed = False
+            Else
+                Exit Sub
             End If
 
             DefCursor(Me)
@@ -1018,6 +1020,7 @@ Public Class frmSectionWithPlnList
         DisplayHtml(t_Div, frm2.wbSecText, True)
 
         frm2.ShowDialog()
+        frm2.Dispose()
     End Sub
 
     Private Sub cntMnu_PrimPlan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntMnu_PrimPlan.Click
@@ -1048,6 +1051,7 @@ Public Class frmSectionWithPlnList
         Dim sqlFilterSpacial As String = sd(chkShowOnlyEmptyPhase2And3.Tag).ToString.Trim
 
         If txtFilter.Text.Trim.Equals("") AndAlso txtFilterNot.Text.Trim.Equals("") Then
+            dgv1.Tag = ""
             curDT.DefaultView.RowFilter = sqlFilterSpacial
             setGridDT(curDT)
             Exit Sub
@@ -1060,17 +1064,17 @@ Public Class frmSectionWithPlnList
                 ' Each term is matched both as typed and in its getPersianAlphabetic form. Include
                 ' terms are OR-ed across the checked columns, so a row is shown if any checked
                 ' column contains the text.
-                strFilter = " (c like '%" + txtFilter.Text + "%'  or c like '%" + getPersianAlphabetic(txtFilter.Text) + "%')  "
+                strFilter = " (c like '%" + escapeRowFilterLike(txtFilter.Text) + "%'  or c like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) + "%')  "
             End If
             If curDT.Columns.Contains("p") AndAlso chkIsFilterFullPath.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (p like '%" & txtFilter.Text & "%' OR p like '%" & getPersianAlphabetic(txtFilter.Text) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (p like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR p like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
             End If
             If curDT.Columns.Contains("st") AndAlso chkIsFilterMatn.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & "  (st like '%" & txtFilter.Text & "%' OR st like '%" & getPersianAlphabetic(txtFilter.Text) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & "  (st like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR st like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
             End If
 
             If curDT.Columns.Contains("LawNote") AndAlso chkIsFilterNote.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (LawNote like '%" & txtFilter.Text & "%' or LawNote like '%" & getPersianAlphabetic(txtFilter.Text) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (LawNote like '%" & escapeRowFilterLike(txtFilter.Text) & "%' or LawNote like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
             End If
         End If
 
@@ -1081,17 +1085,17 @@ Public Class frmSectionWithPlnList
             If chkIsFilterCapNot.Checked Then
                 ' Exclusion terms are AND-ed, so a row is hidden if any checked column contains
                 ' the text.
-                strFilterNot = " (not c like '%" + txtFilterNot.Text + "%'  and not c like '%" + getPersianAlphabetic(txtFilterNot.Text) + "%')  "
+                strFilterNot = " (not c like '%" + escapeRowFilterLike(txtFilterNot.Text) + "%'  and not c like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) + "%')  "
             End If
             If curDT.Columns.Contains("p") AndAlso chkIsFilterFullPathNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not p like '%" & txtFilterNot.Text & "%' AND not p like '%" & getPersianAlphabetic(txtFilterNot.Text) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not p like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%' AND not p like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
             End If
             If curDT.Columns.Contains("st") AndAlso chkIsFilterMatnNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & "  (not st like '%" & txtFilterNot.Text & "%'  AND not  st like '%" & getPersianAlphabetic(txtFilterNot.Text) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & "  (not st like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%'  AND not  st like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
             End If
 
             If curDT.Columns.Contains("LawNote") AndAlso chkIsFilterNoteNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not LawNote like '%" & txtFilterNot.Text & "%'  AND not  LawNote like '%" & getPersianAlphabetic(txtFilterNot.Text) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not LawNote like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%'  AND not  LawNote like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
             End If
         End If
 
@@ -1137,7 +1141,7 @@ Public Class frmSectionWithPlnList
 
         Dim sqlFilter As String = sd(dgv1.Tag).ToString.Trim
 
-        If chkShowOnlyEmptyPhase2And3.Checked Then
+        If chkShowOnlyEmptyPhase2And3.Checked AndAlso curDT.Columns.Contains("LawNote") Then
             ' The empty-note condition is kept in this Tag so changeFilter can reapply it.
             chkShowOnlyEmptyPhase2And3.Tag = " (LawNote='' or LawNote is null) "
             curDT.DefaultView.RowFilter = Iif(sqlFilter.Trim.Equals(""), "", "(" + sqlFilter + ") AND ") & " (LawNote='' or LawNote is null) "
