@@ -106,6 +106,37 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub SectionWithPlanList_EmptyNoteBoxAfterASearchWithoutNotesKeepsTheRows()
+        answeringYes(Sub()
+                         Using f As New RenteFen.frmSectionWithPlnList
+                             f.Show()
+                             f.cmbPlan.SelectedValue = "11"
+                             f.chkIsNasekh.Checked = False
+                             f.chkIsNote.Checked = False
+                             f.txtDateFCode.Text = ""
+                             f.btnSearch.PerformClick()
+                             f.chkShowOnlyEmptyPhase2And3.Checked = True
+                             Assert.Contains(CType(f.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView), Function(r) r("secId").ToString = "1")
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SectionWithPlanList_FilterTermWithAPercentSignFindsTheRow()
+        Dim t As New DataTable
+        For Each n As String In Split("id,secId,c", ",") : t.Columns.Add(n) : Next
+        t.Rows.Add("1", "1", "نرخ 9% ماليات")
+        t.Rows.Add("1", "2", "نرخ 95 ماليات")
+        Using f As New RenteFen.frmSectionWithPlnList
+            f.Show()
+            f.dgv1.DataSource = t
+            f.txtFilter.Text = "9%"
+            run(f, "changeFilter")
+            Assert.Equal({"1"}, CType(f.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(r) r("secId").ToString))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SectionsWithPlansMergedExportKeepsTheLastPartOfALaw()
         Dim t As New DataTable
         For Each n As String In Split("id,secId,c,p,LawNote", ",") : t.Columns.Add(n) : Next
