@@ -69,6 +69,37 @@ Public Class PlansTests
         End Using
     End Sub
 
+    ''' <summary>The plan report's law pane for a law of one section with the given plan codes on it ("plan id,cut text"); the law
+    ''' is removed again.</summary>
+    Private Shared Function lawPaneWithCodes(ByVal a_id As Integer, ParamArray a_codes() As String) As String
+        Dim l_del As String = "delete from lwlawplan where f_lwlawsecid=" & a_id & "1 delete from lwsection where f_lwlawid=" & a_id & " delete from lwlaw where id=" & a_id
+        exec(l_del)
+        exec("insert into lwlaw (id,caption,sno,islaw) values (" & a_id & ",'قانون آزمون کدها'," & a_id & ",1) insert into lwsection (id,f_lwlawid,textorder,stateno,sectiontext,f_cmbasetableid_sectionstatus) values (" & a_id & "1," & a_id & ",1,1,'ماده 1- متن آزمون کدها',1)")
+        For Each l_c As String In a_codes
+            exec("insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext) values (" & Split(l_c, ",")(0) & "," & a_id & "1,'norvevia',1,1,'" & Split(l_c, ",")(1) & "')")
+        Next
+        Try
+            Return RenteFen.mdlDB.getLawBodyHTML(a_id)
+        Finally
+            exec(l_del)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub PlanReportLawPaneListsACodeWhoseCaptionIsPartOfAnother()
+        exec("delete from lwplan where id=99801 insert into lwplan (id,caption,planlevel,plantype,f_parentid,hierarchy) values (99801,'اصول',1,1,0,',99801,')")
+        Try
+            Assert.Contains("1-2-اصول-اصول-", lawPaneWithCodes(99801, "12,", "99801,"))
+        Finally
+            exec("delete from lwplan where id=99801")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PlanReportLawPaneSeparatesEveryCodeOfOneCutText()
+        Assert.Contains(":1-1-تعاريف-1-2-اصول-2-1-حقوق بيماران-", lawPaneWithCodes(99802, "11,متن آزمون", "12,متن آزمون", "21,متن آزمون"))
+    End Sub
+
     <Fact>
     Public Sub TotalLawReportListsCodedSectionsOfLawType()
         Using f As New RenteFen.frmPlanReport
