@@ -103,6 +103,24 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub SearchManual_AllSpellingsFindTheOtherSpellingOfAWord()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9102")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno) values (9102,'قانون نظام پزشگي',1,9102)")
+        Dim l_frm As New frmSearchManual
+        l_frm.Show()
+        l_frm.txtSearch.Text = "پزشک"
+        l_frm.chkIsCaption.Checked = True
+        l_frm.cmnuSearchOptions_AllAbleWords.Checked = True
+        Try
+            l_frm.search()
+            Assert.Contains(CType(l_frm.dgv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "9102")
+        Finally
+            mdlDB.SQLExecCMD("delete from lwlaw where id=9102")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AdminErrorDetection_ListsALawWithoutText()
         signIn()
         mdlDB.SQLExecCMD("delete from lwlaw where id=9101")
