@@ -286,6 +286,21 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub RailwayLawTitlesAreNotLinkedToALawOfAnotherTitle()
+        RenteFen.mdlDB.SQLExecCMD("delete from RailWay_GhanoonRel where id=990005 delete from lwlaw where id=99502")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwlaw (id,caption,sno,islaw) values (99502,'تصميم متخذه كميسيون برنامه نسبت بموافقت با تأمين اعتبار هشتاد ميليون ريال از دويست ميليون ريال مندرج در بند 5 برنامه هاي فوري راه آهن مصوب اسفند ماه 1333',99502,1)" &
+                                  " insert into RailWay_GhanoonRel (id,caption,approveddate,iscompleted) values (990005,'تصمیم متخذه بودجه مجلس شورای ملی دائر به تعیین 35 اتومبیل دولتی جهت اداره دخانیات','',0)")
+        Try
+            Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+                run(f, "btnGhavanin_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.Equal("", RenteFen.mdlDB.getDT("select sno from RailWay_GhanoonRel where id=990005").Rows(0)(0).ToString)
+        Finally
+            RenteFen.mdlDB.SQLExecCMD("delete from RailWay_GhanoonRel where id=990005 delete from lwlaw where id=99502")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RailwayRegulationRowsGetTheirNote()
         RenteFen.mdlDB.SQLExecCMD("delete from RailWayMoghar2 where id=990003")
         RenteFen.mdlDB.SQLExecCMD("insert into RailWayMoghar2 (id,radif,sno1,sno,titlerail,statuscaprail) values (990003,1,'1002',1002,'مقرره آزمون ريلي','معتبر')")
