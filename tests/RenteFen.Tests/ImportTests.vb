@@ -144,6 +144,56 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub RailwayImportOnLocalFileLinksTheLawsSectionsAgain()
+        RenteFen.mdlDB.v_SQLiteNadadFilePath = custDb(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")),
+            "insert into lwplan (id,caption,planlevel) values (761,'بين الملل',1)",
+            "insert into cmbasetable (id,caption) values (99601,'ماده')",
+            "insert into lwlawstructure (id,F_BASETABLEID_SECTIONTYPE,f_lwlawid) values (99601,99601,99601)",
+            "insert into lwlaw (id,caption,sno,islaw,APPROVEDATE) values (99601,'قانون راه آهن محلي',99601,1,'1350/01/01')",
+            "insert into lwsection (id,f_lwlawid,F_LWLAWSTRUCTUREID,textorder,SECTIONTYPENOTEXT,fullpath,sectiontext) values (996011,99601,99601,1,'1','ماده 1','ماده 1- حکم محلي')",
+            "insert into lwlawplan (f_lwplanid,f_lwlawsecid) values (761,996011)")
+        RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
+        RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن محلي", "شـناسـنامه قـانـون", "متن قانون:", "ماده 1- حکم محلي"}))
+        Try
+            RenteFen.mdlDB.v_useInternetDb = False
+            Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer
+                f.txtPlanId.Text = "761"
+                run(f, "frmRailWayImport_Load", Nothing, EventArgs.Empty)
+                run(f, "convertWord2SQL", l_file)
+            End Using
+            Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwlawplan where f_lwplanid=761 and f_lwlawsecid=996011").Rows(0)(0).ToString)
+        Finally
+            RenteFen.mdlDB.v_useInternetDb = True
+            RenteFen.mdlDB.v_sqliteNahadCnn.Close()
+            RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProtocolLawTypeUpdateThatFailsShowsNoSuccess()
+        RenteFen.mdlDB.SQLExecCMD("delete from approvedrailway where id=990101 insert into approvedrailway (id,titlerail,sno) values (990101,'قانون بدون شناسه',990101)")
+        Dim l_seen As New List(Of String), t As New System.Windows.Forms.Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                   l_seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        Try
+            t.Start()
+            Using f As New RenteFen.frmRailWayImport
+                run(f, "btnUpdateProtocolLawType_Click", Nothing, EventArgs.Empty)
+            End Using
+        Finally
+            t.Dispose()
+            RenteFen.mdlDB.SQLExecCMD("delete from approvedrailway where id=990101")
+        End Try
+        Assert.Single(l_seen)
+        Assert.StartsWith("خطا در انجام عمليات", l_seen(0))
+    End Sub
+
+    <Fact>
     Public Sub SnoNumberingCountsEachKindInDateOrder()
         custDb("create table lwlaw (id integer, APPROVEDATE text, APPROVEDATELast text, islaw int, ISREGULATION int, ISOPINION int, ISCONGRESS int, sno decimal)",
                "insert into lwlaw values (1,'1350/01/01',null,1,0,0,0,null),(2,'1351/01/01',null,0,1,0,0,null),(3,null,'1352/01/01',1,0,0,0,null),(4,'1353/01/01',null,0,0,0,1,null)")
