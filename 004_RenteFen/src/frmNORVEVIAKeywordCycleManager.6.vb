@@ -170,13 +170,20 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Next
 
 
-        ' The row is found by the stored view position, so the view's order and filter must not
-        ' change while the basket form is open. Editing is allowed only for this one write.
+        ' The rows are found by their law and section ids, not by the stored view position,
+        ' because dgv1 may have been reloaded or re-sorted while the basket form was open. Editing
+        ' is allowed only for this one write.
         Dim p_dtMain As DataTable = CType(dgv1.DataSource, DataTable)
         p_dtMain.DefaultView.AllowEdit = True
-        p_dtMain.DefaultView.Item(CInt(p_spLawAndRowIndex(2))).Item("favCap") = p_allCap
-        p_dtMain.DefaultView.Item(CInt(p_spLawAndRowIndex(2))).EndEdit()
-        p_dtMain.DefaultView.Item(CInt(p_spLawAndRowIndex(2))).Row.EndEdit()
+        If p_dtMain.Columns.Contains("favCap") Then
+            For Each p_drv As DataRowView In p_dtMain.DefaultView
+                If CDec(p_drv("id")).ToString.Trim.Equals(p_spLawAndRowIndex(0).Trim) AndAlso p_drv("lwsecid").ToString.Trim.Equals(p_spLawAndRowIndex(1).Trim) Then
+                    p_drv("favCap") = p_allCap
+                    p_drv.EndEdit()
+                    p_drv.Row.EndEdit()
+                End If
+            Next
+        End If
         p_dtMain.DefaultView.AllowEdit = False
     End Sub
 

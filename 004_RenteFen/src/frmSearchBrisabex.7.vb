@@ -205,11 +205,17 @@ Partial Public Class frmSearchBrisabex
         ' The view is made editable only for this one write and switched back to read-only
         ' afterwards.
         CType(dgv1.DataSource, DataTable).DefaultView.AllowEdit = True
-        ' The row index was taken from DefaultView when the menu opened, so it is only correct if
-        ' dgv1 still shows the same sorted view.
-        CType(dgv1.DataSource, DataTable).DefaultView.Item(CType(p_lawidSec(2), Integer)).Item("favCap") = p_stCapFav
-        CType(dgv1.DataSource, DataTable).DefaultView.Item(CType(p_lawidSec(2), Integer)).EndEdit()
-        CType(dgv1.DataSource, DataTable).DefaultView.Item(CType(p_lawidSec(2), Integer)).Row.EndEdit()
+        ' The rows are found by their law and section ids, not by the stored row index, because
+        ' dgv1 may have been reloaded or re-sorted while the basket form was open.
+        If CType(dgv1.DataSource, DataTable).Columns.Contains("favCap") Then
+            For Each p_drv As DataRowView In CType(dgv1.DataSource, DataTable).DefaultView
+                If CDec(p_drv.Item("id")).ToString.Trim.Equals(p_lawidSec(0).Trim) AndAlso p_drv.Item("lwsecid").ToString.Trim.Equals(p_lawidSec(1).Trim) Then
+                    p_drv.Item("favCap") = p_stCapFav
+                    p_drv.EndEdit()
+                    p_drv.Row.EndEdit()
+                End If
+            Next
+        End If
         CType(dgv1.DataSource, DataTable).DefaultView.AllowEdit = False
 
     End Sub
