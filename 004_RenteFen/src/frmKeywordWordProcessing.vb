@@ -1500,6 +1500,8 @@ Public Class frmKeywordWordProcessing
                 If Not sd(l_dt.DefaultView.Item(l_row.Index).Item("lid")).ToString.Trim.Equals("") AndAlso
                         Not IsDBNull(l_dt.DefaultView.Item(l_row.Index).Item("lid")) Then
                     l_lwsectionid &= l_dt.DefaultView.Item(l_row.Index).Item("lid").ToString.Trim & ","
+                Else
+                    l_lwsectionid &= "-1,"
                 End If
             Next
         End If

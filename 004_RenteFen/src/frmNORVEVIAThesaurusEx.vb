@@ -901,6 +901,8 @@ Public Class frmNORVEVIAThesaurusEx
                 l_laws = l_laws & l_dt.DefaultView(l_DGVR.Index)("id").ToString.Trim & ","
                 If Not sd(l_dt.DefaultView(l_DGVR.Index)("lid")).ToString.Trim.Equals("") AndAlso Not IsDBNull(l_dt.DefaultView(l_DGVR.Index)("lid")) Then
                     l_sections = l_sections & l_dt.DefaultView(l_DGVR.Index)("lid").ToString.Trim & ","
+                Else
+                    l_sections = l_sections & "-1,"
                 End If
             Next
         End If

@@ -614,9 +614,9 @@ Public Class frmNORVEVIAWordProcessor
     End Sub
 
     ''' <summary>
-    ''' Collects law ids and non-empty section ids of the selected rows as comma-wrapped lists such
-    ''' as ",12,15,". If no row is selected, the current cell's row is used. frmFav receives the
-    ''' lists through the Tag properties.
+    ''' Collects law ids and section ids (-1 for a selected row without one) of the selected rows as
+    ''' comma-wrapped lists such as ",12,15,". If no row is selected, the current cell's row is
+    ''' used. frmFav receives the lists through the Tag properties.
     ''' </summary>
     Private Sub add2Fav()
         If dgv1.SelectedCells Is Nothing Then Exit Sub
@@ -628,6 +628,8 @@ Public Class frmNORVEVIAWordProcessor
                 lwids &= dt.DefaultView(row.Index)("id").ToString.Trim & ","
                 If Not mdlDB.sd(dt.DefaultView(row.Index)("lid")).ToString.Trim.Equals("") AndAlso Not IsDBNull(dt.DefaultView(row.Index)("lid")) Then
                     lwsecids &= dt.DefaultView(row.Index)("lid").ToString.Trim & ","
+                Else
+                    lwsecids &= "-1,"
                 End If
             Next
         End If

@@ -329,7 +329,7 @@ Partial Public Class frmSearchBrisabex
 
     Private Sub wordProcessSelectedBody()
         If dgv1.DataSource Is Nothing Then Exit Sub
-        If dgv1.CurrentCell.RowIndex < 0 Then Exit Sub
+        If dgv1.CurrentCell Is Nothing OrElse dgv1.CurrentCell.RowIndex < 0 Then Exit Sub
         ' Held True while dgvWord is rebound so the change events do not filter dgv1.
         v_ignoreDGVWord = True
         loadWordBlackList()
