@@ -109,6 +109,28 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub SearchBrisabex_BasketChangedAfterANewSearchCaptionsOnlyItsOwnLaw()
+        For Each q As String In {"delete from lwlaw where id between 770011 and 770012", "delete from lwphase where id between 770011 and 770012", "delete from lwfav where id=77011",
+                "insert into lwlaw (id,caption,islaw) values (770011,'سبدآزما يکم',1)", "insert into lwlaw (id,caption,islaw) values (770012,'سبدآزما دوم',1)",
+                "insert into lwphase (id,f_lwlawid) values (770011,770011)", "insert into lwphase (id,f_lwlawid) values (770012,770012)",
+                "insert into lwfav (id,caption,lwlawids,lwlawsectionids,f_lwplanid) values (77011,'سبد جابجايي',',',',',0)"}
+            RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
+        Next
+        Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
+            f.txtSearch.Text = "سبدآزما" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = False
+            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            f.dgv1.CurrentCell = f.dgv1.Rows(0).Cells(1)
+            dismiss(Sub() run(f.cntMenu1_ChangeFav, "OnClick", EventArgs.Empty))
+            Application.OpenForms.OfType(Of RenteFen.frmFavSelect).Single().Close()
+            f.txtSearch.Text = "سبدآزما دوم" : f.chkIsWordComplete.Checked = True
+            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            run(f, "changeFav", ",77011,")
+            Assert.Equal(",770011,", RenteFen.mdlDB.getDT("select lwlawids from lwfav where id=77011").Rows(0)(0).ToString)
+            Assert.Equal("", rows(f.dgv1).Single()("favCap").ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub KeywordCycleManager_ListsThePlansLawsUnderChosenTopics()
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
             Assert.Empty(dismiss(Sub() f.init()))
@@ -227,6 +249,27 @@ Public Class KeywordsTests
             f.dgv1.CurrentCell = f.dgv1.Rows(0).Cells(1)
             dismiss(Sub() run(f.cntApproved_Note, "OnClick", EventArgs.Empty))
             Assert.Contains("ماده 1", f.wb1.Tag.ToString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WordBook_BasketOfAWholeLawAndASectionKeepsThemPaired()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwkeyword where id=77003 insert into lwkeyword (id,caption,wordtype) values (77003,'واژهسبدآزما',0) delete from lwlawindex where f_lwkeywordid=77003 " &
+            "insert into lwlawindex (f_lwlawid,f_lwsectionid,f_lwkeywordid) values (1,1,77003) insert into lwlawindex (f_lwlawid,f_lwsectionid,f_lwkeywordid) values (770001,null,77003)", "KeywordsTests")
+        GetType(RenteFen.NORVEVIATanghihCommon).GetField("v_dtWords", BF Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        Using f As New RenteFen.frmNORVEVIAWordProcessor
+            f.init()
+            f.txtFilter.Text = "واژهسبدآزما"
+            run(f, "txtFilter_KeyPress", f.txtFilter, Enter)
+            f.chkKeyword.SelectedIndex = 0
+            run(f, "chkKeyword_DoubleClick", f.chkKeyword, EventArgs.Empty)
+            For Each r As DataGridViewRow In f.dgv1.Rows : r.Selected = True : Next
+            Dim l_open As List(Of RenteFen.frmFav) = Application.OpenForms.OfType(Of RenteFen.frmFav).ToList
+            run(f.cntApproved_AddFav, "OnClick", EventArgs.Empty)
+            Using l_fav As RenteFen.frmFav = Application.OpenForms.OfType(Of RenteFen.frmFav).Except(l_open).Single()
+                Dim l_laws() As String = l_fav.txtCaption.Tag.ToString.Trim(","c).Split(","c), l_secs() As String = l_fav.txtDesc1.Tag.ToString.Trim(","c).Split(","c)
+                Assert.Equal({"1:1", "770001:-1"}, l_laws.Zip(l_secs, Function(l, s) l & ":" & s).OrderBy(Function(x) x))
+            End Using
         End Using
     End Sub
 
