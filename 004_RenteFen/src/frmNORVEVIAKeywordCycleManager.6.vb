@@ -170,21 +170,25 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Next
 
 
-        ' The rows are found by their law and section ids, not by the stored view position,
-        ' because dgv1 may have been reloaded or re-sorted while the basket form was open. Editing
-        ' is allowed only for this one write.
-        Dim p_dtMain As DataTable = CType(dgv1.DataSource, DataTable)
-        p_dtMain.DefaultView.AllowEdit = True
-        If p_dtMain.Columns.Contains("favCap") Then
-            For Each p_drv As DataRowView In p_dtMain.DefaultView
-                If CDec(p_drv("id")).ToString.Trim.Equals(p_spLawAndRowIndex(0).Trim) AndAlso p_drv("lwsecid").ToString.Trim.Equals(p_spLawAndRowIndex(1).Trim) Then
-                    p_drv("favCap") = p_allCap
-                    p_drv.EndEdit()
-                    p_drv.Row.EndEdit()
-                End If
-            Next
-        End If
-        p_dtMain.DefaultView.AllowEdit = False
+        setFavCap(CType(dgv1.DataSource, DataTable), p_spLawAndRowIndex(0).Trim, p_spLawAndRowIndex(1).Trim, p_allCap)
+    End Sub
+
+    ''' <summary>
+    ''' Writes a_cap as the basket caption of the grid rows of this law and section. The rows are
+    ''' found by their ids, not by a stored view position, because the grid may have been reloaded
+    ''' or re-sorted while the basket form was open. Editing is allowed only for this one write.
+    ''' </summary>
+    Friend Shared Sub setFavCap(ByVal a_dt As DataTable, ByVal a_lawId As String, ByVal a_secId As String, ByVal a_cap As String)
+        If Not a_dt.Columns.Contains("favCap") Then Exit Sub
+        a_dt.DefaultView.AllowEdit = True
+        For Each p_drv As DataRowView In a_dt.DefaultView
+            If CDec(p_drv("id")).ToString.Trim.Equals(a_lawId) AndAlso p_drv("lwsecid").ToString.Trim.Equals(a_secId) Then
+                p_drv("favCap") = a_cap
+                p_drv.EndEdit()
+                p_drv.Row.EndEdit()
+            End If
+        Next
+        a_dt.DefaultView.AllowEdit = False
     End Sub
 
     Friend Shared Function favHoldsPair(ByVal a_dr As DataRow, ByVal a_lawId As String, ByVal a_secId As String) As Boolean

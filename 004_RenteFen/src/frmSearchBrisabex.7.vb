@@ -202,21 +202,7 @@ Partial Public Class frmSearchBrisabex
             End If
 
         Next
-        ' The view is made editable only for this one write and switched back to read-only
-        ' afterwards.
-        CType(dgv1.DataSource, DataTable).DefaultView.AllowEdit = True
-        ' The rows are found by their law and section ids, not by the stored row index, because
-        ' dgv1 may have been reloaded or re-sorted while the basket form was open.
-        If CType(dgv1.DataSource, DataTable).Columns.Contains("favCap") Then
-            For Each p_drv As DataRowView In CType(dgv1.DataSource, DataTable).DefaultView
-                If CDec(p_drv.Item("id")).ToString.Trim.Equals(p_lawidSec(0).Trim) AndAlso p_drv.Item("lwsecid").ToString.Trim.Equals(p_lawidSec(1).Trim) Then
-                    p_drv.Item("favCap") = p_stCapFav
-                    p_drv.EndEdit()
-                    p_drv.Row.EndEdit()
-                End If
-            Next
-        End If
-        CType(dgv1.DataSource, DataTable).DefaultView.AllowEdit = False
+        frmNORVEVIAKeywordCycleManager.setFavCap(CType(dgv1.DataSource, DataTable), p_lawidSec(0).Trim, p_lawidSec(1).Trim, p_stCapFav)
 
     End Sub
 

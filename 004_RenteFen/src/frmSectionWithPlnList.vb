@@ -1058,44 +1058,46 @@ Public Class frmSectionWithPlnList
         End If
 
         Dim strFilter As String = ""
+        Dim t_txt As String = escapeRowFilterLike(txtFilter.Text), t_txtP As String = escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text))
         If Not txtFilter.Text.Trim.Equals("") Then
 
             If chkIsFilterCap.Checked Then
                 ' Each term is matched both as typed and in its getPersianAlphabetic form. Include
                 ' terms are OR-ed across the checked columns, so a row is shown if any checked
                 ' column contains the text.
-                strFilter = " (c like '%" + escapeRowFilterLike(txtFilter.Text) + "%'  or c like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) + "%')  "
+                strFilter = " (c like '%" + t_txt + "%'  or c like '%" + t_txtP + "%')  "
             End If
             If curDT.Columns.Contains("p") AndAlso chkIsFilterFullPath.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (p like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR p like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (p like '%" & t_txt & "%' OR p like '%" & t_txtP & "%') "
             End If
             If curDT.Columns.Contains("st") AndAlso chkIsFilterMatn.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & "  (st like '%" & escapeRowFilterLike(txtFilter.Text) & "%' OR st like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & "  (st like '%" & t_txt & "%' OR st like '%" & t_txtP & "%') "
             End If
 
             If curDT.Columns.Contains("LawNote") AndAlso chkIsFilterNote.Checked Then
-                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (LawNote like '%" & escapeRowFilterLike(txtFilter.Text) & "%' or LawNote like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilter.Text)) & "%') "
+                strFilter = Iif(strFilter.Equals(""), "", strFilter + " or ") & " (LawNote like '%" & t_txt & "%' or LawNote like '%" & t_txtP & "%') "
             End If
         End If
 
 
         Dim strFilterNot As String = ""
+        Dim t_txtNot As String = escapeRowFilterLike(txtFilterNot.Text), t_txtNotP As String = escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text))
         If Not txtFilterNot.Text.Trim.Equals("") Then
 
             If chkIsFilterCapNot.Checked Then
                 ' Exclusion terms are AND-ed, so a row is hidden if any checked column contains
                 ' the text.
-                strFilterNot = " (not c like '%" + escapeRowFilterLike(txtFilterNot.Text) + "%'  and not c like '%" + escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) + "%')  "
+                strFilterNot = " (not c like '%" + t_txtNot + "%'  and not c like '%" + t_txtNotP + "%')  "
             End If
             If curDT.Columns.Contains("p") AndAlso chkIsFilterFullPathNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not p like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%' AND not p like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not p like '%" & t_txtNot & "%' AND not p like '%" & t_txtNotP & "%') "
             End If
             If curDT.Columns.Contains("st") AndAlso chkIsFilterMatnNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & "  (not st like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%'  AND not  st like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & "  (not st like '%" & t_txtNot & "%'  AND not  st like '%" & t_txtNotP & "%') "
             End If
 
             If curDT.Columns.Contains("LawNote") AndAlso chkIsFilterNoteNot.Checked Then
-                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not LawNote like '%" & escapeRowFilterLike(txtFilterNot.Text) & "%'  AND not  LawNote like '%" & escapeRowFilterLike(getPersianAlphabetic(txtFilterNot.Text)) & "%') "
+                strFilterNot = Iif(strFilterNot.Equals(""), "", strFilterNot + " AND ") & " (not LawNote like '%" & t_txtNot & "%'  AND not  LawNote like '%" & t_txtNotP & "%') "
             End If
         End If
 

@@ -79,17 +79,14 @@ Public Class CoreTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub LocalDbModeUsesTheLocalFile()
-        Dim l_file As String = System.IO.Path.GetTempFileName()
+    ' Runs a_body with the program switched to a new local SQLite file, then back to the remote service.
+    Private Shared Sub inLocalDb(ByVal a_body As Action)
         Try
-            RenteFen.mdlDB.v_SQLiteNadadFilePath = l_file
+            RenteFen.mdlDB.v_SQLiteNadadFilePath = System.IO.Path.GetTempFileName()
             RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
             RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
             RenteFen.mdlDB.v_useInternetDb = False
-            RenteFen.mdlDB.SQLExecCMD("create table lwplan (id integer)")
-            RenteFen.mdlDB.SQLExecCMD("insert into lwplan values (7)")
-            Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwplan").Rows(0)(0).ToString)
+            a_body()
         Finally
             RenteFen.mdlDB.v_useInternetDb = True
             If RenteFen.mdlDB.v_sqliteNahadCnn IsNot Nothing Then RenteFen.mdlDB.v_sqliteNahadCnn.Close()
@@ -97,21 +94,25 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub LocalDbModeUsesTheLocalFile()
+        inLocalDb(Sub()
+                      RenteFen.mdlDB.SQLExecCMD("create table lwplan (id integer)")
+                      RenteFen.mdlDB.SQLExecCMD("insert into lwplan values (7)")
+                      Assert.Equal("1", RenteFen.mdlDB.getDT("select count(*) from lwplan").Rows(0)(0).ToString)
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LocalDbModeLoadsTheTopicTree()
-        Dim l_file As String = System.IO.Path.GetTempFileName()
         Try
-            RenteFen.mdlDB.v_SQLiteNadadFilePath = l_file
-            RenteFen.mdlDB.v_SQLiteNadadFilePass = ""
-            RenteFen.mdlDB.v_sqliteNahadCnn = Nothing
-            RenteFen.mdlDB.v_useInternetDb = False
-            RenteFen.mdlDB.SQLExecCMD("create table lwtopic (ID integer, CAPTION text, F_PARENTID integer, HIERARCHY text)")
-            RenteFen.mdlDB.SQLExecCMD("insert into lwtopic values (1,'root',null,',1,'),(2,'kid',1,',1,2,')")
-            RenteFen.mdlDB.dtTopicNahad = Nothing
-            Assert.Equal({"root", "kid-root"}, RenteFen.mdlDB.dtTopicNahad.Rows.Cast(Of DataRow).Select(Function(r) r("caption").ToString).ToArray())
+            inLocalDb(Sub()
+                          RenteFen.mdlDB.SQLExecCMD("create table lwtopic (ID integer, CAPTION text, F_PARENTID integer, HIERARCHY text)")
+                          RenteFen.mdlDB.SQLExecCMD("insert into lwtopic values (1,'root',null,',1,'),(2,'kid',1,',1,2,')")
+                          RenteFen.mdlDB.dtTopicNahad = Nothing
+                          Assert.Equal({"root", "kid-root"}, RenteFen.mdlDB.dtTopicNahad.Rows.Cast(Of DataRow).Select(Function(r) r("caption").ToString).ToArray())
+                      End Sub)
         Finally
-            RenteFen.mdlDB.v_useInternetDb = True
             RenteFen.mdlDB.dtTopicNahad = Nothing
-            If RenteFen.mdlDB.v_sqliteNahadCnn IsNot Nothing Then RenteFen.mdlDB.v_sqliteNahadCnn.Close()
         End Try
     End Sub
 
