@@ -174,7 +174,7 @@ Partial Public Class frmRailWayImport
         Catch ex As Exception
             ' On any error the message is shown and the function returns the sno held at that
             ' moment, which is 0 if none was set yet.
-            MsgBox(ex.Message, 16, "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
             Beep()
         End Try
         Return sno
@@ -327,7 +327,7 @@ Partial Public Class frmRailWayImport
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, 16, "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
             Beep()
         End Try
         Return sno
