@@ -524,7 +524,7 @@ Public Class clsManager
             Application.DoEvents()
 
         Catch ex As Exception
-            MsgBox(a_table & " data erro : " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, a_table & " data")
+            MsgBox(a_table & " data erro : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, a_table & " data")
             If Not l_trn Is Nothing Then l_trn.Rollback()
         End Try
     End Sub
@@ -589,7 +589,7 @@ Public Class clsManager
         Catch ex As Exception
             ' The message includes the statement being built when the error occurred, so the
             ' failing row can be identified.
-            MsgBox(a_table & " data erro : " & Chr(13) & Chr(10) & ex.Message & Chr(13) & Chr(10) & "insert into " & a_table & "(" & l_sqlinto & ") values(" & l_sqlvalues & ")" & Chr(13) & Chr(10) & l_sqlvalues, MsgBoxStyle.Critical, a_table & " data")
+            MsgBox(a_table & " data erro : " & vbCrLf & ex.Message & vbCrLf & "insert into " & a_table & "(" & l_sqlinto & ") values(" & l_sqlvalues & ")" & vbCrLf & l_sqlvalues, MsgBoxStyle.Critical, a_table & " data")
             If Not l_trn Is Nothing Then l_trn.Rollback()
         End Try
     End Sub
@@ -674,7 +674,7 @@ Public Class clsManager
 
                 ' One update statement is queued per row, ended by ";" and CRLF. The rows are only
                 ' sent when the queue reaches 5000 or the loop ends.
-                l_multiQ.Append(" update lwlaw set sno=" & l_sno.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & Chr(13) + Chr(10))
+                l_multiQ.Append(" update lwlaw set sno=" & l_sno.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & vbCrLf)
                 l_recordCount = l_recordCount + 1
                 ' Flush every 5000 statements. For 12,345 rows this sends batches at rows 5000 and
                 ' 10000, and the last 2345 are sent after the loop.
@@ -709,11 +709,11 @@ Public Class clsManager
             v_parentForm.text = l_frmCap & " commit table lwlaw start "
             Application.DoEvents()
             If a_isSQLIte Then l_trn.Commit()
-            v_parentForm.text = l_frmCap & " اتمام عمليات شماره گذاري " & Chr(13) & Chr(10) & " commit table lwlaw end "
+            v_parentForm.text = l_frmCap & " اتمام عمليات شماره گذاري " & vbCrLf & " commit table lwlaw end "
             Application.DoEvents()
             l_dtLaw.Clear()
         Catch ex As Exception
-            MsgBox("lwlaw update error : " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawupdate")
+            MsgBox("lwlaw update error : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawupdate")
             If a_isSQLIte Then
                 If Not l_trn Is Nothing Then l_trn.Rollback()
             End If
@@ -808,11 +808,11 @@ Public Class clsManager
             v_parentForm.text = l_frmCap & " commit table lwlaw start "
             Application.DoEvents()
             l_trn.Commit()
-            v_parentForm.text = l_frmCap & " اتمام عمليات بروزرساني نوع قانون ، وضعيت و تنقيح " & Chr(13) & Chr(10) & " commit table lwlaw of new DB end "
+            v_parentForm.text = l_frmCap & " اتمام عمليات بروزرساني نوع قانون ، وضعيت و تنقيح " & vbCrLf & " commit table lwlaw of new DB end "
             Application.DoEvents()
             l_dtLaw.Clear()
         Catch ex As Exception
-            MsgBox("lwlawupdateTypeStatusTanghih update error : " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawupdateTypeStatusTanghih")
+            MsgBox("lwlawupdateTypeStatusTanghih update error : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawupdateTypeStatusTanghih")
             If Not l_trn Is Nothing Then l_trn.Rollback()
         End Try
         MsgBox(v_parentForm.text, MsgBoxStyle.Information, "")
@@ -867,7 +867,7 @@ Public Class clsManager
             v_parentForm.text = l_frmCap & " اتمام عمليات بروزرساني اطلاعات تنقيحي روي ديتابيس جديد " & " commit table lwsection end "
             Application.DoEvents()
         Catch ex As Exception
-            MsgBox("lwsection update error : " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwsection")
+            MsgBox("lwsection update error : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwsection")
             If Not l_trn Is Nothing Then l_trn.Rollback()
         End Try
         MsgBox(v_parentForm.text, MsgBoxStyle.Information, "")
@@ -1009,7 +1009,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("create lwlawstatus error :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawstatus")
+            MsgBox("create lwlawstatus error :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawstatus")
         End Try
 
         Dim sq As String = ""
@@ -1026,7 +1026,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwsectionedited` err:" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwsectionedited")
+            MsgBox("CREATE TABLE `lwsectionedited` err:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwsectionedited")
         End Try
 
         Try
@@ -1039,7 +1039,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `WordBlackList` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "WordBlackList")
+            MsgBox("CREATE TABLE `WordBlackList` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "WordBlackList")
         End Try
         Try
             sq = " CREATE TABLE `MMKeywordProccessdApproved` "
@@ -1052,7 +1052,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `MMKeywordProccessdApproved` err: " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessdApproved")
+            MsgBox("CREATE TABLE `MMKeywordProccessdApproved` err: " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessdApproved")
         End Try
         Try
             sq = " CREATE TABLE `MMKeywordProccessd` "
@@ -1065,7 +1065,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `MMKeywordProccessd` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessd")
+            MsgBox("CREATE TABLE `MMKeywordProccessd` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessd")
         End Try
         Try
             sq = " CREATE TABLE `MMKeyword` "
@@ -1078,7 +1078,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `MMKeyword` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "MMKeyword")
+            MsgBox("CREATE TABLE `MMKeyword` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeyword")
         End Try
         Try
             sq = " CREATE TABLE `lwlawtype` "
@@ -1091,7 +1091,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox(" CREATE TABLE `lwlawtype` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawtype")
+            MsgBox(" CREATE TABLE `lwlawtype` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawtype")
         End Try
         Try
             sq = " CREATE TABLE `lwlawtanghih` "
@@ -1104,7 +1104,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwlawtanghih` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawtanghih")
+            MsgBox("CREATE TABLE `lwlawtanghih` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawtanghih")
         End Try
         Try
             sq = " CREATE TABLE `lwlawplan` "
@@ -1116,7 +1116,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwlawplan err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawplan")
+            MsgBox("CREATE TABLE `lwlawplan err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawplan")
         End Try
 
         Try
@@ -1124,7 +1124,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwplan` erro :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwplan")
+            MsgBox("CREATE TABLE `lwplan` erro :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwplan")
         End Try
         Try
             sq = " CREATE TABLE `lwlawnote`  (  id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT,  notetext VARCHAR(8000) NOT NULL,f_lwlawid INTEGER NOT NULL  , `f_lwsecid`  integer, username varchar(500) null, f_lwlawtanghihid integer, f_lwlawstatusid integer, f_lwlawid_eff decimal, f_lwsecid_eff decimal, regtime varchar(1000)) "
@@ -1132,7 +1132,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwlawnote` err : " & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwlawnote")
+            MsgBox("CREATE TABLE `lwlawnote` err : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawnote")
         End Try
 
 
@@ -1146,7 +1146,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwfavitems` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwfavitems")
+            MsgBox("CREATE TABLE `lwfavitems` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwfavitems")
         End Try
         Try
             sq = " CREATE TABLE `lwfav` "
@@ -1158,7 +1158,7 @@ Public Class clsManager
             l_trn = Nothing
             SQLiteExecCust(l_ddl, l_trn)
         Catch ex As Exception
-            MsgBox("CREATE TABLE `lwfav` err :" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "lwfav")
+            MsgBox("CREATE TABLE `lwfav` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwfav")
         End Try
         MsgBox(l_cap & " اتمام عمليات ايجاد ساختار در ديتابيس جديد ", MsgBoxStyle.Information, "")
         v_parentForm.text = l_cap
@@ -1441,7 +1441,7 @@ Public Class clsManager
                         End If
                     End If
                 Next
-                l_s = "update lwlaw set APPROVEDATELast='" & l_max.Trim & "' ,F_CMORGANIZATIONIDApprover=" & l_organId.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & Chr(13) & Chr(10)
+                l_s = "update lwlaw set APPROVEDATELast='" & l_max.Trim & "' ,F_CMORGANIZATIONIDApprover=" & l_organId.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & vbCrLf
                 l_sb.Append(l_s)
                 If Not v_parentForm Is Nothing Then
                     v_parentForm.text = "count : " & l_curr.ToString.Trim
@@ -1459,7 +1459,7 @@ Public Class clsManager
             ' This runs last because it reads the F_CMORGANIZATIONIDApprover values set above.
             SQLiteNahadExec("update lwlaw  set approverdesc=(select caption from cmorganization where cmorganization.id=lwlaw.F_CMORGANIZATIONIDApprover)", Nothing, "")
         Catch ex As Exception
-            MsgBox(l_sb.ToString & Chr(13) + Chr(10) & ex.Message, MsgBoxStyle.Critical, "")
+            MsgBox(l_sb.ToString & vbCrLf & ex.Message, MsgBoxStyle.Critical, "")
         End Try
 
     End Sub
@@ -1696,7 +1696,7 @@ Public Class clsManager
                         End If
                     End If
                 Next
-                l_s = "update lwlaw set APPROVEDATELast='" & l_max.Trim & "' ,F_CMORGANIZATIONIDApprover=" & l_organId.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & Chr(13) & Chr(10)
+                l_s = "update lwlaw set APPROVEDATELast='" & l_max.Trim & "' ,F_CMORGANIZATIONIDApprover=" & l_organId.ToString.Trim & "  where id=" & rw("id").ToString.Trim & " ; " & vbCrLf
                 l_sb.Append(l_s)
                 If Not v_parentForm Is Nothing Then
                     v_parentForm.text = "count : " & l_curr.ToString.Trim
@@ -1722,7 +1722,7 @@ Public Class clsManager
             Application.DoEvents()
 
         Catch ex As Exception
-            MsgBox(l_sb.ToString & Chr(13) + Chr(10) & ex.Message, MsgBoxStyle.Critical, "")
+            MsgBox(l_sb.ToString & vbCrLf & ex.Message, MsgBoxStyle.Critical, "")
         End Try
         MsgBox(v_parentForm.text, MsgBoxStyle.Information, "")
         v_parentForm.text = l_cap

@@ -23,7 +23,7 @@ Public Class frmApprovalType
             ' The value must not be Nothing, because its InnerHtml is read below.
             v_elm = value
             Dim wcont As String
-            wcont = "<p dir=" & Chr(34) & "rtl" & Chr(34) & ">" & v_elm.InnerHtml & "</p>"
+            wcont = "<p dir=" & ControlChars.Quote & "rtl" & ControlChars.Quote & ">" & v_elm.InnerHtml & "</p>"
             Call DisplayHtml(wcont, wb1, True, Nothing)
         End Set
     End Property

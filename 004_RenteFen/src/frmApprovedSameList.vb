@@ -80,7 +80,7 @@ Public Class frmApprovedSameList
         Catch ex As Exception
             Me.mnu_updateSameApproved.Enabled = False
             Me.mnu_updateLaw.Enabled = False
-            MsgBox("خطا در دسترسي ها!!!" + Chr(13) + Chr(10) + "جهت جلوگيري از مشکلات حتما به مدير سامانه اطلاع دهيد" + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "")
+            MsgBox("خطا در دسترسي ها!!!" + vbCrLf + "جهت جلوگيري از مشکلات حتما به مدير سامانه اطلاع دهيد" + vbCrLf + ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "")
         End Try
     End Sub
 End Class

@@ -107,9 +107,9 @@ Partial Public Class frmConvertBedasht
             If IsDBNull(dr("F_CMBASETABLEID_LASTSTATUS")) Then dr("F_CMBASETABLEID_LASTSTATUS") = 1
             ' Quotes are stripped because the body goes into the insert without escaping.
             If dr("F_CMBASETABLEID_LASTSTATUS") = 11 Then
-                v_subject = "<p style=" & Chr(34) & "color:" & getLawStatusColor(dr("F_CMBASETABLEID_LASTSTATUS")) & Chr(34) & "><b>تفسير :</b>" & Replace(Replace(v_subject, "'", ""), Chr(34), "") & "</p>"
+                v_subject = "<p style=" & ControlChars.Quote & "color:" & getLawStatusColor(dr("F_CMBASETABLEID_LASTSTATUS")) & ControlChars.Quote & "><b>تفسير :</b>" & Replace(Replace(v_subject, "'", ""), ControlChars.Quote, "") & "</p>"
             Else
-                v_subject = "<p style=" & Chr(34) & "color:" & getLawStatusColor(dr("F_CMBASETABLEID_LASTSTATUS")) & Chr(34) & ">" & Replace(Replace(v_subject, "'", ""), Chr(34), "") & "</p>"
+                v_subject = "<p style=" & ControlChars.Quote & "color:" & getLawStatusColor(dr("F_CMBASETABLEID_LASTSTATUS")) & ControlChars.Quote & ">" & Replace(Replace(v_subject, "'", ""), ControlChars.Quote, "") & "</p>"
             End If
 
             If IsDBNull(dr("SUBJECT")) OrElse dr("SUBJECT").ToString.Trim = "" Then

@@ -19,7 +19,7 @@ Partial Public Class frmRailWayImport
         Dim str As String = Me.Text
         Dim strArray() As String
         ' Lines split on CRLF only; a file with bare LF line endings arrives as a single row.
-        strArray = Split(sFileContent, Chr(13) & Chr(10))
+        strArray = Split(sFileContent, vbCrLf)
 
         Dim nMax As Integer = strArray.Length
 
