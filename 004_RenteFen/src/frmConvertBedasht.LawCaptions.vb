@@ -28,7 +28,7 @@ Partial Public Class frmConvertBedasht
         Dim pdate As String = ""
         Dim idate As String = ""
         Dim appyear As String = ""
-        Dim totalcnt As Integer = CInt(dt.Rows.Count.ToString.Trim)
+        Dim totalcnt As Integer = dt.Rows.Count
         Dim lastlawid As Decimal = 0
         For Each dr As DataRow In dt.Rows
             ' Rows arrive sorted by law id, so only a law's first row (earliest approver date) is

@@ -79,7 +79,7 @@ Partial Public Class frmRailWayImport
                                 Next
                                 ' The id comes from the base plus rows already staged, e.g. base
                                 ' 10 with 3 staged rows gives 14.
-                                nRowApprovedRailway("id") = CDec(lastid_approvedrailway) + tblApprovedRailway.Rows.Count + 1
+                                nRowApprovedRailway("id") = lastid_approvedrailway + tblApprovedRailway.Rows.Count + 1
                                 nRowApprovedRailway("titlerail") = strArray(tmpIdx).Trim
                                 nRowApprovedRailway.EndEdit()
                                 tblApprovedRailway.Rows.Add(nRowApprovedRailway)
@@ -91,7 +91,7 @@ Partial Public Class frmRailWayImport
                         ' Lines above the matched caption are still staged, marked with title
                         ' -1000.
                         Dim nRowApprovedRailway As DataRow = tblApprovedRailway.NewRow
-                        nRowApprovedRailway("id") = CDec(lastid_approvedrailway) + tblApprovedRailway.Rows.Count + 1
+                        nRowApprovedRailway("id") = lastid_approvedrailway + tblApprovedRailway.Rows.Count + 1
                         nRowApprovedRailway("title") = "-1000"
                         nRowApprovedRailway("titlerail") = strArray(tmpIdx).Trim
                         nRowApprovedRailway.EndEdit()
