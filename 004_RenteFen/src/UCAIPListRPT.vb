@@ -83,7 +83,6 @@ Public Class UCAIPListRPT
         a_selectRpt = MReplace(a_selectRpt, ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(63926) & ChrW(49) & ChrW(67) & ChrW(68), getDate())
 
         Dim t_dt As DataTable = getDT(a_selectRpt, "")
-        Dim cntInactive As Integer = 0
         If dgv1.InvokeRequired Then
             dgv1.Invoke(New MethodInvoker(Sub()
                                               v_dt = t_dt

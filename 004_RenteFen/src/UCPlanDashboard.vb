@@ -20,7 +20,6 @@ Public Class UCPlanDashboard
         ' uses "chartArea", and those lookups throw if this line is removed or reordered.
         chartMain.ChartAreas(0).Name = "chartArea"
 
-        Dim ar = chartMain.ChartAreas(0)
         ' The key combines the current user's name and this control's Name, so each user and each
         ' dashboard instance keeps its own chart type. StackedBar is used until changeChartType
         ' first saves a value under the same key.

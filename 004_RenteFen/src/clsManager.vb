@@ -1022,9 +1022,8 @@ Public Class clsManager
             sq = sq & " f_lwsectionid DECIMAL,"
             sq = sq & " f_lwlawid DECIMAL"
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwsectionedited` err:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwsectionedited")
         End Try
@@ -1035,9 +1034,8 @@ Public Class clsManager
             sq = sq & " id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT,"
             sq = sq & " WordCaption VARCHAR(8000) NOT NULL"
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `WordBlackList` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "WordBlackList")
         End Try
@@ -1048,9 +1046,8 @@ Public Class clsManager
             sq = sq & " keycap VARCHAR(50), "
             sq = sq & " F_LWLAWID INTEGER, "
             sq = sq & " SecID INTEGER ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `MMKeywordProccessdApproved` err: " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessdApproved")
         End Try
@@ -1061,9 +1058,8 @@ Public Class clsManager
             sq = sq & " caption VARCHAR(50) NOT NULL, cnt INTEGER NOT NULL, f_lwplanid bigint null, "
             sq = sq & " PRIMARY KEY(wordid) "
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `MMKeywordProccessd` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeywordProccessd")
         End Try
@@ -1074,9 +1070,8 @@ Public Class clsManager
             sq = sq & " Caption VARCHAR(50) NOT NULL, OrderNo INTEGER "
             sq = sq & " , f_lwplanid bigint null) "
 
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `MMKeyword` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MMKeyword")
         End Try
@@ -1087,9 +1082,8 @@ Public Class clsManager
             sq = sq & " caption VARCHAR(50) NOT NULL, "
             sq = sq & " PRIMARY KEY(id) "
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox(" CREATE TABLE `lwlawtype` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawtype")
         End Try
@@ -1100,9 +1094,8 @@ Public Class clsManager
             sq = sq & " caption VARCHAR(50) NOT NULL, "
             sq = sq & " PRIMARY KEY(id) "
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwlawtanghih` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawtanghih")
         End Try
@@ -1112,9 +1105,8 @@ Public Class clsManager
             sq = sq & " id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT, "
             sq = sq & " f_lwplanid INTEGER NOT NULL,f_lwlawsecid INTEGER NOT NULL,sectext VARCHAR(50),username VARCHAR(50)"
             sq = sq & " , planstate int, recstate int) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwlawplan err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawplan")
         End Try
@@ -1128,9 +1120,8 @@ Public Class clsManager
         End Try
         Try
             sq = " CREATE TABLE `lwlawnote`  (  id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT,  notetext VARCHAR(8000) NOT NULL,f_lwlawid INTEGER NOT NULL  , `f_lwsecid`  integer, username varchar(500) null, f_lwlawtanghihid integer, f_lwlawstatusid integer, f_lwlawid_eff decimal, f_lwsecid_eff decimal, regtime varchar(1000)) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwlawnote` err : " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwlawnote")
         End Try
@@ -1142,9 +1133,8 @@ Public Class clsManager
             sq = sq & " id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT, "
             sq = sq & " f_lwfavids integer  ,lwlawids VARCHAR(8000)  ,lwlawsectionids VARCHAR(8000)  ,desc1 VARCHAR(8000) "
             sq = sq & " ) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwfavitems` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwfavitems")
         End Try
@@ -1154,9 +1144,8 @@ Public Class clsManager
             sq = sq & " id INTEGER NOT NULL PRIMARY KEY AUTOINCREMENT, "
             sq = sq & " caption VARCHAR(1000) NOT NULL,lwlawids VARCHAR(8000)  ,lwlawsectionids VARCHAR(8000)  ,desc1 VARCHAR(8000) "
             sq = sq & " , f_lwplanid bigint null) "
-            Dim l_ddl As String = sq
             l_trn = Nothing
-            SQLiteExecCust(l_ddl, l_trn)
+            SQLiteExecCust(sq, l_trn)
         Catch ex As Exception
             MsgBox("CREATE TABLE `lwfav` err :" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "lwfav")
         End Try

@@ -20,9 +20,7 @@ Partial Public Class frmConvertBedasht
     End Sub
 
     Private Function checkValidConnections() As Boolean
-        Dim res As Boolean = True
-
-        Return res
+        Return True
     End Function
 
     ''' <summary>

@@ -26,8 +26,6 @@ Partial Public Class frmConvertBedasht
             mysqlExec("delete from orgapproved")
             addLog(lstRes, "start Delete InternalApproved:orgapproved ....  ")
 
-            Dim tmpCntr = 0
-            Dim minOrg As Integer = 0
             addLog(lstRes, "fetching max id of orgapproved  ")
             addLog(lstRes, "start convertInternalApproved .... ")
             For Each rd As DataRow In dtSql.Rows
