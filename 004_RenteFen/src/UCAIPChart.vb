@@ -408,8 +408,8 @@ Public Class UCAIPChart
 
     Public Sub changeChart3D(ByVal a_is3D As Boolean)
         Try
-            For Each leg As ChartArea In chartMain.ChartAreas
-                leg.Area3DStyle.Enable3D = a_is3D
+            For Each area As ChartArea In chartMain.ChartAreas
+                area.Area3DStyle.Enable3D = a_is3D
             Next
             SaveSetting("MMLawTanghih", "Dashboard-" + g_UserCurr.usrname + "-" + Me.Name, "UI3D", IIf(a_is3D, "1", "0"))
         Catch ex As Exception

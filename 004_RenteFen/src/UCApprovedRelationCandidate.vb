@@ -75,9 +75,9 @@ Public Class UCApprovedRelationCandidate
         If (dgv1.CurrentCell Is Nothing) Then
             Return
         End If
-        Dim fil As Integer = dgv1.CurrentCell.RowIndex
-        Dim n As DataTable = dgv1.DataSource
-        If fil >= 0 AndAlso n IsNot Nothing Then
+        Dim rowIndex As Integer = dgv1.CurrentCell.RowIndex
+        Dim dt As DataTable = dgv1.DataSource
+        If rowIndex >= 0 AndAlso dt IsNot Nothing Then
             Dim frm As frmApprovalTanghih
             mdlDB.WaitCursor(g_mdiForm)
             Try
@@ -87,18 +87,18 @@ Public Class UCApprovedRelationCandidate
                 frm = New frmApprovalTanghih
                 mdlDB.WaitCursor(frm)
                 'اين ماده يکي از ماده هاي قانون اصلي فعلاً مانده است
-                If sd(n.DefaultView(fil).Item("id1")).ToString().Trim().Equals(v_lwLawId.Trim()) Then
-                    lawId = sd(n.DefaultView(fil).Item("id1")).ToString().Trim()
-                    frm.v_lawId_Eff = sd(n.DefaultView(fil).Item("id"))
-                    frm.v_lawsecId_Eff = sd(n.DefaultView(fil).Item("seId")).ToString().Trim()
+                If sd(dt.DefaultView(rowIndex).Item("id1")).ToString().Trim().Equals(v_lwLawId.Trim()) Then
+                    lawId = sd(dt.DefaultView(rowIndex).Item("id1")).ToString().Trim()
+                    frm.v_lawId_Eff = sd(dt.DefaultView(rowIndex).Item("id"))
+                    frm.v_lawsecId_Eff = sd(dt.DefaultView(rowIndex).Item("seId")).ToString().Trim()
                 Else
                     'اين ماده يکي از مصوبات فروانسته است
-                    lawId = sd(n.DefaultView(fil).Item("id")).ToString().Trim()
-                    frm.v_lawId_Eff = sd(n.DefaultView(fil).Item("id1"))
+                    lawId = sd(dt.DefaultView(rowIndex).Item("id")).ToString().Trim()
+                    frm.v_lawId_Eff = sd(dt.DefaultView(rowIndex).Item("id1"))
                 End If
                 ' The section id always comes from seId, whichever side of the pair the loaded law
                 ' is on.
-                lawsecId = sd(n.DefaultView(fil).Item("seId")).ToString().Trim()
+                lawsecId = sd(dt.DefaultView(rowIndex).Item("seId")).ToString().Trim()
                 frm.v_isFirstSectionText = True
 
                 frm.v_lawId = lawId
@@ -129,21 +129,21 @@ Public Class UCApprovedRelationCandidate
                 frm.btnDel.Enabled = False
                 ' This must make the same choice as the first test so that the shown texts match
                 ' the ids set above.
-                If sd(n.DefaultView(fil).Item("id1")).ToString().Trim().Equals(v_lwLawId.Trim()) Then
-                    Dim ss As String = "<p dir=""rtl"">" & sd(n.DefaultView(fil).Item("c1")) & "<br/>" & sd(n.DefaultView(fil).Item("d1")) & "<br/>" & sd(n.DefaultView(fil).Item("n1")) & "<br/>" & sd(n.DefaultView(fil).Item("a1")) & "</p>"
+                If sd(dt.DefaultView(rowIndex).Item("id1")).ToString().Trim().Equals(v_lwLawId.Trim()) Then
+                    Dim ss As String = "<p dir=""rtl"">" & sd(dt.DefaultView(rowIndex).Item("c1")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("d1")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("n1")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("a1")) & "</p>"
                     mdlDB.DisplayHtml(ss, frm.wb1, True)
-                    frm.txtLawNoEff.Text = sd(n.DefaultView(fil).Item("n"))
-                    ss = "<p dir=""rtl"">" & sd(n.DefaultView(fil).Item("c")) & "</p>"
+                    frm.txtLawNoEff.Text = sd(dt.DefaultView(rowIndex).Item("n"))
+                    ss = "<p dir=""rtl"">" & sd(dt.DefaultView(rowIndex).Item("c")) & "</p>"
                     mdlDB.DisplayHtml(ss, frm.wbLawCap, True)
-                    ss = "<p dir=""rtl"">" & sd(n.DefaultView(fil).Item("s")) & "</p>"
+                    ss = "<p dir=""rtl"">" & sd(dt.DefaultView(rowIndex).Item("s")) & "</p>"
                     mdlDB.DisplayHtml(ss, frm.wbLawSec, True)
 
                 Else
-                    frm.v_secCapText = sd(n.DefaultView(fil).Item("c")) & "<br/>" & sd(n.DefaultView(fil).Item("d")) & "<br/>" & sd(n.DefaultView(fil).Item("n")) & "<br/>" & sd(n.DefaultView(fil).Item("a")) & "<br/>" & sd(n.DefaultView(fil).Item("p")) & "<br/>" & sd(n.DefaultView(fil).Item("s"))
+                    frm.v_secCapText = sd(dt.DefaultView(rowIndex).Item("c")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("d")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("n")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("a")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("p")) & "<br/>" & sd(dt.DefaultView(rowIndex).Item("s"))
                     Dim ss As String = "<p dir=""rtl"">" & frm.v_secCapText & "</p>"
                     mdlDB.DisplayHtml(ss, frm.wb1, True)
-                    frm.txtLawNoEff.Text = sd(n.DefaultView(fil).Item("n1"))
-                    ss = "<p dir=""rtl"">" & sd(n.DefaultView(fil).Item("c1")) & "</p>"
+                    frm.txtLawNoEff.Text = sd(dt.DefaultView(rowIndex).Item("n1"))
+                    ss = "<p dir=""rtl"">" & sd(dt.DefaultView(rowIndex).Item("c1")) & "</p>"
                     mdlDB.DisplayHtml(ss, frm.wbLawCap, True)
                     ss = "<p dir=""rtl"">  </p>"
                     mdlDB.DisplayHtml(ss, frm.wbLawSec, True)

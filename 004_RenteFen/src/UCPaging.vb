@@ -5,7 +5,7 @@ Public Class UCPaging
     Public v_pageRecCNT As Integer = 20 'ابن تعداد مقدار خالی می باشد که قبل از هر فراخوای تابع تغییر داده می شود
     Private v_count As Integer = 0
     Private v_countRec As Integer = 0
-    Private v_paggingHanlder As IAIPPaging = Nothing
+    Private v_pagingHandler As IAIPPaging = Nothing
     Private v_pageNoCurr As Integer = 0
     Private v_pageNoCurrF As Integer = 0
     Private v_pageNoCurrL As Integer = 0
@@ -13,12 +13,12 @@ Public Class UCPaging
     Public Sub New()
         InitializeComponent()
     End Sub
-    Public Sub init(ByVal a_count As Integer, ByRef a_paggingHanlder As IAIPPaging)
+    Public Sub init(ByVal a_count As Integer, ByRef a_pagingHandler As IAIPPaging)
         v_countRec = a_count
         ' The division is floating-point, so a partial last page still counts. For example, 45
         ' records at 20 per page gives 2.25, rounded up to 3.
         v_count = CInt(Math.Ceiling(a_count / v_pageRecCNT))
-        v_paggingHanlder = a_paggingHanlder
+        v_pagingHandler = a_pagingHandler
         v_pageNoCurr = 0
         If v_count <= 0 Then
             btnFirst.Visible = False
@@ -95,7 +95,7 @@ Public Class UCPaging
 
     Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
         initNums(1)
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goFirst()
+        If v_pagingHandler IsNot Nothing Then v_pagingHandler.goFirst()
     End Sub
 
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
@@ -103,7 +103,7 @@ Public Class UCPaging
         If v_count > 0 Then
             initNums(v_count)
         End If
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goLast()
+        If v_pagingHandler IsNot Nothing Then v_pagingHandler.goLast()
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
@@ -115,7 +115,7 @@ Public Class UCPaging
         Else
             highlightLabel(CType(pnlNumbers.Controls(v_pageNoCurr - v_pageNoCurrF), Label))
         End If
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goNext()
+        If v_pagingHandler IsNot Nothing Then v_pagingHandler.goNext()
     End Sub
 
     Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
@@ -127,14 +127,14 @@ Public Class UCPaging
         Else
             highlightLabel(CType(pnlNumbers.Controls(v_pageNoCurr - v_pageNoCurrF), Label))
         End If
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goPrev()
+        If v_pagingHandler IsNot Nothing Then v_pagingHandler.goPrev()
     End Sub
 
     Private Sub lblN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblN.Click
         highlightLabel(CType(sender, Label))
         v_pageNoCurr = CInt(Val(CType(sender, Label).Text.Trim))
         ' The page number comes from the label's text.
-        If v_paggingHanlder IsNot Nothing Then v_paggingHanlder.goToPage(Val(CType(sender, Label).Text.Trim))
+        If v_pagingHandler IsNot Nothing Then v_pagingHandler.goToPage(Val(CType(sender, Label).Text.Trim))
     End Sub
 
     Private Sub highlightLabel(ByVal a_lbl As Label)

@@ -1889,39 +1889,39 @@ Public Class clsManager
         l_frmNORVEVIAEstelamList.init()
     End Sub
     Public Sub showParlimentMember()
-        Dim l_frmNORVEVIAEstelamList As New frmNORVEVIAParlimentMember
-        l_frmNORVEVIAEstelamList.MdiParent = v_parentForm
-        l_frmNORVEVIAEstelamList.Show()
+        Dim l_form As New frmNORVEVIAParlimentMember
+        l_form.MdiParent = v_parentForm
+        l_form.Show()
         Application.DoEvents()
-        l_frmNORVEVIAEstelamList.loadData()
+        l_form.loadData()
     End Sub
     Public Sub showParlimentDuration()
-        Dim l_frmNORVEVIAEstelamList As New frmNORVEVIAParlimentDuration
-        l_frmNORVEVIAEstelamList.MdiParent = v_parentForm
-        l_frmNORVEVIAEstelamList.Show()
+        Dim l_form As New frmNORVEVIAParlimentDuration
+        l_form.MdiParent = v_parentForm
+        l_form.Show()
         Application.DoEvents()
-        l_frmNORVEVIAEstelamList.loadData()
+        l_form.loadData()
     End Sub
     Public Sub showParlimentRegion()
-        Dim l_frmNORVEVIAEstelamList As New frmNORVEVIAParlimentRegion
-        l_frmNORVEVIAEstelamList.MdiParent = v_parentForm
-        l_frmNORVEVIAEstelamList.Show()
+        Dim l_form As New frmNORVEVIAParlimentRegion
+        l_form.MdiParent = v_parentForm
+        l_form.Show()
         Application.DoEvents()
-        l_frmNORVEVIAEstelamList.loadData()
+        l_form.loadData()
     End Sub
     Public Sub showParlimentCommission()
-        Dim l_frmNORVEVIAEstelamList As New frmNORVEVIAParlimentCommission
-        l_frmNORVEVIAEstelamList.MdiParent = v_parentForm
-        l_frmNORVEVIAEstelamList.Show()
+        Dim l_form As New frmNORVEVIAParlimentCommission
+        l_form.MdiParent = v_parentForm
+        l_form.Show()
         Application.DoEvents()
-        l_frmNORVEVIAEstelamList.loadData()
+        l_form.loadData()
     End Sub
     Public Sub showParlimentPosition()
-        Dim l_frmNORVEVIAEstelamList As New frmNORVEVIAPositionsOrg
-        l_frmNORVEVIAEstelamList.MdiParent = v_parentForm
-        l_frmNORVEVIAEstelamList.Show()
+        Dim l_form As New frmNORVEVIAPositionsOrg
+        l_form.MdiParent = v_parentForm
+        l_form.Show()
         Application.DoEvents()
-        l_frmNORVEVIAEstelamList.loadData()
+        l_form.loadData()
     End Sub
     Public Sub showNORVEVIAThesaurusEX()
         Dim l_frmThesaurus As New frmNORVEVIAThesaurusEx

@@ -366,10 +366,10 @@ Partial Public Class frmConvertBedasht
             Else
                 m_SameDateCounter = 1
             End If
-            Dim xx As String() = Split(l_date, "/")
+            Dim dateParts As String() = Split(l_date, "/")
             ' For "1398/05/12" this gives Val("13980512") * 1000 = 13980512000. Val returns 0 when
             ' the joined text does not start with digits.
-            Dim m_FirstShomareBandi As Double = Val(xx(0) + xx(1) + xx(2)) * 1000
+            Dim m_FirstShomareBandi As Double = Val(dateParts(0) + dateParts(1) + dateParts(2)) * 1000
             If l_isdayInvalid Then
                 ' Looks up the highest rowno already stored for the cleaned date l_date, which is
                 ' the value written to approvaldate.

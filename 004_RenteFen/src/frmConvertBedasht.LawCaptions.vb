@@ -76,8 +76,8 @@ Partial Public Class frmConvertBedasht
             If IsDBNull(dr("Caption")) Then dr("Caption") = ""
             ' Values are concatenated into SQL text, so quotes must not survive. Titles turn them
             ' into backticks, while the other strings double them.
-            Dim aaa As String = Replace(dr("Caption"), "'", "`")
-            aaa = getContentPersian(aaa)
+            Dim title As String = Replace(dr("Caption"), "'", "`")
+            title = getContentPersian(title)
             Dim legalstatus As String = ""
             If IsDBNull(dr("F_CMBASETABLEID_LASTSTATUS")) OrElse dr.IsNull("F_CMBASETABLEID_LASTSTATUS") OrElse sd(dr("F_CMBASETABLEID_LASTSTATUS")).ToString.Trim.Equals("") Then
                 legalstatus = ""
@@ -117,13 +117,13 @@ Partial Public Class frmConvertBedasht
             ' law is lost if its first row has another No.
             If dr("id") = 38169 AndAlso dr("No") = 10 OrElse dr("id") = 83695 AndAlso dr("No") = 3 OrElse dr("id") = 87694 AndAlso dr("No") = 2 OrElse dr("id") = 111876 AndAlso dr("No") = 2 OrElse dr("id") = 113211 AndAlso dr("No") = 2 OrElse dr("id") = 115887 AndAlso dr("No") = 3 OrElse dr("id") = 118163 AndAlso dr("No") = 2 Then
                 Try
-                    sb = sb.Append("INSERT INTO approved1 (id,title,rowno,rulegroup,rulegrouptitle,approvaldate,body,appyear,executerid,executercap,topicid,topiccap,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,effectivecap,effectiveid,statuscap,originid) VALUES(" & id.ToString.Trim & ",'" & aaa & "'," & rowno.ToString.Trim & "," & exec & ",'" & executer & "','" & idate & "','" & "'," & appyear & ",'" & "','" & "','" & "','" & "'," & dr("ISLAW") & "," & dr("ISREGULATION") & "," & dr("ISCORRECTIONLETTER") & "," & dr("ISOPINION") & "," & dr("ISCONGRESS") & ",'" & "','" & "','" & legalstatus & "'," & dr("id").ToString.Trim & ") ; ")
+                    sb = sb.Append("INSERT INTO approved1 (id,title,rowno,rulegroup,rulegrouptitle,approvaldate,body,appyear,executerid,executercap,topicid,topiccap,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,effectivecap,effectiveid,statuscap,originid) VALUES(" & id.ToString.Trim & ",'" & title & "'," & rowno.ToString.Trim & "," & exec & ",'" & executer & "','" & idate & "','" & "'," & appyear & ",'" & "','" & "','" & "','" & "'," & dr("ISLAW") & "," & dr("ISREGULATION") & "," & dr("ISCORRECTIONLETTER") & "," & dr("ISOPINION") & "," & dr("ISCONGRESS") & ",'" & "','" & "','" & legalstatus & "'," & dr("id").ToString.Trim & ") ; ")
                 Catch ex As Exception
                     Beep()
                 End Try
             ElseIf dr("id") <> 38169 AndAlso dr("id") <> 83695 AndAlso dr("id") <> 115887 AndAlso dr("id") <> 118163 Then
                 Try
-                    sb = sb.Append("INSERT INTO approved1 (id,title,rowno,rulegroup,rulegrouptitle,approvaldate,body,appyear,executerid,executercap,topicid,topiccap,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,effectivecap,effectiveid,statuscap,originid) VALUES(" & id.ToString.Trim & ",'" & aaa & "'," & rowno.ToString.Trim & "," & exec & ",'" & executer & "','" & idate & "','" & "'," & appyear & ",'" & "','" & "','" & "','" & "'," & dr("ISLAW") & "," & dr("ISREGULATION") & "," & dr("ISCORRECTIONLETTER") & "," & dr("ISOPINION") & "," & dr("ISCONGRESS") & ",'" & "','" & "','" & legalstatus & "'," & dr("id").ToString.Trim & ") ; ")
+                    sb = sb.Append("INSERT INTO approved1 (id,title,rowno,rulegroup,rulegrouptitle,approvaldate,body,appyear,executerid,executercap,topicid,topiccap,islaw,ISREGULATION,ISCORRECTIONLETTER,ISOPINION,ISCONGRESS,effectivecap,effectiveid,statuscap,originid) VALUES(" & id.ToString.Trim & ",'" & title & "'," & rowno.ToString.Trim & "," & exec & ",'" & executer & "','" & idate & "','" & "'," & appyear & ",'" & "','" & "','" & "','" & "'," & dr("ISLAW") & "," & dr("ISREGULATION") & "," & dr("ISCORRECTIONLETTER") & "," & dr("ISOPINION") & "," & dr("ISCONGRESS") & ",'" & "','" & "','" & legalstatus & "'," & dr("id").ToString.Trim & ") ; ")
                 Catch ex As Exception
                     Beep()
                 End Try

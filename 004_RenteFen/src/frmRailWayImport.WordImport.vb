@@ -36,7 +36,7 @@ Partial Public Class frmRailWayImport
         Dim strPlanId As String = toSqlNumber(txtPlanId.Text)
         Dim strSQL = "select caption from lwplan where id=" & strPlanId
         Dim strLawPlanCap As String
-        Dim appCategory As Decimal
+        Dim railIdBase As Decimal
         Dim noteBuilder As StringBuilder
         Dim tblNm As String
 
@@ -54,7 +54,7 @@ Partial Public Class frmRailWayImport
 
         End Try
         strSQL = "select coalesce(max(id),0)+1 from approvedrailway "
-        appCategory = getSQLiteNahadDT(strSQL, Nothing, "").Rows(0).Item(0)
+        railIdBase = getSQLiteNahadDT(strSQL, Nothing, "").Rows(0).Item(0)
         noteBuilder = New StringBuilder("")
         For ii As Integer = LBound(mainDocArr) To UBound(mainDocArr)
             txt = mainDocArr(ii)
@@ -90,8 +90,8 @@ Partial Public Class frmRailWayImport
                     oldRailLaw = NORVEVIATanghihCommon.getLawDTSameCap(lawCap, "1300/01/01")
                     dr = dt.NewRow
                     ' New ids continue after the current maximum. For example, with max(id) 40,
-                    ' appCategory is 41, and with 3 rows already in dt the new id is 45.
-                    dr("id") = New Decimal(appCategory + dt.Rows.Count + 1)
+                    ' railIdBase is 41, and with 3 rows already in dt the new id is 45.
+                    dr("id") = New Decimal(railIdBase + dt.Rows.Count + 1)
                     ' Keeps "-1000" as the title when no existing law matches.
                     dr("title") = "-1000"
                     dr("titlerail") = lawCap
