@@ -232,7 +232,7 @@ Public Class frmNORVEVIADashboardGridRpt
     Private Sub cntUI_LegendShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub frmNORVEVIADashboard_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIADashboardGridRpt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' If permissions cannot be applied, the user is told and the rest of the load is
             ' skipped.

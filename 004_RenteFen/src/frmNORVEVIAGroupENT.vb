@@ -325,7 +325,7 @@ Public Class frmNORVEVIAGroupENT
     ''' Rights on the form's controls are applied first. A failure there is reported, but loading
     ''' continues.
     ''' </summary>
-    Private Sub frmGroupENT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAGroupENT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             mdlDB.g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             mdlDB.g_UserCurr.setTrustyFormMenues(Me, Me.Name)
@@ -385,7 +385,7 @@ Public Class frmNORVEVIAGroupENT
     ''' Lists are filled after the form is painted. They use whatever v_id holds at that time, so a
     ''' group loaded with editForm before showing gets its current ticks.
     ''' </summary>
-    Private Sub frmNORVEVIAUserENT_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmNORVEVIAGroupENT_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.CenterToParent()
         Application.DoEvents()
         fetchPermissionList()

@@ -122,7 +122,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         frmFav1.btnSelect.Enabled = False
         frmFav1.Show()
     End Sub
-    Private Sub frmSearchBrisabex_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAKeywordCycleManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ' If permissions fail, only a message is shown and the form still opens.

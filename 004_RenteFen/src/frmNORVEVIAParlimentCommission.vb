@@ -95,7 +95,7 @@ Public Class frmNORVEVIAParlimentCommission
         Me.newForm()
     End Sub
 
-    Private Sub frmIPReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAParlimentCommission_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)

@@ -118,7 +118,7 @@ Public Class frmNORVEVIAParlimentDuration
         newForm()
     End Sub
 
-    Private Sub frmIPReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAParlimentDuration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name) 'for trustyFormCtls
             g_UserCurr.setTrustyFormMenues(Me, Me.Name) 'for trustyFormMenues

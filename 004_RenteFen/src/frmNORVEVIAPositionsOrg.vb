@@ -117,7 +117,7 @@ Public Class frmNORVEVIAPositionsOrg
 
    
 
-    Private Sub frmIPReport_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAPositionsOrg_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' If applying permissions fails, only a message is shown and the form stays open.
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)

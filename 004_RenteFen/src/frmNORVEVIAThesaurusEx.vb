@@ -55,7 +55,7 @@ Public Class frmNORVEVIAThesaurusEx
         v_dtKeyword.DefaultView.RowFilter = l_filter.ToString & ")"
         v_ignoreListSelect = False
     End Sub
-    Private Sub frmKeyword_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAThesaurusEx_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)
