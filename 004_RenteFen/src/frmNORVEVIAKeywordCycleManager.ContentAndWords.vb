@@ -131,7 +131,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
     '-------------------------------------------------------------------------
     Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         ' Enter starts the search. Any v_type other than 1 or 2 does nothing.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If (v_type = 1) Then
                 searchBrisabex(True)
             ElseIf (v_type = 2) Then

@@ -19,7 +19,7 @@ Public Class frmNORVEVIATerminology
 
         ' Only Enter applies the filter.
         If dgv1.DataSource Is Nothing Then Return
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If txtsearch.Text.Trim.Equals("") Then
                 dgv1.DataSource.DefaultView.RowFilter = ""
             Else

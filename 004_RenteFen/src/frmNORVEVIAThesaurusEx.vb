@@ -576,7 +576,7 @@ Public Class frmNORVEVIAThesaurusEx
     End Sub
 
     Private Sub txtFilter_KeyPress(ByVal sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress, txtContentFilter.KeyPress, txtWordFIlter.KeyPress, txtStatus.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If sender Is txtFilter Then
                 filterWord()
             ElseIf sender Is txtWordFIlter Then
