@@ -79,7 +79,6 @@ Public Class frmNORVEVIAApprovedList : Inherits frmNORVEVIACommon : Implements I
         If splMain.Panel2Collapsed Then
             splMain.Panel2Collapsed = False
         End If
-        Dim l_callerName As String = a_callerName & Me.Name & ".addViewApproved.id." & a_lwlawid.ToString().Trim() & "." & a_lwlawCap
         ' Each law gets at most one tab. The tab Name is the trimmed law id, so selecting the same
         ' law again switches to its tab and returns early. That early return also skips the
         ' highlight and fetch below, so a reopened tab keeps the terms it was first opened with.

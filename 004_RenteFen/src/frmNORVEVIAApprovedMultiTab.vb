@@ -18,7 +18,6 @@ Public Class frmNORVEVIAApprovedMultiTab
     ''' Reuses an existing tab whose Name equals the id instead of opening a second one.
     ''' </summary>
     Public Sub addViewApproved(ByVal a_lwlawid As Decimal, ByVal a_lwlawCap As String, ByVal a_callerName As String, ByVal a_isStayAtList As Boolean)
-        Dim e_lawInfo = a_callerName & Me.Name & ".addViewApproved.id." + a_lwlawid.ToString.Trim & "." + a_lwlawCap
         For Each tp As TabPage In tbc.TabPages
             If tp.Name.Equals(a_lwlawid.ToString.Trim) Then
                 If a_isStayAtList = False Then

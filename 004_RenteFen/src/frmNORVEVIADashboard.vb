@@ -22,7 +22,7 @@ Public Class frmNORVEVIADashboard
     ''' </summary>
     Public Sub loadDashboards()
         Dim l_UC As New UCAIPChart
-        Dim l_qry, l_capForm As String, l_UC_X As Integer, l_UC_Y As Integer, l_UC_cnt As Integer
+        Dim l_capForm As String, l_UC_X As Integer, l_UC_Y As Integer
         Dim li As Integer, l_ucLoad As UCAIPChart
         '======================================
         l_UC.Name = "UCChartTotal"
@@ -463,8 +463,8 @@ Public Class frmNORVEVIADashboard
 
         '=======================================================
         Dim l_uc As UCAIPChart
-        Dim l_numRpt As Integer = -1, l_rightY, l_rightX, l_numRowPerLine, l_uCWidth, l_uCheight As Integer, l_usrNam, l_Caption As String
-        Dim l_lastLineY As Integer = 0, l_lastLineX As Integer = 0, l_lastLineDownY As Integer = 0
+        Dim l_numRpt As Integer = -1, l_rightX, l_uCWidth, l_uCheight As Integer
+        Dim l_lastLineY As Integer = 0, l_lastLineDownY As Integer = 0
         '=======================================================
         For Each l_oldUC As UCAIPChart In Me.v_lstUC
             RemoveHandler l_oldUC.Action, AddressOf UCAction_Action
@@ -586,7 +586,7 @@ Public Class frmNORVEVIADashboard
     ''' </summary>
     Private Sub reArrajeUC(a_zoomFactor As Decimal)
         Dim l_lastLineY As Integer = 0, l_lastLineX As Integer = 0, l_lastLineDownY As Integer = 0
-        Dim l_rightY As Integer, l_numRpt As Integer = -1
+        Dim l_numRpt As Integer = -1
         '=======================================================
         Me.Controls.Clear()
         Application.DoEvents()

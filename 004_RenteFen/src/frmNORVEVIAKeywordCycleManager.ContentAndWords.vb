@@ -652,7 +652,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
     End Sub
     Private Function getBodyContent(ByVal a_lawId As Decimal, Optional a_isLastStateMatn As Boolean = True) As String
 
-        Dim dv As DataView
         Dim strsql As String
         Dim dt As DataTable
         If a_isLastStateMatn Then
@@ -682,7 +681,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         ' in showBodyMatn, a message is shown and the placeholder text stays shown.
         Dim lawstatus As Integer = CType(getSQLiteNahadDT(strsql).Rows(0).Item(0), Integer)
 
-        Dim v_i As Integer = 0
         For Each dr As DataRowView In dt.DefaultView
 
             ' Only the first row of each TextOrder run is rendered. With StateNo descending in the

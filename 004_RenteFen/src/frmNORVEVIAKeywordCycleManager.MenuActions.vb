@@ -85,7 +85,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         ' but the two LIKE tests may hit different positions.
         Dim p_sql As String = "select * from lwfav where lwlawids like '%," & p_spLawAndRowIndex(0).Trim & ",%' AND lwlawsectionids like '%," & p_spLawAndRowIndex(1).Trim & ",%'"
         Dim p_dt As DataTable = getSQLiteNahadDT(p_sql, Nothing, "")
-        Dim p_noChangeFavs As String = ","
         Dim p_currentIds As String = ","
         For Each p_dr As DataRow In p_dt.Rows
             If Not favHoldsPair(p_dr, p_spLawAndRowIndex(0).Trim, p_spLawAndRowIndex(1).Trim) Then Continue For
@@ -412,8 +411,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Dim p_sql As String = "select l.CAPTION,l.LAWNO,ap.APPROVEDATE,org.CAPTION apcaption from lwlaw l inner join LWPHASE lp on l.id=lp.F_LWLAWID inner join lwapprover ap on lp.id=ap.F_LWPHASEID inner join cmorganization org on ap.F_CMORGANIZATIONID=org.id where l.islaw<>0 order by ap.APPROVEDATE"
 
         Dim p_dt As DataTable = getSQLiteNahadDT(p_sql, Nothing, "")
-        Dim p_currcnt As String = p_dt.Rows.Count.ToString.Trim
-        Dim p_cnt As Integer = 0
 
         ' This list is for viewing only; no rows can be added, edited or deleted through the grid.
         p_dt.DefaultView.AllowNew = False

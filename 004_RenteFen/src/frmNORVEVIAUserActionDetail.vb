@@ -184,7 +184,6 @@ Public Class frmNORVEVIAUserActionDetail
             Exit Sub
         End If
         Dim dt As DataTable = dgv1.DataSource
-        Dim v_currIndex As Integer = e.RowIndex
         ' The row is read through DefaultView so it matches the grid's displayed order.
         Dim v_actDesc As String = sd(dt.DefaultView.Item(e.RowIndex)("a1")).ToString.Trim
         ' The digits after lwID up to the first dot are the law id. Example: "lwID67174.first.w"

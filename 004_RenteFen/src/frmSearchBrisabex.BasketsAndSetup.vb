@@ -19,7 +19,6 @@ Partial Public Class frmSearchBrisabex
         Dim l_count As Integer = l_dt.DefaultView.Count
         ' a_lawId must exist in lwlaw, otherwise Rows(0) throws.
         Dim l_lastStatus As Integer = mdlDB.getSQLiteNahadDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim, Nothing, "").Rows(0)(0)
-        Dim l_index As Integer = 0
         For Each l_dr As DataRowView In l_dt.DefaultView
             If l_textOrder <> l_dr("TextOrder") Then
                 Select Case l_lastStatus

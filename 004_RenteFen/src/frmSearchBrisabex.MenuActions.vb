@@ -445,8 +445,6 @@ Partial Public Class frmSearchBrisabex
                      " inner join lwapprover ap on lp.id=ap.F_LWPHASEID" & _
                      " inner join cmorganization org on ap.F_CMORGANIZATIONID=org.id" & _
                      " where l.islaw<>0 order by ap.APPROVEDATE", Nothing, "")
-        Dim cntKeys As String = dt.Rows.Count.ToString.Trim
-        Dim p_intCounter As Integer = 0
         ' The law list is read-only; changeFav switches editing on only for its own write.
         dt.DefaultView.AllowNew = False
         dt.DefaultView.AllowEdit = False

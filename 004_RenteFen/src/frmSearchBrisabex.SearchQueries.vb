@@ -161,7 +161,6 @@ Partial Public Class frmSearchBrisabex
 
     'متد جستجو در تمامی بهدشت ها
     Private Sub searchBrisabex(ByVal a_isCompleteColumn As Boolean)
-        Dim nameOfFUN As String = Me.Name + ".searchBrisabex"
         Dim dt As DataTable
 
         WaitCursor(Me)
