@@ -189,7 +189,7 @@ Public Class frmNORVEVIAApprovedList : Inherits frmNORVEVIACommon : Implements I
         NORVEVIATanghihCommon.showEffecter_EffectedList(a_isEffecterLis, _
                                     CDec(l_lawId), _
                                     CType(l_dt.DefaultView(l_r)("c"), String), _
-                                    CType("0", Integer), _
+                                    0, _
                                     v_callerName & Me.Name & ".effecterList.lawId." & l_lawId & ".")
     End Sub
 
@@ -254,7 +254,7 @@ Public Class frmNORVEVIAApprovedList : Inherits frmNORVEVIACommon : Implements I
         NORVEVIATanghihCommon.showEffecter_EffectedList(a_isEffecterList, _
                                     CType(l_dt.DefaultView(l_r)("id"), Decimal), _
                                     CType(l_dt.DefaultView(l_r)("c"), String), _
-                                    CType("0", Integer), _
+                                    0, _
                                     v_callerName & Me.Name & ".showApprovedEffected_EffectiveList.")
     End Sub
 

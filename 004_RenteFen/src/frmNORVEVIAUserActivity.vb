@@ -224,7 +224,7 @@ Public Class frmNORVEVIAUserActivity
 
         ucAct.newForm()
         ucAct.txtactdesc.Text = sd(a_actRow("a"))
-        CType(ucAct.txtFactdate, TextBox).Text = sd(a_actRow("d"))
+        ucAct.txtFactdate.Text = sd(a_actRow("d"))
         ucAct.txthrdesc.Text = sd(a_actRow("hd"))
         ucAct.txtleaderdesc.Text = sd(a_actRow("ld"))
         ucAct.txtstime.time = sd(a_actRow("ts"))
