@@ -39,8 +39,7 @@ Public Class frmNORVEVIAApprovedMultiTab
 
         Application.DoEvents()
         Application.DoEvents()
-        Dim strSearch = NorveviaSimpleSearchUC1.txtSearch.Text
-        c.txtMatnHighlight.Text = strSearch
+        c.txtMatnHighlight.Text = NorveviaSimpleSearchUC1.txtSearch.Text
         c.fetchLawText(a_lwlawid, a_lwlawCap, -1, "", True, Me.Name)
 
     End Sub

@@ -36,8 +36,7 @@ Public Class frmNORVEVIAApprovedRelatedCandidate
             frm1.v_callerName = v_callerName & Me.Name & ".lwCodific."
             frm1.MdiParent = g_mdiForm
             frm1.Show()
-            Dim highlightText As String = a_lawCap
-            frm1.txtMatnHighlight.Text = highlightText
+            frm1.txtMatnHighlight.Text = a_lawCap
             frm1.loadData()
             ' The highlight text is set before loadData, and the law is located after it.
             frm1.gotoLawWithID(a_lwLawId, True)
