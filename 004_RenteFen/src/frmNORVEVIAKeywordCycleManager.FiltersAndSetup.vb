@@ -207,10 +207,10 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     If l_findRowIndx < 0 Then
                         ' Blacklisted, numeric and one-character words are not listed.
                         If l_findRowIndxBL < 0 AndAlso Not IsNumeric(l_words(l_kl).Trim) AndAlso l_words(l_kl).Trim.Length > 1 Then
-                            Dim l_Job As DataRow = l_dtWords.NewRow
-                            l_Job("caption") = l_words(l_kl)
-                            l_Job("cnt") = 1
-                            l_dtWords.Rows.Add(l_Job)
+                            Dim l_wordRow As DataRow = l_dtWords.NewRow
+                            l_wordRow("caption") = l_words(l_kl)
+                            l_wordRow("cnt") = 1
+                            l_dtWords.Rows.Add(l_wordRow)
                             l_wordFoundedCnt += 1
                         End If
                         l_wordCnt += 1

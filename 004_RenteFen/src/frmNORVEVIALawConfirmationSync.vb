@@ -13,32 +13,32 @@ Public Class frmNORVEVIALawConfirmationSync
     End Sub
     Public ReadOnly Property getDateWC() As String
         Get
-            Dim daf As String = ""
-            Dim txtA As String = sqlEsc(txtDateFrom.Text.Trim)
-            Dim txtB As String = sqlEsc(txtDateTo.Text.Trim)
-            If Not txtA.Equals("") Then
+            Dim l_dateWC As String = ""
+            Dim l_from As String = sqlEsc(txtDateFrom.Text.Trim)
+            Dim l_to As String = sqlEsc(txtDateTo.Text.Trim)
+            If Not l_from.Equals("") Then
 
                 ' Dates are compared as strings, so both sides must share one fixed-width format.
                 ' With only From = A, this returns " AND (
                 ' ISNULL(l.APPROVEDATELast,l.APPROVEDATE)>='A' ) ". With both boxes empty it
                 ' returns "".
-                daf = " ISNULL(l.APPROVEDATELast,l.APPROVEDATE)>='" & txtA & "'  "
+                l_dateWC = " ISNULL(l.APPROVEDATELast,l.APPROVEDATE)>='" & l_from & "'  "
 
             End If
-            If Not txtB.Trim.Equals("") Then
+            If Not l_to.Trim.Equals("") Then
 
-                If daf.Equals("") Then
-                    daf = "ISNULL(l.APPROVEDATELast,l.APPROVEDATE)<='" & txtB & "'  "
+                If l_dateWC.Equals("") Then
+                    l_dateWC = "ISNULL(l.APPROVEDATELast,l.APPROVEDATE)<='" & l_to & "'  "
                 Else
-                    daf &= " and ISNULL(l.APPROVEDATELast,l.APPROVEDATE)<='" & txtB & "'  "
+                    l_dateWC &= " and ISNULL(l.APPROVEDATELast,l.APPROVEDATE)<='" & l_to & "'  "
                 End If
             End If
 
 
-            If Not daf.Equals("") Then
-                daf = " AND ( " & daf & " ) "
+            If Not l_dateWC.Equals("") Then
+                l_dateWC = " AND ( " & l_dateWC & " ) "
             End If
-            Return daf
+            Return l_dateWC
         End Get
     End Property
 

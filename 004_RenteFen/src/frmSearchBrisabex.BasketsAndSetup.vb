@@ -83,15 +83,15 @@ Partial Public Class frmSearchBrisabex
         End If
         If IsDBNull(l_dtWord.DefaultView(a_rowIndx).Item("wordid")) OrElse sd(l_dtWord.DefaultView(a_rowIndx).Item("wordid")).ToString.Trim.Equals("") Then Exit Sub
         v_currentRowIndex = -1
-        Dim l_dtNObi As DataTable = dgvWord.Tag
+        Dim l_dtWordsLog As DataTable = dgvWord.Tag
         ' This filter stays on the linked table after the method returns.
-        l_dtNObi.DefaultView.RowFilter = "wordid=" & l_dtWord.DefaultView(a_rowIndx).Item("wordid")
+        l_dtWordsLog.DefaultView.RowFilter = "wordid=" & l_dtWord.DefaultView(a_rowIndx).Item("wordid")
 
         ' The id lists start with a comma so they can sit between two zeros. For example, law ids
         ' 5 and 7 give "id in (0,5,7,0)".
         Dim wheresLawID As String = ","
         Dim wheresSectionID As String = ""
-        For Each l_r As DataRowView In l_dtNObi.DefaultView
+        For Each l_r As DataRowView In l_dtWordsLog.DefaultView
             wheresLawID &= l_r.Item("F_LWLawID").ToString.Trim & ","
             If Not l_r.Item("SecID").ToString.Trim.Equals("") Then
                 wheresSectionID &= l_r.Item("SecID").ToString.Trim & ","
