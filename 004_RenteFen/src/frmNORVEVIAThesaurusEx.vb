@@ -372,7 +372,7 @@ Public Class frmNORVEVIAThesaurusEx
         DefCursor(Me)
     End Sub
 
-    Private Sub cntMenu1_ProcessAllLaws_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved__ProcessAllLaws.Click
+    Private Sub cntApproved__ProcessAllLaws_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved__ProcessAllLaws.Click
         v_ignoreListSelect = True
         WaitCursor(Me)
         Try
@@ -959,7 +959,7 @@ Public Class frmNORVEVIAThesaurusEx
         DefCursor(Me)
     End Sub
 
-    Private Sub cntApproved_viewBodyComplete_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
+    Private Sub cntApproved_viewBodyCompleteFirst_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
         showBodyMatn(False)
     End Sub
 
