@@ -443,23 +443,23 @@ Public Class frmNORVEVIAThesaurusEx
         End If
         Dim l_words() As String = Split(txtContentFilter.Text, " ")
         Dim l_i As Integer = 0
-        Dim l_Koml As String = ""
+        Dim l_firstWord As String = ""
         For Each l_w As String In l_words
             If sd(l_w).ToString.Trim.Equals("") Then Continue For
             l_i = l_i + 1
             If l_i = 2 Then
-                l_st = Replace(l_st, l_Koml, "<span style=""background-color:yellow;color:red"">" & l_Koml & "</span>")
-                l_st = Replace(l_st, getContentPersian(l_Koml).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(l_Koml).Trim & "</span>")
+                l_st = Replace(l_st, l_firstWord, "<span style=""background-color:yellow;color:red"">" & l_firstWord & "</span>")
+                l_st = Replace(l_st, getContentPersian(l_firstWord).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(l_firstWord).Trim & "</span>")
             ElseIf l_i = 1 Then
-                l_Koml = sd(l_w)
+                l_firstWord = sd(l_w)
                 Continue For
             End If
             l_st = Replace(l_st, sd(l_w), "<span style=""background-color:yellow;color:red"">" & sd(l_w) & "</span>")
             l_st = Replace(l_st, getContentPersian(sd(l_w)).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(sd(l_w)).Trim & "</span>")
         Next
         If l_i = 1 Then
-            l_st = Replace(l_st, l_Koml, "<span style=""background-color:yellow;color:red"">" & l_Koml & "</span>")
-            l_st = Replace(l_st, getContentPersian(l_Koml).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(l_Koml).Trim & "</span>")
+            l_st = Replace(l_st, l_firstWord, "<span style=""background-color:yellow;color:red"">" & l_firstWord & "</span>")
+            l_st = Replace(l_st, getContentPersian(l_firstWord).Trim, "<span style=""background-color:yellow;color:red"">" & getContentPersian(l_firstWord).Trim & "</span>")
         End If
         Return l_st
 
