@@ -291,7 +291,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                         ' v_wordCntNotInWhiteCounter.
                         cntAll += 1
 
-                        Dim v_counter As Integer = -1
+                        Dim v_listIndex As Integer = -1
 
                         Dim v_word As String
                         v_word = MReplace(MReplace(MReplace(MReplace(MReplace(v_arrWord(I), "%", ""), "]", ""), "[", ""), "(", ""), ")", "").Trim
@@ -314,9 +314,9 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                         v_word = MReplace(v_word, "8", "")
                         v_word = MReplace(v_word, "9", "")
                         v_word = MReplace(v_word, """", "")
-                        Dim v_counterWord As Integer = v_dtWord.DefaultView.Find(v_word)
+                        Dim v_wordIndex As Integer = v_dtWord.DefaultView.Find(v_word)
 
-                        If v_counterWord < 0 Then
+                        If v_wordIndex < 0 Then
                             v_wordCntNotInWhiteCounter += 1
                         Else
                             If v_dtWord.DefaultView.Find(v_arrWord(I).Trim) < 0 Then
@@ -328,16 +328,16 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
                         If chkIsWithOutBlackList.Checked Then
 
-                            v_counter = vp_dtNoWordOK.DefaultView.Find(v_word)
+                            v_listIndex = vp_dtNoWordOK.DefaultView.Find(v_word)
 
-                            If v_counter > -1 Then
+                            If v_listIndex > -1 Then
                                 Continue For
                             End If
 
                             ' The raw trimmed token is checked too, so a blacklist entry matching
                             ' either the cleaned or the raw form drops the token.
-                            v_counter = vp_dtNoWordOK.DefaultView.Find(v_arrWord(I).Trim)
-                            If v_counter > -1 Then
+                            v_listIndex = vp_dtNoWordOK.DefaultView.Find(v_arrWord(I).Trim)
+                            If v_listIndex > -1 Then
                                 Continue For
                             End If
 
@@ -345,25 +345,25 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
                         '-----------------------------------------
                         If Me.chkIsWhitelistOnly.Checked Then
-                            v_counter = vp_dtWordOK.DefaultView.Find(v_word)
+                            v_listIndex = vp_dtWordOK.DefaultView.Find(v_word)
 
 
                             ' The white list is matched only on the cleaned form.
-                            If v_counter = -1 Then
+                            If v_listIndex = -1 Then
                                 Continue For
                             End If
                         End If
                         If chkIsOnlyKeywordProcessing.Checked Then
-                            Dim v_counterKeyword As Integer = v_dtKeyword.DefaultView.Find(v_word)
-                            If v_counterKeyword > -1 Then
+                            Dim v_keywordIndex As Integer = v_dtKeyword.DefaultView.Find(v_word)
+                            If v_keywordIndex > -1 Then
                                 cntKeys += 1
                             End If
 
-                            If v_counterWord < 0 Then
+                            If v_wordIndex < 0 Then
                                 ' New words must be keywords, non-numeric and longer than one
                                 ' character. Single letters and numbers are never added, but they
                                 ' still raise cntKeys.
-                                If v_counterKeyword > -1 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
+                                If v_keywordIndex > -1 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
                                     Dim v_row As DataRow
 
                                     v_row = v_dtWord.NewRow()
@@ -386,23 +386,23 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                                     v_intID = v_intID + 1
                                 End If
                             Else
-                                ' v_counterWord is still valid here because no row has been added
+                                ' v_wordIndex is still valid here because no row has been added
                                 ' to v_dtWord since the Find for this token.
-                                v_dtWord.DefaultView.Item(v_counterWord)("cnt") += 1
+                                v_dtWord.DefaultView.Item(v_wordIndex)("cnt") += 1
                                 Dim v_rowRef As DataRow
 
                                 v_rowRef = v_dtwordRef.NewRow()
-                                v_rowRef("wordid") = v_dtWord.DefaultView.Item(v_counterWord)("wordid")
+                                v_rowRef("wordid") = v_dtWord.DefaultView.Item(v_wordIndex)("wordid")
                                 v_rowRef("F_LWLAWID") = dr.Item("id")
                                 v_rowRef("SecID") = dr.Item("lwsecid")
 
                                 v_dtwordRef.Rows.Add(v_rowRef)
                             End If
                         Else
-                            Dim v_counterBL As Integer = v_dtWordBL.DefaultView.Find(v_word)
-                            If v_counterWord < 0 Then
+                            Dim v_blackListIndex As Integer = v_dtWordBL.DefaultView.Find(v_word)
+                            If v_wordIndex < 0 Then
 
-                                If v_counterBL < 0 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
+                                If v_blackListIndex < 0 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
                                     Dim v_row As DataRow
 
                                     v_row = v_dtWord.NewRow()
@@ -422,11 +422,11 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                                     v_intID = v_intID + 1
                                 End If
                             Else
-                                v_dtWord.DefaultView.Item(v_counterWord)("cnt") += 1
+                                v_dtWord.DefaultView.Item(v_wordIndex)("cnt") += 1
                                 Dim v_rowRef As DataRow
 
                                 v_rowRef = v_dtwordRef.NewRow()
-                                v_rowRef("wordid") = v_dtWord.DefaultView.Item(v_counterWord)("wordid")
+                                v_rowRef("wordid") = v_dtWord.DefaultView.Item(v_wordIndex)("wordid")
                                 v_rowRef("F_LWLAWID") = dr.Item("id")
                                 v_rowRef("SecID") = dr.Item("lwsecid")
 
@@ -481,14 +481,14 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
         Dim v_wordCaption As String
         v_wordCaption = CType(v_dtWord.DefaultView.Item(v_RowIndex).Item("caption"), String)
 
-        Dim v_Counter As Integer
+        Dim v_blackListIndex As Integer
 
-        v_Counter = v_dtWordBL.DefaultView.Find(v_wordCaption)
+        v_blackListIndex = v_dtWordBL.DefaultView.Find(v_wordCaption)
 
 
         ' The in-memory list is checked first, so a second double-click on the same caption does
         ' not insert it again.
-        If v_Counter < 0 Then
+        If v_blackListIndex < 0 Then
             Dim txtSql As String
             ' Apostrophes are doubled so a caption containing ' stays inside the SQL string
             ' literal.
@@ -558,7 +558,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
 
 
-                Dim v_counter As Integer = -1
+                Dim v_wordIndex As Integer = -1
 
                 Dim v_word As String
                 v_word = MReplace(MReplace(MReplace(MReplace(MReplace(v_arrWord(I), "%", ""), "]", ""), "[", ""), "(", ""), ")", "").Trim
@@ -595,11 +595,11 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                 v_word = MReplace(v_word, "٨", "")
                 v_word = MReplace(v_word, "٩", "")
                 v_word = MReplace(v_word, """", "")
-                v_counter = dt.DefaultView.Find(v_word)
-                Dim v_Counter2 As Integer = v_dtWordBL.DefaultView.Find(v_word)
+                v_wordIndex = dt.DefaultView.Find(v_word)
+                Dim v_blackListIndex As Integer = v_dtWordBL.DefaultView.Find(v_word)
 
-                If v_counter < 0 Then
-                    If v_Counter2 < 0 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
+                If v_wordIndex < 0 Then
+                    If v_blackListIndex < 0 AndAlso Not IsNumeric(v_word) AndAlso v_word.Length > 1 Then
                         Dim v_row As DataRow
 
                         v_row = dt.NewRow()
@@ -614,7 +614,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     v_wordCnt = v_wordCnt + 1
                 Else
 
-                    dt.DefaultView.Item(v_counter)("cnt") += 1
+                    dt.DefaultView.Item(v_wordIndex)("cnt") += 1
                 End If
             Next
 
