@@ -86,7 +86,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                 v_SubName = v_SubName & "." & txtSearch.Text
             End If
             Dim v_strTopicFilter As String = ""
-            Dim v_bytIgnoreTopicChild As Boolean = False
             ' Checking both include and exclude cancels topic filtering altogether.
             If chkIsTopic.Checked AndAlso chkIsTopicNot.Checked Then
                 v_SubName = v_SubName & ".TopicNoFilter"
@@ -100,7 +99,6 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
 
             ElseIf chkIsTopicNot.Checked Then
                 v_SubName = v_SubName & ".IsTopicNot" & sd(txtSearch.Tag).ToString.Trim
-                v_bytIgnoreTopicChild = True
                 v_strTopicsFilter = getLWTopicHIERARCHY(True)
                 v_strTopicFilter = getLWTopicHIERARCHY(False)
                 v_strWhere = " ls.id not in (select distinct  F_SECTIONID from LWSECTIONTOPIC lst inner join LWTopic t on t.id=lst.F_TopicID where " & getLWTopicHIERARCHY(False) & " )"
