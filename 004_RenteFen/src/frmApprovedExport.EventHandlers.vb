@@ -119,8 +119,7 @@ Partial Public Class frmApprovedExport
         setGridDT(curDT)
     End Sub
     Private Sub txtFilter_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress, txtFilterNot.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then changeFilter()
+        If Asc(e.KeyChar) = Keys.Enter Then changeFilter()
     End Sub
     ''' <summary>
     ''' A filter is applied on Enter; emptying both boxes shows every row again.

@@ -446,7 +446,7 @@ Public Class frmNORVEVIAWordProcessor
 
     Private Sub txtFilter_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress
         ' Filtering runs only on Enter, not on each keystroke.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             filterWord()
         End If
     End Sub
@@ -729,9 +729,9 @@ Public Class frmNORVEVIAWordProcessor
 
     Private Sub chkKeyword_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles chkKeyword.KeyPress
         ' Enter approves the selection. Space loads the laws for the word, as a double-click does.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             AddWord(1)
-        ElseIf Asc(e.KeyChar) = 32 Then
+        ElseIf Asc(e.KeyChar) = Keys.Space Then
             chkKeyword_DoubleClick(Nothing, Nothing)
         End If
     End Sub

@@ -1208,8 +1208,7 @@ Public Class frmSectionWithPlnList
     End Sub
 
     Private Sub txtFilter_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress, txtFilterNot.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             changeFilter()
         End If
     End Sub
