@@ -345,7 +345,7 @@ Partial Public Class frmApprovedExport
                             ' is sorted by f_lwlawid then ad, the note with the latest date is the
                             ' one left.
                             row("c1") = sd(rowP("c")).ToString.Trim & IIf(sd(rowP("ad")).ToString.Trim.Equals(""), "", "  مورخ " & sd(rowP("ad")).ToString.Trim) & IIf(chkIsNasekh_approver.Checked, IIf(sd(rowP("a")).ToString.Trim.Equals(""), "", "  مصوب: " & sd(rowP("a")).ToString.Trim), "") & vbNewLine
-                            row("p1") = csNsxe.ToString
+                            row("p1") = csNsxe
                             row("st1") = sd(rowP("ste")).ToString.Trim
                         End If
                         If csNoteText.Length > 0 Then

@@ -117,7 +117,7 @@ Partial Public Class frmApprovedExport
                     Else
                         Beep()
                     End If
-                    strPrvCurrentPlanCaption &= strCurrentPlanCaption.ToString.Trim & " "
+                    strPrvCurrentPlanCaption &= strCurrentPlanCaption.Trim & " "
                 End If
                 If dt.Columns.Contains("LawNote") Then
                     strPrvCurrentPlanCaption &= row("LawNote").ToString.Trim & " "
@@ -378,7 +378,7 @@ Partial Public Class frmApprovedExport
                     Else
                         Beep()
                     End If
-                    strlastPlanCaption &= strPlansCaption.ToString.Trim & " "
+                    strlastPlanCaption &= strPlansCaption.Trim & " "
                     strPlansCaption = MReplace(strPlansCaption, vbCrLf, " <br/> ")
                 End If
 

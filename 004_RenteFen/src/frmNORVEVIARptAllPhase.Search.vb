@@ -418,7 +418,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                             ' keep the last one in the view's order.
                             dr("c1") = mdlDB.sd(drr("c")).ToString.Trim & IIf(mdlDB.sd(drr("ad")).ToString.Trim.Equals(""), "", "  مورخ " + mdlDB.sd(drr("ad")).ToString.Trim) _
                                              & IIf(chkIsNasekh_approver.Checked, IIf(mdlDB.sd(drr("a")).ToString.Trim.Equals(""), "", "  مصوب: " + mdlDB.sd(drr("a")).ToString.Trim), "") & vbCrLf
-                            dr("p1") = fullpathEffect.ToString
+                            dr("p1") = fullpathEffect
                             dr("st1") = mdlDB.sd(drr("ste")).ToString.Trim
                         End If
                         ' The same note text is added only once. The dashed separator goes only

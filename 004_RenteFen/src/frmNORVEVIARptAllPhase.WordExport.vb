@@ -102,7 +102,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                         ' PlansCap text is kept in the key.
                         Beep()
                     End If
-                    r &= depGen_New.ToString.Trim & " "
+                    r &= depGen_New.Trim & " "
                 End If
 
                 If dtNew.Columns.Contains("LawNote") Then r &= rw("LawNote").ToString.Trim & " "
@@ -319,7 +319,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                     Else
                         Beep()
                     End If
-                    depGen_Old &= pc.ToString.Trim & " "
+                    depGen_Old &= pc.Trim & " "
                     ' Line breaks become <br/> only after the key is built, so the comparison uses
                     ' the raw text.
                     pc = MReplace(pc, vbCrLf, " <br/> ")

@@ -70,26 +70,16 @@ Public Class frmPlan
             loadLawPlanDT()
             getPlanTree(Nothing, Nothing)
             If v_planState = 1 Then
-                BackColor = Color.FromArgb(CType(CType(200, Byte), Integer) _
-                     , CType(CType(255, Byte), Integer) _
-                     , CType(CType(150, Byte), Integer))
-                btnSavePrimPlan.BackColor = Color.FromArgb(CType(CType(160, Byte), Integer) _
-                   , CType(CType(210, Byte), Integer) _
-                   , CType(CType(170, Byte), Integer))
+                BackColor = Color.FromArgb(200, 255, 150)
+                btnSavePrimPlan.BackColor = Color.FromArgb(160, 210, 170)
                 btnExit.BackColor = btnSavePrimPlan.BackColor
-                tv1.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer) _
-                 , CType(CType(255, Byte), Integer) _
-                 , CType(CType(192, Byte), Integer))
+                tv1.BackColor = Color.FromArgb(192, 255, 192)
                 txtSelectedText.BackColor = tv1.BackColor
                 Me.Text = Me.Text & " - کدهاي اصلي"
                 btnSavePrimPlan.Text = "ثبت کدهاي اصلي"
             ElseIf v_planState = 3 Then
-                BackColor = Color.FromArgb(CType(CType(150, Byte), Integer) _
-                   , CType(CType(150, Byte), Integer) _
-                   , CType(CType(250, Byte), Integer))
-                btnSavePrimPlan.BackColor = Color.FromArgb(CType(CType(130, Byte), Integer) _
-                 , CType(CType(135, Byte), Integer) _
-                 , CType(CType(255, Byte), Integer))
+                BackColor = Color.FromArgb(150, 150, 250)
+                btnSavePrimPlan.BackColor = Color.FromArgb(130, 135, 255)
                 btnExit.BackColor = btnSavePrimPlan.BackColor
                 tv1.BackColor = Color.LightBlue
 
@@ -106,16 +96,10 @@ Public Class frmPlan
                 Me.Text = Me.Text & " - انتخاب کدهاي مورد نظر"
                 btnSavePrimPlan.Text = "انتخاب"
             Else
-                BackColor = Color.FromArgb(CType(CType(150, Byte), Integer) _
-                                     , CType(CType(155, Byte), Integer) _
-                                     , CType(CType(220, Byte), Integer))
-                btnSavePrimPlan.BackColor = Color.FromArgb(CType(CType(140, Byte), Integer) _
-                                 , CType(CType(165, Byte), Integer) _
-                                 , CType(CType(200, Byte), Integer))
+                BackColor = Color.FromArgb(150, 155, 220)
+                btnSavePrimPlan.BackColor = Color.FromArgb(140, 165, 200)
                 btnExit.BackColor = btnSavePrimPlan.BackColor
-                tv1.BackColor = Color.FromArgb(CType(CType(180, Byte), Integer) _
-                    , CType(CType(180, Byte), Integer) _
-                    , CType(CType(240, Byte), Integer))
+                tv1.BackColor = Color.FromArgb(180, 180, 240)
                 txtSelectedText.BackColor = tv1.BackColor
                 Me.Text = Me.Text & " - کدهاي فرعي"
                 btnSavePrimPlan.Text = "ثبت کدهاي فرعي"
@@ -417,9 +401,9 @@ Public Class frmPlan
     Public Function hasAccess2RemovePlan(ByVal a_planId As String, _
                                          ByVal a_usrCreatorPln As String) As Boolean
         Dim dtCARs As DataTable = Nothing
-        If a_usrCreatorPln.ToString.ToLower.Trim.Equals(g_UserCurr.usrname.ToLower.Trim) Then
+        If a_usrCreatorPln.ToLower.Trim.Equals(g_UserCurr.usrname.ToLower.Trim) Then
             Return True
-        ElseIf mmLeft(a_usrCreatorPln.ToString.ToLower.Trim, (g_UserCurr.usrname.Trim & ".").Length).Equals(g_UserCurr.usrname.ToLower.Trim & ".") Then
+        ElseIf mmLeft(a_usrCreatorPln.ToLower.Trim, (g_UserCurr.usrname.Trim & ".").Length).Equals(g_UserCurr.usrname.ToLower.Trim & ".") Then
             Return True
         Else
             dtCARs = g_UserCurr.dtPlanId.Copy

@@ -32,7 +32,7 @@ Public Class frmPlanApprovalsRpt
         Dim plnCurr As PlanNode = CType(a_nod, PlanNode)
         If plnCurr Is Nothing Then Exit Sub
         Dim v_secCount As Integer = 0
-        plnCurr.Tag = getPlanSectionText(CType(plnCurr.id, Decimal), v_secCount)
+        plnCurr.Tag = getPlanSectionText(plnCurr.id, v_secCount)
         ' The count is appended to caption rather than to Text, so selecting the node again
         ' replaces the count instead of stacking it. For example, "X" with 7 rows becomes "X(7)".
         plnCurr.Text = plnCurr.caption & "(" & v_secCount.ToString.Trim & ")"
@@ -51,7 +51,7 @@ Public Class frmPlanApprovalsRpt
         If plnCurr Is Nothing Then Exit Sub
 
         Dim v_secCount As Integer = 0
-        plnCurr.Tag = getPlanSectionTextDiff(CType(plnCurr.id, Decimal), v_secCount)
+        plnCurr.Tag = getPlanSectionTextDiff(plnCurr.id, v_secCount)
         plnCurr.Text = plnCurr.caption & "(" & v_secCount.ToString.Trim & ")"
         Application.DoEvents()
 
