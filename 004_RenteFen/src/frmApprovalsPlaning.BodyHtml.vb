@@ -73,13 +73,9 @@ Partial Public Class frmApprovalsPlaning
 
         Dim prevTextOrder As Integer = -2
 
-        Dim tcnt As Integer = lawCont.DefaultView.Count
-
         ' Rows(0) throws when no lwlaw row has this id. A null last status is read as 0.
         Dim t_lawStatus As Integer = mdlDB.getDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" + _
                                                  a_lawId.ToString().Trim(), funcName + ".getLwStatus").Rows(0).Item(0)
-
-        Dim faghadSectionNotdefined As Integer = 0
 
         Dim firstNzSectext As String = ""
 
@@ -316,10 +312,7 @@ Partial Public Class frmApprovalsPlaning
 
         Dim prevTextOrder As Integer = -2
 
-        Dim tcnt As Integer = lawContNew.DefaultView.Count
-
         Dim t_lawStatus As Integer = 0
-        Dim faghadSectionNotdefined As Integer = 0
 
         Dim firstNzSectext As String = ""
 

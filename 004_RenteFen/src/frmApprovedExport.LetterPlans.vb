@@ -4,8 +4,7 @@ Partial Public Class frmApprovedExport
 
     Sub showApprovedCodification(ByVal a_letterId As String)
         Try
-            Dim l_forDbg As String
-            a_letterId = a_letterId.Trim() : l_forDbg = v_callerName & Me.Name & ".showApprovedCodification.LetterId." & a_letterId & "."
+            a_letterId = a_letterId.Trim()
 
             Me.splMain.Panel1Collapsed = True
             searchLetterPlan(a_letterId)
@@ -18,7 +17,7 @@ Partial Public Class frmApprovedExport
 
     Private Sub searchLetterPlan(ByVal a_lwplanletterid As String)
 
-        Dim l_forDbg As String = v_callerName & Me.Name & ".searchLetterPlan.letterId." & a_lwplanletterid : l_forDbg = l_forDbg
+        Dim l_forDbg As String = v_callerName & Me.Name & ".searchLetterPlan.letterId." & a_lwplanletterid
 
         Dim l_capForm As String = v_capForm
         Dim l_cntRow As Integer = 0, l_rowIndexShow As Integer = 0
@@ -70,8 +69,6 @@ Partial Public Class frmApprovedExport
                 dtLaw.Columns.Add("isProtocol", GetType(System.Boolean))
             End If
             Me.Text = l_capForm & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " : Application.DoEvents() : Application.DoEvents()
-            Dim sbObjCap As New System.Text.StringBuilder
-            Dim sbObjText As New System.Text.StringBuilder
 
             ' The total row count is kept for the progress title and for the final title
             ' comparison.

@@ -102,7 +102,6 @@ Partial Public Class frmApprovedExport
                     objWriter.Close()
 
                     If MsgBox("فايل درخواستي ايجاد شد، آيا مايل هستيد آنرا باز کنيد؟", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        Dim myP As New Process()
                         ' Opening by path uses the program associated with .doc.
                         Process.Start(wordFileName)
                     End If

@@ -31,7 +31,6 @@ Partial Public Class frmApprovedExport
         ' table export.
         If a_isMergedOnLaw AndAlso dt.Columns.Contains("p") Then
             Dim intLastLawId = 0
-            Dim intLawId = 0
             Dim strLawName = ""
             Dim strSecName = ""
             Dim strPlansCaption = ""
@@ -42,15 +41,11 @@ Partial Public Class frmApprovedExport
             Dim strLawNote As String = ""
             Dim strShoSectionText = ""
             Dim StatusText = ""
-            Dim intRowNumTotal = 0
             Dim intRowNumInSection = 0
-            Dim intRowLawNumCounter = 0
-            Dim intRowNum = 0
             Dim strRowData = ""
             Dim strtmpRowData = ""
             Dim strlastPlanCaption = ""
             Dim intCounter = 0
-            Dim StstusColWidth = 0
             ' This counts the flexible-width columns, starting from the three base ones. It is a
             ' Decimal so the later division keeps its fraction.
             Dim MaxStstusColWidth As Decimal = 3

@@ -99,7 +99,6 @@ Public Class frmApprovedPlanComparative
 
                 Dim l_accessPlanIDs As String = NORVEVIAUserCurr.AccessPlanIDs_FirstLevel
                 If Not l_accessPlanIDs.Equals("") Then
-                    Dim larrPID() As String = Split(l_accessPlanIDs, ",")
                     Dim larr() As String = Split(l_accessPlanIDs, ",")
                     For i As Integer = 0 To larr.Length - 1
                         Dim l_plnID As String = larr(i)
@@ -167,7 +166,6 @@ Public Class frmApprovedPlanComparative
 
                 Dim l_accessPlanIDs As String = NORVEVIAUserCurr.AccessPlanIDs_FirstLevel
                 If Not l_accessPlanIDs.Equals("") Then
-                    Dim larrPID() As String = Split(l_accessPlanIDs, ",")
                     Dim larr() As String = Split(l_accessPlanIDs, ",")
                     For i As Integer = 0 To larr.Length - 1
                         Dim l_plnID As String = larr(i)
@@ -247,7 +245,6 @@ Public Class frmApprovedPlanComparative
     End Sub
 
     Private Sub dgv2_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgv2.MouseDoubleClick
-        Dim ldt As DataTable
     End Sub
 
 #Region "dgv1Context"

@@ -119,7 +119,6 @@ Public Class frmApprovedPlanExpertList
             If vl_sel_selectedPlanItems.Trim.Equals("") Then
                 Dim vl_AccessPlanIDsFirstLevel As String = NORVEVIAUserCurr.AccessPlanIDs_FirstLevel
                 If Not vl_AccessPlanIDsFirstLevel.Equals("") Then
-                    Dim parts() As String = Split(vl_AccessPlanIDsFirstLevel, ",")
                     Dim vl_CheckedPlanIDs As String() = Split(vl_AccessPlanIDsFirstLevel, ",")
                     Dim vl_tmp_planId As String
                     For Each vl_tmp_planId In vl_CheckedPlanIDs
@@ -332,7 +331,6 @@ Public Class frmApprovedPlanExpertList
     End Sub
 
     Private Sub dgv2_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles dgv2.MouseDoubleClick
-        Dim dg As DataTable
     End Sub
 
     Private Sub dgv1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles dgv1.MouseDoubleClick

@@ -12,7 +12,6 @@ Partial Public Class frmNORVEVIARptAllPhase
             ' loaded.
             a_letterId = a_letterId.Trim
 
-            Dim _methodName As String = Me.v_callerName & Me.Name & ".showApprovedCodification.LetterId." & a_letterId & "."
             Me.splMain.Panel1Collapsed = True
 
             Me.searchLetterPlan(a_letterId)
@@ -88,8 +87,6 @@ Partial Public Class frmNORVEVIARptAllPhase
             Me.Text = l_capForm & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
-            Dim sta As New StringBuilder
-            Dim sta_manual As New StringBuilder
 
             l_CntRecProccessed = 0
 

@@ -92,7 +92,6 @@ Partial Public Class frmNORVEVIARptAllPhase
                     writer.Close()
 
                     If MsgBox("فايل درخواستي ايجاد شد، آيا مايل هستيد آنرا باز کنيد؟", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        Dim p As New Process()
                         Process.Start(filename)
                     End If
                     msg = "فايل با موفقت ايجاد شد" & vbCrLf & "فايل ايجاد شده قابل نمايش در نرم افزار ورد ميباشد"

@@ -298,7 +298,6 @@ Partial Public Class frmNORVEVIARptAllPhase
             Application.DoEvents()
             Application.DoEvents()
             Dim sPlan As New System.Text.StringBuilder
-            Dim sPlanEffectives As New System.Text.StringBuilder
             c = 0
             s = dtPlanSect.Rows.Count
             Dim prevId As Integer = 0

@@ -31,7 +31,6 @@ Partial Public Class frmNORVEVIARptAllPhase
         Dim strHeader_2Col As String = ""
         If a_isMergedOnLaw AndAlso dtNew.Columns.Contains("p") Then
             Dim idOLD As Integer = 0
-            Dim idOLD_Idx As Integer = 0
 
             Dim ao As String = ""
             Dim c As String = ""
@@ -44,7 +43,6 @@ Partial Public Class frmNORVEVIARptAllPhase
             Dim st1 As String = ""
             Dim s As String = ""
             Dim ln As String = ""
-            Dim cIdx As Integer = 0
             Dim idx As Integer = 0
             Dim litem As Integer = 0
             Dim r As String = ""

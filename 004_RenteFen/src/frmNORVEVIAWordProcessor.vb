@@ -246,8 +246,6 @@ Public Class frmNORVEVIAWordProcessor
             a_w = mdlDB.MReplace(a_w, "_", "")
         End If
 
-        Dim ascAcp As Integer = Asc("a")
-        Dim ascShinp As Integer = Asc("››")
         For z As Integer = 0 To 2
             a_w = mdlDB.MReplace(a_w, "  ", " ")
             a_w = mdlDB.MReplace(a_w, ".", "")
@@ -402,18 +400,15 @@ Public Class frmNORVEVIAWordProcessor
             dt = getSQLiteNahadDT(str, Nothing, "")
         End If
         Dim str2 As String
-        Dim procstr As String
         str2 = getLawTopic(a_lawId)
         ' Starts at -2 so the first row is always emitted. A row whose TextOrder matches the
         ' previous row is skipped. Example: orders 1, 1, 2 emit rows 1 and 3. In the lwsection
         ' branch the highest StateNo per order is kept.
         Dim prevorder As Integer = -2
-        Dim rowscnt As Integer = dt.DefaultView.Count
         ' Rows(0) assumes the law id exists in lwlaw. Statuses 7, 5 and 9 print every paragraph in
         ' red. Otherwise each paragraph takes getLawStatusColor of its own section status, and 11
         ' adds a bold label.
         Dim lwstatus As Integer = getSQLiteNahadDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim, Nothing, "").Rows(0)(0)
-        Dim rowcounter As Integer = 0
         For Each row As DataRowView In dt.DefaultView
             If Not prevorder = row("TextOrder") Then
                 If lwstatus = 7 OrElse lwstatus = 5 OrElse lwstatus = 9 Then

@@ -213,7 +213,6 @@ Public Class frmPlan
 #Region "getSelectedNods"
     Public vp_SeletedNodes As String = ""
     Private Sub getSelectedNods(ByVal a_node As PlanNode)
-        Dim v_methName As String = v_callerName & Me.Name & ".getSelectedNods"
         Dim nods As TreeNodeCollection
         If a_node Is Nothing Then
             nods = tv1.Nodes

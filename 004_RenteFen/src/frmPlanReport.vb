@@ -93,8 +93,6 @@ Public Class frmPlanReport
             Dim sbret As New System.Text.StringBuilder
             Dim sbCur As New System.Text.StringBuilder
             ' ## make filter for lawStatus & lawtanghihType .
-            Dim v_DateF As String = txtDateF.Text.Trim
-            Dim v_DateTo As String = txtDateTo.Text.Trim
             Dim v_qFilter As String = " p.recstate<>-1 "
             ' Id 6 is not a law type. It selects laws with f_lwlawtanghihid=1 and
             ' f_lwlawstatusid=2, so their header colour comes from their real type, not from id 6.
@@ -113,7 +111,6 @@ Public Class frmPlanReport
             ' One row per distinct caption and lawno. The second query returns their sections in
             ' the same law order, then by APPROVEDATELast, TEXTORDER and STATENO.
             Dim dtLaws As DataTable = mdlDB.getSQLiteNahadDT(ssql, Nothing, "")
-            Dim lawcount As Integer = dtLaws.Rows.Count
 
             ssql = " select distinct l.caption,l.lawno,s.FULLPATH,s.sectiontext,l.APPROVEDATELast APPROVEDATE,s.id,s.f_lwlawid,l.f_lwlawtypeid " &
                     ",s.TEXTORDER,s.STATENO " &

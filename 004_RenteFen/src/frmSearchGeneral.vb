@@ -40,7 +40,6 @@ Public Class frmSearchGeneral
         End If
         v_rowIndx = -2
         WaitCursor(Me)
-        Dim v_Whereand As String = ""
         Dim v_Wherestr As String = ""
         '-----SearchTextPart
         Dim v_WordsListAnd As String = ""
@@ -239,9 +238,7 @@ Public Class frmSearchGeneral
 
         Dim v_body As String = ""
         Dim v_lastTextOrder As Integer = -2
-        Dim v_cnt As Integer = v_dt.DefaultView.Count
         Dim v_lawStatus As Integer = getDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim, v_procName & ".getLwStatus").Rows(0).Item(0)
-        Dim v_secStatus As Integer = 0
         Dim v_addText As String = ""
         For Each dtrv As DataRowView In v_dt.DefaultView
             If v_lastTextOrder <> dtrv("TextOrder") Then

@@ -10,10 +10,8 @@ Public Class frmSectionWithPlnList
     Public v_callerName As String = ""
 
     Public Sub showApprovedCodification(ByVal a_letterId As String)
-        Dim tmpProcName As String
         Try
             a_letterId = a_letterId.Trim
-            tmpProcName = v_callerName + Me.Name + ".showApprovedCodification.LetterId." + a_letterId + "."
             ' The filter panel is hidden because this path ignores every filter control.
             splMain.Panel1Collapsed = True
             searchLetterPlan(a_letterId)
@@ -87,8 +85,6 @@ Public Class frmSectionWithPlnList
             Application.DoEvents()
             Application.DoEvents()
 
-            Dim Protocolstr As New StringBuilder
-            Dim tmpstr As New StringBuilder
 
             rowCountAll = 0
             ' rowCountAll reaches rowCountSelected unless an exception stops the loop early. In
@@ -455,7 +451,6 @@ Public Class frmSectionWithPlnList
             Me.Text = tmpCapForm + " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
-            Dim Protocolstr As New StringBuilder
             Dim tmpstr As New StringBuilder
 
             rowCountAll = 0
