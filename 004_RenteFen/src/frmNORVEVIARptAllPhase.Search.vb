@@ -8,15 +8,15 @@ Partial Public Class frmNORVEVIARptAllPhase
     Inherits System.Windows.Forms.Form
 
     Private Sub search()
-        Dim o As String = Me.Name + ".search."
-        Dim v As String = v_capForm
-        Dim s As Integer = 0
-        Dim c As Integer = 0
+        Dim methodName As String = Me.Name + ".search."
+        Dim capForm As String = v_capForm
+        Dim rowsFound As Integer = 0
+        Dim rowsProcessed As Integer = 0
         mdlDB.DisplayHtml("<div dir='rtl'>  </div>", wb1, True)
         mdlDB.WaitCursor(Me)
         mdlDB.WaitCursor(mdlDB.g_mdiForm)
-        Dim L As Integer = 0
-        Dim si As Integer = 0
+        Dim lawCount As Integer = 0
+        Dim sectionCount As Integer = 0
         Dim qPhase1 As String
         Dim qPhase2 As String
         Dim qPhase3 As String
@@ -174,36 +174,36 @@ Partial Public Class frmNORVEVIARptAllPhase
             End If
 
             ''''''''''''بدست آوردن اطلاعات مصوبات داراي پلن که شرط انها قبلا کنترل شده است 
-            Me.Text = v + " - در حال بارگذاري اطلاعات مصوبات داراي پلن لطفا منتظر بمانيد .... "
+            Me.Text = capForm + " - در حال بارگذاري اطلاعات مصوبات داراي پلن لطفا منتظر بمانيد .... "
             ' The title change is shown before the blocking query runs.
             Application.DoEvents()
             Application.DoEvents()
-            Dim q As String
-            q = " select distinct l.id,l.lawno n,l.caption c,l.APPROVEDATELast d,  l.approverdesc ap , isnull(l.f_lwlawtypeid,0) lt ,l.sno n1 "
-            q = q & "  ,isnull(pl.sectext,'') td "
-            q &= "  ,ls.id secId,ls.textorder o ,ls.stateno sn " & IIf(chkIsSecFullPath.Checked, ",ls.fullpath p ", "") & IIf(chkIsShoSectionText.Checked, ",ls.sectiontext st ", "")
-            q = q & " from lwlawplan pl  "
+            Dim qPlanSect As String
+            qPlanSect = " select distinct l.id,l.lawno n,l.caption c,l.APPROVEDATELast d,  l.approverdesc ap , isnull(l.f_lwlawtypeid,0) lt ,l.sno n1 "
+            qPlanSect = qPlanSect & "  ,isnull(pl.sectext,'') td "
+            qPlanSect &= "  ,ls.id secId,ls.textorder o ,ls.stateno sn " & IIf(chkIsSecFullPath.Checked, ",ls.fullpath p ", "") & IIf(chkIsShoSectionText.Checked, ",ls.sectiontext st ", "")
+            qPlanSect = qPlanSect & " from lwlawplan pl  "
             ' Filters are placed in the inner join's ON clause; for an inner join this filters the
             ' same way a WHERE would.
-            q = q & " inner join lwsectionf ls on  pl.f_lwlawsecid=ls.id " & tanghihlist & UserNotList & tanghihlistNOT & UserRelationNotList
-            q = q & StructureList
+            qPlanSect = qPlanSect & " inner join lwsectionf ls on  pl.f_lwlawsecid=ls.id " & tanghihlist & UserNotList & tanghihlistNOT & UserRelationNotList
+            qPlanSect = qPlanSect & StructureList
             ' With both protocol boxes equal, law types are not filtered. Otherwise only type 5 is
             ' kept, or type 5 is excluded.
             If chkIsProtocolNOT.Checked = chkIsProtocol.Checked Then
-                q = q & " inner join lwlaw l on ls.f_lwlawid=l.id " + statusList
+                qPlanSect = qPlanSect & " inner join lwlaw l on ls.f_lwlawid=l.id " + statusList
             ElseIf chkIsProtocol.Checked Then
-                q = q & " inner join lwlaw l on ls.f_lwlawid=l.id  and isnull(l.f_lwlawtypeid,0) = 5 " + statusList
+                qPlanSect = qPlanSect & " inner join lwlaw l on ls.f_lwlawid=l.id  and isnull(l.f_lwlawtypeid,0) = 5 " + statusList
             Else
-                q = q & " inner join lwlaw l on ls.f_lwlawid=l.id  and isnull(l.f_lwlawtypeid,0) <>5 " + statusList
+                qPlanSect = qPlanSect & " inner join lwlaw l on ls.f_lwlawid=l.id  and isnull(l.f_lwlawtypeid,0) <>5 " + statusList
             End If
             ' The same both-or-neither rule applies to deleted plan links (recstate -1).
-            q &= " where  " & IIf(chkIsPlanNotDeleted.Checked = chkIsPlanDeleted.Checked, " 1=1 ", IIf(chkIsPlanNotDeleted.Checked, "  pl.recstate<>-1 ", "  pl.recstate=-1 ")) & qNotSelected & qPhase1
-            q = q & " order by  l.APPROVEDATELast asc,l.id,ls.textorder,ls.stateno "
-            Dim dtPlanSect As DataTable = getDT(q, o + "getPlanSectTextAll")
+            qPlanSect &= " where  " & IIf(chkIsPlanNotDeleted.Checked = chkIsPlanDeleted.Checked, " 1=1 ", IIf(chkIsPlanNotDeleted.Checked, "  pl.recstate<>-1 ", "  pl.recstate=-1 ")) & qNotSelected & qPhase1
+            qPlanSect = qPlanSect & " order by  l.APPROVEDATELast asc,l.id,ls.textorder,ls.stateno "
+            Dim dtPlanSect As DataTable = getDT(qPlanSect, methodName + "getPlanSectTextAll")
             ' Me.Tag keeps the grid query. btnApprovedLetter.Tag keeps a user query that always
             ' drops deleted plan links and applies only the protocol, revision-type, status,
             ' planstate and phase 1 filters.
-            Me.Tag = q
+            Me.Tag = qPlanSect
 
             dgv1.Tag = ""
 
@@ -259,7 +259,7 @@ Partial Public Class frmNORVEVIARptAllPhase
 
             Dim dtLawEffectives As DataTable = Nothing
             If chkIsNasekh_law.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsNote.Checked OrElse chkIsStatus.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
-                Me.Text = v + " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
+                Me.Text = capForm + " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
                 Application.DoEvents()
                 Application.DoEvents()
                 If chkIsNasekh_law.Checked OrElse chkIsNasekhNote.Checked OrElse chkIsStatus.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
@@ -268,7 +268,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                     chkIsNasekh_law.Tag = "select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap ,isnull(le.caption,'') c, isnull(le.approverdesc,'') a,isnull(le.approvedate,isnull(le.APPROVEDATELast,'')) ad , n.username u ,isnull(lse.FULLPATH,'') spe, isnull(lse.SECTIONTEXT,'') ste " + _
 " from lwlawnote n   " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid  " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawstatus st on st.id=n.f_lwlawstatusid left join lwlaw le on le.id=n.f_lwlawid_eff   left join lwsectionf lse on lse.id=n.f_lwsecid_eff " & qPhase3 & " order by n.f_lwlawid,le.APPROVEDATELast"
                     dtLawEffectives = getDT("select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap ,isnull(le.caption,'') c, isnull(le.approverdesc,'') a,isnull(le.approvedate,isnull(le.APPROVEDATELast,'')) ad , n.username u ,isnull(lse.FULLPATH,'') spe, isnull(lse.SECTIONTEXT,'') ste " + _
-" from lwlawnote n   " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid  " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawstatus st on st.id=n.f_lwlawstatusid left join lwlaw le on le.id=n.f_lwlawid_eff   left join lwsectionf lse on lse.id=n.f_lwsecid_eff " & qPhase3, o & "getLawEffectives")
+" from lwlawnote n   " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid  " & IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawstatus st on st.id=n.f_lwlawstatusid left join lwlaw le on le.id=n.f_lwlawid_eff   left join lwsectionf lse on lse.id=n.f_lwsecid_eff " & qPhase3, methodName & "getLawEffectives")
 
                     dtLawEffectives.DefaultView.Sort = "f_lwlawid,ad"
                 Else
@@ -281,42 +281,41 @@ Partial Public Class frmNORVEVIARptAllPhase
                         qPhase3 = qPhase3 + " AND f_lwlawtanghihid is null "
                     End If
                     chkIsNasekh_law.Tag = "select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap  , n.username u  from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " + qPhase3 + " order by n.f_lwlawid"
-                    dtLawEffectives = getDT("select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap  , n.username u  from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " + qPhase3 + " order by n.f_lwlawid", o + "getLawEffectives")
+                    dtLawEffectives = getDT("select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap  , n.username u  from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " + qPhase3 + " order by n.f_lwlawid", methodName + "getLawEffectives")
                 End If
             End If
-            Me.Text = v + " - در حال بارگذاري اطلاعات مواد و تبصره داراي پلن لطفا منتظر بمانيد .... "
+            Me.Text = capForm + " - در حال بارگذاري اطلاعات مواد و تبصره داراي پلن لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
             Dim dtPlans As DataTable = Nothing
             If chkIsShowPlanCaps.Checked Then
                 ' Captions are ordered by plan level, then ordno. Deleted plan links are included
                 ' only when chkIsPlanDeleted is checked.
-                dtPlans = getDT("select distinct lp.f_lwlawsecid id,lp.planstate ps, " & IIf(chkIsShowUsername.Checked, " lp.username u, ", "") & " p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid " & IIf(chkIsPlanDeleted.Checked, "", " AND lp.recstate<>-1 ") & qPhase2 & " order by p.planlevel,p.ordno", o & "getDTPlanCap")
+                dtPlans = getDT("select distinct lp.f_lwlawsecid id,lp.planstate ps, " & IIf(chkIsShowUsername.Checked, " lp.username u, ", "") & " p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid " & IIf(chkIsPlanDeleted.Checked, "", " AND lp.recstate<>-1 ") & qPhase2 & " order by p.planlevel,p.ordno", methodName & "getDTPlanCap")
             End If
 
-            Me.Text = v + " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
+            Me.Text = capForm + " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
             Dim sPlan As New System.Text.StringBuilder
-            c = 0
-            s = dtPlanSect.Rows.Count
+            rowsProcessed = 0
+            rowsFound = dtPlanSect.Rows.Count
             Dim prevId As Integer = 0
             Dim prevSecId As Integer = 0
             Dim usrp As String
             For Each dr As DataRow In dtPlanSect.Rows
                 ' The laws and sections counters compare each row with the previous one. This only
                 ' gives distinct counts because the query orders rows by law id, then textorder
-                ' and stateno, so rows of one law and one section are adjacent. l here is the same
-                ' variable as L, since names are not case sensitive.
+                ' and stateno, so rows of one law and one section are adjacent.
                 If prevId <> Val(dr("id")) Then
-                    l = l + 1 ''تعداد مصوبات
+                    lawCount = lawCount + 1 ''تعداد مصوبات
                 End If
                 prevId = Val(dr("id"))
                 If prevSecId <> Val(dr("secId")) Then
-                    si = si + 1 ''تعداد مواد و تبصره
+                    sectionCount = sectionCount + 1 ''تعداد مواد و تبصره
                 End If
                 prevSecId = Val(dr("secId"))
-                c = c + 1
+                rowsProcessed = rowsProcessed + 1
                 ' lt is 0 when the law type is null, so the comparison never meets DBNull.
                 If dr("lt") = 5 Then
                     dr("c") = dr("c") & " (موافقتنامه) " & vbCrLf
@@ -444,7 +443,7 @@ Partial Public Class frmNORVEVIARptAllPhase
                 dr.EndEdit()
                 ' DoEvents keeps the progress title repainting, and other window input is handled
                 ' while the loop runs.
-                Me.Text = v + " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " + c.ToString.Trim + " از تعداد کل " + s.ToString.Trim + " - " + cmbPlan.SelectedItem("caption").ToString.Trim + " ( تعداد مصوبه : " + l.ToString.Trim + " تعداد مواد و تبصره و ...: " + si.ToString.Trim + " )"
+                Me.Text = capForm + " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " + rowsProcessed.ToString.Trim + " از تعداد کل " + rowsFound.ToString.Trim + " - " + cmbPlan.SelectedItem("caption").ToString.Trim + " ( تعداد مصوبه : " + lawCount.ToString.Trim + " تعداد مواد و تبصره و ...: " + sectionCount.ToString.Trim + " )"
                 Application.DoEvents()
             Next
             ' Filters after the loop, because LawNote is filled only during it. Only rows with no
@@ -458,10 +457,10 @@ Partial Public Class frmNORVEVIARptAllPhase
             MsgBox(er.Message, MsgBoxStyle.Critical, "")
         End Try
 
-        ' Runs after the Try, so it also runs when an exception ended the loop early. s is the row
-        ' total and c the rows processed; the processed count is shown only when they differ. It
-        ' is not reached after the Exit Sub for an invalid plan.
-        Me.Text = v_capForm + " - " + cmbPlan.SelectedItem("caption").ToString.Trim + " ( تعداد مصوبه : " + l.ToString.Trim + " تعداد مواد و تبصره و ...: " + si.ToString.Trim + " ) == (  " + "تعداد نمایش داده شده : " + s.ToString.Trim & IIf(Not s = c, " و " & "تعداد پردازش شده: " + c.ToString.Trim, "") & " ) "
+        ' Runs after the Try, so it also runs when an exception ended the loop early. rowsFound is
+        ' the row total and rowsProcessed the rows processed; the processed count is shown only
+        ' when they differ. It is not reached after the Exit Sub for an invalid plan.
+        Me.Text = v_capForm + " - " + cmbPlan.SelectedItem("caption").ToString.Trim + " ( تعداد مصوبه : " + lawCount.ToString.Trim + " تعداد مواد و تبصره و ...: " + sectionCount.ToString.Trim + " ) == (  " + "تعداد نمایش داده شده : " + rowsFound.ToString.Trim & IIf(Not rowsFound = rowsProcessed, " و " & "تعداد پردازش شده: " + rowsProcessed.ToString.Trim, "") & " ) "
         Application.DoEvents()
     End Sub
    
