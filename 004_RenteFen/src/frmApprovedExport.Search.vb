@@ -239,7 +239,7 @@ Partial Public Class frmApprovedExport
             Application.DoEvents()
             Application.DoEvents()
 
-            Dim cs1 As New StringBuilder, cs2 As New StringBuilder
+            Dim cs1 As New StringBuilder
             ct = 0
             rowsCountAll = dt.Rows.Count
             Dim IdCurr As Integer = 0, IdSecCurr As Integer = 0
