@@ -4,9 +4,9 @@ Partial Public Class frmApprovedExport
 
 
     Private Sub search()
-        Dim ms As String = Me.Name & ".search."
-        Dim csHeader As String = v_capForm
-        Dim rowsCountAll As Integer = 0, ct As Integer = 0
+        Dim methodName As String = Me.Name & ".search."
+        Dim capForm As String = v_capForm
+        Dim rowsFound As Integer = 0, rowsProcessed As Integer = 0
         ' An empty right-to-left page clears the browser pane before the new search.
         DisplayHtml("<div dir='rtl'>  </div>", wb1, True)
         WaitCursor(Me)
@@ -24,7 +24,7 @@ Partial Public Class frmApprovedExport
             End If
 
 
-            Dim wherePlan As String = "", whereUser As String = "", cs As String = ""
+            Dim wherePlan As String = "", whereUser As String = "", whereNote As String = ""
             Dim csWhereUserList As String = lstUser.getSelected("usrname", True, ",")
             Dim csWhereUserListRelation As String = lstUserRelation.getSelected("", False, ",")
             ' A selection containing "-1" stands for all users in the current user's group.
@@ -111,7 +111,7 @@ Partial Public Class frmApprovedExport
                 ' Notes are kept when they sit on a section planned under the chosen subtree, or
                 ' are law-level notes on a law that has such a section. With chkHasOtherNaskh
                 ' checked the revision-type filter is dropped, so notes of every type are shown.
-                cs = " where  ( " & (IIf(csWhereUserListRelation.Trim.Equals(""), "   n.f_aipuserid in (select id from NORVEVIAUser)  ", " n.f_aipuserid in (" & csWhereUserListRelation & ")  ")) & _
+                whereNote = " where  ( " & (IIf(csWhereUserListRelation.Trim.Equals(""), "   n.f_aipuserid in (select id from NORVEVIAUser)  ", " n.f_aipuserid in (" & csWhereUserListRelation & ")  ")) & _
                 "  AND " & IIf((chkHasOtherNaskh.Checked), "", IIf((csTanghihForWhere.Trim.Equals("")), "", " n.f_lwlawtanghihid in (" & csTanghihForWhere & ") AND ")) & _
                 " ( n.f_lwsecid in (select distinct f_lwlawsecid from lwlawplan where f_lwplanid in  (select id from lwplan where hierarchy like '%," & cmbPlan.SelectedValue.ToString.Trim & ",%') )  OR  " & _
                 "(isnull(n.f_lwsecid,0)<=0 " & _
@@ -136,7 +136,7 @@ Partial Public Class frmApprovedExport
 
 
             ' DoEvents lets the title repaint before the long query blocks the UI thread.
-            Me.Text = csHeader & " - در حال بارگذاري اطلاعات مصوبات داراي پلن لطفا منتظر بمانيد .... "
+            Me.Text = capForm & " - در حال بارگذاري اطلاعات مصوبات داراي پلن لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
 
@@ -161,7 +161,7 @@ Partial Public Class frmApprovedExport
             ' recstate -1 marks a deleted plan link; both boxes alike mean no filter.
             csCap += " where  " & IIf(chkIsPlanNotDeleted.Checked = chkIsPlanDeleted.Checked, " 1=1 ", IIf(chkIsPlanNotDeleted.Checked, "  pl.recstate<>-1 ", "  pl.recstate=-1 ")) & wherePlanState & wherePlan
             csCap += " order by  l.APPROVEDATELast asc,l.id,ls.textorder,ls.stateno "
-            Dim dt As System.Data.DataTable = getDT(csCap, ms & "getPlanSectTextAll")
+            Dim dt As System.Data.DataTable = getDT(csCap, methodName & "getPlanSectTextAll")
             ' The main query text is kept in Me.Tag.
             Me.Tag = csCap
             dgv1.Tag = ""
@@ -191,7 +191,7 @@ Partial Public Class frmApprovedExport
 
             Dim dtNasekh As System.Data.DataTable = Nothing
             If (chkIsNasekh_law.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsNote.Checked = False) = False OrElse chkIsStatus.Checked OrElse chkIsNasekh_approver.Checked OrElse chkIsNasekh_SecText.Checked Then
-                Me.Text = csHeader & " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
+                Me.Text = capForm & " - در حال بارگذاري اطلاعات نسخ لطفا منتظر بمانيد .... "
                 Application.DoEvents()
                 Application.DoEvents()
                 If (chkIsNasekh_law.Checked = False AndAlso chkIsNasekhNote.Checked = False AndAlso chkIsStatus.Checked = False AndAlso chkIsNasekh_approver.Checked = False) = False OrElse chkIsNasekh_SecText.Checked Then
@@ -203,45 +203,45 @@ Partial Public Class frmApprovedExport
                         IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid  " & _
                         IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawstatus st on st.id=n.f_lwlawstatusid " & _
                         "left join lwlaw le on le.id=n.f_lwlawid_eff   left join lwsectionf lse on lse.id=n.f_lwsecid_eff " & _
-                        cs & " order by n.f_lwlawid,le.APPROVEDATELast"
+                        whereNote & " order by n.f_lwlawid,le.APPROVEDATELast"
                     dtNasekh = getDT("select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap " & _
                         ",isnull(le.caption,'') c, isnull(le.approverdesc,'') a,isnull(le.approvedate,isnull(le.APPROVEDATELast,'')) ad " & _
                         ", n.username u ,isnull(lse.FULLPATH,'') spe, isnull(lse.SECTIONTEXT,'') ste  from lwlawnote n   " & _
                         IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid  " & _
                         IIf(chkIsNote.Checked, " left ", " inner ") & "  join lwlawstatus st on st.id=n.f_lwlawstatusid " & _
                         "left join lwlaw le on le.id=n.f_lwlawid_eff   left join lwsectionf lse on lse.id=n.f_lwsecid_eff " & _
-                        cs, ms & "getLawEffectives")
+                        whereNote, methodName & "getLawEffectives")
                     ' The sort stays in force when RowFilter is changed per row, so each row reads
                     ' its notes by law and then by date.
                     dtNasekh.DefaultView.Sort = "f_lwlawid,ad"
                 Else
                     ' This branch is reached only when plain notes are wanted alone, so only notes
                     ' without a revision type are loaded.
-                    If cs.Trim.Equals("") Then cs = " WHERE f_lwlawtanghihid is null " Else cs += " AND f_lwlawtanghihid is null "
+                    If whereNote.Trim.Equals("") Then whereNote = " WHERE f_lwlawtanghihid is null " Else whereNote += " AND f_lwlawtanghihid is null "
                     chkIsNasekh_law.Tag = "select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap  , n.username u  " & _
-                        " from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " & cs & " order by n.f_lwlawid"
+                        " from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " & whereNote & " order by n.f_lwlawid"
                     dtNasekh = getDT("select n.f_lwlawid,isnull(n.f_lwsecid,0) f_lwsecid, n.notetext n,isnull(tng.caption,'') tc,isnull(st.id,0) stId,isnull(st.caption,'') stCap  , n.username u  " & _
-                        " from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " & cs & " order by n.f_lwlawid", ms & "getLawEffectives")
+                        " from lwlawnote n  left join lwlawtanghih tng on tng.id=n.f_lwlawtanghihid left join lwlawstatus st on st.id=n.f_lwlawstatusid " & whereNote & " order by n.f_lwlawid", methodName & "getLawEffectives")
                 End If
             End If
-            Me.Text = csHeader & " - در حال بارگذاري اطلاعات مواد و تبصره داراي پلن لطفا منتظر بمانيد .... "
+            Me.Text = capForm & " - در حال بارگذاري اطلاعات مواد و تبصره داراي پلن لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
 
             Dim dtPlanCaps As System.Data.DataTable = Nothing
             If chkIsShowPlanCaps.Checked Then
                 dtPlanCaps = getDT("select distinct lp.f_lwlawsecid id,lp.planstate ps, " & IIf(chkIsShowUsername.Checked, " lp.username u, ", "") & _
-                                   " p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid " & (IIf(chkIsPlanDeleted.Checked, "", " AND lp.recstate<>-1 ")) & whereUser & " order by p.planlevel,p.ordno", ms & "getDTPlanCap")
+                                   " p.caption,p.planlevel,p.ordno from lwlawplan lp inner join lwplan p on p.id=lp.f_lwplanid " & (IIf(chkIsPlanDeleted.Checked, "", " AND lp.recstate<>-1 ")) & whereUser & " order by p.planlevel,p.ordno", methodName & "getDTPlanCap")
             End If
 
 
-            Me.Text = csHeader & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
+            Me.Text = capForm & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... "
             Application.DoEvents()
             Application.DoEvents()
 
-            Dim cs1 As New StringBuilder
-            ct = 0
-            rowsCountAll = dt.Rows.Count
+            Dim cellText As New StringBuilder
+            rowsProcessed = 0
+            rowsFound = dt.Rows.Count
             Dim IdCurr As Integer = 0, IdSecCurr As Integer = 0
             For Each row As System.Data.DataRow In dt.Rows
                 ' Counting depends on the ORDER BY in csCap: rows of one law are adjacent, so a
@@ -254,7 +254,7 @@ Partial Public Class frmApprovedExport
                     CountSection += 1
                 End If
                 IdSecCurr = Val(row("secId"))
-                ct += 1
+                rowsProcessed += 1
                 ' lt comes through isnull, so it is never DBNull here.
                 If row("lt") = 5 Then
                     row("c") &= " (موافقتنامه) " & vbNewLine
@@ -293,23 +293,23 @@ Partial Public Class frmApprovedExport
                 If Not dtPlanCaps Is Nothing Then
                     ' Plan captions are filtered to this row's section.
                     dtPlanCaps.DefaultView.RowFilter = "id=" & row("secId").ToString.Trim
-                    cs1.Clear()
+                    cellText.Clear()
 
                     Dim csUsernamePlan As String = ""
                     For Each rowP As System.Data.DataRowView In dtPlanCaps.DefaultView
                         csUsernamePlan = ""
                         If chkIsShowUsername.Checked Then csUsernamePlan = "-" & rowP("u").ToString.Trim
                         ' ps "1" gets the principal label, any other value the secondary one.
-                        cs1.Append(rowP("caption").ToString.Trim & "(" & IIf(rowP("ps").ToString.Trim.Equals("1"), "اصلي", "فرعي") & csUsernamePlan & ")" & vbNewLine)
+                        cellText.Append(rowP("caption").ToString.Trim & "(" & IIf(rowP("ps").ToString.Trim.Equals("1"), "اصلي", "فرعي") & csUsernamePlan & ")" & vbNewLine)
                     Next
-                    row("PlansCap") = cs1.ToString
+                    row("PlansCap") = cellText.ToString
                 End If
                 If Not dtNasekh Is Nothing Then
                     ' Notes are matched to this law either on this exact section or as law-wide
                     ' notes (f_lwsecid is read through isnull, so 0 means law-wide), so one
                     ' law-wide note appears on every section row of that law.
                     dtNasekh.DefaultView.RowFilter = "f_lwlawid =" & row("id").ToString.Trim & " AND (f_lwsecid =" & row("secId").ToString.Trim & " OR f_lwsecid =0) "
-                    cs1.Clear()
+                    cellText.Clear()
                     Dim csStates As New StringBuilder("")
                     For Each rowP As System.Data.DataRowView In dtNasekh.DefaultView
                         If Not rowP("f_lwlawid").ToString.Trim.Equals(row("id").ToString.Trim) OrElse Not rowP("f_lwsecid").ToString.Trim.Equals(row("secId").ToString.Trim) Then Beep()
@@ -328,41 +328,41 @@ Partial Public Class frmApprovedExport
                         ' This runs when the effecting law is wanted and has a caption, when the
                         ' approver is wanted, or when the effecting section text is wanted.
                         If ((chkIsNasekh_law.Checked = False OrElse sd(rowP("c")).ToString.Trim.Equals("")) AndAlso chkIsNasekh_approver.Checked = False) = False OrElse chkIsNasekh_SecText.Checked Then
-                            Dim csNsxe As String = sd(rowP("spe")).ToString.Trim
+                            Dim fullpathEffect As String = sd(rowP("spe")).ToString.Trim
                             If chkIsReverseFullPath.Checked Then
-                                Dim arrIn() As String = Split(csNsxe, ">", , CompareMethod.Binary), csNsxeOut As String = ""
+                                Dim arrIn() As String = Split(fullpathEffect, ">", , CompareMethod.Binary), fullpathEffectOut As String = ""
                                 For ctt As Integer = UBound(arrIn) To LBound(arrIn) Step -1
-                                    csNsxeOut &= arrIn(ctt) & IIf(ctt > LBound(arrIn), txtFullPathSep.Text, "")
+                                    fullpathEffectOut &= arrIn(ctt) & IIf(ctt > LBound(arrIn), txtFullPathSep.Text, "")
                                 Next
-                                csNsxe = csNsxeOut
+                                fullpathEffect = fullpathEffectOut
                             Else
                                 If txtFullPathSep.Text.Equals(">") = False Then
-                                    csNsxe = MReplace(csNsxe, ">", txtFullPathSep.Text)
+                                    fullpathEffect = MReplace(fullpathEffect, ">", txtFullPathSep.Text)
                                 End If
                             End If
-                            csNoteText.Append((IIf(csNsxe.Trim.Equals(""), "", " بـمـوجــب " & csNsxe & " ")) & IIf(chkIsNasekh_law.Checked, sd(rowP("c")).ToString.Trim, "") & IIf(sd(rowP("ad")).ToString.Trim.Equals(""), "", "  مورخ " & sd(rowP("ad")).ToString.Trim) & IIf(chkIsNasekh_approver.Checked, IIf(sd(rowP("a")).ToString.Trim.Equals(""), "", "  مصوب: " & sd(rowP("a")).ToString.Trim), "") & vbNewLine & IIf(chkIsNasekh_SecText.Checked, sd(rowP("ste")).ToString.Trim & vbNewLine, ""))
+                            csNoteText.Append((IIf(fullpathEffect.Trim.Equals(""), "", " بـمـوجــب " & fullpathEffect & " ")) & IIf(chkIsNasekh_law.Checked, sd(rowP("c")).ToString.Trim, "") & IIf(sd(rowP("ad")).ToString.Trim.Equals(""), "", "  مورخ " & sd(rowP("ad")).ToString.Trim) & IIf(chkIsNasekh_approver.Checked, IIf(sd(rowP("a")).ToString.Trim.Equals(""), "", "  مصوب: " & sd(rowP("a")).ToString.Trim), "") & vbNewLine & IIf(chkIsNasekh_SecText.Checked, sd(rowP("ste")).ToString.Trim & vbNewLine, ""))
                             ' c1, p1 and st1 are overwritten by each matching note; since the view
                             ' is sorted by f_lwlawid then ad, the note with the latest date is the
                             ' one left.
                             row("c1") = sd(rowP("c")).ToString.Trim & IIf(sd(rowP("ad")).ToString.Trim.Equals(""), "", "  مورخ " & sd(rowP("ad")).ToString.Trim) & IIf(chkIsNasekh_approver.Checked, IIf(sd(rowP("a")).ToString.Trim.Equals(""), "", "  مصوب: " & sd(rowP("a")).ToString.Trim), "") & vbNewLine
-                            row("p1") = csNsxe
+                            row("p1") = fullpathEffect
                             row("st1") = sd(rowP("ste")).ToString.Trim
                         End If
                         If csNoteText.Length > 0 Then
                             ' A note already contained in the text is not added again; the divider
                             ' is written only after the first entry.
-                            If cs1.ToString.Contains(csNoteText.ToString.Trim) = False Then
-                                If cs1.Length > 1 Then
-                                    cs1.Append("-------------------------------------" & vbNewLine)
+                            If cellText.ToString.Contains(csNoteText.ToString.Trim) = False Then
+                                If cellText.Length > 1 Then
+                                    cellText.Append("-------------------------------------" & vbNewLine)
                                 End If
-                                cs1.Append(csNoteText.ToString.Trim & vbNewLine)
+                                cellText.Append(csNoteText.ToString.Trim & vbNewLine)
                             Else
                                 Beep()
                             End If
                         End If
                     Next
                     If chkIsStatus.Checked Then row("Status") = csStates.ToString
-                    row("LawNote") = cs1.ToString
+                    row("LawNote") = cellText.ToString
 
                     ' Line breaks stored as <br/> or <br> become real new lines in the grid.
                     row("LawNote") = MReplace(MReplace(getPersianAlphabetic(sd(row("LawNote"))), "<br/>", vbNewLine), "<br>", vbNewLine)
@@ -373,7 +373,7 @@ Partial Public Class frmApprovedExport
                     row("st") = MReplace(MReplace(getPersianAlphabetic(sd(row("st"))), "<br/>", vbNewLine), "<br>", vbNewLine)
                 End If
                 row.EndEdit()
-                Me.Text = csHeader & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " & ct.ToString.Trim & " از تعداد کل " & rowsCountAll.ToString.Trim & _
+                Me.Text = capForm & " - در حال پردازش اطلاعات لطفا منتظر بمانيد .... " & rowsProcessed.ToString.Trim & " از تعداد کل " & rowsFound.ToString.Trim & _
                     " - " & cmbPlan.SelectedItem("caption").ToString.Trim & _
                     " ( تعداد مصوبه : " & CountLaws.ToString.Trim & " تعداد مواد و تبصره و ...: " & CountSection.ToString.Trim & " )"
                 Application.DoEvents()
@@ -391,7 +391,7 @@ Partial Public Class frmApprovedExport
         ' only when it differs from the row total.
         Me.Text = v_capForm & " - " & cmbPlan.SelectedItem("caption").ToString.Trim & _
                     " ( تعداد مصوبه : " & CountLaws.ToString.Trim & " تعداد مواد و تبصره و ...: " & CountSection.ToString.Trim & " ) " & _
-                    " == (  تعداد نمایش داده شده : " & rowsCountAll.ToString.Trim & IIf(Not rowsCountAll = ct, " و تعداد پردازش شده: " & ct.ToString.Trim, "") & " ) "
+                    " == (  تعداد نمایش داده شده : " & rowsFound.ToString.Trim & IIf(Not rowsFound = rowsProcessed, " و تعداد پردازش شده: " & rowsProcessed.ToString.Trim, "") & " ) "
         Application.DoEvents()
     End Sub
 
