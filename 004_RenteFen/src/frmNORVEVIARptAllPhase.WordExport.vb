@@ -24,74 +24,74 @@ Partial Public Class frmNORVEVIARptAllPhase
 
         ' Works on a copy, so the "r" column added next stays out of the grid's own table.
         Dim dtNew As DataTable = dgv1.DataSource.copy
-        ' "r" holds row numbers only in flat mode; merged mode numbers laws with idx instead.
+        ' "r" holds row numbers only in flat mode; merged mode numbers laws with lawIndex instead.
         dtNew.Columns.Add("r", GetType(Integer))
 
         Dim strb As New StringBuilder("")
         Dim strHeader_2Col As String = ""
         If a_isMergedOnLaw AndAlso dtNew.Columns.Contains("p") Then
-            Dim idOLD As Integer = 0
+            Dim prevLawId As Integer = 0
 
-            Dim ao As String = ""
-            Dim c As String = ""
-            Dim p As String = ""
-            Dim st As String = ""
-            Dim i As String = ""
-            Dim pc As String = ""
-            Dim c1 As String = ""
-            Dim p1 As String = ""
-            Dim st1 As String = ""
-            Dim s As String = ""
-            Dim ln As String = ""
-            Dim idx As Integer = 0
-            Dim litem As Integer = 0
-            Dim r As String = ""
-            Dim depGen_Old As String = ""
-            Dim wd As Decimal = 3
-            Dim f As String = ""
+            Dim rowsHtml As String = ""
+            Dim lawCaption As String = ""
+            Dim secPaths As String = ""
+            Dim secTexts As String = ""
+            Dim planKind As String = ""
+            Dim planCaps As String = ""
+            Dim effCaption As String = ""
+            Dim effSecPath As String = ""
+            Dim effSecText As String = ""
+            Dim statusText As String = ""
+            Dim lawNote As String = ""
+            Dim lawIndex As Integer = 0
+            Dim subRowCount As Integer = 0
+            Dim rowKey As String = ""
+            Dim prevRowKey As String = ""
+            Dim colWidth As Decimal = 3
+            Dim cellStyle As String = ""
             If a_isEffecterSepratedCol Then
                 ' Header keys must list the columns in the same order the cells are emitted below:
                 ' r, c, p, st, PlansCap, e, Status, then c1, p1, st1 or LawNote.
                 strHeader_2Col = "r=رديف,c=عنوان,p=مواد مرتبط" & IIf(chkIsShoSectionText.Checked, ",st=متن ماده مرتبط", "") & IIf(chkIsShowPlanCaps.Checked, ",PlansCap=کد مرتبط,e=ارتباط", "") & IIf(chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status"), ",Status=عمليات تنقيحي", "") & "," & "c1=عنوان مصوبه اثرگذار" & "," & "p1=ماده مرتبط اثرگذار" & "," & "st1=متن ماده اثرگذار"
-                wd += 3
+                colWidth += 3
             Else
                 strHeader_2Col = "r=رديف,c=عنوان,p=مواد مرتبط" & IIf(chkIsShoSectionText.Checked, ",st=متن ماده مرتبط", "") & IIf(chkIsShowPlanCaps.Checked, ",PlansCap=کد مرتبط,e=ارتباط", "") & IIf(chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status"), ",Status=عمليات تنقيحي", "")
             End If
-            If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then wd += 1
+            If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then colWidth += 1
             If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then
                 strHeader_2Col &= ",LawNote=" & "مستندات و دلايل"
-                wd += 1
+                colWidth += 1
             End If
-            If chkIsShoSectionText.Checked Then wd += 1
-            If chkIsShowPlanCaps.Checked Then wd += 1
+            If chkIsShoSectionText.Checked Then colWidth += 1
+            If chkIsShowPlanCaps.Checked Then colWidth += 1
             If chkIsShowPlanCaps.Checked Then
-                ' With no options, no effecter columns and a LawNote column, wd = 4 and each
+                ' With no options, no effecter columns and a LawNote column, colWidth = 4 and each
                 ' variable column gets 96 / 4 = 24%. With plan caps, section text, status and
-                ' LawNote, wd = 7 and each gets 92 / 7, about 13.14%.
-                wd = 92 / wd
+                ' LawNote, colWidth = 7 and each gets 92 / 7, about 13.14%.
+                colWidth = 92 / colWidth
             Else
-                wd = 96 / wd
+                colWidth = 96 / colWidth
             End If
-            Dim strTD As String = ""
+            Dim pendingRow As String = ""
             For Each rw As DataRow In dtNew.Rows
-                r = rw("id").ToString.Trim & " "
+                rowKey = rw("id").ToString.Trim & " "
                 If dtNew.Columns.Contains("PlansCap") Then
-                    Dim depGen_New As String = rw("PlansCap").ToString.Trim
-                    If depGen_New.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(اصلي") Then
-                        depGen_New = cmbPlan.SelectedItem("caption").ToString.Trim
-                    ElseIf depGen_New.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(فرعي") Then
-                        Dim dep_Gen_Items() As String = Split(depGen_New, vbCrLf)
-                        depGen_New = cmbPlan.SelectedItem("caption").ToString.Trim
-                        For Each dep_Gen_Item As String In dep_Gen_Items
-                            If dep_Gen_Item.Contains("(اصلي") Then
+                    Dim rowPlanCaps As String = rw("PlansCap").ToString.Trim
+                    If rowPlanCaps.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(اصلي") Then
+                        rowPlanCaps = cmbPlan.SelectedItem("caption").ToString.Trim
+                    ElseIf rowPlanCaps.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(فرعي") Then
+                        Dim rowPlanCapItems() As String = Split(rowPlanCaps, vbCrLf)
+                        rowPlanCaps = cmbPlan.SelectedItem("caption").ToString.Trim
+                        For Each rowPlanCapItem As String In rowPlanCapItems
+                            If rowPlanCapItem.Contains("(اصلي") Then
                                 If chkIsShowUsername.Checked Then
-                                    Dim newDepGen_Item As String = Split(dep_Gen_Item, "(اصلي")(0)
-                                    If Not depGen_New.Contains(newDepGen_Item) Then
-                                        depGen_New &= vbCrLf & newDepGen_Item
+                                    Dim rowPlanCapName As String = Split(rowPlanCapItem, "(اصلي")(0)
+                                    If Not rowPlanCaps.Contains(rowPlanCapName) Then
+                                        rowPlanCaps &= vbCrLf & rowPlanCapName
                                     Else
                                     End If
                                 Else
-                                    depGen_New &= vbCrLf & MReplace(dep_Gen_Item, "(اصلي)", "")
+                                    rowPlanCaps &= vbCrLf & MReplace(rowPlanCapItem, "(اصلي)", "")
                                 End If
                             End If
                         Next
@@ -100,302 +100,302 @@ Partial Public Class frmNORVEVIARptAllPhase
                         ' PlansCap text is kept in the key.
                         Beep()
                     End If
-                    r &= depGen_New.Trim & " "
+                    rowKey &= rowPlanCaps.Trim & " "
                 End If
 
-                If dtNew.Columns.Contains("LawNote") Then r &= rw("LawNote").ToString.Trim & " "
-                If dtNew.Columns.Contains("Status") Then r &= rw("Status").ToString.Trim & " "
+                If dtNew.Columns.Contains("LawNote") Then rowKey &= rw("LawNote").ToString.Trim & " "
+                If dtNew.Columns.Contains("Status") Then rowKey &= rw("Status").ToString.Trim & " "
 
                 ' Same law id. If the key (id, plan text, note, status) also matches, this article
                 ' joins the current sub-row. Otherwise the law gets a new sub-row.
-                If Val(rw("id")) = idOLD Then
-                    If r.Trim.Equals(depGen_Old.Trim) Then
+                If Val(rw("id")) = prevLawId Then
+                    If rowKey.Trim.Equals(prevRowKey.Trim) Then
 
-                        ' Wraps p in separators so the Contains check below matches whole entries
+                        ' Wraps secPaths in separators so the Contains check below matches whole entries
                         ' only. With separator "-", "3-5" becomes "-3-5-": "5" is skipped as a
                         ' duplicate, but "35" is still added.
-                        If Not p.Equals("") Then
-                            If Not Microsoft.VisualBasic.Left(p, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
-                                p = txtSecPathSep.Text & p
+                        If Not secPaths.Equals("") Then
+                            If Not Microsoft.VisualBasic.Left(secPaths, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
+                                secPaths = txtSecPathSep.Text & secPaths
                             End If
-                            If Not Microsoft.VisualBasic.Right(p, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
-                                p &= txtSecPathSep.Text
+                            If Not Microsoft.VisualBasic.Right(secPaths, txtSecPathSep.Text.Length).Equals(txtSecPathSep.Text) Then
+                                secPaths &= txtSecPathSep.Text
                             End If
                         End If
 
-                        If Not p.Contains(txtSecPathSep.Text & rw("p").ToString.Trim & txtSecPathSep.Text) Then
-                            p &= rw("p").ToString.Trim & txtSecPathSep.Text
+                        If Not secPaths.Contains(txtSecPathSep.Text & rw("p").ToString.Trim & txtSecPathSep.Text) Then
+                            secPaths &= rw("p").ToString.Trim & txtSecPathSep.Text
                         Else
                         End If
 
                         If chkIsShoSectionText.Checked Then
-                            st &= " <br/> " & rw("st").ToString.Trim
+                            secTexts &= " <br/> " & rw("st").ToString.Trim
                         End If
 
                         ' The outer separators are stripped for display only, so "-3-5-" shows as
                         ' "3-5".
-                        Dim tmpP As String = stripSecPathSep(p)
-                        strTD = "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & tmpP & "</td>"
-                        If chkIsShoSectionText.Checked Then strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                        Dim secPath As String = stripSecPathSep(secPaths)
+                        pendingRow = "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secPath & "</td>"
+                        If chkIsShoSectionText.Checked Then pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                         If chkIsShowPlanCaps.Checked Then
-                            If dtNew.Columns.Contains("PlansCap") Then strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                            strTD &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                            If dtNew.Columns.Contains("PlansCap") Then pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                            pendingRow &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                         End If
-                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
                         If a_isEffecterSepratedCol Then
-                            strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                            strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                            strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                            pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                            pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                            pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                         End If
-                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then strTD &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
-                        ' The first sub-row of a law carries "idx))))) title</td>" in front of its
+                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then pendingRow &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
+                        ' The first sub-row of a law carries "lawIndex))))) title</td>" in front of its
                         ' cells. The flush step splits on that marker to build the rowspan cells.
-                        If litem = 1 Then
-                            strTD = idx.ToString.Trim & "))))) " & c & "</td>" & strTD & "</tr>"
+                        If subRowCount = 1 Then
+                            pendingRow = lawIndex.ToString.Trim & "))))) " & lawCaption & "</td>" & pendingRow & "</tr>"
                         Else
-                            strTD = "<tr>" & strTD & "</tr>"
+                            pendingRow = "<tr>" & pendingRow & "</tr>"
                         End If
                     Else
                         ' The key changed within the same law. The previous sub-row is emitted
-                        ' from the values gathered so far, before p and st are reset below.
-                        strTD = ""
-                        Dim tr1 As String = ""
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
-                        If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                        ' from the values gathered so far, before secPaths and secTexts are reset below.
+                        pendingRow = ""
+                        Dim rowHtml As String = ""
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & stripSecPathSep(secPaths) & "</td>"
+                        If chkIsShoSectionText.Checked Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                         If chkIsShowPlanCaps.Checked Then
-                            If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                            If dtNew.Columns.Contains("PlansCap") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                         End If
-                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
 
                         If a_isEffecterSepratedCol Then
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                         End If
-                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
 
-                        If litem = 1 Then
-                            tr1 = idx.ToString.Trim & "))))) " & c & "</td>" & tr1 & "</tr>"
+                        If subRowCount = 1 Then
+                            rowHtml = lawIndex.ToString.Trim & "))))) " & lawCaption & "</td>" & rowHtml & "</tr>"
                         Else
-                            tr1 = "<tr>" & tr1 & "</tr>"
+                            rowHtml = "<tr>" & rowHtml & "</tr>"
                         End If
-                        ao &= tr1
-                        ' litem counts the sub-rows of the current law and becomes the rowspan of
+                        rowsHtml &= rowHtml
+                        ' subRowCount counts the sub-rows of the current law and becomes the rowspan of
                         ' the index and title cells.
-                        litem += 1
+                        subRowCount += 1
                     End If
                 Else
                     ' Previous law had one sub-row: it is written as a plain row with no rowspan.
-                    If litem = 1 Then
-                        Dim tr1 As String = ""
-                        tr1 = "<td style='font-size: 10pt;width:4%;" & f & "border: 1px solid #ccc'>" & idx.ToString.Trim & "</td>"
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c & "</td>"
+                    If subRowCount = 1 Then
+                        Dim rowHtml As String = ""
+                        rowHtml = "<td style='font-size: 10pt;width:4%;" & cellStyle & "border: 1px solid #ccc'>" & lawIndex.ToString.Trim & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawCaption & "</td>"
 
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
-                        If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & stripSecPathSep(secPaths) & "</td>"
+                        If chkIsShoSectionText.Checked Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                         If chkIsShowPlanCaps.Checked Then
-                            If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                            If dtNew.Columns.Contains("PlansCap") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                         End If
-                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                        If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
 
                         If a_isEffecterSepratedCol Then
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                         End If
-                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+                        If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
 
-                        tr1 = "<tr>" & tr1 & "</tr>"
-                        ao &= tr1
-                        strb.AppendLine(ao)
-                    ElseIf litem > 1 Then
-                        ' The last sub-row of the previous law is either the pending strTD or is
+                        rowHtml = "<tr>" & rowHtml & "</tr>"
+                        rowsHtml &= rowHtml
+                        strb.AppendLine(rowsHtml)
+                    ElseIf subRowCount > 1 Then
+                        ' The last sub-row of the previous law is either pendingRow or is
                         ' built from the current values.
-                        If Not strTD.Trim.Equals("") Then
-                            ao &= strTD
+                        If Not pendingRow.Trim.Equals("") Then
+                            rowsHtml &= pendingRow
                         Else
-                            Dim tr1 As String = ""
+                            Dim rowHtml As String = ""
 
-                            tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
-                            If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                            rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secPaths & "</td>"
+                            If chkIsShoSectionText.Checked Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                             If chkIsShowPlanCaps.Checked Then
-                                If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                                tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                                If dtNew.Columns.Contains("PlansCap") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                                rowHtml &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                             End If
-                            If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                            If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
 
                             If a_isEffecterSepratedCol Then
-                                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                                rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                                rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                                rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                             End If
-                            If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+                            If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
 
-                            If litem = 1 Then
-                                tr1 = idx.ToString.Trim & "))))) " & c & "</td>" & tr1 & "</tr>"
+                            If subRowCount = 1 Then
+                                rowHtml = lawIndex.ToString.Trim & "))))) " & lawCaption & "</td>" & rowHtml & "</tr>"
                             Else
-                                tr1 = "<tr>" & tr1 & "</tr>"
+                                rowHtml = "<tr>" & rowHtml & "</tr>"
                             End If
-                            ao &= tr1
+                            rowsHtml &= rowHtml
                         End If
-                        ' newao(0) is the law number and newao(1) starts with the title. Text
-                        ' after a second marker is dropped, so "))))) " must not occur in cell
-                        ' text.
-                        Dim newao() As String = Split(ao, "))))) ")
-                        ao = "<tr><td style='font-size: 10pt;width:" & "4" & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(0).Trim & "</td>" & "<td  style='font-size: 10pt;width:" & wd.ToString.Trim & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(1)
-                        strb.AppendLine(ao)
+                        ' rowsHtmlParts(0) is the law number and rowsHtmlParts(1) starts with the
+                        ' title. Text after a second marker is dropped, so "))))) " must not occur in
+                        ' cell text.
+                        Dim rowsHtmlParts() As String = Split(rowsHtml, "))))) ")
+                        rowsHtml = "<tr><td style='font-size: 10pt;width:" & "4" & "%;border: 1px solid #ccc' rowspan=""" & subRowCount.ToString.Trim & """>" & rowsHtmlParts(0).Trim & "</td>" & "<td  style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;border: 1px solid #ccc' rowspan=""" & subRowCount.ToString.Trim & """>" & rowsHtmlParts(1)
+                        strb.AppendLine(rowsHtml)
                     End If
 
-                    ' Before the first row litem is 0, so nothing is flushed and idx goes from 0
-                    ' to 1. Laws are numbered from 1.
-                    idx += 1
+                    ' Before the first row subRowCount is 0, so nothing is flushed and lawIndex goes
+                    ' from 0 to 1. Laws are numbered from 1.
+                    lawIndex += 1
 
-                    strTD = ""
-                    ao = ""
-                    litem = 1
+                    pendingRow = ""
+                    rowsHtml = ""
+                    subRowCount = 1
 
-                    c = MReplace(rw("c").ToString.Trim, vbCrLf, " <br/> ")
-                    p = rw("p").ToString.Trim
-                    i = " "
-                    pc = ""
-                    ln = " "
+                    lawCaption = MReplace(rw("c").ToString.Trim, vbCrLf, " <br/> ")
+                    secPaths = rw("p").ToString.Trim
+                    planKind = " "
+                    planCaps = ""
+                    lawNote = " "
 
-                    s = " "
+                    statusText = " "
 
-                    c1 = ""
-                    p1 = ""
-                    st1 = ""
+                    effCaption = ""
+                    effSecPath = ""
+                    effSecText = ""
                 End If
 
-                ' For a continuing key, p and st keep what was gathered. Otherwise they restart
-                ' from this row.
-                If idOLD = Val(rw("id")) AndAlso r.Trim.Equals(depGen_Old.Trim) Then
+                ' For a continuing key, secPaths and secTexts keep what was gathered. Otherwise they
+                ' restart from this row.
+                If prevLawId = Val(rw("id")) AndAlso rowKey.Trim.Equals(prevRowKey.Trim) Then
                 Else
-                    p = rw("p").ToString.Trim
-                    If chkIsShoSectionText.Checked Then st = MReplace(rw("st").ToString.Trim, vbCrLf, " <br/> ")
+                    secPaths = rw("p").ToString.Trim
+                    If chkIsShoSectionText.Checked Then secTexts = MReplace(rw("st").ToString.Trim, vbCrLf, " <br/> ")
                 End If
 
                 ' id must be a non-null integer. CInt throws on anything else, and this point is
                 ' outside the Try below.
-                idOLD = CInt(rw("id"))
-                ' depGen_Old is rebuilt in the same order as r (id, plan text, LawNote, Status)
+                prevLawId = CInt(rw("id"))
+                ' prevRowKey is rebuilt in the same order as rowKey (id, plan text, LawNote, Status)
                 ' for the comparison on the next row.
-                depGen_Old = rw("id").ToString.Trim & " "
+                prevRowKey = rw("id").ToString.Trim & " "
                 If dtNew.Columns.Contains("PlansCap") Then
-                    pc = rw("PlansCap").ToString.Trim
-                    i = "فرعي"
-                    ' f is set from this row but is used by cells emitted on the next row. A
+                    planCaps = rw("PlansCap").ToString.Trim
+                    planKind = "فرعي"
+                    ' cellStyle is set from this row but is used by cells emitted on the next row. A
                     ' sub-row flushed there is styled by the row before it.
-                    f = ""
-                    If pc.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(اصلي") Then
-                        pc = cmbPlan.SelectedItem("caption").ToString.Trim
-                        i = "اصلي"
-                        f = "font-weight: bold;"
-                    ElseIf pc.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(فرعي") Then
+                    cellStyle = ""
+                    If planCaps.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(اصلي") Then
+                        planCaps = cmbPlan.SelectedItem("caption").ToString.Trim
+                        planKind = "اصلي"
+                        cellStyle = "font-weight: bold;"
+                    ElseIf planCaps.Contains(cmbPlan.SelectedItem("caption").ToString.Trim & "(فرعي") Then
                         ' For a secondary entry, the selected plan caption comes first, followed
                         ' by every other line carrying the "(اصلي" marker.
-                        Dim pc_Items() As String = Split(pc, vbCrLf)
-                        pc = cmbPlan.SelectedItem("caption").ToString.Trim
-                        For Each pc_Item As String In pc_Items
-                            If pc_Item.Contains("(اصلي") Then
+                        Dim planCapItems() As String = Split(planCaps, vbCrLf)
+                        planCaps = cmbPlan.SelectedItem("caption").ToString.Trim
+                        For Each planCapItem As String In planCapItems
+                            If planCapItem.Contains("(اصلي") Then
                                 ' With this option, everything from the marker on is dropped and
                                 ' repeats are skipped. Without it, only the literal "(اصلي)" is
                                 ' removed.
                                 If chkIsShowUsername.Checked Then
-                                    Dim newPc_Item As String = Split(pc_Item, "(اصلي")(0)
-                                    If Not pc.Contains(newPc_Item) Then
-                                        pc &= vbCrLf & newPc_Item
+                                    Dim planCapName As String = Split(planCapItem, "(اصلي")(0)
+                                    If Not planCaps.Contains(planCapName) Then
+                                        planCaps &= vbCrLf & planCapName
                                     Else
                                     End If
                                 Else
-                                    pc &= vbCrLf & MReplace(pc_Item, "(اصلي)", "")
+                                    planCaps &= vbCrLf & MReplace(planCapItem, "(اصلي)", "")
                                 End If
                             End If
                         Next
                     Else
                         Beep()
                     End If
-                    depGen_Old &= pc.Trim & " "
+                    prevRowKey &= planCaps.Trim & " "
                     ' Line breaks become <br/> only after the key is built, so the comparison uses
                     ' the raw text.
-                    pc = MReplace(pc, vbCrLf, " <br/> ")
+                    planCaps = MReplace(planCaps, vbCrLf, " <br/> ")
                 End If
                 If dtNew.Columns.Contains("LawNote") Then
-                    ln = rw("LawNote").ToString.Trim
-                    depGen_Old &= rw("LawNote").ToString.Trim & " "
-                    ln = MReplace(ln, vbCrLf, " <br/> ")
-                    ln = MReplace(ln, "-------------------------------------", " <hr/> ")
+                    lawNote = rw("LawNote").ToString.Trim
+                    prevRowKey &= rw("LawNote").ToString.Trim & " "
+                    lawNote = MReplace(lawNote, vbCrLf, " <br/> ")
+                    lawNote = MReplace(lawNote, "-------------------------------------", " <hr/> ")
                 End If
                 If dtNew.Columns.Contains("c1") Then
                     ' c1, p1 and st1 are read together, so a table with c1 must also have p1 and
                     ' st1. CStr throws on a DB null, unlike ToString used elsewhere.
-                    c1 = CStr(rw("c1"))
-                    p1 = CStr(rw("p1"))
-                    st1 = CStr(rw("st1"))
+                    effCaption = CStr(rw("c1"))
+                    effSecPath = CStr(rw("p1"))
+                    effSecText = CStr(rw("st1"))
                 End If
                 If dtNew.Columns.Contains("Status") Then
-                    s = rw("Status").ToString.Trim
-                    depGen_Old &= rw("Status").ToString.Trim & " "
-                    s = MReplace(s, vbCrLf, " <br/> ")
+                    statusText = rw("Status").ToString.Trim
+                    prevRowKey &= rw("Status").ToString.Trim & " "
+                    statusText = MReplace(statusText, vbCrLf, " <br/> ")
                 End If
             Next
             ' Flushes the last law the same way as a law-id change inside the loop. With no rows
-            ' litem is 0 and nothing is written.
-            If litem = 1 Then
-                Dim tr1 As String = ""
+            ' subRowCount is 0 and nothing is written.
+            If subRowCount = 1 Then
+                Dim rowHtml As String = ""
 
-                If litem = 1 Then
-                    tr1 = "<td style='font-size: 10pt;width:4%;" & f & "border: 1px solid #ccc'>" & idx.ToString.Trim & "</td>"
-                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c & "</td>"
+                If subRowCount = 1 Then
+                    rowHtml = "<td style='font-size: 10pt;width:4%;" & cellStyle & "border: 1px solid #ccc'>" & lawIndex.ToString.Trim & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawCaption & "</td>"
                 End If
 
-                tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & stripSecPathSep(p) & "</td>"
-                If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & stripSecPathSep(secPaths) & "</td>"
+                If chkIsShoSectionText.Checked Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                 If chkIsShowPlanCaps.Checked Then
-                    If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                    tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                    If dtNew.Columns.Contains("PlansCap") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                 End If
-                If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
 
                 If a_isEffecterSepratedCol Then
-                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                 End If
-                If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+                If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
 
-                tr1 = "<tr>" & tr1 & "</tr>"
-                ao &= tr1
-                strb.AppendLine(ao)
-            ElseIf litem > 1 Then
-                If Not strTD.Trim.Equals("") Then
-                    ao &= strTD
+                rowHtml = "<tr>" & rowHtml & "</tr>"
+                rowsHtml &= rowHtml
+                strb.AppendLine(rowsHtml)
+            ElseIf subRowCount > 1 Then
+                If Not pendingRow.Trim.Equals("") Then
+                    rowsHtml &= pendingRow
                 Else
-                    Dim tr1 As String = ""
+                    Dim rowHtml As String = ""
 
-                    tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p & "</td>"
-                    If chkIsShoSectionText.Checked Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st & "</td>"
+                    rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secPaths & "</td>"
+                    If chkIsShoSectionText.Checked Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & secTexts & "</td>"
                     If chkIsShowPlanCaps.Checked Then
-                        If dtNew.Columns.Contains("PlansCap") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & pc & "</td>"
-                        tr1 &= "<td style='font-size: 10pt;width:6%;" & f & "border: 1px solid #ccc'>" & i & "</td>"
+                        If dtNew.Columns.Contains("PlansCap") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & planCaps & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:6%;" & cellStyle & "border: 1px solid #ccc'>" & planKind & "</td>"
                     End If
-                    If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & s & "</td>"
+                    If chkIsStatus.Checked AndAlso dtNew.Columns.Contains("Status") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & statusText & "</td>"
 
                     If a_isEffecterSepratedCol Then
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & c1 & "</td>"
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & p1 & "</td>"
-                        tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & st1 & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effCaption & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecPath & "</td>"
+                        rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & effSecText & "</td>"
                     End If
-                    If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then tr1 &= "<td style='font-size: 10pt;width:" & wd.ToString.Trim & "%;" & f & "border: 1px solid #ccc'>" & ln & "</td>"
+                    If Not a_isEffecterSepratedCol AndAlso dtNew.Columns.Contains("LawNote") Then rowHtml &= "<td style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;" & cellStyle & "border: 1px solid #ccc'>" & lawNote & "</td>"
 
-                    tr1 = "<tr>" & tr1 & "</tr>"
-                    ao &= tr1
+                    rowHtml = "<tr>" & rowHtml & "</tr>"
+                    rowsHtml &= rowHtml
                 End If
-                Dim newao() As String = Split(ao, "))))) ")
-                ao = "<tr><td style='font-size: 10pt;width:" & "4" & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(0).Trim & "</td>" & "<td  style='font-size: 10pt;width:" & wd.ToString.Trim & "%;border: 1px solid #ccc' rowspan=""" & litem.ToString.Trim & """>" & newao(1)
-                strb.AppendLine(ao)
+                Dim rowsHtmlParts() As String = Split(rowsHtml, "))))) ")
+                rowsHtml = "<tr><td style='font-size: 10pt;width:" & "4" & "%;border: 1px solid #ccc' rowspan=""" & subRowCount.ToString.Trim & """>" & rowsHtmlParts(0).Trim & "</td>" & "<td  style='font-size: 10pt;width:" & colWidth.ToString.Trim & "%;border: 1px solid #ccc' rowspan=""" & subRowCount.ToString.Trim & """>" & rowsHtmlParts(1)
+                strb.AppendLine(rowsHtml)
             End If
         Else
             ' Comma-delimited list of column names, starting and ending with a comma, passed to
@@ -427,11 +427,11 @@ Partial Public Class frmNORVEVIARptAllPhase
             strSep &= "isProtocol,"
             strSep &= "d,"
             strSep &= "ap,"
-            Dim r As Integer = 0
+            Dim rowNo As Integer = 0
             ' Numbers rows 1..n in the order of dtNew.DefaultView.
             For Each rw As DataRowView In dtNew.DefaultView
-                r += 1
-                rw("r") = r
+                rowNo += 1
+                rw("r") = rowNo
                 ' Commits the value set through the row view so it is in the row's current
                 ' version.
                 rw.Row.EndEdit()
