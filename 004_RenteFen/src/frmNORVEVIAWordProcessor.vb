@@ -138,7 +138,7 @@ Public Class frmNORVEVIAWordProcessor
     ''' Applies per-user control and menu permissions only. Data is loaded by init, which the caller
     ''' must invoke.
     ''' </summary>
-    Private Sub frmKeyword_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNORVEVIAWordProcessor_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)

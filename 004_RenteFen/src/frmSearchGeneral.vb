@@ -276,7 +276,7 @@ Public Class frmSearchGeneral
     End Function
 #End Region
 #Region "FormEvents--------------------------------------------"
-    Private Sub frmApprovalsPlaning_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSearchGeneral_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)
