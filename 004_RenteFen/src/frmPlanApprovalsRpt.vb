@@ -71,51 +71,51 @@ Public Class frmPlanApprovalsRpt
         Dim sb As New System.Text.StringBuilder
         Dim v_dateF As String = txtDateF.Text.Trim.Replace("'", "''")
         Dim v_dateT As String = txtDateTo.Text.Trim.Replace("'", "''")
-        Dim v_wcDate As String = ""
-        v_wcDate = IIf(v_dateF.Equals(""), "", " l.APPROVEDATELast>='" & v_dateF & "'") & _
+        Dim v_where As String = ""
+        v_where = IIf(v_dateF.Equals(""), "", " l.APPROVEDATELast>='" & v_dateF & "'") & _
                                 IIf(v_dateT.Equals(""), "", IIf(v_dateF.Equals(""), " l.APPROVEDATELast<='" & v_dateT & "'", " and l.APPROVEDATELast<='" & v_dateT & "'"))
 
-        v_wcDate = v_wcDate & IIf(v_dateF.Equals("") AndAlso v_dateT.Equals(""), "", " and ") & " p.f_lwplanid=" & a_planId.ToString.Trim
+        v_where = v_where & IIf(v_dateF.Equals("") AndAlso v_dateT.Equals(""), "", " and ") & " p.f_lwplanid=" & a_planId.ToString.Trim
         If chkApprovedSecText.Checked <> chkApprovedSecTextSec.Checked Then
             If chkApprovedSecText.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=1 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=1 "
             ElseIf chkApprovedSecTextSec.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=2 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=2 "
             End If
         End If
         If chkIsFehrest.Checked Then
         ElseIf chkIsFehrestPrim.Checked <> chkIsFehrestSec.Checked Then
             If chkIsFehrestPrim.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=1 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=1 "
             ElseIf chkIsFehrestSec.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=2 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=2 "
             End If
         End If
-        If v_wcDate.Trim.Equals("") Then
+        If v_where.Trim.Equals("") Then
             If chkIsDeleted.Checked = chkIsNoteDeleted.Checked Then
             Else
                 If chkIsDeleted.Checked Then
-                    v_wcDate = " recstate=-1 "
+                    v_where = " recstate=-1 "
                 ElseIf chkIsNoteDeleted.Checked Then
-                    v_wcDate = " recstate<>-1 "
+                    v_where = " recstate<>-1 "
                 End If
             End If
         Else
             If chkIsDeleted.Checked = chkIsNoteDeleted.Checked Then
             Else
                 If chkIsDeleted.Checked Then
-                    v_wcDate &= " AND recstate=-1 "
+                    v_where &= " AND recstate=-1 "
                 ElseIf chkIsNoteDeleted.Checked Then
-                    v_wcDate &= " AND recstate<>-1 "
+                    v_where &= " AND recstate<>-1 "
                 End If
             End If
         End If
         If Not txtLawNo.Text.Trim.Equals("") Then
             Dim v_lawNo As String = Val(txtLawNo.Text.Trim).ToString(System.Globalization.CultureInfo.InvariantCulture)
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.lawno= " & v_lawNo
+            If v_where.Trim.Equals("") Then
+                v_where = " l.lawno= " & v_lawNo
             Else
-                v_wcDate &= " AND l.lawno= " & v_lawNo
+                v_where &= " AND l.lawno= " & v_lawNo
             End If
         End If
         Dim v_wcLawType As String
@@ -156,10 +156,10 @@ Public Class frmPlanApprovalsRpt
                     v_wcLawType &= " OR f_lwlawtypeid=3 "
                 End If
             End If
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " AND (" & v_wcLawType & ") "
+            If v_where.Trim.Equals("") Then
+                v_where = " AND (" & v_wcLawType & ") "
             Else
-                v_wcDate &= " AND (" & v_wcLawType & ") "
+                v_where &= " AND (" & v_wcLawType & ") "
             End If
         End If
         Dim v_wcTangih As String
@@ -192,42 +192,42 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     v_wcTangih &= " or l.f_lwlawtanghihid=4 "
                 End If
             End If
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = v_wcTangih
+            If v_where.Trim.Equals("") Then
+                v_where = v_wcTangih
             Else
-                v_wcDate &= " and (" & v_wcTangih & ") "
+                v_where &= " and (" & v_wcTangih & ") "
             End If
         End If
 
         If chkIsMansookhe.Checked Then
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.f_lwlawstatusid=2 "
+            If v_where.Trim.Equals("") Then
+                v_where = " l.f_lwlawstatusid=2 "
             Else
-                v_wcDate &= " AND l.f_lwlawstatusid=2 "
+                v_where &= " AND l.f_lwlawstatusid=2 "
             End If
         End If
         If chkIsMotabarOnly.Checked Then
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.f_lwlawstatusid=1 "
+            If v_where.Trim.Equals("") Then
+                v_where = " l.f_lwlawstatusid=1 "
             Else
-                v_wcDate &= " AND l.f_lwlawstatusid=1 "
+                v_where &= " AND l.f_lwlawstatusid=1 "
             End If
         End If
-        If v_wcDate.Trim.Equals("") Then
+        If v_where.Trim.Equals("") Then
             If chkIsLaw.Checked = chkIsRegulation.Checked Then
-                v_wcDate = " (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
+                v_where = " (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
             ElseIf chkIsLaw.Checked Then
-                v_wcDate = " l.ISLAW<>0 "
+                v_where = " l.ISLAW<>0 "
             ElseIf chkIsRegulation.Checked Then
-                v_wcDate = " l.ISREGULATION<>0 "
+                v_where = " l.ISREGULATION<>0 "
             End If
         Else
             If chkIsLaw.Checked = chkIsRegulation.Checked Then
-                v_wcDate &= " AND (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
+                v_where &= " AND (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
             ElseIf chkIsLaw.Checked Then
-                v_wcDate &= " AND l.ISLAW<>0 "
+                v_where &= " AND l.ISLAW<>0 "
             ElseIf chkIsRegulation.Checked Then
-                v_wcDate &= " AND l.ISREGULATION<>0 "
+                v_where &= " AND l.ISREGULATION<>0 "
             End If
         End If
         Dim v_sql = ""
@@ -240,7 +240,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
             ' are left out. For plan 5 the pattern is ",5,%", so only sections coded at this node
             ' itself are listed.
             v_sql &= " where not p.f_lwlawsecid in (select f_lwlawsecid from lwlawplan lp inner join lwplan pl on pl.id=lp.f_lwplanid where pl.id<>" & a_planId.ToString.Trim & " AND  pl.hierarchy like '," & a_planId.ToString.Trim & ",%' )  " & _
-                    IIf(v_wcDate.Trim.Equals(""), "", " AND ") & v_wcDate
+                    IIf(v_where.Trim.Equals(""), "", " AND ") & v_where
 
             v_sql &= " order by l.APPROVEDATELast , l.caption "
         Else
@@ -249,7 +249,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
             v_sql &= " inner join lwlaw l on s.f_lwlawid=l.id "
 
             v_sql &= " where not p.f_lwlawsecid in (select f_lwlawsecid from lwlawplan lp inner join lwplan pl on pl.id=lp.f_lwplanid where pl.id<>" & a_planId.ToString.Trim & " AND  pl.hierarchy like '," & a_planId.ToString.Trim & ",%' )  " & _
-                    IIf(v_wcDate.Trim.Equals(""), "", " AND ") & v_wcDate
+                    IIf(v_where.Trim.Equals(""), "", " AND ") & v_where
             v_sql &= " order by l.APPROVEDATELast , l.caption " & IIf(chkIsFehrest.Checked = True, "", ",s.TEXTORDER ,s.STATENO")
         End If
 
@@ -304,56 +304,56 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
         Dim v_dateT As String = txtDateTo.Text.Trim.Replace("'", "''")
         Dim v_dateCodeF As String = txtDateFCode.Text.Trim.Replace("'", "''")
         Dim v_dateCodeT As String = txtDateTCode.Text.Trim.Replace("'", "''")
-        Dim v_wcDate As String = ""
+        Dim v_where As String = ""
         ' Dates are compared as text, with single quotes doubled. With only a "from" value A the
         ' clause is " l.APPROVEDATELast>='A'". With both values A and B, " and
         ' l.APPROVEDATELast<='B'" is added.
-        v_wcDate = IIf(v_dateF.Equals(""), "", " l.APPROVEDATELast>='" & v_dateF & "'") & _
+        v_where = IIf(v_dateF.Equals(""), "", " l.APPROVEDATELast>='" & v_dateF & "'") & _
                                 IIf(v_dateT.Equals(""), "", IIf(v_dateF.Equals(""), " l.APPROVEDATELast<='" & v_dateT & "'", " and l.APPROVEDATELast<='" & v_dateT & "'"))
-        ' The coding dates filter p.regdate the same way. The right-hand side still sees v_wcDate
+        ' The coding dates filter p.regdate the same way. The right-hand side still sees v_where
         ' before this append, so the AND decision uses only the approval-date part.
-        v_wcDate &= IIf(v_dateCodeF.Equals(""), "", IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " p.regdate>='" & v_dateCodeF & "'") & _
-                                IIf(v_dateCodeT.Equals(""), "", IIf(v_wcDate.Equals("") AndAlso v_dateCodeF.Equals(""), " p.regdate<='" & v_dateCodeT & "'", " and p.regdate<='" & v_dateCodeT & "'"))
+        v_where &= IIf(v_dateCodeF.Equals(""), "", IIf(v_where.Trim.Equals(""), "", " AND ") & " p.regdate>='" & v_dateCodeF & "'") & _
+                                IIf(v_dateCodeT.Equals(""), "", IIf(v_where.Equals("") AndAlso v_dateCodeF.Equals(""), " p.regdate<='" & v_dateCodeT & "'", " and p.regdate<='" & v_dateCodeT & "'"))
 
         ' From here on the clause always holds the plan id condition. Every later filter is
         ' therefore joined to it with AND.
-        v_wcDate = v_wcDate & IIf(v_wcDate.Equals(""), "", " and ") & " p.f_lwplanid=" & a_planId.ToString.Trim
+        v_where = v_where & IIf(v_where.Equals(""), "", " and ") & " p.f_lwplanid=" & a_planId.ToString.Trim
         ' When both primary and secondary text boxes are checked, or neither is, planstate is not
         ' filtered. Otherwise 1 selects primary codes and 2 selects secondary codes.
         If chkApprovedSecText.Checked <> chkApprovedSecTextSec.Checked Then
             If chkApprovedSecText.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=1 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=1 "
             ElseIf chkApprovedSecTextSec.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=2 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=2 "
             End If
         End If
         ' When "all list" is checked, no planstate filter comes from the list boxes.
         If chkIsFehrest.Checked Then
         ElseIf chkIsFehrestPrim.Checked <> chkIsFehrestSec.Checked Then
             If chkIsFehrestPrim.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=1 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=1 "
             ElseIf chkIsFehrestSec.Checked Then
-                v_wcDate &= IIf(v_wcDate.Trim.Equals(""), "", " AND ") & " planstate=2 "
+                v_where &= IIf(v_where.Trim.Equals(""), "", " AND ") & " planstate=2 "
             End If
         End If
         ' When the deleted and not-deleted boxes agree, records are not filtered by recstate.
         ' Otherwise -1 marks deleted records.
-        If v_wcDate.Trim.Equals("") Then
+        If v_where.Trim.Equals("") Then
             If chkIsDeleted.Checked = chkIsNoteDeleted.Checked Then
             Else
                 If chkIsDeleted.Checked Then
-                    v_wcDate = " recstate=-1 "
+                    v_where = " recstate=-1 "
                 ElseIf chkIsNoteDeleted.Checked Then
-                    v_wcDate = " recstate<>-1 "
+                    v_where = " recstate<>-1 "
                 End If
             End If
         Else
             If chkIsDeleted.Checked = chkIsNoteDeleted.Checked Then
             Else
                 If chkIsDeleted.Checked Then
-                    v_wcDate &= " AND recstate=-1 "
+                    v_where &= " AND recstate=-1 "
                 ElseIf chkIsNoteDeleted.Checked Then
-                    v_wcDate &= " AND recstate<>-1 "
+                    v_where &= " AND recstate<>-1 "
                 End If
             End If
         End If
@@ -361,10 +361,10 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
             ' Val turns the box into a number before it goes into the SQL. "12ab" becomes 12, and
             ' text with no leading digits becomes 0.
             Dim v_lawNo As String = Val(txtLawNo.Text.Trim).ToString(System.Globalization.CultureInfo.InvariantCulture)
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.lawno= " & v_lawNo
+            If v_where.Trim.Equals("") Then
+                v_where = " l.lawno= " & v_lawNo
             Else
-                v_wcDate &= " AND l.lawno= " & v_lawNo
+                v_where &= " AND l.lawno= " & v_lawNo
             End If
         End If
         Dim v_wcLawType As String
@@ -407,10 +407,10 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     v_wcLawType &= " OR f_lwlawtypeid=3 "
                 End If
             End If
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " AND (" & v_wcLawType & ") "
+            If v_where.Trim.Equals("") Then
+                v_where = " AND (" & v_wcLawType & ") "
             Else
-                v_wcDate &= " AND (" & v_wcLawType & ") "
+                v_where &= " AND (" & v_wcLawType & ") "
             End If
         End If
         Dim v_wcTangih As String
@@ -444,45 +444,45 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     v_wcTangih &= " or l.f_lwlawtanghihid=4 "
                 End If
             End If
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = v_wcTangih
+            If v_where.Trim.Equals("") Then
+                v_where = v_wcTangih
             Else
-                v_wcDate &= " and (" & v_wcTangih & ") "
+                v_where &= " and (" & v_wcTangih & ") "
             End If
         End If
 
         ' These two status filters are ANDed. Checking both asks for status 2 and status 1
         ' together, so no law matches.
         If chkIsMansookhe.Checked Then
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.f_lwlawstatusid=2 "
+            If v_where.Trim.Equals("") Then
+                v_where = " l.f_lwlawstatusid=2 "
             Else
-                v_wcDate &= " AND l.f_lwlawstatusid=2 "
+                v_where &= " AND l.f_lwlawstatusid=2 "
             End If
         End If
         If chkIsMotabarOnly.Checked Then
-            If v_wcDate.Trim.Equals("") Then
-                v_wcDate = " l.f_lwlawstatusid=1 "
+            If v_where.Trim.Equals("") Then
+                v_where = " l.f_lwlawstatusid=1 "
             Else
-                v_wcDate &= " AND l.f_lwlawstatusid=1 "
+                v_where &= " AND l.f_lwlawstatusid=1 "
             End If
         End If
         ' When the law and regulation boxes agree, a law passes if either flag is set.
-        If v_wcDate.Trim.Equals("") Then
+        If v_where.Trim.Equals("") Then
             If chkIsLaw.Checked = chkIsRegulation.Checked Then
-                v_wcDate = " (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
+                v_where = " (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
             ElseIf chkIsLaw.Checked Then
-                v_wcDate = " l.ISLAW<>0 "
+                v_where = " l.ISLAW<>0 "
             ElseIf chkIsRegulation.Checked Then
-                v_wcDate = " l.ISREGULATION<>0 "
+                v_where = " l.ISREGULATION<>0 "
             End If
         Else
             If chkIsLaw.Checked = chkIsRegulation.Checked Then
-                v_wcDate &= " AND (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
+                v_where &= " AND (l.ISLAW<>0 or l.ISREGULATION<>0 ) "
             ElseIf chkIsLaw.Checked Then
-                v_wcDate &= " AND l.ISLAW<>0 "
+                v_where &= " AND l.ISLAW<>0 "
             ElseIf chkIsRegulation.Checked Then
-                v_wcDate &= " AND l.ISREGULATION<>0 "
+                v_where &= " AND l.ISREGULATION<>0 "
             End If
         End If
         ' The user filter applies only while "no repeat by user" is checked, which is also the
@@ -499,10 +499,10 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     v_wcUser = " p.username like '" & sd(cmbUser.SelectedItem("usrname")).ToString.Trim.Replace("'", "''") & "' "
                 End If
 
-                If v_wcDate.Trim.Equals("") Then
-                    v_wcDate = v_wcUser
+                If v_where.Trim.Equals("") Then
+                    v_where = v_wcUser
                 Else
-                    v_wcDate &= " AND " & v_wcUser
+                    v_where &= " AND " & v_wcUser
                 End If
             End If
         End If
@@ -512,7 +512,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     IIf(chkIsLastSectionText.Checked, " lwsection ", " lwsectionf ") & " s on s.id=p.f_lwlawsecid "
             v_sql &= " inner join lwlaw l on s.f_lwlawid=l.id "
 
-            v_sql &= " where " & v_wcDate
+            v_sql &= " where " & v_where
 
             v_sql &= " order by l.approvedate , l.caption "
         Else
@@ -523,7 +523,7 @@ chkIsEbham.Checked = chkIsErtebat.Checked Then
                     IIf(chkIsLastSectionText.Checked, " lwsection ", " lwsectionf ") & " s on s.id=p.f_lwlawsecid "
             v_sql &= " inner join lwlaw l on s.f_lwlawid=l.id "
 
-            v_sql &= " where " & v_wcDate
+            v_sql &= " where " & v_where
 
             v_sql &= " order by l.approvedate , l.caption " & IIf(chkIsFehrest.Checked = True, "", ",s.TEXTORDER ,s.STATENO")
         End If
