@@ -52,8 +52,7 @@ Partial Public Class frmApprovalsPlaning
 
         ' The section text is wrapped in a right-to-left paragraph so the browser lays it out
         ' right to left.
-        Dim text As String = "<p dir=""rtl"">" & a_secText & "</p>"
-        DisplayHtml(text, v_frmPlanSelect.wbSecText, True, v_IEDoc)
+        DisplayHtml("<p dir=""rtl"">" & a_secText & "</p>", v_frmPlanSelect.wbSecText, True, v_IEDoc)
 
         ' The active plan id is set before Show so the window has it when it first appears.
         v_frmPlanSelect.v_activePlanId = CDec(getPlanCurrID())

@@ -335,7 +335,6 @@ Partial Public Class frmApprovalsPlaning
 
         Dim v_caller As String = v_callerName & Me.Name & ".getLawTopicSection.lwID" & a_lawId.ToString.Trim & ".secId" & a_lwsecId.ToString.Trim
 
-        Dim v_getLawTopicSection As String = ""
         Dim v_dtLwTpSett As DataTable = getDT("select t.caption topiccap " & _
                                                     ",lst.F_LWLAwID,lst.F_SectionID" & _
                                " from lwsectiontopic lst" & _
@@ -347,9 +346,7 @@ Partial Public Class frmApprovalsPlaning
         For Each v_rw As DataRowView In v_dtLwTpSett.DefaultView
             v_rowCapTpcS = v_rowCapTpcS & v_rw.Item("topiccap") & "-"
         Next
-        v_getLawTopicSection = "> کدهاي ساير منابع : " & v_rowCapTpcS
-
-        Return v_getLawTopicSection
+        Return "> کدهاي ساير منابع : " & v_rowCapTpcS
     End Function
 
     Private Function applyHighlightAll(ByVal a_st As String) As String

@@ -357,8 +357,7 @@ Public Class frmNORVEVIAWordProcessor
         If a_rowIndex > -1 Then
 
             If a_isfullContent Then
-                Dim bodyText As String = getBodyContent(dt.DefaultView(a_rowIndex)("ID"), a_isLastMatn)
-                mdlDB.DisplayHtml(applyHighlightAll(bodyText), Me.wb1, False, Nothing)
+                mdlDB.DisplayHtml(applyHighlightAll(getBodyContent(dt.DefaultView(a_rowIndex)("ID"), a_isLastMatn)), Me.wb1, False, Nothing)
             Else
                 retStr &= "<p dir=""rtl"" style=""color:black""> " & applyHighlightAll(mdlDB.sd(dt.DefaultView(a_rowIndex)("c"))) & "</p>"
                 ' lid is empty when the law matched without a section, because of the left join on
@@ -679,8 +678,7 @@ Public Class frmNORVEVIAWordProcessor
             End If
 
         End If
-        Dim txt2Show As String = "<p dir=""rtl"" style=""color:black""> " & mdlDB.sd(dt.DefaultView(rndex)("p")) & IIf(SecID.Equals(""), "", "<br>" & SecText & "</br>") & "</p>"
-        mdlDB.DisplayHtml(txt2Show, Me.wb1, False, Nothing)
+        mdlDB.DisplayHtml("<p dir=""rtl"" style=""color:black""> " & mdlDB.sd(dt.DefaultView(rndex)("p")) & IIf(SecID.Equals(""), "", "<br>" & SecText & "</br>") & "</p>", Me.wb1, False, Nothing)
         If (mdlDB.sd(dt.DefaultView(rndex)("p")).ToString & SecText).Trim.Equals("") Then
             mdlDB.DisplayHtml("<p dir=""rtl"">خـــــــالـــــــي</p>", Me.wb1, False, Nothing)
         End If

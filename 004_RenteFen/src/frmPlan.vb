@@ -259,10 +259,7 @@ Public Class frmPlan
                     nextSibElm = nextSibElm.NextSibling
                     If Not nextSibElm Is Nothing Then
                         Dim v_NewCode_Added As Boolean = False
-                        Dim a_CmyCodeSectionHTML As String = _
-                            getLawSectionPlanHTML(CDec(v_lawSecId), v_NewCode_Added)
-
-                        nextSibElm.OuterHtml = a_CmyCodeSectionHTML
+                        nextSibElm.OuterHtml = getLawSectionPlanHTML(CDec(v_lawSecId), v_NewCode_Added)
                     End If
                 End If
             End If

@@ -139,7 +139,6 @@ Public Class frmSearchGeneral
     Private Function getLawTopicSection(ByVal a_lawId As Decimal, ByVal a_lwsecId As Decimal) As String
         Dim v_procName As String = v_callerName & Me.Name & ".getLawTopicSection.lwID" & _
                                    a_lawId.ToString.Trim & ".secId" & a_lwsecId.ToString.Trim
-        Dim v_ret As String = ""
         Dim v_dt As DataTable = getDT("select t.caption topiccap ,lst.F_LWLAwID,lst.F_SectionID from lwsectiontopic lst inner join lwtopic t on lst.F_TOPICID=t.id where (lst.f_lwlawid=" & a_lawId.ToString.Trim & " and lst.F_SectionID=" & _
                                       a_lwsecId.ToString.Trim & ")", v_procName)
         v_dt.DefaultView.Sort = "F_SectionID"
@@ -147,8 +146,7 @@ Public Class frmSearchGeneral
         For Each dtrv As DataRowView In v_dt.DefaultView
             v_topiccap &= dtrv("topiccap") & "-"
         Next
-        v_ret = "> کدهاي ساير منابع : " & v_topiccap
-        Return v_ret
+        Return "> کدهاي ساير منابع : " & v_topiccap
 
     End Function
     Private Function applyHighlightAll(ByVal a_st As String) As String
@@ -404,8 +402,7 @@ Public Class frmSearchGeneral
         Dim v_frm As frmNORVEVIAApprovedRelatedCandidate = New frmNORVEVIAApprovedRelatedCandidate
 
         v_frm.v_callerName = v_callerName & Me.Name & ".lwRelated."
-        Dim v_relatedStatus As String = "0"
-        v_frm.loadData(v_dt.DefaultView(rindx).Item("id").ToString.Trim, v_relatedStatus, v_callerName & Me.Name)
+        v_frm.loadData(v_dt.DefaultView(rindx).Item("id").ToString.Trim, "0", v_callerName & Me.Name)
         v_frm.MdiParent = g_mdiForm
         v_frm.Show()
     End Sub
@@ -420,9 +417,8 @@ Public Class frmSearchGeneral
         Dim rindx As Integer = dgv1.CurrentCell.RowIndex
         Dim v_dt As DataTable = Me.dgv1.DataSource
         If rindx < 0 OrElse v_dt Is Nothing Then Exit Sub
-        Dim v_relatedStatus As String = "0"
         NORVEVIATanghihCommon.showNaskh(v_dt.DefaultView(rindx).Item("id"), 0, v_dt.DefaultView.Item(rindx)("caption").ToString.Trim, "", _
-                  v_relatedStatus, v_callerName & Me.Name & ".LawAllNaskh.")
+                  "0", v_callerName & Me.Name & ".LawAllNaskh.")
     End Sub
 
     Private Sub cmnu1_ApprovedRelationList_Click(sender As System.Object, e As System.EventArgs) Handles cmnu1_ApprovedRelationList.Click, cmnu1_ApprovedRelationListEffective.Click

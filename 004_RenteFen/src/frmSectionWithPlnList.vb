@@ -29,8 +29,7 @@ Public Class frmSectionWithPlnList
         Dim rowCountSelected As Integer = 0
         Dim strSQL As String
 
-        Dim t_blankDiv As String = ("<div dir='rtl'>  </div>")
-        DisplayHtml(t_blankDiv, wb1, True)
+        DisplayHtml("<div dir='rtl'>  </div>", wb1, True)
         WaitCursor(Me)
         WaitCursor(g_mdiForm)
         Try
@@ -153,8 +152,7 @@ Public Class frmSectionWithPlnList
         Dim strTanghihRelated As String
         Dim strStructureNotSelected As String = ""
 
-        Dim t_blankDiv As String = ("<div dir='rtl'>  </div>")
-        DisplayHtml(t_blankDiv, wb1, True)
+        DisplayHtml("<div dir='rtl'>  </div>", wb1, True)
         WaitCursor(Me)
         WaitCursor(g_mdiForm)
 
@@ -835,8 +833,7 @@ Public Class frmSectionWithPlnList
 
                 If a_isLawAll = True Then
                     frm2.chkIsTaghti.Checked = False
-                    Dim t_blankDiv As String = ("<p dir=""rtl""> </p>")
-                    DisplayHtml(t_blankDiv, frm2.wbTaghti, True)
+                    DisplayHtml("<p dir=""rtl""> </p>", frm2.wbTaghti, True)
 
                 Else
                     frm2.chkIsTaghti.Checked = True
