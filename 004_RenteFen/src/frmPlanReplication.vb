@@ -1,13 +1,13 @@
 Public Class frmPlanReplication
   Private Sub btnOpenFile_Click(sender As System.Object, e As System.EventArgs) Handles btnOpenFilePlan.Click
-    Dim a As DialogResult
+    Dim dlgResult As DialogResult
     Dim opd As New OpenFileDialog
     opd.CheckFileExists = True
     opd.InitialDirectory = "c:\mmbrisabex\"
     opd.Filter = "Database files (*.db)|*.db|All files (*.*)|*.*"
-    a = opd.ShowDialog
+    dlgResult = opd.ShowDialog
     ' Both OK and Yes are accepted as confirmation.
-    If a = DialogResult.OK Or a = DialogResult.Yes Then
+    If dlgResult = DialogResult.OK Or dlgResult = DialogResult.Yes Then
       If Not opd.FileName.Trim.Equals("") Then
         txtDBPathFilePlan.Text = opd.FileName
       End If
@@ -63,75 +63,75 @@ Me.Text = "درحال آماده سازي"
 ' Lets the new title repaint before the first query runs.
 Application.DoEvents()
 Dim dt As DataTable
-Dim i, j As Integer
+Dim rowTotal, rowsDone As Integer
 dt = getDT("select RuleNo from brisabex where not IsMovafeghatName is null", _key & ".getDT.brisabex.ruleno.movafeghatname")
-i = dt.Rows.Count
-j = 0
+rowTotal = dt.Rows.Count
+rowsDone = 0
 For Each row As DataRow In dt.Rows
-      ' A failed update shows its message and the loop goes on. j still advances, so the title
+      ' A failed update shows its message and the loop goes on. rowsDone still advances, so the title
       ' counts rows attempted, not rows updated.
       Try
       SQLExecCMD("update lwlaw set f_lwlawtypeid=5 where lawno=" & row("RuleNo").ToString.Trim, _key & ".update.lwlaw.lawtype.movafeghatname")
       Catch ex As Exception
         MsgBox(ex.Message)
       End Try
-j += 1
-' Shows progress such as "3 of 120", where i is the row count of the current pass.
-Me.Text = "ارسال " & j.ToString.Trim & " موافتنامه  از کل " & i.ToString.Trim
+rowsDone += 1
+' Shows progress such as "3 of 120", where rowTotal is the row count of the current pass.
+Me.Text = "ارسال " & rowsDone.ToString.Trim & " موافتنامه  از کل " & rowTotal.ToString.Trim
 Application.DoEvents()
 Next
 dt = getDT("select RuleNo from brisabex where not IsBarname is null", _key & ".getDT.brisabex.ruleno.barname")
-i = dt.Rows.Count
-j = 0
+rowTotal = dt.Rows.Count
+rowsDone = 0
 For Each row As DataRow In dt.Rows
       Try
       SQLExecCMD("update lwlaw set f_lwlawtypeid=4 where lawno=" & row("RuleNo").ToString.Trim, _key & ".update.lwlaw.lawtype.barname")
       Catch ex As Exception
         MsgBox(ex.Message)
       End Try
-j += 1
-Me.Text = "ارسال " & j.ToString.Trim & " برنامه از کل " & i.ToString.Trim
+rowsDone += 1
+Me.Text = "ارسال " & rowsDone.ToString.Trim & " برنامه از کل " & rowTotal.ToString.Trim
 Application.DoEvents()
 Next
 dt = getDT("select RuleNo from brisabex where not IsBudghet is null", _key & ".getDT.brisabex.ruleno.budghe")
-i = dt.Rows.Count
-j = 0
+rowTotal = dt.Rows.Count
+rowsDone = 0
 For Each row As DataRow In dt.Rows
       Try
       SQLExecCMD("update lwlaw set f_lwlawtypeid=2 where lawno=" & row("RuleNo").ToString.Trim, _key & ".update.lwlaw.lawtype.budghe")
       Catch ex As Exception
         MsgBox(ex.Message)
       End Try
-j += 1
-Me.Text = "ارسال " & j.ToString.Trim & " بودجه از کل " & i.ToString.Trim
+rowsDone += 1
+Me.Text = "ارسال " & rowsDone.ToString.Trim & " بودجه از کل " & rowTotal.ToString.Trim
 Application.DoEvents()
 Next
 dt = getDT("select RuleNo from brisabex where not IsShoora is null", _key & ".getDT.brisabex.ruleno.shoora")
-i = dt.Rows.Count
-j = 0
+rowTotal = dt.Rows.Count
+rowsDone = 0
 For Each row As DataRow In dt.Rows
       Try
       SQLExecCMD("update lwlaw set f_lwlawtypeid=3 where lawno=" & row("RuleNo").ToString.Trim, _key & ".update.lwlaw.lawtype.shoora")
       Catch ex As Exception
         MsgBox(ex.Message)
       End Try
-j += 1
-Me.Text = "ارسال " & j.ToString.Trim & " شورا  از کل " & i.ToString.Trim
+rowsDone += 1
+Me.Text = "ارسال " & rowsDone.ToString.Trim & " شورا  از کل " & rowTotal.ToString.Trim
 Application.DoEvents()
 Next
 ' This pass sets the status and tanghih columns, not the type, so it does not undo the earlier
 ' passes.
 dt = getDT("select RuleNo from brisabex where not Status is null", _key & ".getDT.brisabex.ruleno.notStatusNull")
-i = dt.Rows.Count
-j = 0
+rowTotal = dt.Rows.Count
+rowsDone = 0
 For Each row As DataRow In dt.Rows
       Try
       SQLExecCMD("update lwlaw set f_lwlawstatusid=2,f_lwlawtanghihid=1 where lawno=" & row("RuleNo").ToString.Trim, _key & ".update.lwlaw.lawtype.notStatusNull")
       Catch ex As Exception
         MsgBox(ex.Message)
       End Try
-j += 1
-Me.Text = "ارسال " & j.ToString.Trim & " منسوخه ها  از کل " & i.ToString.Trim
+rowsDone += 1
+Me.Text = "ارسال " & rowsDone.ToString.Trim & " منسوخه ها  از کل " & rowTotal.ToString.Trim
 Application.DoEvents()
 Next
 End Sub

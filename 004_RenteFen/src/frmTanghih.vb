@@ -62,10 +62,10 @@ Public Class frmTanghih
       Me.Cursor = Cursors.WaitCursor
       ' Lets the wait cursor show before the query holds the UI thread.
       Application.DoEvents()
-      Dim lQ As String = getQ()
-      Dim lC As String = getWhereClause()
+      Dim l_select As String = getQ()
+      Dim l_where As String = getWhereClause()
       ' Sorting by textorder last keeps each law's articles in their order.
-      Dim str As String = lQ & lC & " order by l.APPROVEDATELast,l.caption,ls.textorder"
+      Dim str As String = l_select & l_where & " order by l.APPROVEDATELast,l.caption,ls.textorder"
       Dim dt As DataTable
         Dim slctnCn As SQLiteConnection = Nothing
         dt = getSQLiteNahadDT(str, slctnCn, "")
