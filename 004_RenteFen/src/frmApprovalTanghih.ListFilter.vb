@@ -33,7 +33,7 @@ Partial Public Class frmApprovalTanghih
 
     Private Sub txtFilter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress
         ' Code 13 is Enter; the filter applies only then, not on each keystroke.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             changeFilter()
         End If
     End Sub

@@ -150,10 +150,10 @@ Public Class frmIPReport
     End Sub
     
     Private Sub txtFilter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress
-        If Asc(e.KeyChar) = 13 Then Beep()
+        If Asc(e.KeyChar) = Keys.Enter Then Beep()
         ' The filter runs only on Enter. It matches both the typed text and its
         ' getPersianAlphabetic form in the name, query and description.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Dim dt As DataTable = dgv1.DataSource
             If dt Is Nothing Then Exit Sub
             Dim f As String = escapeRowFilterLike(txtFilter.Text.Trim)

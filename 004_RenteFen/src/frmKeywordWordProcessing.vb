@@ -904,7 +904,7 @@ Public Class frmKeywordWordProcessing
 
     Private Sub txtFilter_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilter.KeyPress
         ' Key code 13 is Enter.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             filterWord()
         End If
     End Sub

@@ -126,7 +126,7 @@ Public Class frmLWTopicNahad
         ' ItemCheck fires before the state changes. Unchecked (0) removes the id; Checked and
         ' Indeterminate add it.
         Select Case e.NewValue
-            Case 0
+            Case CheckState.Unchecked
                 If (v_topicnahadIds.Contains(("," + typeId.ToString.Trim + ","))) Then
                     v_topicnahadIds = Replace(v_topicnahadIds, ("," + typeId.ToString.Trim + ","), ",")
                 End If

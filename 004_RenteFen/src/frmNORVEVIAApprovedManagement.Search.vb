@@ -346,15 +346,15 @@ Partial Public Class frmNORVEVIAApprovedManagement
             Call mdlDB.DefCursor(Me)
             Exit Sub
         End If
-        Dim vl_str As String = "تاريخ تصويب:" & IIf(sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim.Equals(""), " (خالي) ", sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim) & Chr(13) & Chr(10)
+        Dim vl_str As String = "تاريخ تصويب:" & IIf(sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim.Equals(""), " (خالي) ", sd(vl_dt.Rows(0).Item("APPROVEDATE")).ToString.Trim) & vbCrLf
 
-        vl_str = vl_str & " ش ش نهاد: " & IIf(sd(vl_dt.Rows(0).Item("LAWNO")).ToString.Trim.Equals(""), sd(vl_dt.Rows(0).Item("ruleno")).ToString.Trim, sd(vl_dt.Rows(0).Item("LAWNO")).ToString.Trim) & Chr(13) & Chr(10)
-        vl_str = vl_str & " شماره مصوبه: " & sd(vl_dt.Rows(0).Item("sno")).ToString.Trim & Chr(13) & Chr(10)
+        vl_str = vl_str & " ش ش نهاد: " & IIf(sd(vl_dt.Rows(0).Item("LAWNO")).ToString.Trim.Equals(""), sd(vl_dt.Rows(0).Item("ruleno")).ToString.Trim, sd(vl_dt.Rows(0).Item("LAWNO")).ToString.Trim) & vbCrLf
+        vl_str = vl_str & " شماره مصوبه: " & sd(vl_dt.Rows(0).Item("sno")).ToString.Trim & vbCrLf
 
         vl_str = vl_str & " مرجع تصويب: " & IIf(sd(vl_dt.Rows(0).Item("apcaption")).ToString.Trim.Equals(""), " (خالي) ", sd(vl_dt.Rows(0).Item("apcaption")).ToString.Trim)
         txtApprovedBaseInfo.Text = vl_str
 
-        Me.txtApproved.Text = sd(vl_dt.Rows(0).Item("caption")).ToString.Trim & Chr(13) & Chr(10)
+        Me.txtApproved.Text = sd(vl_dt.Rows(0).Item("caption")).ToString.Trim & vbCrLf
         txtApproved.Tag = vl_dt.Rows(0)
         Me.chkIsConfirmed_Identity.Checked = IIf(vl_dt.Rows(0).Item("usy") = 0, False, True)
 
