@@ -618,7 +618,7 @@ Public Class frmApprovedStatusMNG
         End Try
         DefCursor(Me)
     End Sub
-    Private Sub frmSectionWithPlnList_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmApprovedStatusMNG_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim l_callerName As String = Me.Name & ".loadFrm"
 
 

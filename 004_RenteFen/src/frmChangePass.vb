@@ -3,7 +3,7 @@ Public Class frmChangePass
     Private Sub btnClose_Click(sender As Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
-    Private Sub frmLogIn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmChangePass_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
             g_UserCurr.setTrustyFormMenues(Me, Me.Name)

@@ -708,9 +708,9 @@ Public Class frmImportFromWord
     End Sub
 
     ''' <summary>
-    ''' Runs on Shown, despite the name, so the grid loads once after the form is first shown.
+    ''' Runs on Shown, so the grid loads once after the form is first shown.
     ''' </summary>
-    Private Sub frmImportFromWord_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmImportFromWord_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         loadData()
     End Sub
 

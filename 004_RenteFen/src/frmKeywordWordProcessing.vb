@@ -115,7 +115,7 @@ Public Class frmKeywordWordProcessing
     ''' Access rules are applied to controls and menus on load. A failure is reported, and the form
     ''' still opens.
     ''' </summary>
-    Private Sub frmKeyword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmKeywordWordProcessing_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Try
             g_UserCurr.setTrustyFormCTLs(Me, Me.Name)
