@@ -101,19 +101,19 @@ Public Class frmCMKeyword
 
     Private Sub chLst1_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles chLst1.ItemCheck
         If (v_ignoreListChacked) Then Exit Sub
-        Dim v_narmId As Integer = CInt(CType(chLst1.DataSource, DataTable).DefaultView(e.Index)("id"))
+        Dim v_keywordId As Integer = CInt(CType(chLst1.DataSource, DataTable).DefaultView(e.Index)("id"))
         ' When the caption does not match the row at this index, the id list is left unchanged.
         If (Not sender.text.trim().Equals(CType(chLst1.DataSource, DataTable).DefaultView(e.Index)("caption"))) Then
             MsgBox("sender.text=" & sender.text & vbCrLf & "v_dtCMKey.DefaultView(e.Index)=" & CType(chLst1.DataSource, DataTable).DefaultView(e.Index)("caption"), MsgBoxStyle.Critical, "عدم تطابق در اطلاعات انتخابي")
         Else
             If (e.NewValue <> CheckState.Unchecked) Then
-                If (Not v_keynahadIds.Contains("," & v_narmId.ToString().Trim() & ",")) Then
-                    v_keynahadIds = v_keynahadIds & v_narmId.ToString().Trim() & ","
+                If (Not v_keynahadIds.Contains("," & v_keywordId.ToString().Trim() & ",")) Then
+                    v_keynahadIds = v_keynahadIds & v_keywordId.ToString().Trim() & ","
                 End If
             Else
-                If (v_keynahadIds.Contains("," & v_narmId.ToString().Trim() & ",")) Then
+                If (v_keynahadIds.Contains("," & v_keywordId.ToString().Trim() & ",")) Then
                     ' Replacing ",17," with a single "," keeps the neighbouring ids comma-wrapped.
-                    v_keynahadIds = Replace(v_keynahadIds, "," & v_narmId.ToString().Trim() & ",", ",")
+                    v_keynahadIds = Replace(v_keynahadIds, "," & v_keywordId.ToString().Trim() & ",", ",")
                 End If
             End If
         End If

@@ -39,12 +39,12 @@ Public Class frmImportFromWord
     Private Sub loadData()
         If cmbPlan.DataSource IsNot Nothing AndAlso cmbPlan.SelectedItem IsNot Nothing Then
             If cmbPlan.SelectedValue IsNot Nothing Then
-                Dim xxx As String = sd(cmbPlan.SelectedItem("planCap")).ToString.Trim()
+                Dim planFullCap As String = sd(cmbPlan.SelectedItem("planCap")).ToString.Trim()
                 ' planCap is built as "child - parent" in loadBaseInfo, so the part before the
                 ' first hyphen is the child caption. For example, "A - B" gives "A". A child
                 ' caption that itself holds a hyphen is cut at that hyphen.
-                Dim plnCap As String = Split(xxx, "-")(0)
-                loadData(cmbPlan.SelectedValue, plnCap.Trim(), xxx.Trim())
+                Dim plnCap As String = Split(planFullCap, "-")(0)
+                loadData(cmbPlan.SelectedValue, plnCap.Trim(), planFullCap.Trim())
             End If
         End If
     End Sub
@@ -1050,16 +1050,16 @@ Public Class frmImportFromWord
             Dim dtSum As DataTable = dgv1.DataSource
             lProcessStep = "3"
             Dim WTM As New NORVEVIAWordDocMNG
-            For Each dir__1 As String In IO.Directory.GetFiles(a_path)
+            For Each filePath As String In IO.Directory.GetFiles(a_path)
                 lProcessStep = "4"
                 ' Skips Thumbs.db and Office lock files ("~$"). ".doc" is checked anywhere in the
                 ' full path, which also covers ".docx".
-                If Not dir__1.Contains("Thumbs.db") AndAlso Not dir__1.Contains("~$") AndAlso (dir__1.Contains(".doc") OrElse dir__1.Contains(".docx")) Then
+                If Not filePath.Contains("Thumbs.db") AndAlso Not filePath.Contains("~$") AndAlso (filePath.Contains(".doc") OrElse filePath.Contains(".docx")) Then
 
                     Dim rowAll As DataRow = dtSum.NewRow
-                    rowAll.Item("fileNamePath") = dir__1
+                    rowAll.Item("fileNamePath") = filePath
                     Try
-                        rowAll.Item("fileName") = IO.Path.GetFileName(dir__1)
+                        rowAll.Item("fileName") = IO.Path.GetFileName(filePath)
                     Catch ex As Exception
                         Beep()
                     End Try
@@ -1067,7 +1067,7 @@ Public Class frmImportFromWord
                         ' Together with the next Try, this leaves the name of the file's parent
                         ' folder as the plan caption. For example, "C:\root\Plan A\x.docx" gives
                         ' "Plan A".
-                        rowAll.Item("PlanCap") = IO.Path.GetDirectoryName(dir__1)
+                        rowAll.Item("PlanCap") = IO.Path.GetDirectoryName(filePath)
                     Catch ex As Exception
                         Beep()
                     End Try
@@ -1078,7 +1078,7 @@ Public Class frmImportFromWord
                     Try
 
                         rowAll.Item("PlanCap") = IO.Path.GetFileName(rowAll.Item("PlanCap"))
-                        NORVEVIATanghihCommon.fetchPlan(rowAll.Item("PlanCap").ToString.Trim, f_lwplanId, planCap, THIS_FORM_NAME, dir__1)
+                        NORVEVIATanghihCommon.fetchPlan(rowAll.Item("PlanCap").ToString.Trim, f_lwplanId, planCap, THIS_FORM_NAME, filePath)
 
                         ' When the folder name differs from the database caption under all three
                         ' normalizations, the database caption is appended after " == " so the
@@ -1113,7 +1113,7 @@ Public Class frmImportFromWord
 
 
                         Dim hasSomeName As String = ""
-                        Dim pAlphabetic As String = getPersianAlphabetic(dir__1)
+                        Dim pAlphabetic As String = getPersianAlphabetic(filePath)
 
                         ' The filters test the normalized full path, so folder names count as well
                         ' as the file name.
@@ -1161,7 +1161,7 @@ Public Class frmImportFromWord
 
                         fieldWeHaveProblem = "2222"
 
-                        WTM.processDocTableCompeletAnyWordFile(dir__1, f_lwplanId, planCap, THIS_FORM_NAME, lwplanId_1, hasSomeName & planCap, rowAll.Item("tblrowcnt"), a_app)
+                        WTM.processDocTableCompeletAnyWordFile(filePath, f_lwplanId, planCap, THIS_FORM_NAME, lwplanId_1, hasSomeName & planCap, rowAll.Item("tblrowcnt"), a_app)
 
                     Catch ex As Exception
                         showErrorMSG(ex, fieldWeHaveProblem & ":خطا در ثبت يا پردازش")
@@ -1188,7 +1188,7 @@ Public Class frmImportFromWord
                                 Catch ex2 As Exception
                                     MsgBox("WordSetting Err2:" & ex2.Message, MsgBoxStyle.Critical, "word setting error!!")
                                 End Try
-                                WTM.processDocTableCompeletAnyWordFile(dir__1, f_lwplanId, planCap, THIS_FORM_NAME, lwplanId_1, "مجري کد " & planCap, rowAll.Item("tblrowcnt"), a_app)
+                                WTM.processDocTableCompeletAnyWordFile(filePath, f_lwplanId, planCap, THIS_FORM_NAME, lwplanId_1, "مجري کد " & planCap, rowAll.Item("tblrowcnt"), a_app)
                             Catch ex1 As Exception
                                 showErrorMSG(ex1, fieldWeHaveProblem & ":خطا در سعي مجدد براي ثبت يا پردازش")
                             End Try
@@ -1210,10 +1210,10 @@ Public Class frmImportFromWord
             lProcessStep = "5_2"
             lProcessStep = "5_3"
             lProcessStep = "6"
-            For Each dir0__1 As String In dirs
+            For Each subDir As String In dirs
 
                 lProcessStep = "7"
-                processFiles(dir0__1, a_root, a_app, a_listType)
+                processFiles(subDir, a_root, a_app, a_listType)
 
             Next
         Catch ex As Exception

@@ -54,13 +54,13 @@ Public Class frmKeyword
         chk1.Tag = dt
         RightToLeftLayout = True
     End Sub
-    Private Sub newFav()
+    Private Sub newKeyword()
         v_id = -1
         txtCaption.Text = ""
     End Sub
 
     Private Sub btnNew_Click(sender As System.Object, e As System.EventArgs) Handles btnNew.Click
-        newFav()
+        newKeyword()
     End Sub
 
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
@@ -80,12 +80,12 @@ Public Class frmKeyword
             Exit Sub
         End If
         SQLExecCMD("delete from MMKeyword where id=" & v_id.ToString.Trim, v_caller)
-        newFav()
+        newKeyword()
         loadKeyword()
     End Sub
     Private Sub savenew()
         save()
-        newFav()
+        newKeyword()
     End Sub
     Private Sub save()
         If txtCaption.Text.Trim.Equals("") Then
@@ -172,7 +172,7 @@ Public Class frmKeyword
             l_SQL.Clear()
             l_SQL = Nothing
             loadKeyword()
-            newFav()
+            newKeyword()
             showMSG("ثبت با موفقيت انجام شد" & vbCrLf & _
                     l_cntOK.ToString & " " & l_cntAll.ToString.Trim, "واژگان کليدي")
         Catch ex As Exception

@@ -478,7 +478,7 @@ Public Class frmKeywordWordProcessing
 
             l_dtAll.DefaultView.Sort = "id ASC , TextOrder ASC,  StateNo DESC "
             l_cntRec = l_dtAll.Rows.Count
-            Dim l_tett As String = ""
+            Dim l_lastTitle As String = ""
 
             Dim l_content As String = ""
 
@@ -486,9 +486,9 @@ Public Class frmKeywordWordProcessing
                 l_cntProses += 1
                 ' The title is indexed whenever the caption differs from the previous row's; the
                 ' sort above keeps a law's rows together.
-                If Not l_tett.Equals(sd(l_r.Item("caption")).ToString.Trim) Then
-                    l_tett = sd(l_r.Item("caption")).ToString.Trim
-                    addWords2Keyword(l_tett, l_r.Item("id").ToString.Trim, "null")
+                If Not l_lastTitle.Equals(sd(l_r.Item("caption")).ToString.Trim) Then
+                    l_lastTitle = sd(l_r.Item("caption")).ToString.Trim
+                    addWords2Keyword(l_lastTitle, l_r.Item("id").ToString.Trim, "null")
                 End If
 
                 ' A section is indexed only when it has a non-zero id and non-empty text.

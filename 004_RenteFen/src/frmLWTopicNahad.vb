@@ -118,21 +118,21 @@ Public Class frmLWTopicNahad
             Exit Sub
         End If
         Dim indx As Integer
-        Dim typeId As Integer
+        Dim topicId As Integer
         ' Find searches the view's sort key, Indx, so it maps the list position to the row of its
         ' topic.
         indx = v_dtTopic.DefaultView.Find(e.Index)
-        typeId = v_dtTopic.DefaultView.Item(indx).Item("topicId")
+        topicId = v_dtTopic.DefaultView.Item(indx).Item("topicId")
         ' ItemCheck fires before the state changes. Unchecked (0) removes the id; Checked and
         ' Indeterminate add it.
         Select Case e.NewValue
             Case CheckState.Unchecked
-                If (v_topicnahadIds.Contains(("," + typeId.ToString.Trim + ","))) Then
-                    v_topicnahadIds = Replace(v_topicnahadIds, ("," + typeId.ToString.Trim + ","), ",")
+                If (v_topicnahadIds.Contains(("," + topicId.ToString.Trim + ","))) Then
+                    v_topicnahadIds = Replace(v_topicnahadIds, ("," + topicId.ToString.Trim + ","), ",")
                 End If
             Case Else
-                If Not (v_topicnahadIds.Contains(("," + typeId.ToString.Trim + ","))) Then
-                    v_topicnahadIds = v_topicnahadIds + typeId.ToString.Trim + ","
+                If Not (v_topicnahadIds.Contains(("," + topicId.ToString.Trim + ","))) Then
+                    v_topicnahadIds = v_topicnahadIds + topicId.ToString.Trim + ","
                 End If
         End Select
 
