@@ -264,10 +264,8 @@ Partial Public Class UCAIPApprovedManagement
         End If
         ' No TextOrder is expected to equal -2, so the first row is always rendered.
         Dim lastOrder As Integer = -2
-        Dim secCount As Integer = ds.DefaultView.Count
         ' Rows(0) throws if the law id has no lwlaw row. A null status reads as 0.
         Dim lawState As Integer = getDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim, v_callerName & ".getLawStatus." & a_lawId.ToString.Trim).Rows(0)(0)
-        Dim secIndex As Integer = 0
         Dim TextStatusL As String = ""
 
         ' This query finds sections indexed under keywords of the current plan. The view is sorted

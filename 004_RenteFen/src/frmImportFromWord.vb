@@ -265,7 +265,6 @@ Public Class frmImportFromWord
         ' Row ids are rowOrigin plus the Word row number. For example, if the current max id is
         ' 40, rowOrigin is 41 and row 1 gets id 42.
         Dim rowOrigin As Decimal = getDT("select coalesce(max(id),0)+1 from approvedimported ", THIS_FORM_NAME & ".getApprovedImportedMaxID").Rows(0).Item(0)
-        Dim firstRowTitleLawCaption As String = ""
         Dim rowTitleCaptionAsMohit As String = getRowCapTejarat()
         ' FieldType is the index of the cell being filled. 0 means no row is open, 1 means a row
         ' number was just read, 2 to 7 map to titlen, appdaten, approvercapn, bodyn, lwplanrel and

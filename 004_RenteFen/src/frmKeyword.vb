@@ -44,7 +44,6 @@ Public Class frmKeyword
         ' DefaultView.Find in save, chk1_DoubleClick and saveFromSpliterList searches this sort
         ' key, so the sort must be set before any lookup.
         dt.DefaultView.Sort = "caption"
-        Dim v_last As String = ""
         For Each c As DataRow In dt.Rows
             chk1.Items.Add(c("caption").ToString.Trim)
         Next

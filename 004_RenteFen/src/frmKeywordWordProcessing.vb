@@ -216,8 +216,6 @@ Public Class frmKeywordWordProcessing
         ElseIf mmLeft(a_w.Trim, 1).Equals("_") OrElse mmRight(a_w.Trim, 1).Equals("_") Then
             a_w = MReplace(a_w, "_", "")
         End If
-        Dim l_stc As Integer = Asc("a")
-        Dim l_enc As Integer = Asc("››")
         ' Repeated passes shrink runs of spaces.
         For l_i = 0 To 2
             a_w = MReplace(a_w, "  ", " ")
@@ -738,7 +736,6 @@ Public Class frmKeywordWordProcessing
 
         ' Reads the law's overall status; Rows(0) expects the law to exist.
         Dim l_lstrstatus As Integer = getSQLiteNahadDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim).Rows(0).Item(0)
-        Dim l_rec As Integer = 0
         For Each l_row As DataRowView In l_dt.DefaultView
             ' Only the first row of each TextOrder is written. Rows are sorted by StateNo
             ' descending within a TextOrder, so rows with TextOrder and StateNo (1,2), (1,0), (2,0)

@@ -244,13 +244,11 @@ Public Class frmLawNoteList
     End Sub
     Private Function getFullPath(ByVal a_lwSectionID As Decimal) As String
         Dim strThisProc As String = v_callerName & Me.Name & ".getFullPath.secId." & a_lwSectionID.ToString.Trim
-        Dim strFullPath As String = ""
         ' An id of -1 returns empty text without a query. Any other id reads row 0 directly, so a
         ' missing section row raises an error.
         If a_lwSectionID = -1 Then Return ""
         Dim dtFullPath As DataTable = getDT("select FULLPATH from lwsection where id=" & a_lwSectionID.ToString.Trim, strThisProc)
-        strFullPath = sd(dtFullPath.Rows(0)("FULLPATH"))
-        Return strFullPath
+        Return sd(dtFullPath.Rows(0)("FULLPATH"))
     End Function
     Private Function getBodyContent(ByVal a_lawId As Decimal) As String
         Dim strThisProc As String = v_callerName & Me.Name & ".getBodyContent.lawId." & a_lawId.ToString.Trim
@@ -266,9 +264,7 @@ Public Class frmLawNoteList
         ' then StateNo descending, only the highest StateNo of each TextOrder is shown. For example,
         ' (1,1),(1,2),(2,1) gives two paragraphs.
         Dim lastTextOrderIndex As Integer = -2
-        Dim lenSection As Integer = dtSections.DefaultView.Count
         Dim currStatus As Integer = 0
-        Dim i As Integer = 0
         For Each drv As DataRowView In dtSections.DefaultView
             ' A null law status counts as 1, which falls through to the per-section colouring.
             If IsDBNull(drv("lwstatus")) Then
@@ -316,7 +312,6 @@ Public Class frmLawNoteList
     End Function
     Private Function getLawTopicSection(ByVal a_lawId As Decimal, ByVal a_lwsecId As Decimal) As String
         Dim strThisProc As String = v_callerName & Me.Name & ".getLawTopicSection.lawId." & a_lawId.ToString.Trim & ".secId." & a_lwsecId.ToString.Trim
-        Dim strLawTopicSection As String = ""
         ' get section topic codes and fill the list
         Dim dtLawTopicSection As DataTable = getDT("select t.caption topiccap " & _
                                                    ",lst.F_LWLAwID" & _
@@ -333,12 +328,10 @@ Public Class frmLawNoteList
             strCodesOther &= drv("topiccap") & "-"
         Next
         '
-        strLawTopicSection = "<p dir=""rtl"" style=""color:BLUE""> کدهاي ساير منابع : " & strCodesOther & "</p>"
-        Return strLawTopicSection
+        Return "<p dir=""rtl"" style=""color:BLUE""> کدهاي ساير منابع : " & strCodesOther & "</p>"
     End Function
     Private Function getLawTopic(ByVal a_lawId As Decimal) As String
         Dim strThisProc As String = v_callerName & Me.Name & ".getLawTopic.lawId." & a_lawId.ToString.Trim
-        Dim strHTMLBodt As String = ""
         ' get section topic codes and fill the list
         Dim dtLawTopicSection As DataTable = getDT("select t.caption topiccap " & _
                                                    ",lst.F_LWLAwID" & _
@@ -353,8 +346,7 @@ Public Class frmLawNoteList
             strCodesOther &= drv("topiccap") & "-"
         Next
         '
-        strHTMLBodt = "<p dir=""rtl"" style=""color:BLUE"">  کدهاي ساير منابع مصوبه : " & strCodesOther & "</p>"
-        Return strHTMLBodt
+        Return "<p dir=""rtl"" style=""color:BLUE"">  کدهاي ساير منابع مصوبه : " & strCodesOther & "</p>"
     End Function
     Private Function getLawTopicAll(ByVal a_lawId As Decimal, ByVal a_lwsecId As Decimal) As String
         Dim strThisProc As String = v_callerName & Me.Name & ".getLawTopicAll.lawId." & a_lawId.ToString.Trim & ".secId." & a_lwsecId.ToString.Trim
@@ -470,7 +462,6 @@ Public Class frmLawNoteList
         If g_UserCurr.usrname.Equals("norvevia") Then
             loadNoteList("")
         End If
-        Dim strLawStatus As String = ""
         '
         If a_planId.Trim.Equals("") OrElse a_planId.Trim.Equals("0") Then
         End If

@@ -21,7 +21,6 @@ Public Class frmNORVEVIAApprovedConformation
     ''' tab caption is cut to 50 characters; the full caption goes in the tooltip.
     ''' </summary>
     Public Sub addViewApproved(ByVal a_lwlawid As Decimal, ByVal a_lwlawCap As String, ByVal a_callerName As String, ByVal a_isStayAtList As Boolean)
-        Dim e_lawInfo = a_callerName & Me.Name & ".addViewApproved.id." + a_lwlawid.ToString.Trim & "." + a_lwlawCap
         For Each tp As TabPage In tbc.TabPages
             If tp.Name.Equals(a_lwlawid.ToString.Trim) Then
                 If a_isStayAtList = False Then
@@ -58,7 +57,6 @@ Public Class frmNORVEVIAApprovedConformation
     Private Sub NorveviaAppConfirmationList1_Action(ByVal a_lwlawId As String, ByVal a_lwCaption As String, ByVal a_lwAppDate As String, ByVal a_lwApprover As String, ByVal a_lwApproverId As String, ByRef a_row As System.Data.DataRow) Handles NorveviaAppConfirmationList1.Action
         Dim tmp As String = ""
         Try
-            Dim field As String = "caption"
             Dim lwId = a_lwlawId
             tmp = a_lwCaption
             Dim frm_ = New frmNORVEVIAApprovedConfirmEdit

@@ -237,9 +237,7 @@ Partial Public Class frmNORVEVIAApprovedManagement
         End If
         Dim numTextOrderOLD As Integer = -2
 
-        Dim iCountMax As Integer = rstSection.DefaultView.Count
         Dim LawStatus As Integer = CInt(getDT("select isnull(F_CMBASETABLEID_LASTSTATUS,0) lwstatus from lwlaw where id=" & a_lawId.ToString.Trim, v_functionName & ".getLawStatus." & a_lawId.ToString.Trim).Rows(0)(0))
-        Dim iCount As Integer = 0
         Dim prevText As String = ""
         Dim DTSysCand As DataTable = getDT("select f_lwsectionid from lwlawindex where f_lwlawid=" & a_lawId.ToString.Trim & " AND f_lwkeywordid in (select f_lwkeywordid from MMKeyword where f_lwplanid=" & getPlanCurrID() & ") ", v_functionName & ".getSysCondidSec4Plan." & a_lawId.ToString.Trim)
         DTSysCand.DefaultView.Sort = "f_lwsectionid"

@@ -10,7 +10,6 @@ Partial Public Class frmNORVEVIAApprovedManagement
 
         Dim vl_wcTotal As String = ""
         Dim vl_wcApp As String = ""
-        Dim vl_wcPla As String = ""
         Dim vl_wcLetter As String = ""
         If Me.cmbLetter.Visible AndAlso Me.cmbLetter.DataSource IsNot Nothing AndAlso Me.cmbLetter.SelectedItem IsNot Nothing AndAlso Me.cmbLetter.SelectedIndex > -1 Then
             If Me.chkIsNotLetter.Checked Then
