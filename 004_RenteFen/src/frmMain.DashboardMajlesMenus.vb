@@ -252,7 +252,7 @@ Partial Public Class frmMain
     ''' The same date is passed as start and end, so the window opens on a single day. A missing
     ''' g_UserCurr throws here, and the Catch reports it through showErrorMSG.
     ''' </summary>
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles mnuDashboard_UserSystemTimeUsage_selfinput.Click
+    Private Sub mnuDashboard_UserSystemTimeUsage_selfinput_Click(sender As Object, e As EventArgs) Handles mnuDashboard_UserSystemTimeUsage_selfinput.Click
         Try
             NORVEVIATanghihCommon.showUserActivites_Selfdeclaration(g_UserCurr.UserId.ToString.Trim, getDate, getDate, "")
         Catch ex As Exception
