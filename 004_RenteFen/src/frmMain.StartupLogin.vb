@@ -8,8 +8,8 @@ Partial Public Class frmMain
     ''' bound to this form.
     ''' </summary>
     Private Function cManager() As clsManager
-        If v_editor Is Nothing Then v_editor = New clsManager(Me)
-        Return v_editor
+        If v_manager Is Nothing Then v_manager = New clsManager(Me)
+        Return v_manager
     End Function
 
     ''' <summary>

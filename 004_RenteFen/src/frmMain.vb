@@ -20,7 +20,7 @@ Partial Public Class frmMain
     ''' Because clsManager is also imported at file level, its Shared members can be called without
     ''' qualification. This field only holds an instance and is Nothing until assigned.
     ''' </summary>
-    Private v_editor As clsManager
+    Private v_manager As clsManager
     ''' <summary>
     ''' A Boolean field starts as False until something assigns it.
     ''' </summary>
