@@ -197,7 +197,7 @@ Public Class frmTaskReferToList
 
     Private Sub txtsearch_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtsearch.KeyPress
         ' Only Enter (13) runs the search.
-        If Asc(e.KeyChar) <> 13 Then
+        If Asc(e.KeyChar) <> Keys.Enter Then
             Return
         End If
         filterUser()
