@@ -52,7 +52,6 @@ Partial Public Class frmMain
         Dim numforms As Integer = Me.MdiChildren.Count
         Dim sub_menu_items_count As Integer = Me.mnuWindows_windowsList.DropDownItems.Count
         For i As Integer = sub_menu_items_count - 1 To 0 Step -1
-            Dim item As ToolStripItem = Me.mnuWindows_windowsList.DropDownItems(i)
             Me.mnuWindows_windowsList.DropDownItems.RemoveAt(i)
         Next i
 
@@ -356,8 +355,6 @@ Partial Public Class frmMain
         ucSrch.capField = "l.caption"
         ucSrch.secField = "ls.sectiontext"
         where = ucSrch.whereClause
-
-        Dim wherePagging As String = ""
 
         Dim dt As DataTable = getDT(cmd & IIf(where.Equals(""), "", " where ") & where & " order by sno asc", Me.Name + ".search." + ucSrch.TextContainsCap + " " + ucSrch.TextContainsMatn)
 
