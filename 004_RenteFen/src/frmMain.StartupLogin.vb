@@ -253,7 +253,7 @@ Partial Public Class frmMain
 
             ' The setting is stored per user name and defaults to "1", which shows the toolbar.
             Dim tmpBoolstr As String = GetSetting("MMLawTanghih", g_UserCurr.usrname & "mainSearchTool", "isShow", "1")
-            Me.mnuFile_isToolbarShow.Checked = IIf(tmpBoolstr.Trim.Equals("1"), True, False)
+            Me.mnuFile_isToolbarShow.Checked = tmpBoolstr.Trim.Equals("1")
             pnlToolbar.Visible = Me.mnuFile_isToolbarShow.Checked
 
 

@@ -143,7 +143,7 @@ Public Class frmTanghihList
                     ' notes from one repealing enactment sit next to each other. The heading line
                     ' is written only for the first note of each group. Later notes in the group
                     ' get just the note text plus the "(tngCap-stCap)" suffix.
-                    If oldEff.Trim.Equals(neweff.ToString.Trim) Then
+                    If oldEff.Trim.Equals(neweff.Trim) Then
                         sPlanCap.Append("يادداشت تنقيحي:" & sd(rwEff("notetext")).ToString.Trim & vbCrLf & _
                                     sd(rwEff("fullpathEff")).ToString.Trim & " نسخ کرده " & _
                                     IIf(cureffFullPath.Equals(""), " کل مصوبه ", cureffFullPath) & _

@@ -19,7 +19,7 @@ Public Class frmTaskRefer
     End Sub
 
     Private Sub saveLetter()
-        Dim v_source As String = "" & v_callerName & Me.Name & ".saveLetter."
+        Dim v_source As String = v_callerName & Me.Name & ".saveLetter."
         Try
 
 
@@ -113,7 +113,7 @@ Public Class frmTaskRefer
     End Sub
 
     Public Sub editForm(ByVal a_id As Integer)
-        Dim v_source As String = "" & v_callerName & Me.Name & ".editForm.Id." & a_id.ToString.Trim
+        Dim v_source As String = v_callerName & Me.Name & ".editForm.Id." & a_id.ToString.Trim
         Dim vDR As DataTable = getDT("select * from lwplanletter where id=" & a_id.ToString, v_source)
         If vDR.Rows.Count = 1 Then
             v_Id = vDR.Rows(0)("id").ToString().Trim()
