@@ -114,22 +114,22 @@ Public Class frmTaskRefer
 
     Public Sub editForm(ByVal a_id As Integer)
         Dim v_source As String = v_callerName & Me.Name & ".editForm.Id." & a_id.ToString.Trim
-        Dim vDR As DataTable = getDT("select * from lwplanletter where id=" & a_id.ToString, v_source)
-        If vDR.Rows.Count = 1 Then
-            v_Id = vDR.Rows(0)("id").ToString().Trim()
-            txtNo1.Text = sd(vDR.Rows(0)("no1"))
-            txtCaption.Text = sd(vDR.Rows(0)("caption"))
-            txtDate1.Text = sd(vDR.Rows(0)("date1"))
-            rtf1.Rtf = sd(vDR.Rows(0)("lettertext"))
-            cmbUser_rec.SelectedValue = sd(vDR.Rows(0)("f_aipuserid_rec"))
-            cmbUserSender.SelectedValue = sd(vDR.Rows(0)("f_aipuserid_sender"))
-            cmbCodeStep.SelectedValue = sd(vDR.Rows(0)("f_lwCodificationStepid"))
-            txtDescTaeed.Text = sd(vDR.Rows(0)("desc1"))
-            v_planId = sd(vDR.Rows(0)("f_lwplanid"))
-            v_codeQ = sd(vDR.Rows(0)("querytext"))
+        Dim vDT As DataTable = getDT("select * from lwplanletter where id=" & a_id.ToString, v_source)
+        If vDT.Rows.Count = 1 Then
+            v_Id = vDT.Rows(0)("id").ToString().Trim()
+            txtNo1.Text = sd(vDT.Rows(0)("no1"))
+            txtCaption.Text = sd(vDT.Rows(0)("caption"))
+            txtDate1.Text = sd(vDT.Rows(0)("date1"))
+            rtf1.Rtf = sd(vDT.Rows(0)("lettertext"))
+            cmbUser_rec.SelectedValue = sd(vDT.Rows(0)("f_aipuserid_rec"))
+            cmbUserSender.SelectedValue = sd(vDT.Rows(0)("f_aipuserid_sender"))
+            cmbCodeStep.SelectedValue = sd(vDT.Rows(0)("f_lwCodificationStepid"))
+            txtDescTaeed.Text = sd(vDT.Rows(0)("desc1"))
+            v_planId = sd(vDT.Rows(0)("f_lwplanid"))
+            v_codeQ = sd(vDT.Rows(0)("querytext"))
 
             txtId.Text = v_Id
-            txtRegDateTime.Text = sd(vDR.Rows(0)("regdate")) & " " & sd(vDR.Rows(0)("regtime"))
+            txtRegDateTime.Text = sd(vDT.Rows(0)("regdate")) & " " & sd(vDT.Rows(0)("regtime"))
             cmbCodeStep.Enabled = cmbCodeStep.SelectedValue > 4
             btnReferTo.Enabled = True
 
@@ -143,7 +143,7 @@ Public Class frmTaskRefer
                                 ",'" & Replace(g_UserCurr.usrname, "'", "''") & "'" & _
                                 ",'مشاهده نامه','') " & vbCrLf)
 
-            If sd(vDR.Rows(0)("f_aipuserid_rec")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) Then
+            If sd(vDT.Rows(0)("f_aipuserid_rec")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) Then
                 qu.Append(" update  lwplanletter  " & _
                                 " set  viewdate='" & getDate() & "'" & _
                                 ",viewtime=ltrim(CONVERT(time,SYSDATETIME()))" & _
@@ -156,7 +156,7 @@ Public Class frmTaskRefer
 
             qu.Clear()
             qu = Nothing
-            If sd(vDR.Rows(0)("f_aipuserid_sender")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) AndAlso sd(vDR.Rows(0)("f_aipuserid_reg")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) Then
+            If sd(vDT.Rows(0)("f_aipuserid_sender")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) AndAlso sd(vDT.Rows(0)("f_aipuserid_reg")).ToString.Trim.Equals(g_UserCurr.UserId.ToString.Trim) Then
                 btnPlanReferSave.Enabled = False
                 btnPlanReferSend.Enabled = False
                 btnDellwlawplan_planletter.Enabled = False
