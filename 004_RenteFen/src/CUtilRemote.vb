@@ -483,7 +483,7 @@ Public Class CUtilRemote
         If (a_actDesc.Contains("frmNORVEVIARptAllPhase.search.")) Then
             v_a_url = g_URLRpt()
         ElseIf ((a_actDesc.Contains("frmApprovedPlanComparative.") _
-                        OrElse a_actDesc.Contains("frmNORVEVIAApprovedEffecterLıst.") _
+                        OrElse a_actDesc.Contains("frmNORVEVIAApprovedEffecterList.") _
                         OrElse a_actDesc.Contains("frmApprovedExport.") _
                         OrElse a_actDesc.Contains("frmApprovedPlanExpertList.") _
                         OrElse a_actDesc.Contains("frmApprovedStatusMNG.") _

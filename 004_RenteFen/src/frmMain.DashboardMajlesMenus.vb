@@ -537,7 +537,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMajles_EffecterList_Click(sender As Object, e As EventArgs) Handles mnuMajles_EffecterList.Click
-        Dim f As New frmNORVEVIAApprovedEffecterLıst
+        Dim f As New frmNORVEVIAApprovedEffecterList
         f.MdiParent = g_mdiForm
         f.Show()
         Application.DoEvents()

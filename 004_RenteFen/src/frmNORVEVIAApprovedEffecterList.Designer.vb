@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmNORVEVIAApprovedEffecterLıst
+Partial Class frmNORVEVIAApprovedEffecterList
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -467,7 +467,7 @@ Partial Class frmNORVEVIAApprovedEffecterLıst
         Me.dgvAll.Size = New System.Drawing.Size(506, 91)
         Me.dgvAll.TabIndex = 0
         '
-        'frmNORVEVIAApprovedEffecterLıst
+        'frmNORVEVIAApprovedEffecterList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -475,7 +475,7 @@ Partial Class frmNORVEVIAApprovedEffecterLıst
         Me.Controls.Add(Me.spltMain)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.Name = "frmNORVEVIAApprovedEffecterLıst"
+        Me.Name = "frmNORVEVIAApprovedEffecterList"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.Text = "فهرست مصوبات موخر(ناسخ-اصلاح کننده-اثرگذار)"
         Me.spltMain.Panel1.ResumeLayout(False)

@@ -1,4 +1,4 @@
-Partial Public Class frmNORVEVIAApprovedEffecterLıst
+Partial Public Class frmNORVEVIAApprovedEffecterList
 
     Private Sub vp_frmFilter_Action(ByRef a_sender As Object, ByVal a_req As String) Handles vp_frmFilter.Action
         If a_req.Equals("selectedWhereClausePlan2") Then vp_filterUsrPlan2 = a_sender.ToString.Trim

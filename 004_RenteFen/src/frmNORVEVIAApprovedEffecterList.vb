@@ -1,4 +1,4 @@
-Public Class frmNORVEVIAApprovedEffecterLıst
+Public Class frmNORVEVIAApprovedEffecterList
 
     ''' <summary>
     ''' گزارش

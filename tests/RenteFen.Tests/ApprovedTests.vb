@@ -173,7 +173,7 @@ Public Class ApprovedTests
     Public Sub EffecterList_ListsTheLawThatChangedAnother()
         signIn()
         mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,f_lwlawtanghihid,f_lwlawid_eff,regtime) values ('نسخ',2,3,'norvevia',1,1,'1405/01/02')")
-        Dim l_frm As New frmNORVEVIAApprovedEffecterLıst
+        Dim l_frm As New frmNORVEVIAApprovedEffecterList
         l_frm.Show()
         l_frm.init("t.")
         l_frm.chkIsShowTanghihActionList.Checked = True
