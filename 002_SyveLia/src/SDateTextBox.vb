@@ -134,7 +134,7 @@ Partial Public Class SDateTextBox
 
         ' This pads a single month digit and jumps to the day, e.g. "1402/3_/__" becomes
         ' "1402/03/__".
-        If iPos = 6 And (e.KeyCode = 111 Or e.KeyCode = 191) Then
+        If iPos = 6 And (e.KeyCode = Keys.Divide Or e.KeyCode = Keys.OemQuestion) Then
             Text = Text.Remove(6, 1)
             Text = Text.Insert(5, "0")
             SelectionStart = 8
@@ -143,7 +143,7 @@ Partial Public Class SDateTextBox
             Exit Sub
         End If
 
-        If iPos = 9 And (e.KeyCode = 111 Or e.KeyCode = 191) Then
+        If iPos = 9 And (e.KeyCode = Keys.Divide Or e.KeyCode = Keys.OemQuestion) Then
             Text = Text.Remove(9, 1)
             Text = Text.Insert(8, "0")
             SelectionStart = 8
