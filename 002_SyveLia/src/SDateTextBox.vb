@@ -38,7 +38,7 @@ Partial Public Class SDateTextBox
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
         MyBase.OnKeyDown(e)
         Dim iPos As Integer = SelectionStart
-        Dim iii As Integer = 1
+        Dim iSelLength As Integer = 1
 
         ' Space Key /
         If e.KeyCode = Keys.Space Then
@@ -108,7 +108,7 @@ Partial Public Class SDateTextBox
                 iPos += 1 : SelectionStart = iPos
                 ' The inserted zero makes the text one character longer. So two characters are
                 ' selected for the typed digit to overwrite, which brings the length back to 10.
-                iii = 2
+                iSelLength = 2
                 OnModifiedChanged(System.EventArgs.Empty)
             End If
 
@@ -126,7 +126,7 @@ Partial Public Class SDateTextBox
             Else
                 ' This selects the character under the caret so the typed digit replaces the mask
                 ' character instead of being inserted.
-                SelectionLength = iii
+                SelectionLength = iSelLength
             End If
 
             Exit Sub
