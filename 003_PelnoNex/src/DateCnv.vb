@@ -45,11 +45,11 @@ Public Class DateCnv
                 SK = -100
                 Exit Function
             End If
-            SY = CStr(Left(SDate, Day1 - 1))
+            SY = Left(SDate, Day1 - 1)
             SDate = Right(SDate, Len(SDate) - Day1)
             Day2 = Day2 - Day1
-            SM = CStr(Left(SDate, Day2 - 1))
-            SD = CStr(Right(SDate, Len(SDate) - Day2))
+            SM = Left(SDate, Day2 - 1)
+            SD = Right(SDate, Len(SDate) - Day2)
 
             ' A year where (SY-22) is a multiple of 33 is always leap. Otherwise every fourth year
             ' from that cycle start is leap, except the year just before the next cycle start. For
@@ -170,11 +170,11 @@ Public Class DateCnv
                 Exit Function
             End If
 
-            SY = CStr(Left(mSDateTmp, Day1 - 1))
+            SY = Left(mSDateTmp, Day1 - 1)
             mSDateTmp = Right(mSDateTmp, Len(mSDateTmp) - Day1)
             Day2 = Day2 - Day1
-            SM = CStr(Left(mSDateTmp, Day2 - 1))
-            SD = CStr(Right(mSDateTmp, Len(mSDateTmp) - Day2))
+            SM = Left(mSDateTmp, Day2 - 1)
+            SD = Right(mSDateTmp, Len(mSDateTmp) - Day2)
 
             US_D1 = SY + 621
             US_sY = SY

@@ -188,7 +188,7 @@ Partial Public Class NORVEVIATanghihCommon
         ' A law with no sections still shows its law-level notes, or a placeholder if it has none.
         If (dt1.Rows.Count = 0) Then
             If (hasNote) Then
-                Return "<html><body id=""mmbody"" dir=""rtl""><p>" & getPersianHalfSpace(getPersianAlphabetic(sbNote.ToString.ToString)) & "</p></body></html>"
+                Return "<html><body id=""mmbody"" dir=""rtl""><p>" & getPersianHalfSpace(getPersianAlphabetic(sbNote.ToString)) & "</p></body></html>"
             Else
                 Return "<html><body id=""mmbody"" dir=""rtl""><p>(خالـــــــــي)</p></body></html>"
             End If

@@ -4,9 +4,9 @@ Partial Public Class NORVEVIATanghihCommon
     Public Shared Function getLawNoteDT(ByVal a_lawId As String) As DataTable
         Dim l_callerName As String = "NORVEVIATanghihCommon.getLawNoteDT.lwID" & a_lawId.Trim
         Dim l_usrName As String = Replace(g_UserCurr.usrname, "'", "''")
-        Dim l_sql As String = "select id,notetext,isnull(f_lwsecid,0) f_lwsecid,username from lwlawnote where f_lwlawid=" & a_lawId.ToString.Trim & " and username like '" & l_usrName & "' " & vbCrLf
+        Dim l_sql As String = "select id,notetext,isnull(f_lwsecid,0) f_lwsecid,username from lwlawnote where f_lwlawid=" & a_lawId.Trim & " and username like '" & l_usrName & "' " & vbCrLf
         l_sql &= " UNION ALL " & vbCrLf
-        l_sql &= "select id,notetext,isnull(f_lwsecid,0) f_lwsecid,username from lwlawnote where f_lwlawid=" & a_lawId.ToString.Trim & " and not username like '" & l_usrName & "' and (isGroupNote=0 or username in (select usrname from NORVEVIAUser where id in (select F_NORVEVIAUserID from NORVEVIAUser_Group where F_NORVEVIAGroupID in (select F_NORVEVIAGroupID from NORVEVIAUser_Group where F_NORVEVIAUserID=" & g_UserCurr.UserId.ToString.Trim & "))) )" & vbCrLf
+        l_sql &= "select id,notetext,isnull(f_lwsecid,0) f_lwsecid,username from lwlawnote where f_lwlawid=" & a_lawId.Trim & " and not username like '" & l_usrName & "' and (isGroupNote=0 or username in (select usrname from NORVEVIAUser where id in (select F_NORVEVIAUserID from NORVEVIAUser_Group where F_NORVEVIAGroupID in (select F_NORVEVIAGroupID from NORVEVIAUser_Group where F_NORVEVIAUserID=" & g_UserCurr.UserId.ToString.Trim & "))) )" & vbCrLf
         Return getDT(l_sql, l_callerName)
     End Function
 

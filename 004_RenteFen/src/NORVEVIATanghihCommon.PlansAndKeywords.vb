@@ -10,8 +10,8 @@ Partial Public Class NORVEVIATanghihCommon
         a_text2 = mdlDB.sd(a_text2).ToString.Trim
         ' VB Split on a single space keeps empty entries, so a double space becomes an empty word
         ' and shifts the positions that follow.
-        Dim l_arWrd1 As String() = Split(mdlDB.getContentPersian(a_text1).ToString.Trim, " ")
-        Dim l_arWrd2 As String() = Split(mdlDB.getContentPersian(a_text2).ToString.Trim, " ")
+        Dim l_arWrd1 As String() = Split(mdlDB.getContentPersian(a_text1).Trim, " ")
+        Dim l_arWrd2 As String() = Split(mdlDB.getContentPersian(a_text2).Trim, " ")
 
         ' Words are paired by position. Words past the end of the shorter text are appended whole,
         ' each followed by CRLF. For "a b c" against "a x", positions 0 and 1 go to getDiffWord
@@ -225,10 +225,10 @@ Partial Public Class NORVEVIATanghihCommon
     Public Shared Sub insertPlan(ByVal a_planId As Decimal, ByVal a_lwsectionIds As String, ByVal a_isPrimaryCode As Boolean, ByVal a_callerName As String)
         If a_lwsectionIds.Trim.Equals("") Then
             Throw New Exception("احکام مورد نظر براي کدگذاري درست انتخاب نشده است و لطفا مجددا اقدام فرمائيد" & vbCrLf & _
-            "حتما اين موضوع را با تيم پشتيباني سامانه در ميان بگذاريد" & vbCrLf & a_lwsectionIds.ToString.Trim)
+            "حتما اين موضوع را با تيم پشتيباني سامانه در ميان بگذاريد" & vbCrLf & a_lwsectionIds.Trim)
         End If
 
-        Dim l_cNm As String = a_callerName & "NORVEVIATanghihCommon.insertPlanID" & a_planId.ToString.Trim & ".secIDs" & a_lwsectionIds.ToString.Trim
+        Dim l_cNm As String = a_callerName & "NORVEVIATanghihCommon.insertPlanID" & a_planId.ToString.Trim & ".secIDs" & a_lwsectionIds.Trim
         Dim l_sections As String() = Split(a_lwsectionIds, ",")
         Dim l_txt As New Text.StringBuilder("")
         ' Every id goes through toSqlNumber before anything is sent, so an empty entry from a
@@ -246,10 +246,10 @@ Partial Public Class NORVEVIATanghihCommon
     Public Shared Sub insertPlan2SecLists(ByVal a_planId As Decimal, ByVal a_lwsectionIds As String, ByVal a_isPrimaryCode As Boolean, ByVal a_callerName As String)
         If a_lwsectionIds.Trim.Equals("") Then
             Throw New Exception("احکام مورد نظر براي کدگذاري درست انتخاب نشده است و لطفا مجددا اقدام فرمائيد" & vbCrLf & _
-            "حتما اين موضوع را با تيم پشتيباني سامانه در ميان بگذاريد" & vbCrLf & a_lwsectionIds.ToString.Trim)
+            "حتما اين موضوع را با تيم پشتيباني سامانه در ميان بگذاريد" & vbCrLf & a_lwsectionIds.Trim)
         End If
 
-        Dim l_cNm As String = a_callerName & "NORVEVIATanghihCommon.insertPlanID" & a_planId.ToString.Trim & ".secIDs" & a_lwsectionIds.ToString.Trim
+        Dim l_cNm As String = a_callerName & "NORVEVIATanghihCommon.insertPlanID" & a_planId.ToString.Trim & ".secIDs" & a_lwsectionIds.Trim
         Dim l_sections As String() = Split(a_lwsectionIds, ",")
         Dim l_txt As New Text.StringBuilder(" BEGIN TRANSACTION " & vbCrLf)
         Dim l_secCnt As Integer = 0

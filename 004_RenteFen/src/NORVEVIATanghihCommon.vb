@@ -259,7 +259,7 @@ Partial Public Class NORVEVIATanghihCommon
         End If
         ' regtime joins the date text from getDate with the server's current time. f_aipuserid is
         ' always the current user's id, even when another a_userName is passed.
-        l_sqlTxtBuilder.Append(" insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,f_lwlawtanghihid,f_lwlawstatusid,regtime,isGroupNote,f_aipuserid) values ('" & Replace(a_note.ToString.Trim, "'", "''") & "'," & a_lawId.ToString.Trim & "," & a_secId.ToString.Trim & ",'" + Replace(a_userName, "'", "''") + "'," & a_lawtanghihid.ToString.Trim & "," & a_lwlawstatusid.ToString.Trim & ",'" + getDate() + " '+ltrim(CONVERT(time,SYSDATETIME())),0," & g_UserCurr.UserId.ToString.Trim & ")" + vbCrLf)
+        l_sqlTxtBuilder.Append(" insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,f_lwlawtanghihid,f_lwlawstatusid,regtime,isGroupNote,f_aipuserid) values ('" & Replace(a_note.Trim, "'", "''") & "'," & a_lawId.ToString.Trim & "," & a_secId.ToString.Trim & ",'" + Replace(a_userName, "'", "''") + "'," & a_lawtanghihid.ToString.Trim & "," & a_lwlawstatusid.ToString.Trim & ",'" + getDate() + " '+ltrim(CONVERT(time,SYSDATETIME())),0," & g_UserCurr.UserId.ToString.Trim & ")" + vbCrLf)
         l_sqlTxtBuilder.Append(" COMMIT TRANSACTION " + vbCrLf)
         SQLExecCMD(l_sqlTxtBuilder.ToString, l_pls + ".lwID" + a_lawId.ToString.Trim + ".secID" + a_secId.ToString.Trim)
     End Sub
@@ -287,7 +287,7 @@ Partial Public Class NORVEVIATanghihCommon
         ' The first pass matches whole values only: the like pattern has no wildcards. It accepts
         ' the number text as given or its getContentPersian form, in either the text or the number
         ' column.
-        a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.ToString.Trim + " and (SECTIONTYPENOTEXT like '" + a_secTypeNoText + "' " _
+        a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.Trim + " and (SECTIONTYPENOTEXT like '" + a_secTypeNoText + "' " _
                 & IIf(l_secTypeNoTextNewFont.Trim.Equals(""), "", " or  SECTIONTYPENOTEXT like '" + l_secTypeNoTextNewFont + "'") _
                 & " or   SECTIONTYPENO ='" & a_secTypeNoText.Trim & "' " _
                 & IIf(l_secTypeNoTextNewFont.Trim.Equals(""), "", "  or  SECTIONTYPENO ='" + l_secTypeNoTextNewFont + "' ") & ") "
@@ -296,7 +296,7 @@ Partial Public Class NORVEVIATanghihCommon
         ' Containment matching is used only when no whole-value match exists, so "1" cannot pick
         ' section "10" while an exact section 1 exists.
         If a_dtLwSec.DefaultView.Count = 0 Then
-            a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.ToString.Trim + " and (SECTIONTYPENOTEXT like '%" + a_secTypeNoText + "%' or  SECTIONTYPENOTEXT like '%" + getContentPersian(a_secTypeNoText) + "%' or   SECTIONTYPENO ='" & a_secTypeNoText.Trim & "'  or  SECTIONTYPENO ='" & getContentPersian(a_secTypeNoText).Trim & "') "
+            a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.Trim + " and (SECTIONTYPENOTEXT like '%" + a_secTypeNoText + "%' or  SECTIONTYPENOTEXT like '%" + getContentPersian(a_secTypeNoText) + "%' or   SECTIONTYPENO ='" & a_secTypeNoText.Trim & "'  or  SECTIONTYPENO ='" & getContentPersian(a_secTypeNoText).Trim & "') "
         End If
         a_secFullPathFounded = ""
         ' The result is 0 and the found path stays "" both when nothing matches and when several
@@ -378,7 +378,7 @@ Partial Public Class NORVEVIATanghihCommon
 
         ' This filter is stricter than getSecID's: it uses no getContentPersian variant and no
         ' containment fallback. A reference that getSecID could resolve may still fail here.
-        a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.ToString.Trim + " and (SECTIONTYPENOTEXT like '" + a_secTypeNoText + "' or  SECTIONTYPENO ='" & a_secTypeNoText.Trim & "') "
+        a_dtLwSec.DefaultView.RowFilter = " sectypeId=" + a_secTypeId.Trim + " and (SECTIONTYPENOTEXT like '" + a_secTypeNoText + "' or  SECTIONTYPENO ='" & a_secTypeNoText.Trim & "') "
         If a_dtLwSec.DefaultView.Count > 0 Then
             ' A plan, a note and the completed flag are written only when exactly one section
             ' matches. With several matches, every candidate is listed in the row so the user can

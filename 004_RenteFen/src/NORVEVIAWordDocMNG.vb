@@ -279,7 +279,7 @@ Public Class NORVEVIAWordDocMNG
                     isPrvCodeAbtNotExist = False
                     If (lablCnt.Trim.Equals("relcap")) Then
                         For Each drow As DataRow In dtPlnLst.Rows
-                            If (drow("c1").ToString.Trim.Equals(ParaText.Trim)) OrElse (getPersianAlphabetic(getPersianHalfSpace(drow("c1"))).ToString.Trim.Equals(getPersianAlphabetic(getPersianHalfSpace(ParaText)).Trim)) OrElse (getContentPersian(drow("c1")).ToString.Trim.Equals(getContentPersian(ParaText).Trim)) Then
+                            If (drow("c1").ToString.Trim.Equals(ParaText.Trim)) OrElse (getPersianAlphabetic(getPersianHalfSpace(drow("c1"))).Trim.Equals(getPersianAlphabetic(getPersianHalfSpace(ParaText)).Trim)) OrElse (getContentPersian(drow("c1")).Trim.Equals(getContentPersian(ParaText).Trim)) Then
                                 isPrvCodeAbtNotExist = True
                                 Exit For
                             End If

@@ -86,7 +86,7 @@ Partial Module mdlDB
     End Sub
 
     Function removeInvalidChar(ByVal a_st As String) As String
-        If returnString_HtmlTagEliminate(a_st).ToString.Trim.Equals("") Then
+        If returnString_HtmlTagEliminate(a_st).Trim.Equals("") Then
             Return ""
         End If
         ' The literal "& vbCr &" is removed before the single "&", so none of the token is left
