@@ -32,8 +32,7 @@ Partial Public Class NORVEVIATanghihCommon
         ' Order matters because the first separator that matches wins. Padded and two-character
         ' forms come before the bare space, comma and dash, so " و " is consumed whole instead of
         ' leaving a stray "و" as the next word.
-        Dim List As String() = {" و ", " , ", " ، ", " تا ", " - ", "و ", ", ", "، ", "تا ", "- ", " و", " ,", " ،", " تا", " -", " ", ",", "،", "تا", "-", "و"}
-        Return List
+        Return {" و ", " , ", " ، ", " تا ", " - ", "و ", ", ", "، ", "تا ", "- ", " و", " ,", " ،", " تا", " -", " ", ",", "،", "تا", "-", "و"}
     End Function
 
 

@@ -190,12 +190,10 @@ Partial Module mdlDB
     End Property
     Public Function getTime() As String
         ' Parts are not zero-padded, so 09:05:07 appears as "9:5:7".
-        Dim v_time As String = Now.Hour & ":" & Now.Minute & ":" & Now.Second
-        Return v_time
+        Return Now.Hour & ":" & Now.Minute & ":" & Now.Second
     End Function
     Public Function getTimeComplete() As String
-        Dim v_time As String = Now.Hour & ":" & Now.Minute & ":" & Now.Second & ":" & Now.Millisecond
-        Return v_time
+        Return Now.Hour & ":" & Now.Minute & ":" & Now.Second & ":" & Now.Millisecond
     End Function
     ''' <summary>
     ''' Date comes from the current user object and time from the client clock.
@@ -209,24 +207,18 @@ Partial Module mdlDB
     ''' Needs setCurrUser to have run first, since the date comes from g_UserCurr.
     ''' </summary>
     Public Function getDate() As String
-        Dim v_date As String = ""
-        v_date = g_UserCurr.getDateCurr
-        Return v_date
+        Return g_UserCurr.getDateCurr
     End Function
     Public Function getDateClient() As String
-        Dim v_date As String = ""
         Dim l_dtCnv As New PelnoNex.DateCnv
-        v_date = l_dtCnv.M2S(Date.Today)
-        Return v_date
+        Return l_dtCnv.M2S(Date.Today)
     End Function
     ''' <summary>
     ''' Uses the client clock, converted the same way as getDateClient.
     ''' </summary>
     Public Function getNORVEVIATomorrowDate() As String
-        Dim l_currDate As String = ""
         Dim l_dtCnv As New PelnoNex.DateCnv
-        l_currDate = l_dtCnv.M2S(Date.Today.AddDays(1))
-        Return l_currDate
+        Return l_dtCnv.M2S(Date.Today.AddDays(1))
     End Function
     Public Sub setCurrUser(ByRef a_userCurr As NORVEVIAUserCurr)
         g_UserCurr = a_userCurr

@@ -402,15 +402,13 @@ Partial Module mdlDB
     Public v_dbName As String = "aipmobile"
 
     Public Function getConnectionString() As String
-        Dim cnnStr As String = System.Configuration.ConfigurationManager.ConnectionStrings("NORVEVIAEbookSQLCnnString").ConnectionString
-        Return cnnStr
+        Return System.Configuration.ConfigurationManager.ConnectionStrings("NORVEVIAEbookSQLCnnString").ConnectionString
     End Function
 
     Public Function getConnectionString1() As String
-        Dim cnnStr As String = "Data Source=" & v_server &
+        Return "Data Source=" & v_server &
             ";Initial Catalog=" & v_dbName &
             ";Persist Security Info=True;User ID=" & v_user & ";Password=" & v_pass
-        Return cnnStr
     End Function
 
     Public v_sqlCnn As SqlConnection
