@@ -474,19 +474,19 @@ Partial Public Class NORVEVIATanghihCommon
                 MsgBox("مصوبه جهت نمایش در فرم کدیفیکاسیون درست انتخاب نشده است", MsgBoxStyle.Critical, "اشکال در انتخاب مصوبه")
                 Exit Sub
             End If
-            Dim frmXX As New frmNORVEVIAApprovedManagement
-            frmXX.v_callerName = a_callerName & "lwCodific."
-            frmXX.MdiParent = g_mdiForm
-            frmXX.Show()
-            frmXX.loadData()
-            frmXX.gotoLawWithID(a_lwLawId, True)
+            Dim l_frm As New frmNORVEVIAApprovedManagement
+            l_frm.v_callerName = a_callerName & "lwCodific."
+            l_frm.MdiParent = g_mdiForm
+            l_frm.Show()
+            l_frm.loadData()
+            l_frm.gotoLawWithID(a_lwLawId, True)
             Application.DoEvents()
             ' The plan is set only after the law is selected. A missing or non-positive a_planId
             ' clears the plan selection with index -1.
             If Not a_planId.Trim.Equals("") AndAlso Val(a_planId) > 0 Then
-                frmXX.cmbPlan.SelectedValue = CStr(Val(a_planId))
+                l_frm.cmbPlan.SelectedValue = CStr(Val(a_planId))
             Else
-                frmXX.cmbPlan.SelectedIndex = -1
+                l_frm.cmbPlan.SelectedIndex = -1
             End If
         Catch ex As Exception
             MsgBox("بروز خطا:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "خطا در نمایش مصوبه")
@@ -502,16 +502,16 @@ Partial Public Class NORVEVIATanghihCommon
             End If
             ' The form is shown and pending messages are processed before init and selectPlan run
             ' against it.
-            Dim frmXX As New frmPlanApprovalsRpt
-            frmXX.vp_callerName = a_callerName
-            frmXX.MdiParent = g_mdiForm
-            frmXX.Show()
+            Dim l_frm As New frmPlanApprovalsRpt
+            l_frm.vp_callerName = a_callerName
+            l_frm.MdiParent = g_mdiForm
+            l_frm.Show()
             Application.DoEvents()
-            frmXX.init()
-            frmXX.Text = "نمايش مصوبات  به تفکيک ساختار موضوعي"
-            frmXX.tv1.Focus()
-            frmXX.selectPlan(Nothing, a_planId)
-            frmXX.wb1.Focus()
+            l_frm.init()
+            l_frm.Text = "نمايش مصوبات  به تفکيک ساختار موضوعي"
+            l_frm.tv1.Focus()
+            l_frm.selectPlan(Nothing, a_planId)
+            l_frm.wb1.Focus()
             Application.DoEvents()
         Catch ex As Exception
             MsgBox("بروز خطا:" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "خطا در نمایش مصوبه")
