@@ -278,11 +278,11 @@ Partial Public Class NORVEVIATanghihCommon
                             End If
                         End If
 
-                        Dim lv_wYX As String = Replace(Replace(lv_word, "]", ""), "[", "")
+                        Dim lv_wordNoBrackets As String = Replace(Replace(lv_word, "]", ""), "[", "")
                         If lv_strFilter.Equals("") Then
-                            lv_strFilter = " Caption LIKE '%" & sqlQuoteText(lv_wYX.Trim) & "%' "
+                            lv_strFilter = " Caption LIKE '%" & sqlQuoteText(lv_wordNoBrackets.Trim) & "%' "
                         Else
-                            lv_strFilter &= " OR Caption LIKE '%" & sqlQuoteText(lv_wYX.Trim) & "%' "
+                            lv_strFilter &= " OR Caption LIKE '%" & sqlQuoteText(lv_wordNoBrackets.Trim) & "%' "
                         End If
 
                         lv_meanWord = mdlDB.getMean(lv_word)
