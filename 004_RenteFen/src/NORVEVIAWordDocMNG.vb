@@ -491,13 +491,13 @@ Public Class NORVEVIAWordDocMNG
                             caption = mTxt
                         ElseIf cCnt = 3 Then
                             If mTxt.Trim.Length > 10 Then
-                                Dim xxx() As String = Split(mTxt, vbCrLf)
-                                If xxx.Length > 1 Then
-                                    For xxxi As Int32 = LBound(xxx) To UBound(xxx)
+                                Dim dateLines() As String = Split(mTxt, vbCrLf)
+                                If dateLines.Length > 1 Then
+                                    For iLine As Int32 = LBound(dateLines) To UBound(dateLines)
                                         If appdate.Trim.Equals("") Then
-                                            appdate = getValidDate(xxx(xxxi))
+                                            appdate = getValidDate(dateLines(iLine))
                                         Else
-                                            appdate = appdate + vbCrLf + getValidDate(xxx(xxxi))
+                                            appdate = appdate + vbCrLf + getValidDate(dateLines(iLine))
                                         End If
                                     Next
                                 Else
@@ -666,13 +666,13 @@ Public Class NORVEVIAWordDocMNG
                                 caption = mTxt
                             ElseIf cCnt = 3 Then
                                 If mTxt.Trim.Length > 10 Then
-                                    Dim xxx() As String = Split(mTxt, vbCrLf)
-                                    If xxx.Length > 1 Then
-                                        For xxxi As Int32 = LBound(xxx) To UBound(xxx)
+                                    Dim dateLines() As String = Split(mTxt, vbCrLf)
+                                    If dateLines.Length > 1 Then
+                                        For iLine As Int32 = LBound(dateLines) To UBound(dateLines)
                                             If appdate.Trim.Equals("") Then
-                                                appdate = getValidDate(xxx(xxxi))
+                                                appdate = getValidDate(dateLines(iLine))
                                             Else
-                                                appdate = appdate + vbCrLf + getValidDate(xxx(xxxi))
+                                                appdate = appdate + vbCrLf + getValidDate(dateLines(iLine))
                                             End If
                                         Next
                                     Else
@@ -826,13 +826,13 @@ Public Class NORVEVIAWordDocMNG
     Private Function getDateStrAll(ByVal a_dataStr As String) As String
         getDateStrAll = ""
         If (a_dataStr.Trim.Length > 10) Then
-            Dim xxx() As String = Split(a_dataStr, vbCrLf)
-            If xxx.Length > 1 Then
-                For xxxi As Int32 = LBound(xxx) To UBound(xxx)
+            Dim dateLines() As String = Split(a_dataStr, vbCrLf)
+            If dateLines.Length > 1 Then
+                For iLine As Int32 = LBound(dateLines) To UBound(dateLines)
                     If getDateStrAll.Trim.Equals("") Then
-                        getDateStrAll = getValidDate(xxx(xxxi))
+                        getDateStrAll = getValidDate(dateLines(iLine))
                     Else
-                        getDateStrAll = getDateStrAll + vbCrLf + getValidDate(xxx(xxxi))
+                        getDateStrAll = getDateStrAll + vbCrLf + getValidDate(dateLines(iLine))
                     End If
                 Next
             Else
