@@ -90,10 +90,10 @@ Public Class NORVEVIANahadLawBrowser2SQL
 
         Dim sbErrs As New System.Text.StringBuilder("")
 
-        Dim D() As String = Split(a_tbls, ",")
+        Dim tableNames() As String = Split(a_tbls, ",")
 
         Dim C_main As String = g_mdiForm.Text
-        For Each strTbl As String In D
+        For Each strTbl As String In tableNames
             If strTbl.Trim.Equals("") Then Continue For
 
             Try
@@ -104,7 +104,7 @@ Public Class NORVEVIANahadLawBrowser2SQL
 
                 Dim l_lpsl As Integer = 1 'ياک سري انجام شود
                 Dim l_lpsc As Integer = 1 'ياک سري 
-                Dim rC2X As Long = -1
+                Dim srcRowCount As Long = -1
                 Dim dTblA As DataTable = getSQLDT("select * from " & strTbl.Trim)
                 Dim C_keyCol As String = "ID"
                 If Not dTblA.Columns.Contains("ID") Then
@@ -124,17 +124,17 @@ Public Class NORVEVIANahadLawBrowser2SQL
                 maxIDCurAut = getSQLDT("select isnull(max(" & C_keyCol & "),0) from " & strTbl.Trim).Rows(0)(0)
                 Try
                     rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim)
-                    rC2X = rdrS.Rows.Count
+                    srcRowCount = rdrS.Rows.Count
                 Catch ex As OutOfMemoryException
                     ' If loading the whole table runs out of memory, the copy switches to six
                     ' chunked passes. The row count from count(*) is used only for the chunk size
                     ' and the progress text.
                     l_lpsc = 6
-                    rC2X = getSQLiteNahadDTLocal("select ifnull(count(*),0) from " & strTbl.Trim).Rows(0)(0)
+                    srcRowCount = getSQLiteNahadDTLocal("select ifnull(count(*),0) from " & strTbl.Trim).Rows(0)(0)
                 End Try
 
-                Dim C_rCounter As Long = 0
-                Dim r2W_tot As Long = 0
+                Dim batchRowCount As Long = 0
+                Dim rowsWritten As Long = 0
 
                 Dim C_idLastPrevLp As Decimal = 0
 
@@ -155,7 +155,7 @@ Public Class NORVEVIANahadLawBrowser2SQL
                         ' The chunk size is the row count divided by the pass count. For example,
                         ' 1000 rows over 6 passes gives Int(166.67) = 166 rows per limited pass.
                         ' Each pass continues after the last ID of the previous one.
-                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where " & C_keyCol & ">" & C_idLastPrevLp.ToString.Trim & " order by " & C_keyCol & " limit " & Str(Int(rC2X / l_lpsc)).Trim)
+                        rdrS = getSQLiteNahadDTLocal("select * from " & strTbl.Trim & " where " & C_keyCol & ">" & C_idLastPrevLp.ToString.Trim & " order by " & C_keyCol & " limit " & Str(Int(srcRowCount / l_lpsc)).Trim)
                     End If
 
                     '--- write new Data
@@ -272,15 +272,15 @@ Public Class NORVEVIANahadLawBrowser2SQL
                             strQ.Append(" UPDATE " & strTbl & " set " & strFields & " WHERE " & C_keyCol & "=" & rw(C_keyCol).ToString.Trim & " " & vbCrLf)
                         End If
 
-                        C_rCounter += 1
-                        r2W_tot += 1
-                        g_mdiForm.Text = " تعداد " & r2W_tot.ToString.Trim & " از " & rC2X.ToString.Trim & " جدول: " & strTbl.Trim
+                        batchRowCount += 1
+                        rowsWritten += 1
+                        g_mdiForm.Text = " تعداد " & rowsWritten.ToString.Trim & " از " & srcRowCount.ToString.Trim & " جدول: " & strTbl.Trim
                         Application.DoEvents()
                         ' Every 500 rows the batch is committed as one transaction and a new batch
                         ' is begun.
-                        If C_rCounter = 500 Then
+                        If batchRowCount = 500 Then
 
-                            g_mdiForm.Text = " تعداد " & r2W_tot.ToString.Trim & " از " & rC2X.ToString.Trim & " در حال ثبت در بانک اطلاعاتي اس کيو ال....  جدول: " & strTbl.Trim
+                            g_mdiForm.Text = " تعداد " & rowsWritten.ToString.Trim & " از " & srcRowCount.ToString.Trim & " در حال ثبت در بانک اطلاعاتي اس کيو ال....  جدول: " & strTbl.Trim
                             Application.DoEvents()
 
                             strQ.Append(" Commit Transaction " & vbCrLf)
@@ -298,16 +298,16 @@ Public Class NORVEVIANahadLawBrowser2SQL
                             Application.DoEvents()
 
                             strQ.Append(" Begin Transaction " & vbCrLf)
-                            C_rCounter = 0
+                            batchRowCount = 0
                         End If
 
                     Next
 
                     ' This commits the rows left after the last full batch. If the last batch was
                     ' just flushed, the Begin/Commit pair is empty.
-                    If C_rCounter <> 500 Then
+                    If batchRowCount <> 500 Then
 
-                        g_mdiForm.Text = " تعداد " & r2W_tot.ToString.Trim & " از " & rC2X.ToString.Trim & " در حال ثبت در بانک اطلاعاتي اس کيو ال....  جدول: " & strTbl.Trim
+                        g_mdiForm.Text = " تعداد " & rowsWritten.ToString.Trim & " از " & srcRowCount.ToString.Trim & " در حال ثبت در بانک اطلاعاتي اس کيو ال....  جدول: " & strTbl.Trim
                         strQ.Append(" Commit Transaction " & vbCrLf)
                         SQLExecIgnoreErr(" SET IDENTITY_INSERT " & strTbl.Trim & " ON ")
                         SQLExec(strQ.ToString)
@@ -318,7 +318,7 @@ Public Class NORVEVIANahadLawBrowser2SQL
                     End If
                 End While
 
-                g_mdiForm.Text = " تعداد " & r2W_tot.ToString.Trim & " از " & rC2X.ToString.Trim & " خاتمه عمليات  جدول: " & strTbl.Trim
+                g_mdiForm.Text = " تعداد " & rowsWritten.ToString.Trim & " از " & srcRowCount.ToString.Trim & " خاتمه عمليات  جدول: " & strTbl.Trim
 
             Catch ex As Exception
                 ' A failing table is logged, with the message cut to 100 characters, and the copy
