@@ -33,23 +33,23 @@ Public Class DateCnv
 
     End Sub
     Public Function SK(ByVal SDate As String, ByVal Sep As String) As Integer
-        Dim Day1 As Integer, Day2 As Integer, Day3 As Integer, i As Integer, ScheckTmp As Double
+        Dim Sep1Pos As Integer, Sep2Pos As Integer, Sep3Pos As Integer, i As Integer, cycleStart As Double
         Try
-            Day1 = InStr(1, SDate, Sep, CompareMethod.Text)
-            Day2 = InStr(Day1 + 1, SDate, Sep, CompareMethod.Text)
-            Day3 = InStr(Day2 + 1, SDate, Sep, CompareMethod.Text)
+            Sep1Pos = InStr(1, SDate, Sep, CompareMethod.Text)
+            Sep2Pos = InStr(Sep1Pos + 1, SDate, Sep, CompareMethod.Text)
+            Sep3Pos = InStr(Sep2Pos + 1, SDate, Sep, CompareMethod.Text)
             ' The year may have 1 to 4 characters, and the month and day 1 or 2 each, with exactly
             ' two separators and none at the start or end. Anything else returns -100.
-            If Day1 = 0 Or Day1 > 5 Or Day2 = 0 Or Day3 <> 0 Or _
-               Day1 = 1 Or Day2 = Day1 + 1 Or Day2 > Day1 + 3 Or Day2 < Len(SDate) - 2 Or Day2 = Len(SDate) Then
+            If Sep1Pos = 0 Or Sep1Pos > 5 Or Sep2Pos = 0 Or Sep3Pos <> 0 Or _
+               Sep1Pos = 1 Or Sep2Pos = Sep1Pos + 1 Or Sep2Pos > Sep1Pos + 3 Or Sep2Pos < Len(SDate) - 2 Or Sep2Pos = Len(SDate) Then
                 SK = -100
                 Exit Function
             End If
-            SY = Left(SDate, Day1 - 1)
-            SDate = Right(SDate, Len(SDate) - Day1)
-            Day2 = Day2 - Day1
-            SM = Left(SDate, Day2 - 1)
-            SD = Right(SDate, Len(SDate) - Day2)
+            SY = Left(SDate, Sep1Pos - 1)
+            SDate = Right(SDate, Len(SDate) - Sep1Pos)
+            Sep2Pos = Sep2Pos - Sep1Pos
+            SM = Left(SDate, Sep2Pos - 1)
+            SD = Right(SDate, Len(SDate) - Sep2Pos)
 
             ' A year where (SY-22) is a multiple of 33 is always leap. Otherwise every fourth year
             ' from that cycle start is leap, except the year just before the next cycle start. For
@@ -58,8 +58,8 @@ Public Class DateCnv
                 SK = 1
                 Exit Function
             End If
-            ScheckTmp = Fix((SY - 22) / 33) * 33 + 22
-            If (SY - ScheckTmp) Mod 4 = 0 And (SY + 1 - 22) Mod 33 <> 0 Then
+            cycleStart = Fix((SY - 22) / 33) * 33 + 22
+            If (SY - cycleStart) Mod 4 = 0 And (SY + 1 - 22) Mod 33 <> 0 Then
                 SK = 1
             Else
                 SK = 0
@@ -149,7 +149,7 @@ Public Class DateCnv
     End Function
 
     Public Function S2M(ByVal mSDate As String, ByVal Sep As String) As String
-        Dim Day1 As Integer, Day2 As Integer, Day3 As Integer, i As Integer
+        Dim Sep1Pos As Integer, Sep2Pos As Integer, Sep3Pos As Integer, i As Integer
         Dim mDy As Integer, mDate As Date, US_DCnt As Integer, US_D1 As Integer
         Dim US_sY As Integer, US_sM As Integer, US_sD As Integer
         Dim mSDateTmp As String
@@ -160,21 +160,21 @@ Public Class DateCnv
                 S2M = "-100"
                 Exit Function
             End If
-            Day1 = InStr(1, mSDateTmp, Sep, CompareMethod.Text)
-            Day2 = InStr(Day1 + 1, mSDateTmp, Sep, CompareMethod.Text)
-            Day3 = InStr(Day2 + 1, mSDateTmp, Sep, CompareMethod.Text)
-            If Day1 = 0 Or Day1 > 5 Or Day2 = 0 Or Day3 <> 0 Or _
-               Day1 = 1 Or Day2 = Day1 + 1 Or Day2 > Day1 + 3 Or Day2 < Len(mSDateTmp) - 2 Or Day2 = Len(mSDateTmp) _
-               OrElse CInt(Left(mSDateTmp, Day1 - 1)) <= 0 Then
+            Sep1Pos = InStr(1, mSDateTmp, Sep, CompareMethod.Text)
+            Sep2Pos = InStr(Sep1Pos + 1, mSDateTmp, Sep, CompareMethod.Text)
+            Sep3Pos = InStr(Sep2Pos + 1, mSDateTmp, Sep, CompareMethod.Text)
+            If Sep1Pos = 0 Or Sep1Pos > 5 Or Sep2Pos = 0 Or Sep3Pos <> 0 Or _
+               Sep1Pos = 1 Or Sep2Pos = Sep1Pos + 1 Or Sep2Pos > Sep1Pos + 3 Or Sep2Pos < Len(mSDateTmp) - 2 Or Sep2Pos = Len(mSDateTmp) _
+               OrElse CInt(Left(mSDateTmp, Sep1Pos - 1)) <= 0 Then
                 S2M = "-100"
                 Exit Function
             End If
 
-            SY = Left(mSDateTmp, Day1 - 1)
-            mSDateTmp = Right(mSDateTmp, Len(mSDateTmp) - Day1)
-            Day2 = Day2 - Day1
-            SM = Left(mSDateTmp, Day2 - 1)
-            SD = Right(mSDateTmp, Len(mSDateTmp) - Day2)
+            SY = Left(mSDateTmp, Sep1Pos - 1)
+            mSDateTmp = Right(mSDateTmp, Len(mSDateTmp) - Sep1Pos)
+            Sep2Pos = Sep2Pos - Sep1Pos
+            SM = Left(mSDateTmp, Sep2Pos - 1)
+            SD = Right(mSDateTmp, Len(mSDateTmp) - Sep2Pos)
 
             US_D1 = SY + 621
             US_sY = SY
@@ -234,24 +234,24 @@ Public Class DateCnv
     End Function
 
     Public Function SYear(ByVal mSDate As String) As Integer
-        Dim Day1 As Integer
+        Dim Sep1Pos As Integer
         On Error GoTo L0
-        Day1 = InStr(1, mSDate, "/", CompareMethod.Text)
+        Sep1Pos = InStr(1, mSDate, "/", CompareMethod.Text)
         ' With no slash the length is -1, Mid raises an error, and the result is -1.
-        SYear = Val(Mid(mSDate, 1, Day1 - 1))
+        SYear = Val(Mid(mSDate, 1, Sep1Pos - 1))
         Exit Function
 L0:
         SYear = -1
     End Function
 
     Public Function SMonth(ByVal mSDate As String) As Integer
-        Dim Day1 As Integer, Day2 As Integer, i As Integer
+        Dim Sep1Pos As Integer, Sep2Pos As Integer, i As Integer
         On Error GoTo L0
-        Day1 = InStr(1, mSDate, "/", CompareMethod.Text)
-        Day2 = InStr(Day1 + 1, mSDate, "/", CompareMethod.Text)
+        Sep1Pos = InStr(1, mSDate, "/", CompareMethod.Text)
+        Sep2Pos = InStr(Sep1Pos + 1, mSDate, "/", CompareMethod.Text)
         ' Val stops at the first non-numeric character, so the slash and anything after it are
         ' ignored.
-        SMonth = Val(Mid(mSDate, Day1 + 1, Day2 - 1))
+        SMonth = Val(Mid(mSDate, Sep1Pos + 1, Sep2Pos - 1))
         If SMonth < 1 Or SMonth > 12 Then
             SMonth = -1
         End If
@@ -260,11 +260,11 @@ L0:
         SMonth = -1
     End Function
     Public Function SDay(ByVal mSDate As String) As Integer
-        Dim Day1 As Integer
+        Dim lastSepPos As Integer
         On Error GoTo L0
-        ' With no slash Day1 is 0, so the whole string is read as the day.
-        Day1 = InStrRev(mSDate, "/", , CompareMethod.Text)
-        SDay = Val(Mid(mSDate, Day1 + 1))
+        ' With no slash lastSepPos is 0, so the whole string is read as the day.
+        lastSepPos = InStrRev(mSDate, "/", , CompareMethod.Text)
+        SDay = Val(Mid(mSDate, lastSepPos + 1))
         If SDay < 1 Or SDay > 31 Then
             SDay = -1
         End If
@@ -294,10 +294,10 @@ L0:
                 ' which is normalised to 1399 with K=10 and returns 1399/11/10.
                 K = K + mNumber - 1
                 If K < 0 Then
-                    Dim mX2 As Integer
-                    mX2 = (-K \ 12) + 1
-                    J = J - mX2
-                    K = K + mX2 * 12
+                    Dim yearsBack As Integer
+                    yearsBack = (-K \ 12) + 1
+                    J = J - yearsBack
+                    K = K + yearsBack * 12
                 End If
                 J = J + (K \ 12)
                 K = (K Mod 12) + 1
