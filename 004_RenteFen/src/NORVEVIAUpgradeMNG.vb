@@ -29,9 +29,9 @@ Public Class NORVEVIAUpgradeMNG
                     If updateurl.Contains("http://updates.example:9090/dn/") Then
                         updateurl = MReplace(updateurl, "http://updates.example:9090/dn/", "http://" & g_ServerIP & ":9090/dn/")
                     Else
-                        Dim tempp() As String = Split(updateurl, ":9090")
-                        Dim ttt As String = tempp(0)
-                        updateurl = MReplace(updateurl, ttt & ":9090/dn/", "http://" & g_ServerIP & ":9090/dn/")
+                        Dim urlParts() As String = Split(updateurl, ":9090")
+                        Dim urlBeforePort As String = urlParts(0)
+                        updateurl = MReplace(updateurl, urlBeforePort & ":9090/dn/", "http://" & g_ServerIP & ":9090/dn/")
                     End If
                 End If
                 If updateurl.Equals("") OrElse updatername.Equals("") Then
@@ -107,8 +107,8 @@ Public Class NORVEVIAUpgradeMNG
                 Dim Processes() As System.Diagnostics.Process
                 Processes = System.Diagnostics.Process.GetProcesses()
                 For Each p As Process In Processes
-                    Dim pp = p.ProcessName
-                    If pp.Equals("RenteFen") OrElse pp.Equals("RenteFen.exe") Then
+                    Dim procName = p.ProcessName
+                    If procName.Equals("RenteFen") OrElse procName.Equals("RenteFen.exe") Then
                         p.Kill()
                     End If
                 Next
