@@ -587,12 +587,12 @@ Public Class NORVEVIAWordDocMNG
 
     Function getWordDocHeader(ByRef a_doc As Microsoft.Office.Interop.Word.Document) As String
         getWordDocHeader = ""
-        Dim secX As Object = Nothing
+        Dim firstSection As Object = Nothing
         Try
-            secX = a_doc.Sections(1)
+            firstSection = a_doc.Sections(1)
             Dim header As String = ""
 
-            For Each oHd As Object In secX.Headers
+            For Each oHd As Object In firstSection.Headers
                 header = sd(oHd.Range.Text).trim
                 header = mdlDB.MReplace(header, "& vbCr & ChrW(7)", "")
                 header = mdlDB.MReplace(header, "& vbCr", "")
