@@ -1,6 +1,6 @@
 ' Stand-in for the remote service MMTanghihRplS.aspx and the SQL Server behind it, which can't be had here.
 ' It speaks the protocol CUtilRemote posts (fields joined by "&=&" and "===", values shifted by 9 as mdlDB.encrypt does)
-' and runs the SQL on a fresh SQLite database made from 004_RenteFen/db/schema.sql and sample.sql.
+' and runs the SQL on a fresh SQLite database made from RenteFen/db/schema.sql and sample.sql.
 ' Start: mono RemoteService.exe [port[,port..]] [dbFile]   (ports also from env REMOTESERVICE_PORT, default 8085;
 ' several ports, e.g. "8085,8921", are served alike)
 Public Module Program

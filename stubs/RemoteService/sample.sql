@@ -1,4 +1,4 @@
--- Stand-in sample rows for the remote service (loaded after 004_RenteFen/db/schema.sql into a fresh database).
+-- Stand-in sample rows for the remote service (loaded after RenteFen/db/schema.sql into a fresh database).
 -- Users: norvevia / 123 (group 1, all permissions below; the admin menu is for this name), user1 / 123 (group 2, change password only).
 INSERT INTO NORVEVIAUser (id,usrname,usrpass,fname,lname,isactive,expiredate,expiredateno,regdatetime,hierarchyusercreator) VALUES
  (1,'norvevia','123','مدير','سامانه',1,'1499/12/29',14991229,'1405/01/01',',1,'),

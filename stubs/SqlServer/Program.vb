@@ -1,6 +1,6 @@
 ' Stand-in for SQL Server (the aipmobile catalog the SqlClient jobs reach), which can't be had here. A TDS listener on
 ' 127.0.0.1: it answers the pre-login without encryption, takes a SQL login, and runs SQL batches and sp_executesql calls
-' on its own SQLite database made from 004_RenteFen/db/schema.sql, with the SQL Server dialect of stubs/RemoteService;
+' on its own SQLite database made from RenteFen/db/schema.sql, with the SQL Server dialect of stubs/RemoteService;
 ' given the remote-service ports, it serves the remote-service stand-in too, both on one database made as that one makes it.
 ' Columns go back as int/bigint, bit, float, nvarchar(max) or varbinary(max); under SET NO_BROWSETABLE ON (the key query
 ' of SqlCommandBuilder) their base tables and key columns go with them, under SET FMTONLY ON the columns only.

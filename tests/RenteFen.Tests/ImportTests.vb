@@ -295,7 +295,7 @@ Public Class ImportTests
         If Not mysqlUp() Then Return
         Using f As New RenteFen.frmConvertBedasht, a As New AutoAnswer
             run(f, "frmConvert_Load", Nothing, EventArgs.Empty) ' the login boxes take the settings' login, as mdlDB does
-            RenteFen.mdlDB.mysqlExec(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../004_RenteFen/db/railway-mysql.sql")))
+            RenteFen.mdlDB.mysqlExec(System.IO.File.ReadAllText(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../RenteFen/db/railway-mysql.sql")))
             RenteFen.mdlDB.mysqlExec("delete from btplan; delete from lawapprovedplan; delete from lawapprovedsection; insert into btplan (id,caption,ordno) values (1,'حمل',1),(2,'نقل',2); " &
                                      "insert into lawapprovedplan (id,f_btplanid,f_lawapprovedsectionid) values (1,1,10),(2,2,10),(3,2,11); insert into lawapprovedsection (id,sectiontext) values (10,'ماده 1'),(11,'ماده 2')")
             run(f, "btnAddPlanText2Section_Click", Nothing, EventArgs.Empty)
