@@ -1596,7 +1596,7 @@ Public Class frmKeywordWordProcessing
         End Try
         DefCursor(Me)
     End Sub
-    Private Sub cntApproved_viewBodyComplete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
+    Private Sub cntApproved_viewBodyCompleteFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
 
         ' The "first" item shows the initial text from lwsectionf; the "last" item shows the
         ' current text from lwsection.

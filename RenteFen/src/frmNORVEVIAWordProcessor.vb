@@ -704,7 +704,7 @@ Public Class frmNORVEVIAWordProcessor
     ''' The "First" menu maps to False, which reads lwsectionf. "Last" maps to True, which reads
     ''' lwsection.
     ''' </summary>
-    Private Sub cntApproved_viewBodyComplete_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
+    Private Sub cntApproved_viewBodyCompleteFirst_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved_viewBodyCompleteFirst.Click
         showBodyMatn(False)
     End Sub
     Private Sub cntApproved_viewBodyCompleteLast_Click(sender As System.Object, e As System.EventArgs) Handles cntApproved_viewBodyCompleteLast.Click
