@@ -397,8 +397,8 @@ Partial Module mdlDB
 
 #Region "SQL Server"
     Public v_server As String = "dbserver.example\SQL2008"
-    Public v_user As String = "sa"
-    Public v_pass As String = "<SQL_PASSWORD>"
+    Public v_user As String = getAppSetting("SqlServerUser", "")
+    Public v_pass As String = getAppSetting("SqlServerPassword", "")
     Public v_dbName As String = "aipmobile"
 
     Public Function getConnectionString() As String
