@@ -141,6 +141,7 @@ Partial Public Class frmNORVEVIAKeywordCycleManager
                     SQL = " (" & SQL & ") AND  (" & whereSec & " ) "
                 End If
             End If
+            If (SQL.Trim.Equals("")) Then SQL = " 1=1 "
         End If
         Return SQL
     End Function

@@ -130,6 +130,7 @@ Partial Public Class frmSearchBrisabex
                     SQL = " (" & SQL & ") AND  (" & whereSec & " ) "
                 End If
             End If
+            If (SQL.Trim.Equals("")) Then SQL = " 1=1 "
 
             ' Only the topic query joins LWTopic as t, so any filter using t.hierarchy must take
             ' the second branch. Without topics, topiccap is a fixed prompt text for each row.
@@ -258,6 +259,7 @@ Partial Public Class frmSearchBrisabex
                     SQL = " (" & SQL & ") AND  (" & whereSec & " ) "
                 End If
             End If
+            If (SQL.Trim.Equals("")) Then SQL = " 1=1 "
 
             ' a_isCompleteColumn picks between the full column set (approver, date, section text,
             ' order) and a narrower set. This method adds no ORDER BY, so row order is not fixed.

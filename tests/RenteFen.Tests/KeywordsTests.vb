@@ -131,6 +131,22 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub Search_NoTextTopicOrTypeFindsEveryLaw()
+        For Each l_type As Integer In {1, 2}
+            Using f As New RenteFen.frmSearchBrisabex With {.v_type = l_type}
+                f.txtSearch.Text = "" : f.chkIsTopic.Checked = False : f.chkIsLaw.Checked = False
+                Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
+                Assert.Contains(rows(f.dgv1), Function(r) CInt(r("id")) = 770001)
+            End Using
+            Using f As New RenteFen.frmNORVEVIAKeywordCycleManager With {.v_type = l_type}
+                f.txtSearch.Text = "" : f.chkIsTopic.Checked = False : f.chkIsLaw.Checked = False
+                Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
+                Assert.Contains(rows(f.dgv1), Function(r) CInt(r("id")) = 770001)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub KeywordCycleManager_ListsThePlansLawsUnderChosenTopics()
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
             Assert.Empty(dismiss(Sub() f.init()))
