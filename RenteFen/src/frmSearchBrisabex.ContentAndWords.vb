@@ -370,8 +370,7 @@ Partial Public Class frmSearchBrisabex
                         If dtWordIndex < 0 Then
                             wordNotFoundedCount += 1
                         Else
-                            dtWordIndex = dtWord.DefaultView.Find(sarr(i).Trim)
-                            If dtWordIndex < 0 Then
+                            If dtWord.DefaultView.Find(sarr(i).Trim) < 0 Then
                                 wordNotFoundedCount += 1
                             End If
                         End If

@@ -147,6 +147,20 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub SearchBrisabex_WordProcessingOfOneLawCountsAPunctuatedRepeatOnItsWord()
+        For Each q As String In {"delete from lwlaw where id=770021", "delete from lwphase where id=770021",
+                "insert into lwlaw (id,caption,islaw) values (770021,'دوبارآزما دوبارآزما،',1)", "insert into lwphase (id,f_lwlawid) values (770021,770021)"}
+            RenteFen.mdlDB.SQLExecCMD(q, "KeywordsTests")
+        Next
+        Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
+            f.txtSearch.Text = "دوبارآزما" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = False
+            run(f, "txtSearch_KeyPress", f.txtSearch, Enter)
+            dismiss(Sub() run(f, "wordProcessAll"))
+            Assert.Equal("2", rows(f.dgvWord).Single()("cnt").ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub KeywordCycleManager_ListsThePlansLawsUnderChosenTopics()
         Using f As New RenteFen.frmNORVEVIAKeywordCycleManager
             Assert.Empty(dismiss(Sub() f.init()))
