@@ -867,12 +867,10 @@ Public Class frmNORVEVIAThesaurusEx
         Try
             If cmbPlan.DataSource Is Nothing OrElse cmbPlan.SelectedItem Is Nothing OrElse cmbPlan.SelectedValue Is Nothing Then Exit Sub
             Dim l_dt As DataTable = dgv1.DataSource
-            Dim l_thesaurusContentId As String = sd(l_dt.DefaultView(dgv1.CurrentCell.RowIndex)("id"))
+            Dim l_lwSecId As String = sd(l_dt.DefaultView(dgv1.CurrentCell.RowIndex)("lid"))
 
             l_approved = sd(l_dt.DefaultView(dgv1.CurrentCell.RowIndex)("p"))
-            SQLExecCMD("update [NORVEVIALawCMSNew].[dbo].[NORVEVIADastourThesaurusContent] " &
-                           "  set f_lwplanid=" & cmbPlan.SelectedValue.ToString.Trim &
-                           "   where id=" & l_thesaurusContentId.Trim, l_logKey)
+            NORVEVIATanghihCommon.insertPlan(cmbPlan.SelectedValue, l_lwSecId, a_isPrimaryPlan, "", l_logKey, False)
             dgv1.CurrentCell.Style.BackColor = Color.Yellow
             l_sPlanCode = (Split(sd(cmbPlan.SelectedItem("caption")), "-")(0)).Trim
             MsgBox("ثبت و اختصاص کد " & IIf(a_isPrimaryPlan, " اصلي ", " فرعي ") & l_sPlanCode & " به " & vbCrLf & l_approved & vbCrLf & "با موفقيت انجام شد", MsgBoxStyle.Information, "موفقيت در اختصاص کد " & IIf(a_isPrimaryPlan, " اصلي ", " فرعي "))

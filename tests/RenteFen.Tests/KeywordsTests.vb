@@ -315,6 +315,19 @@ Public Class KeywordsTests
     End Sub
 
     <Fact>
+    Public Sub Thesaurus_PlanMenusCodeTheSectionAsPrimaryOrSecondary()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlawplan where f_lwplanid=21163", "KeywordsTests")
+        Using f As New RenteFen.frmNORVEVIAThesaurusEx
+            dismiss(Sub() f.init())
+            f.chkKeyword.SelectedIndex = -1 : f.chkKeyword.SelectedIndex = f.chkKeyword.FindStringExact("مالیات پژوهانه")
+            f.dgv1.CurrentCell = f.dgv1.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            dismiss(Sub() run(f.cntApproved_AddPlanPrimary, "OnClick", EventArgs.Empty))
+            dismiss(Sub() run(f.cntApproved_AddPlanSecondary, "OnClick", EventArgs.Empty))
+        End Using
+        Assert.Equal("1,2", String.Join(",", RenteFen.mdlDB.getDT("select planstate from lwlawplan where f_lwplanid=21163 and f_lwlawsecid=7700011 order by planstate", "KeywordsTests").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub SearchBrisabex_TopicFilterOffOrExcludingNoPickedTopicFindsTitleWord()
         For Each l_isNot As Boolean In {False, True}
             Using f As New RenteFen.frmSearchBrisabex With {.v_type = 1}
