@@ -378,7 +378,7 @@ Public Class frmApprovedPlanExpertList
             Dim vl_filterPlan As String = getFilter1()
             vl_filterPlan = IIf(vl_filterPlan.Trim.Equals(""), "", " AND ").ToString & vl_filterPlan
 
-            Dim vl_dt2 As DataTable = getDT(vl_sql, Me.Name & ".showReport.Detail.getDT")
+            Dim vl_dt2 As DataTable = getDT(vl_sql & vl_selGrpTopic & vl_filterPlan, Me.Name & ".showReport.Detail.getDT")
             vl_dt2.DefaultView.AllowNew = False
             vl_dt2.DefaultView.AllowEdit = False
             vl_dt2.DefaultView.AllowDelete = False

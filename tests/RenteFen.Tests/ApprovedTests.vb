@@ -419,6 +419,34 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub PlanExpertList_DoubleClickKeepsToTheGroupAndDateChosen()
+        Const l_clean As String = "delete from NORVEVIAGroup where id in (45,46) delete from NORVEVIAUser_Group where f_norveviagroupid in (45,46) delete from lwlawplan where f_lwplanid=11 and f_lwlawsecid=3"
+        mdlDB.SQLExecCMD(l_clean)
+        mdlDB.SQLExecCMD("insert into NORVEVIAGroup (id,caption,f_norveviagrouptypeid) values (45,'کدگذاران الف',2),(46,'کدگذاران ب',2) insert into NORVEVIAUser_Group (f_norveviagroupid,f_norveviauserid) values (45,1),(46,2) " &
+                         "insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext,regdate) values (11,3,'user1',1,0,'','1405/01/01')")
+        signIn()
+        Try
+            Dim l_frm As New frmApprovedPlanExpertList
+            l_frm.Show()
+            l_frm.init("t.")
+            l_frm.btnReportRefresh.PerformClick()
+            l_frm.dgv1.CurrentCell = l_frm.dgv1.Rows(CType(l_frm.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("pln").ToString = "1-1-تعاريف")).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            l_frm.lstGroup.chkLst.SetItemChecked(l_frm.lstGroup.chkLst.Items.IndexOf("کدگذاران الف"), True)
+            Dim l_lawIds = Function()
+                               Using New ImportTests.AutoAnswer
+                                   ImportTests.run(l_frm, "dgv1_MouseDoubleClick", l_frm.dgv1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
+                               End Using
+                               Return CType(l_frm.dgv2.DataSource, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString).Distinct.ToArray
+                           End Function
+            Assert.Equal({"1"}, l_lawIds())
+            l_frm.txtDateF.Text = "1391/01/01"
+            Assert.Empty(l_lawIds())
+        Finally
+            mdlDB.SQLExecCMD(l_clean)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LawNoteList_DeletedNoteLeavesTheList()
         Dim l_mgr As clsManager = signIn()
         mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,isGroupNote,regtime) values ('يادداشت حذفي',1,1,'norvevia',0,'1405/01/03')")
