@@ -10,7 +10,7 @@ Public Class frmUserGroupSelective
     ''' ItemCheck fires before the check state changes, so getSelected does not yet include the
     ''' toggled item. The id list is patched by hand with a_extraValue.
     ''' </summary>
-    Private Sub lstGroupType_Action(ByRef a_sender As Object, ByVal a_req As String, ByVal a_extraValue As String)
+    Private Sub lstGroupType_Action(ByRef a_sender As Object, ByVal a_req As String, ByVal a_extraValue As String) Handles lstGroupType.Action
         If a_req.Equals("changechecked") Then
             Dim vl_selIds As String = lstGroupType.getSelected("", False, ",")
             Dim vl_newCheckState As System.Windows.Forms.CheckState _

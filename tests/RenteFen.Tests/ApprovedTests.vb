@@ -447,6 +447,21 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub GroupTypeList_ListsOnlyTheGroupsOfTheTypesLeftChecked()
+        signIn()
+        Dim l_sel As New frmUserGroupSelective
+        l_sel.init("r", "lp.username")
+        l_sel.Show()
+        For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}}
+            Dim l_types As CheckedListBox = l_lists(0).chkLst
+            l_types.SetItemChecked(l_types.Items.IndexOf("مديران"), True)
+            Dim l_groups As IEnumerable(Of String) = l_lists(1).chkLst.Items.Cast(Of Object).Select(Function(o) o.ToString)
+            Assert.Contains("مديران سامانه", l_groups)
+            Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub LawNoteList_DeletedNoteLeavesTheList()
         Dim l_mgr As clsManager = signIn()
         mdlDB.SQLExecCMD("insert into lwlawnote (notetext,f_lwlawid,f_lwsecid,username,isGroupNote,regtime) values ('يادداشت حذفي',1,1,'norvevia',0,'1405/01/03')")
