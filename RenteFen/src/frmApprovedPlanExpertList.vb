@@ -289,7 +289,7 @@ Public Class frmApprovedPlanExpertList
 
                 Else
                     If selItems.Contains("," & a_extraValue & ",") Then
-                        selItems = MReplace(selItems, "," & a_extraValue & ",", "")
+                        selItems = MReplace(selItems, "," & a_extraValue & ",", ",")
 
                     Else
                         If selItems.IndexOf("," & a_extraValue) > -1 AndAlso selItems.IndexOf("," & a_extraValue) = selItems.LastIndexOf("," & a_extraValue) Then

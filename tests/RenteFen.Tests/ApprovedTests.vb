@@ -448,17 +448,28 @@ Public Class ApprovedTests
 
     <Fact>
     Public Sub GroupTypeList_ListsOnlyTheGroupsOfTheTypesLeftChecked()
+        mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903 insert into NORVEVIAGroupType (id,caption) values (903,'نوع آزمون')")
         signIn()
-        Dim l_sel As New frmUserGroupSelective
-        l_sel.init("r", "lp.username")
-        l_sel.Show()
-        For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}}
-            Dim l_types As CheckedListBox = l_lists(0).chkLst
-            l_types.SetItemChecked(l_types.Items.IndexOf("مديران"), True)
-            Dim l_groups As IEnumerable(Of String) = l_lists(1).chkLst.Items.Cast(Of Object).Select(Function(o) o.ToString)
-            Assert.Contains("مديران سامانه", l_groups)
-            Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
-        Next
+        Try
+            Dim l_sel As New frmUserGroupSelective
+            l_sel.init("r", "lp.username")
+            l_sel.Show()
+            Dim l_exp As New frmApprovedPlanExpertList
+            l_exp.Show()
+            l_exp.init("t.")
+            For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}, New UCListChecked() {l_exp.lstGroupType, l_exp.lstGroup}}
+                Dim l_types As CheckedListBox = l_lists(0).chkLst
+                For Each l_type As String In {"مديران", "کارشناسان", "نوع آزمون"}
+                    l_types.SetItemChecked(l_types.Items.IndexOf(l_type), True)
+                Next
+                l_types.SetItemChecked(l_types.Items.IndexOf("کارشناسان"), False)
+                Dim l_groups As IEnumerable(Of String) = l_lists(1).chkLst.Items.Cast(Of Object).Select(Function(o) o.ToString)
+                Assert.Contains("مديران سامانه", l_groups)
+                Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
+            Next
+        Finally
+            mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903")
+        End Try
     End Sub
 
     <Fact>
