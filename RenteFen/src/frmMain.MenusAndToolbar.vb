@@ -145,12 +145,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuMng_UseInternetDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMng_UseInternetDB.Click
+        Dim l_wasInternetDb As Boolean = v_useInternetDb
         Try
             v_useInternetDb = True
 
             Dim dt As System.Data.DataTable = getDT("select count(*) from lwplan", "")
             MsgBox("تعداد کل کدهاي ساختار موضوعي" + vbNewLine + dt.Rows(0).Item(0).ToString.Trim + vbNewLine + "ميباشد", MsgBoxStyle.Information)
         Catch ex As Exception
+            v_useInternetDb = l_wasInternetDb
             MsgBox("ارتباط با سرور برقرار نميباشد" & vbNewLine & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         End Try
@@ -168,11 +170,12 @@ Partial Public Class frmMain
         End If
 
         Dim dfltPath As String = GetSetting("MMLawTanghih", "settings", "localdbpath", getAppSettingPath("SQLitePathLocalDB", Application.StartupPath + "\mmhealthlylaw.dmm"))
+        Dim l_prevPath As String = v_SQLiteNadadFilePath
         v_SQLiteNadadFilePath = InputBox("لطفا نام و مسیر کامل بانک اطلاعاتي را وارد نمائيد", "انتخاب بانک اطلاعاتي روي کامپيوتر شخصي خودتان", dfltPath)
 
         If v_SQLiteNadadFilePath.Trim.Equals("") Then
             MsgBox("اطلاعات بصورت صحيح وارد نشده است لذا تغيير صورت نگرفت", MsgBoxStyle.Critical)
-            v_useInternetDb = True
+            v_SQLiteNadadFilePath = l_prevPath
             Exit Sub
         Else
             SaveSetting("MMLawTanghih", "settings", "localdbpath", v_SQLiteNadadFilePath)
@@ -185,7 +188,8 @@ Partial Public Class frmMain
                 MsgBox("تعداد کل کدهاي ساختار موضوعي" + vbNewLine + dt.Rows(0).Item(0).ToString.Trim + vbNewLine + "ميباشد", MsgBoxStyle.Information)
             Catch ex As Exception
                 MsgBox("اطلاعات بصورت صحيح وارد نشده است لذا تغيير صورت نگرفت" + vbNewLine + ex.Message, MsgBoxStyle.Critical)
-                v_useInternetDb = True
+                v_SQLiteNadadFilePath = l_prevPath
+                v_sqliteNahadCnn = Nothing
                 Exit Sub
             End Try
 

@@ -116,6 +116,32 @@ Public Class CoreTests
         End Try
     End Sub
 
+    ' Runs the main window's menu handler a_handler in local mode, answering every box with a_answer; mode and file stay as they were.
+    Private Shared Sub failedSwitchKeepsLocalDb(ByVal a_handler As String, ByVal a_answer As DialogResult)
+        inLocalDb(Sub()
+                      Dim l_path As String = RenteFen.mdlDB.v_SQLiteNadadFilePath
+                      Using f As New RenteFen.frmMain, a As New ImportTests.AutoAnswer(a_answer)
+                          ImportTests.run(f, a_handler, Nothing, EventArgs.Empty)
+                      End Using
+                      Assert.False(RenteFen.mdlDB.v_useInternetDb)
+                      Assert.Equal(l_path, RenteFen.mdlDB.v_SQLiteNadadFilePath)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FailedSwitchOfDatabaseKeepsTheLocalOne()
+        Dim l_url As String = RenteFen.mdlDB.g_dbRmt.gv_URL
+        RenteFen.mdlDB.g_dbRmt.gv_URL = "http://127.0.0.1:1/"
+        Try
+            failedSwitchKeepsLocalDb("mnuMng_UseInternetDB_Click", DialogResult.OK)
+        Finally
+            RenteFen.mdlDB.g_dbRmt.gv_URL = l_url
+        End Try
+        failedSwitchKeepsLocalDb("mnuMng_UseLocalDB_Click", DialogResult.Cancel)
+        SaveSetting("MMLawTanghih", "settings", "localdbpath", System.IO.Path.GetTempFileName())
+        failedSwitchKeepsLocalDb("mnuMng_UseLocalDB_Click", DialogResult.OK)
+    End Sub
+
     <Fact>
     Public Sub UserFontComesFromTheUsersSettings()
         SaveSetting("ObraLin", usr.usrname & "UsrPrf", "FNTN", "Arial")
