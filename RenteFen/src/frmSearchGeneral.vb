@@ -113,7 +113,7 @@ Public Class frmSearchGeneral
             v_Wherestr &= IIf(v_Wherestr.Trim.Equals(""), "", " AND ") & " l.APPROVEDATELast<='" & Replace(txtDateTo.Text.Trim, "'", "''") & "' "
         End If
         If v_WordsListAnd.Trim.Equals("") Then
-            v_WordsListAnd = v_Wherestr
+            v_WordsListAnd = IIf(v_Wherestr.Trim.Equals(""), " 1=1 ", v_Wherestr)
         Else
             If Not v_Wherestr.Trim.Equals("") Then
                 v_WordsListAnd = " (" & v_WordsListAnd & ") AND  (" & v_Wherestr & " ) "

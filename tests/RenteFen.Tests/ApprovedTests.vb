@@ -103,6 +103,18 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub SearchManual_WithNoTextDateOrKindListsAllLaws()
+        signIn()
+        Dim l_frm As New frmSearchManual
+        l_frm.Show()
+        l_frm.chkIsLaw.Checked = False
+        Using New ImportTests.AutoAnswer
+            l_frm.search()
+        End Using
+        Assert.Contains(CType(l_frm.dgv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "1")
+    End Sub
+
+    <Fact>
     Public Sub SearchManual_AllSpellingsFindTheOtherSpellingOfAWord()
         signIn()
         mdlDB.SQLExecCMD("delete from lwlaw where id=9102")
