@@ -37,7 +37,7 @@ Public Class frmTaskReferToList
                         & ",isnull(r.estimatedate2,'')+' '+isnull(r.estimatetime2,'') et2  " _
                         & ",isnull(r.estimatedate3,'')+' '+isnull(r.estimatetime3,'') et3  " _
                          & ",isnull(r.viewdatelast,'')+' '+isnull(r.viewtimelast,'') vt  " _
-                         & ",isnull(actioncaption,'') ac,isnull(r.acttime,'')+' '+isnull(r.viewtimelast,'') at1 " _
+                         & ",isnull(actioncaption,'') ac,isnull(r.acttime,'') at1 " _
                          & ",    l.no1,l.caption lc,l.date1 ld, " _
                         & "isnull(us.lname,'') + ' ' + isnull(us.fname,'') + ' ( '+us.usrname+' ) ' usC, " _
                         & "isnull(ur.lname,'') + ' ' + isnull(ur.fname,'') + ' ( '+ur.usrname+' ) ' urC , " _
@@ -60,7 +60,7 @@ Public Class frmTaskReferToList
                          & ",isnull(r.estimatedate2,'')+' '+isnull(r.estimatetime2,'') et2  " _
                          & ",isnull(r.estimatedate3,'')+' '+isnull(r.estimatetime3,'') et3  " _
                          & ",isnull(r.viewdatelast,'')+' '+isnull(r.viewtimelast,'') vt  " _
-                         & ",isnull(actioncaption,'') ac,isnull(r.acttime,'')+' '+isnull(r.viewtimelast,'') at1  " _
+                         & ",isnull(actioncaption,'') ac,isnull(r.acttime,'') at1  " _
                          & ",    l.no1,l.caption lc,l.date1 ld, " _
                         & "isnull(us.lname,'') + ' ' + isnull(us.fname,'') + ' ( '+us.usrname+' ) ' usC, " _
                         & "isnull(ur.lname,'') + ' ' + isnull(ur.fname,'') + ' ( '+ur.usrname+' ) ' urC , " _

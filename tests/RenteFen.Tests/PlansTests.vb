@@ -266,6 +266,16 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub ReferralListShowsTheActionDateNotTheViewTime()
+        exec("insert into lwplanletter (caption,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg) values ('plnTestActLetter',1,1,1)")
+        exec("insert into lwplanletterrefer (f_lwplanletterid,f_aipuserid_sender,f_aipuserid_rec,f_aipuserid_reg,actioncaption,acttime,viewdatelast,viewtimelast) select max(id)," & uid() & "," & uid() & "," & uid() & ",'plnTestAct','1405/02/06','1405/02/07','09:10:11' from lwplanletter")
+        Using l As New RenteFen.frmTaskReferToList
+            l.loadData()
+            Assert.Equal("1405/02/06", rows(l.dgv1).First(Function(r) r("ac").ToString = "plnTestAct")("at1").ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TimeUsageGivesMinutesBetweenFirstAndLastAction()
         exec("insert into MMLog (actdesc,datetime1,f_aipuserid) values ('a','1405/02/03 08:10:00:000'," & uid() & "),('b','1405/02/03 11:00:00:000'," & uid() & ")")
         Using f As New RenteFen.frmNORVEVIAEvalution
