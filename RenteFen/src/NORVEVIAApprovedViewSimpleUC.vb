@@ -299,7 +299,7 @@ Public Class NORVEVIAApprovedViewSimpleUC
             Else
                 strWC = usrFather
             End If
-            dt = getDT("select id,caption,planlevel,f_parentid,hierarchy,ordno from lwPlan " + strWC + " order by planlevel,ordno", cmdName)
+            dt = getDT("select id,caption,planlevel,f_parentid,hierarchy,ordno,keynahadIds from lwPlan " + strWC + " order by planlevel,ordno", cmdName)
         End If
         ' The copy is taken before the level filter below, so it still holds every plan for the
         ' child lookups.
@@ -350,7 +350,7 @@ Public Class NORVEVIAApprovedViewSimpleUC
             Next
             Dim nodePlan As PlanNode = New PlanNode(drv("id"), drv("caption"), _
                                                     drv("f_parentid"), "", "", _
-                                                    drv("planlevel"), sectionIDs.ToString, -1, "", drv("keynahadIds"))
+                                                    drv("planlevel"), sectionIDs.ToString, -1, "", sd(drv("keynahadIds")))
             If hasSectionIDs Then
                 nodePlan.plantype = 1
             Else

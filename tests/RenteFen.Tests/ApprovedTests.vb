@@ -539,6 +539,17 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub ApprovedViewSimple_PlanTreeIsBuiltFromThePlans()
+        signIn()
+        Using l_uc As New NORVEVIAApprovedViewSimpleUC
+            Dim l_sec As New DataTable
+            l_sec.Columns.Add("id", GetType(Integer)) : l_sec.Columns.Add("f_lwlawsecid", GetType(Integer))
+            l_uc.GetType().GetMethod("getPlanTree", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l_uc, {Nothing, Nothing, l_sec, True})
+            Assert.True(l_uc.tvPlan.Nodes.Count > 0)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ApprovedManagement_NumberRangeLeavesOutLawsOutsideIt()
         signIn()
         mdlDB.SQLExecCMD("delete from lwlaw where id in (9503,9504)")
