@@ -317,13 +317,12 @@ Public Class UCAIPChart
                         cnt1 = 0
                     End If
                 Else
-                    ' Color.FromArgb accepts only 0 to 255 per channel, and these values are used
-                    ' as computed. This branch and the next stay in range only while cnt is at
-                    ' most 765, that is, for the first 154 rows.
+                    ' Color.FromArgb accepts only 0 to 255 per channel, so these values go through
+                    ' getColorRange, as in refreshChart; from row 155 (cnt 770) on they are clamped.
                     If cnt < 510 Then
-                        chartMain.Series(Me.Name).Points(index).Color = Color.FromArgb(510 - cnt, cnt - 255, 510 - cnt)
+                        chartMain.Series(Me.Name).Points(index).Color = Color.FromArgb(getColorRange(510 - cnt), getColorRange(cnt - 255), getColorRange(510 - cnt))
                     Else
-                        chartMain.Series(Me.Name).Points(index).Color = Color.FromArgb(cnt - 510, 765 - cnt, cnt - 510)
+                        chartMain.Series(Me.Name).Points(index).Color = Color.FromArgb(getColorRange(cnt - 510), getColorRange(765 - cnt), getColorRange(cnt - 510))
                     End If
                 End If
                 cnt += 5

@@ -475,6 +475,19 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub ChartLoadsEveryRowOfALongTable()
+        Dim t As New DataTable
+        t.Columns.Add("x") : t.Columns.Add("y")
+        For i As Integer = 1 To 160
+            t.Rows.Add("r" & i, i)
+        Next
+        Using u As New RenteFen.UCAIPChart With {.Name = "plnTestLongChart"}
+            u.loadChart(t)
+            Assert.Equal(160, u.NORVEVIAChart.Series(0).Points.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewLetterFromListIsSavedWithSenderAndStep()
         Using f As New RenteFen.frmNORVEVIATaskList_Letter
             f.btnNew.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btnNew, {EventArgs.Empty})
