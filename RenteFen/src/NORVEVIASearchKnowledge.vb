@@ -85,7 +85,7 @@ Public Class NORVEVIASearchKnowledge
                         If v_rowidxAll = -1 Then
                             'just insert this txt for search
 
-                            SQLExecCMD("insert into NORVEVIASearch (searchtext,fdate,ldate,ftime,ltime,f_aipuserid_created,f_aipuserid_last) values('" & v_sqlTxt & "','" & g_UserCurr.getDateCurr & "','" & g_UserCurr.getDateCurr & "','" & getTime() & "','" & getTime() & "'," & g_UserCurr.UserId.ToString.Trim & "," & g_UserCurr.UserId.ToString.Trim & ")", v_nameSpace & ".insertNORVEVIASerach.txt." & a_txtSearch.Trim)
+                            SQLExecCMD("insert into NORVEVIASearch (searchtext,fdate,ldate,ftime,ltime,f_aipuserid_created,f_aipuserid_last,cnt) values('" & v_sqlTxt & "','" & g_UserCurr.getDateCurr & "','" & g_UserCurr.getDateCurr & "','" & getTime() & "','" & getTime() & "'," & g_UserCurr.UserId.ToString.Trim & "," & g_UserCurr.UserId.ToString.Trim & ",1)", v_nameSpace & ".insertNORVEVIASerach.txt." & a_txtSearch.Trim)
                             Dim dt As DataTable = getDT("select id,searchtext st from NORVEVIASearch where searchtext like '" + v_sqlTxt + "' and f_aipuserid_created=" & g_UserCurr.UserId.ToString.Trim, v_nameSpace & "getAddedNORVEVIASerach.text." & a_txtSearch.Trim)
                             v_NORVEVIASearchServerID = dt.Rows(0).Item("id").ToString.Trim
                             dtSearchTxtAll("").LoadDataRow(dt.Rows(0).ItemArray, True)
@@ -94,7 +94,7 @@ Public Class NORVEVIASearchKnowledge
                             v_NORVEVIASearchServerID = dtSearchTxtAll("").DefaultView(v_rowidxAll).Item("id").ToString.Trim
                             SQLExecCMD("update NORVEVIASearch  set ldate='" & g_UserCurr.getDateCurr & "',ltime='" & getTime() & "',cnt=cnt+1,f_aipuserid_last=" & g_UserCurr.UserId.ToString.Trim & "  where id=" + v_NORVEVIASearchServerID, v_nameSpace & ".updateNORVEVIASerach.id." & v_NORVEVIASearchServerID & ".usrId." & g_UserCurr.UserId.ToString.Trim)
                         End If
-                        SQLExecCMD("insert into NORVEVIASearchDetail (f_NORVEVIASearchid,f_aipuserid,fdate,ldate,ftime,ltime,wc) values(" & v_NORVEVIASearchServerID & "," & g_UserCurr.UserId.ToString.Trim & ",'" & g_UserCurr.getDateCurr & "','" & g_UserCurr.getDateCurr & "','" & getTime() & "','" & getTime() & "','" & a_wc & "')", v_nameSpace & ".insertNORVEVIASerachDetail.txt." & a_txtSearch.Trim & ".NORVEVIAServerID." & v_NORVEVIASearchServerID)
+                        SQLExecCMD("insert into NORVEVIASearchDetail (f_NORVEVIASearchid,f_aipuserid,fdate,ldate,ftime,ltime,wc,cnt) values(" & v_NORVEVIASearchServerID & "," & g_UserCurr.UserId.ToString.Trim & ",'" & g_UserCurr.getDateCurr & "','" & g_UserCurr.getDateCurr & "','" & getTime() & "','" & getTime() & "','" & a_wc & "',1)", v_nameSpace & ".insertNORVEVIASerachDetail.txt." & a_txtSearch.Trim & ".NORVEVIAServerID." & v_NORVEVIASearchServerID)
 
                         autoCompleteColl(a_callerName).Add(a_txtSearch.Trim)
 

@@ -81,6 +81,15 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub SearchKnowledge_SearchingAgainCountsTheUse()
+        signIn()
+        NORVEVIASearchKnowledge.addOrUpdateSearchText("جستجوي آزمون تکرار", "w1", "t.")
+        NORVEVIASearchKnowledge.addOrUpdateSearchText("جستجوي آزمون تکرار ", "w2", "t.")
+        Dim r As DataRow = mdlDB.getDT("select s.cnt,d.cnt dcnt from NORVEVIASearch s inner join NORVEVIASearchDetail d on d.f_NORVEVIASearchid=s.id where s.searchtext='جستجوي آزمون تکرار'").Rows(0)
+        Assert.Equal("2|2", r("cnt").ToString & "|" & r("dcnt").ToString)
+    End Sub
+
+    <Fact>
     Public Sub SearchAdvanced_OpensTheLawTextInATab()
         signIn()
         Dim l_frm As New frmNORVEVIAAdvancedSearchMultiTab
