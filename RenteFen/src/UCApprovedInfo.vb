@@ -70,6 +70,7 @@ Public Class UCApprovedInfo
                 ' and RULENO in every other case.
                 txtdoticno.Text = IIf(chkIsLaw.Checked AndAlso Not chkIsRegulation.Checked, sd(dt.Rows(0)("ln")), sd(dt.Rows(0)("rn")))
                 txtexpiredate.Text = sd(dt.Rows(0)("EXPIREDATE"))
+                v_phaseid = If(dt2.Rows.Count = 0, "-1", sd(dt2.Rows(0)("ID")).ToString().Trim())
                 If Not dt2.Rows.Count = 0 Then
                     txtPublishDate.Text = sd(dt2.Rows(0)("NEWSPAPERDATE"))
                     txtPublishNo.Text = sd(dt2.Rows(0)("NEWSPAPERNO"))
@@ -106,12 +107,13 @@ Public Class UCApprovedInfo
         txtmajlesfolderno.Focus()
     End Sub
     ''' <summary>
-    ''' Resets both ids to "-1" and clears inputs on the panel and one level into any GroupBox.
+    ''' Resets the ids to "-1" and clears inputs on the panel and one level into any GroupBox.
     ''' Controls nested deeper are left as they are.
     ''' </summary>
     Public Sub newForm()
         v_lwlawid = "-1"
         v_lastId = "-1"
+        v_phaseid = "-1"
         For Each ctrl As Control In Me.Controls
             If TypeOf (ctrl) Is TextBox Then
                 ctrl.Text = ""

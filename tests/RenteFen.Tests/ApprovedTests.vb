@@ -570,4 +570,24 @@ Public Class ApprovedTests
         Assert.Equal(9504, l_frm.v_lawSNO)
     End Sub
 
+    Private Shared Function approvedInfo(ByVal a_lawId As String) As UCApprovedInfo
+        Dim l_frm As New frmNORVEVIAApprovedDML With {.MdiParent = mdlDB.g_mdiForm}
+        l_frm.Show()
+        l_frm.init(a_lawId, "")
+        Return l_frm.ucAppHeader
+    End Function
+
+    <Fact>
+    Public Sub ApprovedInfo_SavingALoadedLawUpdatesItsPhase()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw where id=9601 delete from lwphase where f_lwlawid=9601")
+        mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno,lawno,F_CMBASETABLEID_LASTSTATUS,F_CMORGANIZATIONIDApprover) values (9601,'قانون مرحله دار',1,9601,601,1,1) insert into lwphase (id,f_lwlawid,[no],printno) values (96011,9601,1,'5')")
+        Dim l_info As UCApprovedInfo = approvedInfo("9601")
+        l_info.txtPublishNo.Text = "44"
+        Using New ImportTests.AutoAnswer
+            l_info.btnsave.PerformClick()
+        End Using
+        Assert.Equal("1|44", mdlDB.getDT("select count(*) from lwphase where f_lwlawid=9601").Rows(0)(0).ToString & "|" & mdlDB.getDT("select newspaperno from lwphase where id=96011").Rows(0)(0).ToString)
+    End Sub
+
 End Class
