@@ -590,4 +590,24 @@ Public Class ApprovedTests
         Assert.Equal("1|44", mdlDB.getDT("select count(*) from lwphase where f_lwlawid=9601").Rows(0)(0).ToString & "|" & mdlDB.getDT("select newspaperno from lwphase where id=96011").Rows(0)(0).ToString)
     End Sub
 
+    Private Shared Sub saveNew(ByVal a_info As UCApprovedInfo, ByVal a_number As String)
+        a_info.txtcaption.Text = "مصوبه تازه"
+        a_info.txtdoticno.Text = a_number
+        a_info.txtprintno.Text = "1"
+        a_info.cmbStatus.SelectedIndex = 0
+        a_info.cmbApprover.SelectedIndex = 0
+        Using New ImportTests.AutoAnswer
+            a_info.btnsave.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ApprovedInfo_NewLawKeepsItsNumberOnReload()
+        signIn()
+        Dim l_info As UCApprovedInfo = approvedInfo("999999")
+        l_info.chkIsLaw.Checked = True
+        saveNew(l_info, "777")
+        Assert.Equal("777", approvedInfo(mdlDB.getDT("select max(id) from lwlaw").Rows(0)(0).ToString).txtdoticno.Text)
+    End Sub
+
 End Class
