@@ -610,4 +610,21 @@ Public Class ApprovedTests
         Assert.Equal("777", approvedInfo(mdlDB.getDT("select max(id) from lwlaw").Rows(0)(0).ToString).txtdoticno.Text)
     End Sub
 
+    <Fact>
+    Public Sub ApprovedInfo_LayeheStaysTickedOnReload()
+        signIn()
+        Dim l_info As UCApprovedInfo = approvedInfo("999999")
+        l_info.chkIsLayehe.Checked = True
+        saveNew(l_info, "0")
+        Dim l_id As String = mdlDB.getDT("select min(id) from lwlaw").Rows(0)(0).ToString
+        Assert.True(approvedInfo(l_id).chkIsLayehe.Checked)
+        mdlDB.SQLExecCMD("update lwlaw set isLayehe=0 where id=" & l_id)
+        l_info = approvedInfo(l_id)
+        l_info.chkIsLayehe.Checked = True
+        Using New ImportTests.AutoAnswer
+            l_info.btnsave.PerformClick()
+        End Using
+        Assert.True(approvedInfo(l_id).chkIsLayehe.Checked)
+    End Sub
+
 End Class
