@@ -186,11 +186,11 @@ Public Class UCApprovedRelationCandidate
             ' law.
             If sd(dt.DefaultView(line).Item("id1")).ToString().Trim().Equals(v_lwLawId.Trim()) Then
                 selId = sd(dt.DefaultView(line).Item("id")).ToString().Trim()
-                selCap = sd(dt.DefaultView(line).Item("c1")).ToString().Trim()
+                selCap = sd(dt.DefaultView(line).Item("c")).ToString().Trim()
 
             Else
                 selId = sd(dt.DefaultView(line).Item("id1")).ToString().Trim()
-                selCap = sd(dt.DefaultView(line).Item("c")).ToString().Trim()
+                selCap = sd(dt.DefaultView(line).Item("c1")).ToString().Trim()
             End If
             ' Errors are caught and ignored, so a missing column or a bad row raises no event and
             ' shows no message.

@@ -627,4 +627,24 @@ Public Class ApprovedTests
         Assert.True(approvedInfo(l_id).chkIsLayehe.Checked)
     End Sub
 
+    <Fact>
+    Public Sub RelationCandidate_CodificationSendsTheOtherLawsIdWithItsCaption()
+        signIn()
+        mdlDB.SQLExecCMD("delete from lwlaw_rel where id=9701 insert into lwlaw_rel (id,f_lwlawid,f_lwlawid_rel,f_lwsecid_rel) values (9701,1,2,3)")
+        Dim l_sent As New List(Of String)
+        For Each l_law As String In {"1", "2"}
+            Dim l_uc As New UCApprovedRelationCandidate
+            Dim l_frm As New Form
+            l_frm.Controls.Add(l_uc)
+            l_frm.Show()
+            l_uc.loadApprovedRelation(l_law, "", "t.")
+            AddHandler l_uc.Action, Sub(ByRef s As Object, r As String, d As String) l_sent.Add(s.ToString & "|" & d)
+            Dim l_row As Integer = CType(l_uc.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("id1").ToString = "1" AndAlso r("id").ToString = "2")
+            l_uc.dgv1.CurrentCell = l_uc.dgv1.Rows(l_row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            l_uc.showCodification()
+        Next
+        Dim l_cap As Func(Of String, String) = Function(id) mdlDB.getDT("select caption from lwlaw where id=" & id).Rows(0)(0).ToString
+        Assert.Equal({"2|" & l_cap("2"), "1|" & l_cap("1")}, l_sent)
+    End Sub
+
 End Class
