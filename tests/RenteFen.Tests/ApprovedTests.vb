@@ -611,6 +611,24 @@ Public Class ApprovedTests
     End Sub
 
     <Fact>
+    Public Sub ApprovedInfo_ActThatIsNotOnlyALawKeepsItsNumberOnReload()
+        signIn()
+        Dim l_info As UCApprovedInfo = approvedInfo("999999")
+        l_info.chkIsOpinion.Checked = True
+        saveNew(l_info, "55")
+        Dim l_id As String = mdlDB.getDT("select max(id) from lwlaw").Rows(0)(0).ToString
+        l_info = approvedInfo(l_id)
+        Assert.Equal("55", l_info.txtdoticno.Text)
+        l_info.chkIsLaw.Checked = True
+        l_info.chkIsRegulation.Checked = True
+        l_info.txtdoticno.Text = "66"
+        Using New ImportTests.AutoAnswer
+            l_info.btnsave.PerformClick()
+        End Using
+        Assert.Equal("66", approvedInfo(l_id).txtdoticno.Text)
+    End Sub
+
+    <Fact>
     Public Sub ApprovedInfo_LayeheStaysTickedOnReload()
         signIn()
         Dim l_info As UCApprovedInfo = approvedInfo("999999")
