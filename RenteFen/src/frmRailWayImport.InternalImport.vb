@@ -53,9 +53,10 @@ Partial Public Class frmRailWayImport
 
                     If curLawCaption.Trim.Equals("") Then
                         ' If several laws match, the first returned row is taken. Once a caption
-                        ' is found, later lines of the walk are not looked up.
+                        ' is found, later lines of the walk are not looked up. A blank line
+                        ' matches every caption, so it is not taken.
                         Dim tmpTbl As DataTable = mdlDB.getSQLiteNahadDT("select id,caption from lwlaw where caption like '%" & strArray(tmpIdx).Trim.Replace("'", "''") & "%'", Nothing, "")
-                        If (tmpTbl.Rows.Count > 0) Then
+                        If (tmpTbl.Rows.Count > 0) AndAlso Not strArray(tmpIdx).Trim.Equals("") Then
                             cntAssigned += 1
                             curLawCaption = tmpTbl.Rows(0)("caption").ToString.Trim
                             lstError.Items.Add(" عنوان قانون پيدا شده:" & curLawCaption)
@@ -198,7 +199,8 @@ Partial Public Class frmRailWayImport
                     ' Without a matched law, every body line goes to bodyrail unfiltered.
                     If Not lastIdLaw.Trim.Equals("") Then
                         Dim tbllwSection As DataTable = mdlDB.getSQLiteNahadDT("select id,SectionText from lwSection where F_lwLawID=" & lastIdLaw.Trim & " AND SectionText like '%" & strArray(tmpIdx).Trim.Replace("'", "''") & "%' ", Nothing, "")
-                        If (tbllwSection.Rows.Count > 0) Then
+                        ' A blank line matches every section, so it links none.
+                        If (tbllwSection.Rows.Count > 0) AndAlso Not strArray(tmpIdx).Trim.Equals("") Then
                             lastSecTxt = tbllwSection.Rows(0)("SectionText").ToString.Trim
                             ' Consecutive lines of the same section add one plan row. A section
                             ' that recurs after a different one is inserted again.

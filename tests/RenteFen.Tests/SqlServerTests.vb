@@ -49,6 +49,20 @@ Public Class SqlServerTests
         Assert.Equal("990008", sqlRows("select originid from approvedrailway where title='قانون راه آهن داخلي'"))
     End Sub
 
+    <Fact>
+    Public Sub RailwayInternalApprovedTakesNoLawOrSectionForABlankLine()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990018 delete from lwsection where f_lwlawid=990018 insert into lwlaw (id,caption) values (990018,'قانون راه آهن سطر خالي')")
+        RenteFen.mdlDB.SQLExecCMD("insert into lwsection (id,f_lwlawid,sectiontext) values (9900181,990018,'ماده 1- حکم نخست'),(9900182,990018,'ماده 2- حکم دوم')")
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        ' a blank line between the title and the heading, and the file's closing line break
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن سطر خالي", "", "شـناسـنامه قـانـون", "متن قانون:", "ماده 2- حکم دوم", ""}))
+        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
+            f.txtPlanId.Text = "990018"
+            ImportTests.run(f, "convertInternalApproved", l_file)
+        End Using
+        Assert.Equal("9900182", String.Join(",", RenteFen.mdlDB.getSQLiteNahadDT("select f_lwlawsecid from lwlawplan where f_lwplanid=990018", Nothing, "").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
     ''' <summary>Runs the conversion with only a_step of the SQL steps checked and waits for its batch, which runs on its own connection (frmAsyncDML) and reports to the log list.</summary>
     Private Shared Sub runConversionStep(ByVal a_step As String)
         Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
