@@ -110,15 +110,22 @@ Partial Public Class frmRailWayImport
                     lstError.Items.Add(" عنوان قانون پيدا شده: ??????????????  ")
                     lstError.Items.Add("عنوان قانون:" & curLawYear)
                     cntUnAssigned += 1
+                    ' An unmatched heading still stages its own row, marked with title -1000, for
+                    ' its field and body lines below.
+                    Dim nRowApprovedRailway As DataRow = tblApprovedRailway.NewRow
+                    nRowApprovedRailway("id") = lastid_approvedrailway + tblApprovedRailway.Rows.Count + 1
+                    nRowApprovedRailway("title") = "-1000"
+                    nRowApprovedRailway("titlerail") = curLawYear.Trim
+                    nRowApprovedRailway.EndEdit()
+                    tblApprovedRailway.Rows.Add(nRowApprovedRailway)
                 Else
                     lstError.Items.Add("عنوان قانون:" & curLawYear)
                 End If
 
             End If
 
-            ' Field lines always write to the last staged row. If the current heading matched
-            ' nothing, that is still the previous law's row, and a field line before any staged
-            ' row throws.
+            ' Field lines always write to the last staged row, which belongs to the current
+            ' heading, matched or not.
             If strRow.Contains("مرجع (مراجع) تصویب:") Then
                 tblApprovedRailway.Rows(tblApprovedRailway.Rows.Count - 1)("approvercaprail") = fetchCols(lstError, strRow, "مرجع (مراجع) تصویب:")
             End If

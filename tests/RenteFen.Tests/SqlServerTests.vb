@@ -63,6 +63,18 @@ Public Class SqlServerTests
         Assert.Equal("9900182", String.Join(",", RenteFen.mdlDB.getSQLiteNahadDT("select f_lwlawsecid from lwlawplan where f_lwplanid=990018", Nothing, "").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
+    <Fact>
+    Public Sub RailwayInternalApprovedKeepsTheFieldsOfAnUnknownLawOnItsOwnRow()
+        RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990025 insert into lwlaw (id,caption) values (990025,'قانون راه آهن شناخته')")
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون ناشناخته اول", "شـناسـنامه قـانـون", "وضعیت: اول", "قانون راه آهن شناخته", "شـناسـنامه قـانـون", "وضعیت: دوم", "قانون ناشناخته سوم", "شـناسـنامه قـانـون", "وضعیت: سوم"}))
+        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
+            f.txtPlanId.Text = "990025"
+            ImportTests.run(f, "convertInternalApproved", l_file)
+        End Using
+        Assert.Equal("اول,دوم,سوم", sqlRows("select statuscaprail from approvedrailway where titlerail in ('قانون ناشناخته اول','قانون راه آهن شناخته','قانون ناشناخته سوم') order by id"))
+    End Sub
+
     ''' <summary>Runs the conversion with only a_step of the SQL steps checked and waits for its batch, which runs on its own connection (frmAsyncDML) and reports to the log list.</summary>
     Private Shared Sub runConversionStep(ByVal a_step As String)
         Using f As New RenteFen.frmConvertBedasht, a As New ImportTests.AutoAnswer
