@@ -330,10 +330,10 @@ Partial Public Class frmNORVEVIARptAllPhase
                 End If
                 If dtNew.Columns.Contains("c1") Then
                     ' c1, p1 and st1 are read together, so a table with c1 must also have p1 and
-                    ' st1. CStr throws on a DB null, unlike ToString used elsewhere.
-                    effCaption = CStr(rw("c1"))
-                    effSecPath = CStr(rw("p1"))
-                    effSecText = CStr(rw("st1"))
+                    ' st1. A section without an effecter has them null and gets empty text.
+                    effCaption = rw("c1").ToString
+                    effSecPath = rw("p1").ToString
+                    effSecText = rw("st1").ToString
                 End If
                 If dtNew.Columns.Contains("Status") Then
                     statusText = rw("Status").ToString.Trim

@@ -185,6 +185,22 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub SectionsWithPlansMergedExportTakesASectionWithoutAnEffecter()
+        Dim t As New DataTable
+        For Each n As String In Split("id,secId,c,p,LawNote,c1,p1,st1", ",") : t.Columns.Add(n) : Next
+        t.Rows.Add("1", "1", "law", "madde1", "")
+        answeringYes(Sub()
+                         Using f As New RenteFen.frmNORVEVIARptAllPhase
+                             f.Show()
+                             f.cmbPlan.SelectedValue = "11"
+                             f.dgv1.DataSource = t
+                             f.GetType().GetMethod("export2XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {True, False})
+                             Assert.Contains("madde1", CStr(f.wb1.Tag))
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DashboardManagerSavesDashboardAndItsReport()
         exec("insert into NORVEVIAReport (rptname,rptquery,ispublic,hierarchyUserCreator) values ('plnTestRpt','select 1 a',1,',')")
         Dim l_req As New List(Of String)
