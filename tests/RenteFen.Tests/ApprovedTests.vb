@@ -114,13 +114,14 @@ Public Class ApprovedTests
     <Fact>
     Public Sub SearchManual_WithNoTextDateOrKindListsAllLaws()
         signIn()
-        Dim l_frm As New frmSearchManual
-        l_frm.Show()
-        l_frm.chkIsLaw.Checked = False
-        Using New ImportTests.AutoAnswer
-            l_frm.search()
+        Using l_frm As New frmSearchManual
+            l_frm.Show()
+            l_frm.chkIsLaw.Checked = False
+            Using New ImportTests.AutoAnswer
+                l_frm.search()
+            End Using
+            Assert.Contains(CType(l_frm.dgv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "1")
         End Using
-        Assert.Contains(CType(l_frm.dgv1.DataSource, DataTable).Select(), Function(r) r("id").ToString = "1")
     End Sub
 
     <Fact>
@@ -446,8 +447,7 @@ Public Class ApprovedTests
         mdlDB.SQLExecCMD("insert into NORVEVIAGroup (id,caption,f_norveviagrouptypeid) values (45,'کدگذاران الف',2),(46,'کدگذاران ب',2) insert into NORVEVIAUser_Group (f_norveviagroupid,f_norveviauserid) values (45,1),(46,2) " &
                          "insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext,regdate) values (11,3,'user1',1,0,'','1405/01/01')")
         signIn()
-        Try
-            Dim l_frm As New frmApprovedPlanExpertList
+        Using l_frm As New frmApprovedPlanExpertList
             l_frm.Show()
             l_frm.init("t.")
             l_frm.btnReportRefresh.PerformClick()
@@ -462,20 +462,17 @@ Public Class ApprovedTests
             Assert.Equal({"1"}, l_lawIds())
             l_frm.txtDateF.Text = "1391/01/01"
             Assert.Empty(l_lawIds())
-        Finally
-            mdlDB.SQLExecCMD(l_clean)
-        End Try
+        End Using
+        mdlDB.SQLExecCMD(l_clean)
     End Sub
 
     <Fact>
     Public Sub GroupTypeList_ListsOnlyTheGroupsOfTheTypesLeftChecked()
         mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903 insert into NORVEVIAGroupType (id,caption) values (903,'نوع آزمون')")
         signIn()
-        Try
-            Dim l_sel As New frmUserGroupSelective
+        Using l_sel As New frmUserGroupSelective, l_exp As New frmApprovedPlanExpertList
             l_sel.init("r", "lp.username")
             l_sel.Show()
-            Dim l_exp As New frmApprovedPlanExpertList
             l_exp.Show()
             l_exp.init("t.")
             For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}, New UCListChecked() {l_exp.lstGroupType, l_exp.lstGroup}}
@@ -488,9 +485,8 @@ Public Class ApprovedTests
                 Assert.Contains("مديران سامانه", l_groups)
                 Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
             Next
-        Finally
-            mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903")
-        End Try
+        End Using
+        mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903")
     End Sub
 
     <Fact>
@@ -570,11 +566,14 @@ Public Class ApprovedTests
         Assert.Equal(9504, l_frm.v_lawSNO)
     End Sub
 
+    Private Shared v_dml As frmNORVEVIAApprovedDML
+    ' The law form on a_lawId; the one opened before it is closed.
     Private Shared Function approvedInfo(ByVal a_lawId As String) As UCApprovedInfo
-        Dim l_frm As New frmNORVEVIAApprovedDML With {.MdiParent = mdlDB.g_mdiForm}
-        l_frm.Show()
-        l_frm.init(a_lawId, "")
-        Return l_frm.ucAppHeader
+        If v_dml IsNot Nothing Then v_dml.Dispose()
+        v_dml = New frmNORVEVIAApprovedDML With {.MdiParent = mdlDB.g_mdiForm}
+        v_dml.Show()
+        v_dml.init(a_lawId, "")
+        Return v_dml.ucAppHeader
     End Function
 
     <Fact>
@@ -652,14 +651,15 @@ Public Class ApprovedTests
         Dim l_sent As New List(Of String)
         For Each l_law As String In {"1", "2"}
             Dim l_uc As New UCApprovedRelationCandidate
-            Dim l_frm As New Form
-            l_frm.Controls.Add(l_uc)
-            l_frm.Show()
-            l_uc.loadApprovedRelation(l_law, "", "t.")
-            AddHandler l_uc.Action, Sub(ByRef s As Object, r As String, d As String) l_sent.Add(s.ToString & "|" & d)
-            Dim l_row As Integer = CType(l_uc.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("id1").ToString = "1" AndAlso r("id").ToString = "2")
-            l_uc.dgv1.CurrentCell = l_uc.dgv1.Rows(l_row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            l_uc.showCodification()
+            Using l_frm As New Form
+                l_frm.Controls.Add(l_uc)
+                l_frm.Show()
+                l_uc.loadApprovedRelation(l_law, "", "t.")
+                AddHandler l_uc.Action, Sub(ByRef s As Object, r As String, d As String) l_sent.Add(s.ToString & "|" & d)
+                Dim l_row As Integer = CType(l_uc.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("id1").ToString = "1" AndAlso r("id").ToString = "2")
+                l_uc.dgv1.CurrentCell = l_uc.dgv1.Rows(l_row).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                l_uc.showCodification()
+            End Using
         Next
         Dim l_cap As Func(Of String, String) = Function(id) mdlDB.getDT("select caption from lwlaw where id=" & id).Rows(0)(0).ToString
         Assert.Equal({"2|" & l_cap("2"), "1|" & l_cap("1")}, l_sent)
