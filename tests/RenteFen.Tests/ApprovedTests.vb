@@ -447,46 +447,52 @@ Public Class ApprovedTests
         mdlDB.SQLExecCMD("insert into NORVEVIAGroup (id,caption,f_norveviagrouptypeid) values (45,'کدگذاران الف',2),(46,'کدگذاران ب',2) insert into NORVEVIAUser_Group (f_norveviagroupid,f_norveviauserid) values (45,1),(46,2) " &
                          "insert into lwlawplan (f_lwplanid,f_lwlawsecid,username,planstate,recstate,sectext,regdate) values (11,3,'user1',1,0,'','1405/01/01')")
         signIn()
-        Using l_frm As New frmApprovedPlanExpertList
-            l_frm.Show()
-            l_frm.init("t.")
-            l_frm.btnReportRefresh.PerformClick()
-            l_frm.dgv1.CurrentCell = l_frm.dgv1.Rows(CType(l_frm.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("pln").ToString = "1-1-تعاريف")).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            l_frm.lstGroup.chkLst.SetItemChecked(l_frm.lstGroup.chkLst.Items.IndexOf("کدگذاران الف"), True)
-            Dim l_lawIds = Function()
-                               Using New ImportTests.AutoAnswer
-                                   ImportTests.run(l_frm, "dgv1_MouseDoubleClick", l_frm.dgv1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
-                               End Using
-                               Return CType(l_frm.dgv2.DataSource, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString).Distinct.ToArray
-                           End Function
-            Assert.Equal({"1"}, l_lawIds())
-            l_frm.txtDateF.Text = "1391/01/01"
-            Assert.Empty(l_lawIds())
-        End Using
-        mdlDB.SQLExecCMD(l_clean)
+        Try
+            Using l_frm As New frmApprovedPlanExpertList
+                l_frm.Show()
+                l_frm.init("t.")
+                l_frm.btnReportRefresh.PerformClick()
+                l_frm.dgv1.CurrentCell = l_frm.dgv1.Rows(CType(l_frm.dgv1.DataSource, DataTable).DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("pln").ToString = "1-1-تعاريف")).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                l_frm.lstGroup.chkLst.SetItemChecked(l_frm.lstGroup.chkLst.Items.IndexOf("کدگذاران الف"), True)
+                Dim l_lawIds = Function()
+                                   Using New ImportTests.AutoAnswer
+                                       ImportTests.run(l_frm, "dgv1_MouseDoubleClick", l_frm.dgv1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
+                                   End Using
+                                   Return CType(l_frm.dgv2.DataSource, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString).Distinct.ToArray
+                               End Function
+                Assert.Equal({"1"}, l_lawIds())
+                l_frm.txtDateF.Text = "1391/01/01"
+                Assert.Empty(l_lawIds())
+            End Using
+        Finally
+            mdlDB.SQLExecCMD(l_clean)
+        End Try
     End Sub
 
     <Fact>
     Public Sub GroupTypeList_ListsOnlyTheGroupsOfTheTypesLeftChecked()
         mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903 insert into NORVEVIAGroupType (id,caption) values (903,'نوع آزمون')")
         signIn()
-        Using l_sel As New frmUserGroupSelective, l_exp As New frmApprovedPlanExpertList
-            l_sel.init("r", "lp.username")
-            l_sel.Show()
-            l_exp.Show()
-            l_exp.init("t.")
-            For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}, New UCListChecked() {l_exp.lstGroupType, l_exp.lstGroup}}
-                Dim l_types As CheckedListBox = l_lists(0).chkLst
-                For Each l_type As String In {"مديران", "کارشناسان", "نوع آزمون"}
-                    l_types.SetItemChecked(l_types.Items.IndexOf(l_type), True)
+        Try
+            Using l_sel As New frmUserGroupSelective, l_exp As New frmApprovedPlanExpertList
+                l_sel.init("r", "lp.username")
+                l_sel.Show()
+                l_exp.Show()
+                l_exp.init("t.")
+                For Each l_lists As UCListChecked() In {New UCListChecked() {l_sel.lstGroupType, l_sel.lstGroup}, New UCListChecked() {l_exp.lstGroupType, l_exp.lstGroup}}
+                    Dim l_types As CheckedListBox = l_lists(0).chkLst
+                    For Each l_type As String In {"مديران", "کارشناسان", "نوع آزمون"}
+                        l_types.SetItemChecked(l_types.Items.IndexOf(l_type), True)
+                    Next
+                    l_types.SetItemChecked(l_types.Items.IndexOf("کارشناسان"), False)
+                    Dim l_groups As IEnumerable(Of String) = l_lists(1).chkLst.Items.Cast(Of Object).Select(Function(o) o.ToString)
+                    Assert.Contains("مديران سامانه", l_groups)
+                    Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
                 Next
-                l_types.SetItemChecked(l_types.Items.IndexOf("کارشناسان"), False)
-                Dim l_groups As IEnumerable(Of String) = l_lists(1).chkLst.Items.Cast(Of Object).Select(Function(o) o.ToString)
-                Assert.Contains("مديران سامانه", l_groups)
-                Assert.DoesNotContain("کارشناسان تنقيح", l_groups)
-            Next
-        End Using
-        mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903")
+            End Using
+        Finally
+            mdlDB.SQLExecCMD("delete from NORVEVIAGroupType where id=903")
+        End Try
     End Sub
 
     <Fact>
