@@ -748,8 +748,8 @@ Public Class UCAIPChart
 
     Private Sub cntMenu1_widthSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntMenu1_widthSize.Click
         Dim x As String = InputBox("لطفا اندازه عرض نمودار را مشخص فرماييد", "عرض نمودار؟؟", GetSetting("MMLawTanghih", "Dashboard-" + g_UserCurr.usrname + "-" + Me.Name, "W", Me.Width))
-        ' Cancel returns an empty string. CInt of empty or non-numeric text throws before the
-        ' width is saved.
+        ' Cancel returns an empty string. Empty or non-numeric text leaves the width as it is.
+        If Not IsNumeric(x) Then Exit Sub
         Me.Width = CInt(x)
         SaveSetting("MMLawTanghih", "Dashboard-" + g_UserCurr.usrname + "-" + Me.Name, "W", x)
         RaiseEvent Action(Me, "ChangeSize")
@@ -757,6 +757,7 @@ Public Class UCAIPChart
 
     Private Sub cntMenu1_heightSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cntMenu1_heightSize.Click
         Dim x As String = InputBox("لطفا اندازه ارتفاع نمودار را مشخص فرماييد", "ارتفاع نمودار؟؟", GetSetting("MMLawTanghih", "Dashboard-" + g_UserCurr.usrname + "-" + Me.Name, "H", Me.Height))
+        If Not IsNumeric(x) Then Exit Sub
         Me.Height = CInt(x)
         SaveSetting("MMLawTanghih", "Dashboard-" + g_UserCurr.usrname + "-" + Me.Name, "H", x)
         RaiseEvent Action(Me, "ChangeSize")

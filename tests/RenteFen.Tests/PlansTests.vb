@@ -504,6 +504,17 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub ChartSizePromptCancelledKeepsTheSize()
+        Using u As New RenteFen.UCAIPChart With {.Name = "plnTestSizeChart", .Width = 300, .Height = 200}
+            Using New ImportTests.AutoAnswer(DialogResult.Cancel)
+                u.cntMenu1_widthSize.PerformClick()
+                u.cntMenu1_heightSize.PerformClick()
+            End Using
+            Assert.Equal(New Size(300, 200), u.Size)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewLetterFromListIsSavedWithSenderAndStep()
         Using f As New RenteFen.frmNORVEVIATaskList_Letter
             f.btnNew.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btnNew, {EventArgs.Empty})
