@@ -726,13 +726,19 @@ Public Class UCAIPChart
 
     ''' <summary>
     ''' getDT and the point loop run on a task, and every point is marshalled back to the UI thread
-    ''' with Invoke. DefCursorMDI runs on the task once drawing ends.
+    ''' with Invoke. DefCursorMDI runs on the task once drawing ends or fails. A failure is shown,
+    ''' and v_dt is left an empty table, since the dashboard waits for v_dt to be set.
     ''' </summary>
     Private Sub refreshChartInThread(ByVal a_selectRpt As String, ByVal a_chart As DataVisualization.Charting.Chart)
         Dim newTStart As New System.Threading.Tasks.Task(Sub()
-                                                             refreshChart(a_selectRpt, a_chart)
-                                                             DefCursorMDI()
-
+                                                             Try
+                                                                 refreshChart(a_selectRpt, a_chart)
+                                                             Catch ex As Exception
+                                                                 v_dt = New DataTable
+                                                                 a_chart.Invoke(Sub() MsgBox(ex.Message, MsgBoxStyle.Critical, ""))
+                                                             Finally
+                                                                 DefCursorMDI()
+                                                             End Try
                                                          End Sub)
         ' initChart has to run here on the UI thread, before Start. It recreates the series named
         ' after Me.Name that refreshChart adds points to. It also reloads the saved type, 3D,

@@ -102,8 +102,14 @@ Public Class UCAIPListRPT
 
         initChart()
         ' The task is not awaited, so loadChart returns before the query runs and v_dt is replaced
-        ' only when refreshChart finishes.
-        Dim t_refreshTask As New System.Threading.Tasks.Task(Sub() refreshChart(a_selectRpt, dgv1))
+        ' only when refreshChart finishes. A failed query is shown in a message box.
+        Dim t_refreshTask As New System.Threading.Tasks.Task(Sub()
+                                                                 Try
+                                                                     refreshChart(a_selectRpt, dgv1)
+                                                                 Catch ex As Exception
+                                                                     dgv1.Invoke(Sub() MsgBox(ex.Message, MsgBoxStyle.Critical, ""))
+                                                                 End Try
+                                                             End Sub)
         t_refreshTask.Start()
     End Sub
     ''' <summary>

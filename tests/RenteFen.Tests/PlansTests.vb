@@ -515,6 +515,31 @@ Public Class PlansTests
     End Sub
 
     <Fact>
+    Public Sub ChartWithAFailingQueryShowsTheErrorAndEndsItsLoad()
+        Dim l_seen As New List(Of String), t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                   l_seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        Using f As New Form With {.Name = "plnTestChartHost"}
+            Dim u As New RenteFen.UCAIPChart With {.Name = "plnTestBadChart", .v_selectText = "select nosuchcolumn from lwlaw"}
+            Dim l_grid As New RenteFen.UCAIPListRPT With {.Name = "plnTestBadGrid", .v_selectText = "select nosuchcolumn from lwlaw"}
+            f.Controls.Add(u) : f.Controls.Add(l_grid) : f.Show()
+            t.Start()
+            u.loadChart()
+            l_grid.loadChart()
+            For i As Integer = 1 To 50
+                If l_seen.Count > 1 Then Exit For
+                Application.DoEvents() : Threading.Thread.Sleep(100)
+            Next
+            t.Dispose()
+            Assert.Equal(2, l_seen.Count)
+            Assert.NotNull(u.v_dt)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewLetterFromListIsSavedWithSenderAndStep()
         Using f As New RenteFen.frmNORVEVIATaskList_Letter
             f.btnNew.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btnNew, {EventArgs.Empty})
