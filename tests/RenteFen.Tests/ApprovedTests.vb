@@ -589,10 +589,14 @@ Public Class ApprovedTests
         mdlDB.SQLExecCMD("insert into lwlaw (id,caption,islaw,sno,lawno,F_CMBASETABLEID_LASTSTATUS,F_CMORGANIZATIONIDApprover) values (9601,'قانون مرحله دار',1,9601,601,1,1) insert into lwphase (id,f_lwlawid,[no],printno) values (96011,9601,1,'5')")
         Dim l_info As UCApprovedInfo = approvedInfo("9601")
         l_info.txtPublishNo.Text = "44"
+        ' A click in each list's box leaves the caret there, with no text highlighted.
+        l_info.cmbApprover.SelectionLength = 0 : l_info.cmbStatus.SelectionLength = 0
         Using New ImportTests.AutoAnswer
             l_info.btnsave.PerformClick()
         End Using
         Assert.Equal("1|44", mdlDB.getDT("select count(*) from lwphase where f_lwlawid=9601").Rows(0)(0).ToString & "|" & mdlDB.getDT("select newspaperno from lwphase where id=96011").Rows(0)(0).ToString)
+        Dim l_law As DataRow = mdlDB.getDT("select approverdesc,statuscap from lwlaw where id=9601").Rows(0)
+        Assert.Equal(l_info.cmbApprover.Text & "|" & l_info.cmbStatus.Text, l_law("approverdesc").ToString & "|" & l_law("statuscap").ToString)
     End Sub
 
     Private Shared Sub saveNew(ByVal a_info As UCApprovedInfo, ByVal a_number As String)
@@ -647,7 +651,8 @@ Public Class ApprovedTests
         Using New ImportTests.AutoAnswer
             l_info.btnsave.PerformClick()
         End Using
-        Assert.True(approvedInfo(l_id).chkIsLayehe.Checked)
+        l_info = approvedInfo(l_id)
+        Assert.Equal("True|False", l_info.chkIsLayehe.Checked & "|" & l_info.chkIsTarh.Checked)
     End Sub
 
     <Fact>
