@@ -210,7 +210,7 @@ Partial Public Class frmSearchBrisabex
         ' WriteXml needs the table name set before writing.
         dt.TableName = "mmdotic"
         Dim fsave As New SaveFileDialog
-        fsave.ShowDialog()
+        If fsave.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim fname As String = fsave.FileName
         dt.WriteXml(fname)
         MsgBox("export 2 xml " + fname + " completed")

@@ -87,6 +87,7 @@ Public Class KeywordsTests
             f.txtSearch.Text = "پژوهانه" : f.chkIsCaption.Checked = True : f.chkIsTopic.Checked = True
             Assert.Empty(dismiss(Sub() run(f, "txtSearch_KeyPress", f.txtSearch, Enter)))
             Assert.Equal(770001, CInt(rows(f.dgv1).Single()("id")))
+            Assert.DoesNotContain(dismiss(Sub() f.cntMenu1_Export2XML.PerformClick()), Function(m) m.Contains("completed"))
         End Using
     End Sub
 
