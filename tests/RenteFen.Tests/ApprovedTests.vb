@@ -591,12 +591,16 @@ Public Class ApprovedTests
         l_info.txtPublishNo.Text = "44"
         ' A click in each list's box leaves the caret there, with no text highlighted.
         l_info.cmbApprover.SelectionLength = 0 : l_info.cmbStatus.SelectionLength = 0
-        Using New ImportTests.AutoAnswer
-            l_info.btnsave.PerformClick()
-        End Using
+        save(l_info)
         Assert.Equal("1|44", mdlDB.getDT("select count(*) from lwphase where f_lwlawid=9601").Rows(0)(0).ToString & "|" & mdlDB.getDT("select newspaperno from lwphase where id=96011").Rows(0)(0).ToString)
         Dim l_law As DataRow = mdlDB.getDT("select approverdesc,statuscap from lwlaw where id=9601").Rows(0)
         Assert.Equal(l_info.cmbApprover.Text & "|" & l_info.cmbStatus.Text, l_law("approverdesc").ToString & "|" & l_law("statuscap").ToString)
+    End Sub
+
+    Private Shared Sub save(ByVal a_info As UCApprovedInfo)
+        Using New ImportTests.AutoAnswer
+            a_info.btnsave.PerformClick()
+        End Using
     End Sub
 
     Private Shared Sub saveNew(ByVal a_info As UCApprovedInfo, ByVal a_number As String)
@@ -605,9 +609,7 @@ Public Class ApprovedTests
         a_info.txtprintno.Text = "1"
         a_info.cmbStatus.SelectedIndex = 0
         a_info.cmbApprover.SelectedIndex = 0
-        Using New ImportTests.AutoAnswer
-            a_info.btnsave.PerformClick()
-        End Using
+        save(a_info)
     End Sub
 
     <Fact>
@@ -631,9 +633,7 @@ Public Class ApprovedTests
         l_info.chkIsLaw.Checked = True
         l_info.chkIsRegulation.Checked = True
         l_info.txtdoticno.Text = "66"
-        Using New ImportTests.AutoAnswer
-            l_info.btnsave.PerformClick()
-        End Using
+        save(l_info)
         Assert.Equal("66", approvedInfo(l_id).txtdoticno.Text)
     End Sub
 
@@ -648,9 +648,7 @@ Public Class ApprovedTests
         mdlDB.SQLExecCMD("update lwlaw set isLayehe=0 where id=" & l_id)
         l_info = approvedInfo(l_id)
         l_info.chkIsLayehe.Checked = True
-        Using New ImportTests.AutoAnswer
-            l_info.btnsave.PerformClick()
-        End Using
+        save(l_info)
         l_info = approvedInfo(l_id)
         Assert.Equal("True|False", l_info.chkIsLayehe.Checked & "|" & l_info.chkIsTarh.Checked)
     End Sub

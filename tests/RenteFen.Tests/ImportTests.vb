@@ -3,14 +3,17 @@
 Public Class ImportTests
     Implements IClassFixture(Of CoreFixture), IClassFixture(Of SqlServerFixture)
 
-    ''' <summary>Answers every message box a job shows: a WinForms timer of the test's thread ticks inside the dialog's loop.</summary>
+    ''' <summary>Answers every message box a job shows: a WinForms timer of the test's thread ticks inside the dialog's loop. Seen holds the texts of the message boxes answered.</summary>
     Friend Class AutoAnswer
         Implements IDisposable
         Private ReadOnly v_t As New System.Windows.Forms.Timer With {.Interval = 20}
+        Public ReadOnly Seen As New List(Of String)
         Public Sub New(Optional ByVal a_answer As DialogResult = DialogResult.Yes)
             AddHandler v_t.Tick, Sub()
                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If f.Modal Then f.DialogResult = a_answer
+                                         If Not f.Modal Then Continue For
+                                         Seen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
+                                         f.DialogResult = a_answer
                                      Next
                                  End Sub
             v_t.Start()
@@ -174,19 +177,13 @@ Public Class ImportTests
     <Fact>
     Public Sub ProtocolLawTypeUpdateThatFailsShowsNoSuccess()
         RenteFen.mdlDB.SQLExecCMD("delete from approvedrailway where id=990101 insert into approvedrailway (id,titlerail,sno) values (990101,'قانون بدون شناسه',990101)")
-        Dim l_seen As New List(Of String), t As New System.Windows.Forms.Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-                                   l_seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
+        Dim l_seen As List(Of String)
         Try
-            t.Start()
-            Using f As New RenteFen.frmRailWayImport
+            Using f As New RenteFen.frmRailWayImport, a As New AutoAnswer(DialogResult.OK)
                 run(f, "btnUpdateProtocolLawType_Click", Nothing, EventArgs.Empty)
+                l_seen = a.Seen
             End Using
         Finally
-            t.Dispose()
             RenteFen.mdlDB.SQLExecCMD("delete from approvedrailway where id=990101")
         End Try
         Assert.Single(l_seen)

@@ -167,21 +167,28 @@ Public Class PlansTests
         End Using
     End Sub
 
+    ''' <summary>Runs the merged export of frmNORVEVIARptAllPhase on a_rows; returns the page it shows.</summary>
+    Private Shared Function mergedExport(ByVal a_rows As DataTable) As String
+        Dim l_page As String = ""
+        answeringYes(Sub()
+                         Using f As New RenteFen.frmNORVEVIARptAllPhase
+                             f.Show()
+                             f.cmbPlan.SelectedValue = "11"
+                             f.dgv1.DataSource = a_rows
+                             f.GetType().GetMethod("export2XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {True, False})
+                             l_page = CStr(f.wb1.Tag)
+                         End Using
+                     End Sub)
+        Return l_page
+    End Function
+
     <Fact>
     Public Sub SectionsWithPlansMergedExportKeepsTheLastPartOfALaw()
         Dim t As New DataTable
         For Each n As String In Split("id,secId,c,p,LawNote", ",") : t.Columns.Add(n) : Next
         t.Rows.Add("1", "1", "law", "madde1", "")
         t.Rows.Add("1", "2", "law", "madde2", "note")
-        answeringYes(Sub()
-                         Using f As New RenteFen.frmNORVEVIARptAllPhase
-                             f.Show()
-                             f.cmbPlan.SelectedValue = "11"
-                             f.dgv1.DataSource = t
-                             f.GetType().GetMethod("export2XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {True, False})
-                             Assert.Contains("madde2", CStr(f.wb1.Tag))
-                         End Using
-                     End Sub)
+        Assert.Contains("madde2", mergedExport(t))
     End Sub
 
     <Fact>
@@ -189,15 +196,7 @@ Public Class PlansTests
         Dim t As New DataTable
         For Each n As String In Split("id,secId,c,p,LawNote,c1,p1,st1", ",") : t.Columns.Add(n) : Next
         t.Rows.Add("1", "1", "law", "madde1", "")
-        answeringYes(Sub()
-                         Using f As New RenteFen.frmNORVEVIARptAllPhase
-                             f.Show()
-                             f.cmbPlan.SelectedValue = "11"
-                             f.dgv1.DataSource = t
-                             f.GetType().GetMethod("export2XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {True, False})
-                             Assert.Contains("madde1", CStr(f.wb1.Tag))
-                         End Using
-                     End Sub)
+        Assert.Contains("madde1", mergedExport(t))
     End Sub
 
     <Fact>
@@ -516,25 +515,17 @@ Public Class PlansTests
 
     <Fact>
     Public Sub ChartWithAFailingQueryShowsTheErrorAndEndsItsLoad()
-        Dim l_seen As New List(Of String), t As New Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
-                                   l_seen.Add(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        Using f As New Form With {.Name = "plnTestChartHost"}
+        Using f As New Form With {.Name = "plnTestChartHost"}, a As New ImportTests.AutoAnswer(DialogResult.OK)
             Dim u As New RenteFen.UCAIPChart With {.Name = "plnTestBadChart", .v_selectText = "select nosuchcolumn from lwlaw"}
             Dim l_grid As New RenteFen.UCAIPListRPT With {.Name = "plnTestBadGrid", .v_selectText = "select nosuchcolumn from lwlaw"}
             f.Controls.Add(u) : f.Controls.Add(l_grid) : f.Show()
-            t.Start()
             u.loadChart()
             l_grid.loadChart()
             For i As Integer = 1 To 50
-                If l_seen.Count > 1 Then Exit For
+                If a.Seen.Count > 1 Then Exit For
                 Application.DoEvents() : Threading.Thread.Sleep(100)
             Next
-            t.Dispose()
-            Assert.Equal(2, l_seen.Count)
+            Assert.Equal(2, a.Seen.Count)
             Assert.NotNull(u.v_dt)
         End Using
     End Sub

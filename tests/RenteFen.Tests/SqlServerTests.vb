@@ -36,16 +36,21 @@ Public Class SqlServerTests
         Assert.Equal("0", sqlRows("select count(*) from lwlawplan"))
     End Sub
 
+    ''' <summary>Imports a_lines, as a text file, through frmRailWayImport's internal-approved import into plan a_planId.</summary>
+    Private Shared Sub importInternal(ByVal a_planId As String, ParamArray a_lines() As String)
+        Dim l_file As String = System.IO.Path.GetTempFileName()
+        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, a_lines))
+        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
+            f.txtPlanId.Text = a_planId
+            ImportTests.run(f, "convertInternalApproved", l_file)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RailwayInternalApprovedSavesItsRowsIntoApprovedRailway()
         RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990008 insert into lwlaw (id,caption) values (990008,'قانون راه آهن داخلي')")
         RenteFen.mdlDB.SQLExec("delete from approved where originid=990008 insert into approved (id,title,originid) values (9,N'قانون راه آهن داخلي',990008)")
-        Dim l_file As String = System.IO.Path.GetTempFileName()
-        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن داخلي", "شـناسـنامه قـانـون"}))
-        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
-            f.txtPlanId.Text = "762"
-            ImportTests.run(f, "convertInternalApproved", l_file)
-        End Using
+        importInternal("762", "قانون راه آهن داخلي", "شـناسـنامه قـانـون")
         Assert.Equal("990008", sqlRows("select originid from approvedrailway where title='قانون راه آهن داخلي'"))
     End Sub
 
@@ -53,25 +58,15 @@ Public Class SqlServerTests
     Public Sub RailwayInternalApprovedTakesNoLawOrSectionForABlankLine()
         RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990018 delete from lwsection where f_lwlawid=990018 insert into lwlaw (id,caption) values (990018,'قانون راه آهن سطر خالي')")
         RenteFen.mdlDB.SQLExecCMD("insert into lwsection (id,f_lwlawid,sectiontext) values (9900181,990018,'ماده 1- حکم نخست'),(9900182,990018,'ماده 2- حکم دوم')")
-        Dim l_file As String = System.IO.Path.GetTempFileName()
         ' a blank line between the title and the heading, and the file's closing line break
-        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون راه آهن سطر خالي", "", "شـناسـنامه قـانـون", "متن قانون:", "ماده 2- حکم دوم", ""}))
-        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
-            f.txtPlanId.Text = "990018"
-            ImportTests.run(f, "convertInternalApproved", l_file)
-        End Using
+        importInternal("990018", "قانون راه آهن سطر خالي", "", "شـناسـنامه قـانـون", "متن قانون:", "ماده 2- حکم دوم", "")
         Assert.Equal("9900182", String.Join(",", RenteFen.mdlDB.getSQLiteNahadDT("select f_lwlawsecid from lwlawplan where f_lwplanid=990018", Nothing, "").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
     <Fact>
     Public Sub RailwayInternalApprovedKeepsTheFieldsOfAnUnknownLawOnItsOwnRow()
         RenteFen.mdlDB.SQLExecCMD("delete from lwlaw where id=990025 insert into lwlaw (id,caption) values (990025,'قانون راه آهن شناخته')")
-        Dim l_file As String = System.IO.Path.GetTempFileName()
-        System.IO.File.WriteAllText(l_file, String.Join(vbCrLf, {"قانون ناشناخته اول", "شـناسـنامه قـانـون", "وضعیت: اول", "قانون راه آهن شناخته", "شـناسـنامه قـانـون", "وضعیت: دوم", "قانون ناشناخته سوم", "شـناسـنامه قـانـون", "وضعیت: سوم"}))
-        Using f As New RenteFen.frmRailWayImport, a As New ImportTests.AutoAnswer
-            f.txtPlanId.Text = "990025"
-            ImportTests.run(f, "convertInternalApproved", l_file)
-        End Using
+        importInternal("990025", "قانون ناشناخته اول", "شـناسـنامه قـانـون", "وضعیت: اول", "قانون راه آهن شناخته", "شـناسـنامه قـانـون", "وضعیت: دوم", "قانون ناشناخته سوم", "شـناسـنامه قـانـون", "وضعیت: سوم")
         Assert.Equal("اول,دوم,سوم", sqlRows("select statuscaprail from approvedrailway where titlerail in ('قانون ناشناخته اول','قانون راه آهن شناخته','قانون ناشناخته سوم') order by id"))
     End Sub
 
